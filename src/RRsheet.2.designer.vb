@@ -1,0 +1,57 @@
+Partial Class RRsheet
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents labDual As System.Windows.Forms.Label
+    Friend WithEvents DG1 As System.Windows.Forms.DataGridView
+    Friend WithEvents picRRperson As System.Windows.Forms.PictureBox
+    Friend WithEvents picShow As System.Windows.Forms.Label
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents labWOline As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents panCell As System.Windows.Forms.Panel
+    Friend WithEvents ND1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents labTitle As System.Windows.Forms.Label
+    Friend WithEvents txtLocation As System.Windows.Forms.TextBox
+    Friend WithEvents labHeaderInfo As System.Windows.Forms.Label
+    Friend WithEvents labChoice1 As System.Windows.Forms.Label
+    Friend WithEvents labChoice0 As System.Windows.Forms.Label
+    Friend WithEvents chkChoice1 As System.Windows.Forms.RadioButton
+    Friend WithEvents chkChoice0 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents panOption1 As System.Windows.Forms.Panel
+    Friend WithEvents labMinAVG As System.Windows.Forms.Label
+    Friend WithEvents chkRoundHCP As System.Windows.Forms.CheckBox
+    Friend WithEvents labMaxHCP As System.Windows.Forms.Label
+    Friend WithEvents RB17 As System.Windows.Forms.RadioButton
+    Friend WithEvents RB10 As System.Windows.Forms.RadioButton
+    Friend WithEvents chkSportsmanship As System.Windows.Forms.CheckBox
+    Friend WithEvents txtMaxHCP As System.Windows.Forms.TextBox
+    Friend WithEvents txtMinCAVG As System.Windows.Forms.TextBox
+    Friend WithEvents txtNewAVG As System.Windows.Forms.TextBox
+    Friend WithEvents labNewAVG As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents labOptHelp6 As System.Windows.Forms.Label
+    Friend WithEvents labOptHelp5 As System.Windows.Forms.Label
+    Friend WithEvents labOptHelp4 As System.Windows.Forms.Label
+    Friend WithEvents labOptHelp3 As System.Windows.Forms.Label
+    Friend WithEvents labOptHelp2 As System.Windows.Forms.Label
+    Friend WithEvents labOptHelp1 As System.Windows.Forms.Label
+    Friend WithEvents panFocus As System.Windows.Forms.Panel
+    Friend WithEvents labStatIm As System.Windows.Forms.Label
+    Friend WithEvents labOptHelp7 As System.Windows.Forms.Label
+    Friend WithEvents chkFirstRoundAVG As System.Windows.Forms.CheckBox
+    Friend WithEvents labOptHelp8 As System.Windows.Forms.Label
+    Friend WithEvents chkPaymentReceipt As System.Windows.Forms.CheckBox
+    Friend WithEvents labStat As System.Windows.Forms.Label
+    Friend WithEvents labDollar As System.Windows.Forms.Label
+    Friend WithEvents labRoster As System.Windows.Forms.Label
+    Friend WithEvents labRound As System.Windows.Forms.Label
+    Friend WithEvents labUpload As System.Windows.Forms.Label
+    Friend WithEvents labPrinter As System.Windows.Forms.Label
+    Friend WithEvents labOptHelp10 As System.Windows.Forms.Label
+    Friend WithEvents labFIRSTpoints As System.Windows.Forms.Label
+    Friend WithEvents labOptHelp9 As System.Windows.Forms.Label
+    Friend WithEvents labEROpoints As System.Windows.Forms.Label
+    Friend WithEvents NUDfirst As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NUDzip As System.Windows.Forms.NumericUpDown
+End Class

@@ -1,0 +1,54 @@
+Partial Class SQLdata
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents cmbCountry As System.Windows.Forms.ComboBox
+    Public WithEvents txtStateProv As System.Windows.Forms.TextBox
+    Friend WithEvents txtCountry As System.Windows.Forms.TextBox
+    Public WithEvents cmbSkill As System.Windows.Forms.ComboBox
+    Friend WithEvents lblChar As System.Windows.Forms.Label
+    Public WithEvents picEmail As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents picGuard As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents radName As System.Windows.Forms.RadioButton
+    Friend WithEvents radAlias As System.Windows.Forms.RadioButton
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lblSQLhead As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents lblLast As System.Windows.Forms.Label
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblHtmlSQL As System.Windows.Forms.Label
+    Friend WithEvents lblOffSQLdate As System.Windows.Forms.Label
+    Friend WithEvents lblAliasH As System.Windows.Forms.Label
+    Friend WithEvents lblWait As System.Windows.Forms.Label
+    Friend WithEvents lblDelete As System.Windows.Forms.Label
+    Friend WithEvents lblDel As System.Windows.Forms.Label
+    Friend WithEvents lstTMN As System.Windows.Forms.ListBox
+    Friend WithEvents chkDelete As System.Windows.Forms.CheckBox
+    Friend WithEvents picMember As System.Windows.Forms.Panel
+    Friend WithEvents chkTeam As System.Windows.Forms.CheckBox
+    Friend WithEvents radMix As System.Windows.Forms.RadioButton
+    Friend WithEvents lblSexy As System.Windows.Forms.Label
+    Friend WithEvents lblAlias As System.Windows.Forms.Label
+    Friend WithEvents lblMemberCount As System.Windows.Forms.Label
+    Friend WithEvents lblTeam As System.Windows.Forms.Label
+    Friend WithEvents list4 As System.Windows.Forms.ListBox
+    Friend WithEvents lblrefreshMem As System.Windows.Forms.Label
+    Friend WithEvents lblTeamEdit As System.Windows.Forms.Label
+    Friend WithEvents lblAdd As System.Windows.Forms.Label
+    Friend WithEvents lblRem As System.Windows.Forms.Label
+    Friend WithEvents lblExit As System.Windows.Forms.Label
+    Friend WithEvents lblRecall As System.Windows.Forms.Label
+    Friend WithEvents lblGetTeam As System.Windows.Forms.Label
+    Friend WithEvents lblLoadMrec As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents txtGroup As System.Windows.Forms.TextBox
+    Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents picFile As System.Windows.Forms.PictureBox
+    Friend WithEvents labRefresh As System.Windows.Forms.Label
+    Friend WithEvents labSearch As System.Windows.Forms.Label
+    Friend WithEvents picNot As System.Windows.Forms.PictureBox
+End Class

@@ -1,0 +1,56 @@
+Partial Class SQLdata
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents labGoodRegister As Label
+    Public WithEvents PictureBox10 As PictureBox
+    Friend WithEvents lstTeamRec As ListBox
+    Friend WithEvents labGetDatabase As Label
+    Friend WithEvents PB As ProgressBar
+    Friend WithEvents labDat As Label
+    Friend WithEvents labVideoMaster As Label
+    Friend WithEvents panWEB As Panel
+    Friend WithEvents labSet3Icon As Label
+    Friend WithEvents labSet1Icon As Label
+    Friend WithEvents labMCdel As Label
+    Friend WithEvents labMCdelIcon As Label
+    Public WithEvents PictureBox11 As PictureBox
+    Friend WithEvents Timer1 As Timer
+    Friend WithEvents Label18 As Label
+    Friend WithEvents Label26 As Label
+    Public WithEvents cmbSkillB As ComboBox
+    Friend WithEvents txtNewRating As TextBox
+    Friend WithEvents lblMembership As Label
+    Public WithEvents lblBNR As Label
+    Friend WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents mnuToggle As ToolStripMenuItem
+    Friend WithEvents txtFargoID As TextBox
+    Friend WithEvents Label27 As Label
+    Friend WithEvents Label28 As Label
+    Friend WithEvents labELO As Label
+    Public WithEvents PictureBox12 As PictureBox
+    Friend WithEvents txtElo As TextBox
+    Friend WithEvents labRating As Label
+    Friend WithEvents panElo As Panel
+    Friend WithEvents labReport1 As Label
+    Friend WithEvents labRedFlag As Label
+    Friend WithEvents labRed As Label
+    Friend WithEvents labYel As Label
+    Friend WithEvents Timer2 As Timer
+    Friend WithEvents Label29 As Label
+    Friend WithEvents labEloGames As Label
+    Public WithEvents Label30 As Label
+    Public WithEvents lblFargoBase As Label
+    Friend WithEvents panFargoEdit As Panel
+    Friend WithEvents lblNAPA As Label
+    Friend WithEvents labFargoGray As Label
+    Public WithEvents PictureBox13 As PictureBox
+    Friend WithEvents picLine As Label
+    Friend WithEvents labCheckedOut As Label
+    Friend WithEvents labCheckedIn As Label
+    Friend WithEvents lblGateway As Label
+    Friend WithEvents labCarGreen As Label
+    Friend WithEvents labCarRed As Label
+    Friend WithEvents labCarGrey As Label
+    Friend WithEvents labRetrievePic As Label
+    Friend WithEvents labRetrieve As Label
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmMemTour
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label31 As Label
+    Friend WithEvents LinkBPreport As LinkLabel
+    Friend WithEvents LinkLabel1 As LinkLabel
+    Friend WithEvents Label34 As Label
+    Public WithEvents lblTcustom As Label
+    Public WithEvents lblSched As Label
+    Friend WithEvents PictureBox2 As PictureBox
+    Friend WithEvents panMix As Panel
+    Friend WithEvents rb1 As RadioButton
+    Friend WithEvents rb6 As RadioButton
+    Friend WithEvents rb5 As RadioButton
+    Friend WithEvents rb4 As RadioButton
+    Friend WithEvents rb3 As RadioButton
+    Friend WithEvents rb2 As RadioButton
+    Friend WithEvents PictureBox3 As PictureBox
+    Friend WithEvents OptRandom2 As RadioButton
+    Friend WithEvents lblSeq As Label
+    Friend WithEvents lblList As Label
+    Friend WithEvents lblHeadList As Label
+    Friend WithEvents Label33 As Label
+    Public WithEvents lblUpload As Label
+    Public WithEvents lblCalcmgr As Label
+    Friend WithEvents Label36 As Label
+    Friend WithEvents picPerson As PictureBox
+    Friend WithEvents OptSD3 As RadioButton
+    Friend WithEvents OptSD2 As RadioButton
+    Friend WithEvents OptSD1 As RadioButton
+    Friend WithEvents OptSD0 As RadioButton
+    Friend WithEvents txtPublic As TextBox
+    Public WithEvents Label38 As Label
+    Public WithEvents Label39 As Label
+    Friend WithEvents PictureBox7 As PictureBox
+    Friend WithEvents PictureBox6 As PictureBox
+    Friend WithEvents PictureBox8 As PictureBox
+    Friend WithEvents PictureBox9 As PictureBox
+    Public WithEvents lblLea As Label
+    Friend WithEvents picPerCard As PictureBox
+    Friend WithEvents lblRosterHtml As Label
+    Public WithEvents chkWho0 As CheckBox
+    Public WithEvents chkWho1 As CheckBox
+    Public WithEvents chkWho2 As CheckBox
+    Public WithEvents chkWho3 As CheckBox
+    Public WithEvents chkWho4 As CheckBox
+    Public WithEvents OptCalc1 As RadioButton
+    Public WithEvents OptCalc0 As RadioButton
+    Public WithEvents OptBreak0 As RadioButton
+    Public WithEvents OptBreak1 As RadioButton
+    Friend WithEvents lblUnderRank As Label
+    Friend WithEvents lblChar As Label
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmMemTour
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblAttIn As System.Windows.Forms.Label
+    Friend WithEvents lblAttOut As System.Windows.Forms.Label
+    Friend WithEvents labR5 As System.Windows.Forms.Label
+    Public WithEvents lblEloMe As System.Windows.Forms.Label
+    Public WithEvents labPin As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox16 As System.Windows.Forms.PictureBox
+    Friend WithEvents txtAlt3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtAlt2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtAlt1 As System.Windows.Forms.TextBox
+    Friend WithEvents optAltON As System.Windows.Forms.RadioButton
+    Friend WithEvents optAltOFF As System.Windows.Forms.RadioButton
+    Public WithEvents lblOby As System.Windows.Forms.Label
+    Public WithEvents lblEvLoc As System.Windows.Forms.Label
+    Friend WithEvents lblAltLoc As System.Windows.Forms.Label
+    Friend WithEvents lblUpWarning As System.Windows.Forms.Label
+    Friend WithEvents lblPin As System.Windows.Forms.Label
+    Friend WithEvents lblPinW As System.Windows.Forms.Label
+    Public WithEvents labPinW As System.Windows.Forms.Label
+    Friend WithEvents labDefLoc As System.Windows.Forms.Label
+    Friend WithEvents labEdDef As System.Windows.Forms.Label
+    Friend WithEvents panTDblog As System.Windows.Forms.Panel
+    Public WithEvents labPerTwosome As System.Windows.Forms.Label
+    Friend WithEvents labPen As System.Windows.Forms.Label
+    Friend WithEvents txtRename As System.Windows.Forms.TextBox
+    Public WithEvents cmbHouseCut As System.Windows.Forms.ComboBox
+    Friend WithEvents labHouseCut As System.Windows.Forms.Label
+    Friend WithEvents PictureBox17 As System.Windows.Forms.PictureBox
+    Friend WithEvents panBBopt As System.Windows.Forms.Panel
+    Friend WithEvents RBOne As System.Windows.Forms.RadioButton
+    Friend WithEvents RB50 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Public WithEvents picXtra As System.Windows.Forms.PictureBox
+    Public WithEvents txtXtra As System.Windows.Forms.TextBox
+    Public WithEvents lblXtra As System.Windows.Forms.Label
+    Friend WithEvents labBill As System.Windows.Forms.Label
+    Friend WithEvents labFeeVid As System.Windows.Forms.Label
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents labBPinfo As System.Windows.Forms.Label
+    Friend WithEvents panSplit As System.Windows.Forms.Panel
+    Friend WithEvents labSplit As System.Windows.Forms.Label
+    Friend WithEvents RBS8 As System.Windows.Forms.RadioButton
+    Friend WithEvents RBS4 As System.Windows.Forms.RadioButton
+    Friend WithEvents RBS2 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents RBS16 As System.Windows.Forms.RadioButton
+    Friend WithEvents labWarnSkill As System.Windows.Forms.Label
+    Public WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents lblTeleMain As System.Windows.Forms.Label
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents OptSD7 As System.Windows.Forms.RadioButton
+End Class

@@ -1,0 +1,74 @@
+Partial Class frmPoints
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents panPath As System.Windows.Forms.Panel
+    Friend WithEvents butReset As System.Windows.Forms.Button
+    Friend WithEvents butComp As System.Windows.Forms.Button
+    Public WithEvents Dir1 As Microsoft.VisualBasic.Compatibility.VB6.DirListBox
+    Public WithEvents Drive1 As Microsoft.VisualBasic.Compatibility.VB6.DriveListBox
+    Friend WithEvents lstTMN As System.Windows.Forms.ListBox
+    Friend WithEvents labFav As System.Windows.Forms.Label
+    Friend WithEvents GridTour As System.Windows.Forms.ListBox
+    Friend WithEvents LabHead As System.Windows.Forms.Label
+    Friend WithEvents PrintPreviewDialog1 As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
+    Friend WithEvents labRecent As System.Windows.Forms.Label
+    Friend WithEvents labSearch As System.Windows.Forms.Label
+    Friend WithEvents labTop5 As System.Windows.Forms.Label
+    Friend WithEvents labPlayed As System.Windows.Forms.Label
+    Friend WithEvents labPoint As System.Windows.Forms.Label
+    Friend WithEvents labCity As System.Windows.Forms.Label
+    Friend WithEvents labLeague As System.Windows.Forms.Label
+    Friend WithEvents labFull As System.Windows.Forms.Label
+    Friend WithEvents labSkill As System.Windows.Forms.Label
+    Friend WithEvents labAlias As System.Windows.Forms.Label
+    Friend WithEvents picPage As System.Windows.Forms.PictureBox
+    Friend WithEvents panND As System.Windows.Forms.Panel
+    Friend WithEvents LB8 As System.Windows.Forms.Label
+    Friend WithEvents LB7 As System.Windows.Forms.Label
+    Friend WithEvents LB6 As System.Windows.Forms.Label
+    Friend WithEvents LB5 As System.Windows.Forms.Label
+    Friend WithEvents LB4 As System.Windows.Forms.Label
+    Friend WithEvents LB3 As System.Windows.Forms.Label
+    Friend WithEvents LB2 As System.Windows.Forms.Label
+    Friend WithEvents LB1 As System.Windows.Forms.Label
+    Friend WithEvents GridPlay As System.Windows.Forms.ListBox
+    Friend WithEvents panFlyer As System.Windows.Forms.Panel
+    Friend WithEvents lblAssign As System.Windows.Forms.Label
+    Friend WithEvents lblXfee As System.Windows.Forms.Label
+    Friend WithEvents lblOpen As System.Windows.Forms.Label
+    Friend WithEvents lblHandi As System.Windows.Forms.Label
+    Friend WithEvents lblDate As System.Windows.Forms.Label
+    Friend WithEvents lblEntry As System.Windows.Forms.Label
+    Friend WithEvents lblCalc As System.Windows.Forms.Label
+    Friend WithEvents lblBreak As System.Windows.Forms.Label
+    Friend WithEvents lblPrize As System.Windows.Forms.Label
+    Friend WithEvents lblFee As System.Windows.Forms.Label
+    Friend WithEvents lblFormat As System.Windows.Forms.Label
+    Friend WithEvents lblDraw As System.Windows.Forms.Label
+    Friend WithEvents lblTour As System.Windows.Forms.Label
+    Friend WithEvents butRecomp As System.Windows.Forms.Button
+    Friend WithEvents butDef As System.Windows.Forms.Button
+    Friend WithEvents labHead2 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents labUnknown As System.Windows.Forms.Label
+    Friend WithEvents labWho As System.Windows.Forms.Label
+    Friend WithEvents lblCLR As System.Windows.Forms.Label
+    Friend WithEvents labLine As System.Windows.Forms.Label
+    Friend WithEvents picRep As System.Windows.Forms.PictureBox
+    Friend WithEvents picPerson As System.Windows.Forms.PictureBox
+    Friend WithEvents GridPlaySGL As System.Windows.Forms.ListBox
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents labBack As System.Windows.Forms.Label
+    Friend WithEvents labReg As System.Windows.Forms.Label
+    Friend WithEvents labStat As System.Windows.Forms.Label
+    Friend WithEvents labSet As System.Windows.Forms.Label
+    Friend WithEvents labStatIm As System.Windows.Forms.Label
+    Friend WithEvents LabClose As System.Windows.Forms.Label
+    Friend WithEvents labPro As System.Windows.Forms.Label
+    Friend WithEvents lblUnder As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,45 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Public Class frmRace
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' This class is Partial, so its other parts share every field declared here. A name declared
+    ''' again in another part will not compile.
+    ''' </summary>
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents lblFRHOT As Windows.Forms.Label
+    Friend WithEvents lblFRMILD As Windows.Forms.Label
+    Friend WithEvents lblFRMED As Windows.Forms.Label
+    Friend WithEvents lblBlankFR As Windows.Forms.Label
+    Friend WithEvents lblLegacy As Windows.Forms.Label
+    Friend WithEvents labLegacy As Windows.Forms.Label
+    Friend WithEvents labWarn1 As Windows.Forms.Label
+    Friend WithEvents labWarn2 As Windows.Forms.Label
+
+#Region "DECLARATIONS"
+    ''' <summary>
+    ''' These two are Decimal, while the win and Elo figures below are Double. Arithmetic mixing the
+    ''' two yields Double, so Decimal precision is lost in such results.
+    ''' </summary>
+    Private ProbTop As Decimal, ProbBot As Decimal
+    Private TopWin As Double, BotWin As Double, TopRace As Short, BotRace As Short
+    ''' <summary>
+    ''' Short fields start at 0, so this rule holds until something assigns TopDog.
+    ''' </summary>
+    Private TopDog As Short             'for standard 9 ball elo, this must be zero.
+    Private WinnerIs As Short, ImaIndex As Short
+    Private LoadingCard As Boolean
+    Private SelText As String
+    Private Const PW As Short = 615, PH As Short = 225
+    'AVG UPDATE
+    Private ChangeWarning As Boolean
+    Private TourRace As Boolean
+    ''' <summary>
+    ''' These are Short, so storing an Integer beyond -32768 to 32767 here throws OverflowException.
+    ''' </summary>
+    Private OutX As Short, OutY As Short, Curtype As Short
+    Private MyX As Short, MyY As Short
+    Private gridXY As String
+#End Region
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents FBD As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents lstTMN As System.Windows.Forms.ListBox
+    Public WithEvents Label39 As System.Windows.Forms.Label
+    Public WithEvents chkTabScroll As System.Windows.Forms.CheckBox
+    Public WithEvents chkLineUp As System.Windows.Forms.CheckBox
+    Public WithEvents chkFast As System.Windows.Forms.CheckBox
+    Public WithEvents chkTime As System.Windows.Forms.CheckBox
+    Public WithEvents chkMDay As System.Windows.Forms.CheckBox
+    Friend WithEvents RadioButton6 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton8 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton7 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton9 As System.Windows.Forms.RadioButton
+    Public WithEvents cmbExceed As System.Windows.Forms.ComboBox
+    Public WithEvents chkGotOff As System.Windows.Forms.CheckBox
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Public WithEvents chkJoePic As System.Windows.Forms.CheckBox
+    Public WithEvents chkAlias As System.Windows.Forms.CheckBox
+    Public WithEvents LabREADME As System.Windows.Forms.Label
+    Public WithEvents chkJoeFlag As System.Windows.Forms.CheckBox
+    Public WithEvents chkTB As System.Windows.Forms.CheckBox
+    Friend WithEvents labReset As System.Windows.Forms.Label
+    Friend WithEvents RadioButton10 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton13 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton12 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton11 As System.Windows.Forms.RadioButton
+    Public WithEvents chkInfo As System.Windows.Forms.CheckBox
+    Friend WithEvents picHelp1 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp2 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp3 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp4 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp5 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp6 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp7 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp8 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp9 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp10 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp11 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp12 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp13 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp14 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp15 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp16 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp17 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp18 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp19 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp20 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp21 As System.Windows.Forms.PictureBox
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents picHelp22 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents picHelp23 As System.Windows.Forms.PictureBox
+    Public WithEvents chkDon As System.Windows.Forms.CheckBox
+    Public WithEvents chkLetter As System.Windows.Forms.CheckBox
+    Friend WithEvents picHelp24 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp25 As System.Windows.Forms.PictureBox
+    Public WithEvents chkModMix As System.Windows.Forms.CheckBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents picHelp26 As System.Windows.Forms.PictureBox
+    Friend WithEvents txtAuction As System.Windows.Forms.TextBox
+    Public WithEvents chkWEBdat As System.Windows.Forms.CheckBox
+    Friend WithEvents picHelp27 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents ckTable1 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckTable2 As System.Windows.Forms.CheckBox
+    Friend WithEvents picHelp28 As System.Windows.Forms.PictureBox
+    Public WithEvents chkResetDispatch As System.Windows.Forms.CheckBox
+    Friend WithEvents picHelp29 As System.Windows.Forms.PictureBox
+    Public WithEvents chkFRenable As System.Windows.Forms.CheckBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp30 As System.Windows.Forms.PictureBox
+    Public WithEvents cmbODDS As System.Windows.Forms.ComboBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Public WithEvents chkEloMonitorStop As System.Windows.Forms.CheckBox
+    Friend WithEvents picHelp31 As System.Windows.Forms.PictureBox
+    Public WithEvents chkPacing As System.Windows.Forms.CheckBox
+    Friend WithEvents picHelp32 As System.Windows.Forms.PictureBox
+    Friend WithEvents picHelp33 As System.Windows.Forms.PictureBox
+    Public WithEvents chkBuyBack As System.Windows.Forms.CheckBox
+    Public WithEvents lblSetDesktop As System.Windows.Forms.Label
+    Friend WithEvents picHelp34 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Public WithEvents cmbVolatility As System.Windows.Forms.ComboBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Public WithEvents chkUploadFullName As System.Windows.Forms.CheckBox
+    Friend WithEvents picHelp35 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblPrtScreen As System.Windows.Forms.Label
+    Friend WithEvents RB3 As System.Windows.Forms.RadioButton
+    Public WithEvents LabResetDefault As System.Windows.Forms.Label
+    Public WithEvents labSimulate As System.Windows.Forms.Label
+    Public WithEvents labAllRange As System.Windows.Forms.Label
+    Friend WithEvents ND1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+End Class
