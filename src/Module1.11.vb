@@ -1,6 +1,6 @@
 Imports System.IO
 Partial Module Module1
-    Public GameName$, d$
+    Public GameName$
     Public Sub FitMyJoePic(ByVal PicFit As PictureBox, ByVal picSee As Label)
         ' Any failure, such as a box without an image, leaves the label unchanged.
         Try

@@ -8,9 +8,6 @@ Imports System.IO
 
 Partial Module Module1
 
-    Public Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Long
-    Public Declare Function ShowWindow Lib "user32" (ByVal hwnd As Integer, ByVal nCmdShow As Integer) As Integer
-    Public Declare Function IsIconic Lib "user32" (ByVal hwnd As Integer) As Boolean
 
     ''' <summary>
     ''' Returns the predefined registry root handle for a root key name. Any other name returns 0.

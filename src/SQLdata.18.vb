@@ -8,11 +8,6 @@ Imports FluentFTP
 Partial Public Class SQLdata
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Entries are indexed 1 to AlCount and start with a 12-character uppercase alias.
-    ''' </summary>
-    <VBFixedString(12)> Private AlArray() As String
-
     Private Sub lblDelete_Click(sender As Object, e As EventArgs)
         If Not lblDel.Enabled Then
             RC = MsgBox("From the moment you are sharing a database Master-Copy online, records can no longer be deleted unless they are flagged as ""Temporary"" when entered.  This is required since a record may be in use by another user from the same account.", MsgBoxStyle.OkOnly, GameName)

@@ -1,7 +1,6 @@
 Partial Public Class SQLdata
     Inherits System.Windows.Forms.Form
 
-    <VBFixedString(12)> Private AlArray() As String
 
     Private Function AliasOK(Optional CheckFullName As Boolean = False) As Boolean
         On Error GoTo ErrorHandler

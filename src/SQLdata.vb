@@ -100,13 +100,6 @@ Partial Public Class SQLdata
     ''' dragged or indexed through them.
     ''' </summary>
     Dim DraggedLineUp, DraggedIndex As Short
-    ''' <summary>
-    ''' The array itself is Nothing until it is sized with ReDim, so reading it before then throws
-    ''' NullReferenceException. The VBFixedString attribute affects only the Visual Basic file
-    ''' functions such as FilePut and FileGet. Plain assignment does not pad or cut elements to
-    ''' twelve characters.
-    ''' </summary>
-    <VBFixedString(12)> Dim AlArray() As String
 
     'copied from Pop19
     Dim SOColumn As Short

@@ -5,10 +5,6 @@ Imports System.Drawing.Printing
 Partial Public Class frmLGscore
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Raster operation for BitBlt that copies source pixels unchanged.
-    ''' </summary>
-    Private Const SRCCOPY As Integer = &HCC0020
 
     Private Function DG1toHTML() As String
         'HTML passed to the web browser for PUBLIC purposes

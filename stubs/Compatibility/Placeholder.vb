@@ -1,0 +1,2 @@
+Namespace Microsoft.VisualBasic.Compatibility.VB6
+End Namespace
