@@ -509,7 +509,7 @@ txtPZ0.Leave, txtPZ1.Leave, txtPZ2.Leave, _
 
     End Sub
 
-    Private Sub butStop_Click(sender As Object, e As EventArgs)
+    Private Sub butStop_Click(sender As Object, e As EventArgs) Handles labStop.Click
         CutItOut = True
     End Sub
 

@@ -139,7 +139,7 @@ Partial Module Module1
 6900:	DebugCount += 1
 
 
-6910:	Locale = GetUserDefaultLCID()
+6910:	Locale = If(Environment.OSVersion.Platform = PlatformID.Win32NT, GetUserDefaultLCID(), Globalization.CultureInfo.CurrentCulture.LCID)
 
 7002:	League(1) = 759
 7003:	League(2) = 2579
@@ -155,6 +155,7 @@ Partial Module Module1
 7050:	ExpKey = "EPYIP"
 7051:	d = "PDecoAdo"
 7052:	e = "PDarkmat\Emdash"
+7053:	OLEKey = "POleAdo" : WOLEKey = "PDarkmat\Woledash" : regCleanKey = OLEKey
 7054:	m = "PMastStart"
 7055:	q = "PDarkmat\qfdash"
 
@@ -362,7 +363,7 @@ Partial Module Module1
 20120:	NewUpdate = False
 213050:	SplashWarning = ""
 
-		WelroToAdvertising = True
+		BudTourAdvertising = True
 
 		Setting.Initialize()
 21306:	MyHall.Initialize()

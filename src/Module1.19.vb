@@ -7,7 +7,7 @@ Imports System.Text.RegularExpressions
 Imports WeldeRa.Pool
 Imports System.Diagnostics.FileVersionInfo
 Imports Microsoft.Win32
-Imports SCS = System.Clipboard
+Imports SCS = System.Windows.Forms.Clipboard
 Imports Microsoft.VisualBasic.Devices
 Imports ICSharpCode.SharpZipLib
 Imports QRCoder

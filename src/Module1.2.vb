@@ -27,6 +27,7 @@ Partial Module Module1
     Public DonLiebe As Boolean = True
     Public JasonD As Boolean = True
     Public ShaylaFR As Boolean = True
+    Public Shayla As Boolean = True
     Public FargoFetch As Boolean = False
     ''' <summary>
     ''' Every server path below is built from this root plus a subpath starting with "/", so the

@@ -107,6 +107,7 @@ Partial Module Module1
                     If IsNothing(MyProgress) Then
                         ftp.DownloadFile(_DestLocal, _DownURL) 'No Progress bar
                     Else
+                        FtpProgressBar = MyProgress
                         ftp.DownloadFile(_DestLocal, _DownURL, , , AddressOf DownUploadProgress)
                     End If
                 Else
@@ -169,6 +170,7 @@ Partial Module Module1
                     ' existing remote file is overwritten.
                     ftp.UploadFile(_FileUp, DestURL + FileToUp, FtpRemoteExists.Overwrite, False) 'No Progress bar
                 Else
+                    FtpProgressBar = MyProgress
                     ftp.UploadFile(_FileUp, DestURL + FileToUp, FtpRemoteExists.Overwrite, False, , AddressOf DownUploadProgress)
                 End If
                 ' The rename runs after the upload, so if it fails the file stays under its
@@ -328,7 +330,7 @@ L1:     Pool.picQRcode.Tag = 2
 
     Public Function ZipIPP(ByVal FileToZip As String, ByVal ZipToFile As String) As Boolean
         On Error GoTo L0
-        Dim crc As New ICSharpCode.SharpZipLib.Checksums.Crc32()
+        Dim crc As New ICSharpCode.SharpZipLib.Checksum.Crc32()
         Dim ZipStream As New ICSharpCode.SharpZipLib.Zip.ZipOutputStream(System.IO.File.Create(ZipToFile))
         ' Level 9 is the maximum compression.
         ZipStream.SetLevel(9)

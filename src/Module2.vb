@@ -36,7 +36,7 @@ Partial Module Module2
 
     End Function
 
-    Private Function ReturnGame() As String
+    Public Function ReturnGame() As String
 
         ' Values 1 to 3 index GamePlay directly; 4 uses the free-text TGameSType with commas
         ' turned into spaces.

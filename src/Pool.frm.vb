@@ -168,6 +168,17 @@ LoadTable:
 		Resume Next
 	End Sub
 	
+	Private Sub FillPay(ByVal XX As Short, ByVal YY As Short)
+		txtGridPay.Left = PY(XX, YY).Left + 1
+		txtGridPay.Top = PY(XX, YY).Top + 2
+		' A zero or negative value opens as an empty box.
+		txtGridPay.Text = CStr(IIf(TempTable(XX, YY) > 0, TempTable(XX, YY), ""))
+		txtGridPay.Tag = Format(XX, "00") + Format(YY, "00")
+		txtGridPay.Visible = True
+		txtGridPay.Focus()
+		SendKeys.Send("{home}+{end}")
+	End Sub
+	
 	Private Sub CellWrite()
 		On Error GoTo CellWrite
 		

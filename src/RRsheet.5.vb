@@ -241,4 +241,12 @@ ProcError1:
         Return WorkWith
     End Function
 
+    ''' <summary>
+    ''' Sorts the grid rows by the columns of SortList in order, each ascending when its Boolean is
+    ''' True (SortColumnsForm builds the list).
+    ''' </summary>
+    Public Sub PerformSort(ByVal SortList As List(Of KeyValuePair(Of DataGridViewColumn, Boolean)))
+        DG1.Sort(New GridRowComparer(SortList))
+    End Sub
+
 End Class

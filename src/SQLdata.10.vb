@@ -70,6 +70,58 @@ Partial Public Class SQLdata
         PlayMan.spareLong = RTleagueNum(Trim(txtGroup.Text))
         PlayMan.SpareBool4 = False
     End Sub
+
+    ''' <summary>
+    ''' Starter Elo of a new player from his Skill-A index (SKAtoElo).
+    ''' </summary>
+    Private Function SetInitialElo(ByVal SkillIndex As Integer) As String
+        Return Trim(Str(SKAtoElo(SkillIndex)))
+    End Function
+
+    ''' <summary>
+    ''' Number of records in player.ipp, from its length. CheckNames also reads the records: one
+    ''' written with the extended First & Last name fields (NumRec from LongNameFirstRelease up)
+    ''' turns LongName on, or, when this version is older, raises StopBUretrieve and
+    ''' LoadLongUpgradeForce. ShowCount also tells the count.
+    ''' </summary>
+    Public Function RecInDatabase(ByVal ShowCount As Boolean, ByVal CheckNames As Boolean) As Short
+        Dim DBfile As String = GamePath & DataPath & "player.ipp"
+        Dim Rec As PlInfo = Nothing
+        Dim Count As Integer = 0
+        If IO.File.Exists(DBfile) Then Count = FileLen(DBfile) \ Len(PlayMan)
+        If CheckNames And Count > 0 Then
+            StopBUretrieve = False
+            Dim F As Integer = FreeFile()
+            FileOpen(F, DBfile, OpenMode.Random, OpenAccess.Read, OpenShare.Shared, Len(PlayMan))
+            For J As Integer = 1 To Count
+                FileGet(F, Rec, J)
+                If Rec.NumRec >= LongNameFirstRelease Then
+                    If strIPVersionShort >= LongNameFirstRelease Then LongName = True Else StopBUretrieve = True : LoadLongUpgradeForce = True
+                    Exit For
+                End If
+            Next
+            FileClose(F)
+        End If
+        If ShowCount Then RC = MsgBox(Count & " record(s) in the player database.", MsgBoxStyle.OkOnly, GameName)
+        Return CShort(Count)
+    End Function
+
+    Public Sub GetIt(ByVal ID As Integer)
+        Throw New NotImplementedException("[sqldata]")
+    End Sub
+
+    Private Sub UpdateRec()
+        Throw New NotImplementedException("[sqldata]")
+    End Sub
+
+    Public Sub OpenFile5(ByVal DBfile As String)
+        Throw New NotImplementedException("[sqldata]")
+    End Sub
+
+    Private Sub EloCompile(ByVal HisAlias As String, ByVal HisElo As String)
+        Throw New NotImplementedException("[sqldata]")
+    End Sub
+
     Private Sub btnGetPic_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGetPic.Click
         Dim fname As String
 

@@ -8,7 +8,7 @@ Imports FluentFTP
 Partial Public Class SQLdata
     Inherits System.Windows.Forms.Form
 
-    Private Sub lblDelete_Click(sender As Object, e As EventArgs)
+    Private Sub lblDelete_Click(sender As Object, e As EventArgs) Handles lblDelete.Click
         If Not lblDel.Enabled Then
             RC = MsgBox("From the moment you are sharing a database Master-Copy online, records can no longer be deleted unless they are flagged as ""Temporary"" when entered.  This is required since a record may be in use by another user from the same account.", MsgBoxStyle.OkOnly, GameName)
             Exit Sub
@@ -80,7 +80,7 @@ Partial Public Class SQLdata
 
     End Sub
 
-    Private Sub LblDel_Click(sender As Object, e As EventArgs)
+    Private Sub LblDel_Click(sender As Object, e As EventArgs) Handles lblDel.Click
         Call lblDelete_Click(sender, e)
     End Sub
     ''' <summary>
@@ -104,13 +104,13 @@ Partial Public Class SQLdata
         Return result
     End Function
 
-    Private Sub chkDelete_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkDelete_CheckedChanged(sender As Object, e As EventArgs) Handles chkDelete.CheckedChanged
         ' Changes made while loading, or under SkipCode, must not enable Update.
         If LoadRecord Or LoadForm Or SkipCode Then Exit Sub
         btnUpdate.Enabled = True : PicUp = True
     End Sub
 
-    Private Sub chkTeam_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkTeam_CheckedChanged(sender As Object, e As EventArgs) Handles chkTeam.CheckedChanged
         If chkTeam.Checked Then
             If LongName Then
                 Label31.Text = "NOT USED"

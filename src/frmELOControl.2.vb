@@ -114,6 +114,15 @@ err_Renamed:
         Resume Next
     End Sub
 
+    ''' <summary>
+    ''' Releases any file lock an earlier failed load left behind: every file opened with FileOpen
+    ''' is closed, then the player database is opened again on its own number.
+    ''' </summary>
+    Private Sub CloseDB()
+        FileClose()
+        OpenFile3()
+    End Sub
+
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' Submissions are only built when the published site matches; otherwise the user is warned
         ' and nothing is written.

@@ -287,6 +287,19 @@ ViewError:
     End Sub
 
 
+    ''' <summary>
+    ''' Gives the side of a grid row: 1 for a home member or substitute row, 2 for a visitor one,
+    ''' and 0 for any other row, where nothing may be dragged or dropped.
+    ''' </summary>
+    Private Function LegalDrag(ByVal row As Short) As Short
+        Dim i As Short
+        For i = 1 To TeamNum + Substitutes
+            If row = RowH(i) Then Return 1
+            If row = RowV(i) Then Return 2
+        Next
+        Return 0
+    End Function
+
     Private Sub DGH_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles DGH.DragDrop
         On Error GoTo encore
         DropFailed = False

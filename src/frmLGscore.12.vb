@@ -281,6 +281,208 @@ HErr:
     End Sub
     Private Sub labTeam_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles labTeam.Click
         frmLineUp.ShowDialog()
+        If frmLineUp.Changed Then LoadingLG = True : LoadDGH() : LoadingLG = False
+    End Sub
+
+    Private Sub labSS_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles labSS1.Click, LabSS2.Click, lab1Sport.Click, lab2Sport.Click
+        If Not EditAllowed Then Exit Sub
+        ' The rating box lies over its label and opens on the rating shown, index 0 being the
+        ' blank "______".
+        Dim CB As ComboBox = If(sender Is labSS1 OrElse sender Is lab1Sport, CBSS1, CBSS2)
+        Dim LB As Label = If(CB Is CBSS1, labSS1, LabSS2)
+        SkipCode = True : CB.SelectedIndex = Val(LB.Text) : SkipCode = False
+        CB.Visible = True
+        CB.BringToFront()
+        CB.Focus()
+        CB.DroppedDown = True
+    End Sub
+
+    Private Sub CBSS_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBSS1.SelectedIndexChanged, CBSS2.SelectedIndexChanged
+        If LoadingLG Or SkipCode Then Exit Sub
+        Dim CB As ComboBox = sender
+        Dim LB As Label = If(CB Is CBSS1, labSS1, LabSS2)
+        LB.Text = IIf(CB.SelectedIndex < 1, "______", CStr(CB.SelectedIndex))
+        CB.Visible = False
+        LoadCardVariable()
+        CompileALL()
+    End Sub
+
+    Private Sub CBSS_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBSS1.LostFocus, CBSS2.LostFocus
+        CType(sender, ComboBox).Visible = False
+    End Sub
+
+    Private Sub DGH_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DGH.MouseDown
+        On Error GoTo ErrHandler
+        Dim info As DataGridView.HitTestInfo = DGH.HitTest(e.X, e.Y)
+        Dim k, f As Short
+        ' A score still open in the cell editor is written back before anything else.
+        RegisterAction()
+        ' The red number header of a card that cannot be edited tells why.
+        If info.RowIndex = -1 And info.ColumnIndex = ColHVNumber And Not EditAllowed Then IsPreviousCompleted(True)
+        If info.RowIndex < 0 Or info.ColumnIndex < 0 Then Exit Sub
+        ' PR and PC keep the origin that DGH_DragDrop reads.
+        PR = info.RowIndex
+        PC = info.ColumnIndex
+        If Not EditAllowed Or LegalDrag(PR) = 0 Then Exit Sub
+        If DGH(ColHVTeam, PR).Value.ToString = "" Or DGH(ColHVTeam, PR).Value.ToString = "FORFEIT" Then Exit Sub
+        For k = 1 To TourRR.TRRMatchPerRnd(1)
+            If PC = ColPoints(k) Then
+                ' Points are entered only where the player meets an opponent, as the arrow keys
+                ' do in txtLocation_KeyDown.
+                If DGH(PC - VStoPointsOffset, PR).Value.ToString = "" Or DGH(PC - VStoPointsOffset, PR).Style.ForeColor = Color.DimGray Then Exit Sub
+                TakeAction(PR, PC)
+                Exit Sub
+            End If
+            For f = 1 To 4
+                If PC = ColExploit(k, f) Then TakeAction(PR, PC, True, f) : Exit Sub
+            Next f
+            If PC = ColVS(k) Then GoTo DragIt
+        Next k
+        If PC = ColHVTeam Then GoTo DragIt
+        If PC = ColForfeit And PR <= IIf(LegalDrag(PR) = 1, RowH(TeamNum), RowV(TeamNum)) Then
+            ' Only a starter forfeits. LogForfeit then marks the games against the member.
+            If DGH(PC, PR).Style.BackColor = ForfeitCol Then
+                DGH(PC, PR).Style.BackColor = Color.White
+                DGH(PC, PR).Style.ForeColor = Color.DarkGray
+            Else
+                DGH(PC, PR).Style.BackColor = ForfeitCol
+                DGH(PC, PR).Style.ForeColor = Color.Black
+            End If
+            LogForfeit()
+            LoadCardVariable()
+            CompileALL()
+        End If
+        Exit Sub
+DragIt:
+        If DGH(PC, PR).Value.ToString = "" Then Exit Sub
+        DD = DGH(PC, PR).Value
+        DID = DGH(ColHVID, PR).Value
+        DAV = DGH(ColHVAVG, PR).Value
+        DGH.DoDragDrop(DD, DragDropEffects.Move)
+        Exit Sub
+ErrHandler:
+        ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod.Name)
+        Resume Next
+    End Sub
+
+    Private Sub DGH_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGH.SelectionChanged
+        DGH.ClearSelection()
+    End Sub
+
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        ' The message of TellPeople stays up for one interval.
+        Timer1.Enabled = False
+        TellPeople("")
+    End Sub
+
+    Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer2.Tick
+        ' The error icon flashes ten times and then stays shown.
+        Timer2Flash += 1
+        LabRTTLH(6).Visible = Not LabRTTLH(6).Visible
+        If Timer2Flash >= 10 Then
+            Timer2.Stop()
+            LabRTTLH(6).Visible = True
+        End If
+    End Sub
+
+    Private Sub chkPaid_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkHomePaid.CheckedChanged, chkVisiPaid.CheckedChanged
+        If LoadingLG Or SkipCode Then Exit Sub
+        If Not EditAllowed Then
+            SkipCode = True : sender.Checked = Not sender.Checked : SkipCode = False
+            Exit Sub
+        End If
+        LoadCardVariable()
+        CompileALL()
+    End Sub
+
+    Private Sub chkRosterConfirmed_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkRosterConfirmed.CheckedChanged
+        If LoadingLG Or SkipCode Then Exit Sub
+        If Not EditAllowed Then
+            SkipCode = True : chkRosterConfirmed.Checked = Not chkRosterConfirmed.Checked : SkipCode = False
+            Exit Sub
+        End If
+        ' 888 is a lineup confirmed by hand. Unconfirmed, CompileALL freezes it again (999) as
+        ' soon as the card holds a game played.
+        If chkRosterConfirmed.Checked Then
+            RCard.IsFrozen(RoundInPlay, RoundMatchNUmber) = 888
+            FreezeTeam(True, True)
+        Else
+            RCard.IsFrozen(RoundInPlay, RoundMatchNUmber) = -1
+            FreezeTeam(False)
+        End If
+        LoadCardVariable()
+        CompileALL()
+        If chkRosterConfirmed.Checked Then
+            chkRosterConfirmed.Text = IIf(Tour.Tteam, "TEAM ", "") & "LINEUP CONFIRMED"
+            chkRosterConfirmed.BackColor = Color.DodgerBlue
+        Else
+            chkRosterConfirmed.Text = IIf(Tour.Tteam, "TEAM ", "") & "LINEUP UNCONFIRMED"
+            chkRosterConfirmed.BackColor = Color.DarkOrange
+        End If
+    End Sub
+
+    Private Sub labCall_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles labCall.Click
+        FromMNUcall = True
+        Pool.DoCallNEW(CardData.Alias1, CardData.Alias2, -1, Pool.HornTime, 0, False, False)
+        FromMNUcall = False
+    End Sub
+
+    Private Sub labData_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles labData1.Click, labData2.Click
+        ' The "Rolodex" icon of a team header opens the team's database record, where its lineup
+        ' is changed. An unconfirmed card is then built again from it.
+        Dim TheLine As Short = IIf(sender Is labData1, CardDataRR.Line1, CardDataRR.Line2)
+        SQLbase.radAlias.Checked = True
+        SQLbase.TextBoxName.Text = Trim(Tour.TPlayName(TheLine))
+        SQLbase.SearchData()
+        If SQLbase.SDGV.RowCount = 0 Then
+            RC = MsgBox("Not able to retrieve " & Trim(Tour.TPlayName(TheLine)) & " record.", , GameName)
+            Exit Sub
+        End If
+        SQLbase.ShowDialog()
+        If EditAllowed And Not chkRosterConfirmed.Checked Then LoadingLG = True : LoadDGH() : LoadingLG = False
+    End Sub
+
+    Private Sub labFlakeInfo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles labFlakeInfo.Click
+        RC = MsgBox("Drag & drop members to fine-tune lineup, then check the ""LINEUP SECTION"" to confirm it.  Scorecards with the ""LINE-UP SECTION"" at status ""CONFIRMED"" are frozen in time, and not affected by any database updates." & vbCrLf & vbCrLf &
+            "Editing a scorecard from Round #2 on confirms its ""LINEUP SECTION"" and will remove the Late-Entry option for the Round-Robin.", MsgBoxStyle.OkOnly, GameName)
+    End Sub
+
+    Private Sub txtTBHV_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHTB.Leave, txtVTB.Leave
+        If LoadingLG Then Exit Sub
+        If Val(sender.Text) > 999 Then sender.Text = "999"
+        LoadCardVariable()
+        CompileALL()
+    End Sub
+
+    Private Sub txtLocation_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLocation.KeyPress
+        Dim KeyAscii As Short = Asc(e.KeyChar)
+        ' Enter and Escape are registered by txtLocation_KeyDown. Only digits and Backspace reach
+        ' the box.
+        If KeyAscii = 13 Or KeyAscii = 27 Or Not ((KeyAscii > 47 And KeyAscii < 58) Or KeyAscii = 8) Then e.Handled = True
+    End Sub
+
+    Private Sub txtMgrCom_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMgrCom.Click
+        If EditAllowed Then Exit Sub
+        RC = MsgBox("The card can be viewed only, edit disabled.", , GameName)
+        panFocus.Focus()
+    End Sub
+
+    Private Sub txtMgrCom_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMgrCom.KeyPress
+        If Not EditAllowed Then e.Handled = True : Exit Sub
+        If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 27 Then
+            e.Handled = True
+            panFocus.Focus()
+        End If
+    End Sub
+
+    Private Sub txtMgrCom_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMgrCom.LostFocus
+        If LoadingLG Or Not EditAllowed Then Exit Sub
+        Tour.GameComment(RoundMatchNUmber) = Trim(txtMgrCom.Text).PadRight(125, " "c) & Mid(Tour.GameComment(RoundMatchNUmber), 126)
+        LoadCardVariable()
+    End Sub
+
+    Private Sub txtMgrCom_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMgrCom.TextChanged
+        lblChar.Text = "(" & Len(Trim(txtMgrCom.Text)) & "/125)"
     End Sub
 
 End Class

@@ -206,6 +206,10 @@ ErrHandler:
 
     End Function
 
+    Private Sub LabError_click(ByVal sender As Object, ByVal e As System.EventArgs)
+        RC = MsgBox("Seldato noted the following error(s) in this scorecard;" & vbCrLf & SheetError(), MsgBoxStyle.OkOnly, GameName)
+    End Sub
+
     Private Sub frmLGscore_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles Me.MouseDoubleClick
 
     End Sub

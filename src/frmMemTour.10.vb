@@ -32,17 +32,17 @@ Partial Class frmMemTour
 	
 	
 	
-	Private Sub txtGreen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtGreen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtGreen.Click
 		' Selects all the text so typing replaces the old value.
 		System.Windows.Forms.SendKeys.Send("{home}+{End}")
 	End Sub
 	
 	
-	Private Sub txtGreen_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtGreen_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtGreen.Enter
 		System.Windows.Forms.SendKeys.Send("{home}+{End}")
 	End Sub
 	
-	Private Sub txtGreen_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtGreen_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtGreen.KeyPress
 		Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 		
 		' Either separator key becomes the one the Comma setting selects (46 is the period, 44 the
@@ -65,7 +65,7 @@ Partial Class frmMemTour
 	End Sub
 	
 	
-	Private Sub txtGreen_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtGreen_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtGreen.Leave
 		If Pool.FixC(txtGreen.Text) > 9999 Then 
 			RC = MsgBox("Green fee cannot exceed " & DolSign & "10000.00", MsgBoxStyle.OkOnly, GameName)
 			txtGreen.Text = "9999"
@@ -74,7 +74,7 @@ Partial Class frmMemTour
 	End Sub
 	
 	
-	Private Sub txtOther_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtOther_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtOther.Leave
 		If OptType3.Checked Then 
 			If Trim(txtOther.Text) = "" Then 
 				Tour.TGameSType = "Not Set"
@@ -85,7 +85,7 @@ Partial Class frmMemTour
 	End Sub
 	
 	
-	Private Sub txtPaid_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtPaid_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtPaid.Click
 		' For Open tournaments a click toggles between 0 and the full total due. Partial amounts
 		' or a zero total get no prompt.
 		If Tour.Tsingle = 5 And TourRR.TScoringSystem = 1 Then
@@ -119,7 +119,7 @@ Partial Class frmMemTour
 	''' Through Handles this filter is wired to txtXtra's KeyPress. It also lets 45, the minus sign,
 	''' through.
 	''' </summary>
-	Private Sub txtPaid_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtXtra.KeyPress
+	Private Sub txtPaid_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtXtra.KeyPress, txtPaid.KeyPress
 		
 		Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 		
@@ -148,7 +148,7 @@ PaidKpressErr:
 	End Sub
 	
 	
-	Private Sub txtPaid_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtPaid_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtPaid.Leave
 		PaidWrap()
 	End Sub
 	
@@ -169,12 +169,12 @@ PaidKpressErr:
 		UpList2(False)
 	End Sub
 	
-	Private Sub txtPPrize_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtPPrize_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtPprize.Click
 		System.Windows.Forms.SendKeys.Send("{home}+{End}")
 	End Sub
 	
 	
-	Private Sub txtPPrize_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtPPrize_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtPprize.Enter
 		' A closed tournament sends focus away before the text can be selected.
 		If Tour.Tclose Then 
 			RC = MsgBox("This tournament is now closed And compiled.  No modification allowed To Payout.", MsgBoxStyle.OkOnly, GameName)
@@ -185,7 +185,7 @@ PaidKpressErr:
 	End Sub
 	
 	
-	Private Sub txtPPrize_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtPPrize_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtPprize.KeyPress
 		Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 		
 		If Comma And KeyAscii = 46 Then
@@ -211,7 +211,7 @@ PaidKpressErr:
 	End Sub
 	
 	
-	Private Sub txtPPrize_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtPPrize_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtPprize.Leave
 		PerprizeWrap()
 	End Sub
 	
@@ -243,17 +243,17 @@ PaidKpressErr:
 		End If
 	End Sub
 	
-	Private Sub txtPro_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtPro_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtPro.Click
 		System.Windows.Forms.SendKeys.Send("{home}+{End}")
 	End Sub
 	
 	
-	Private Sub txtPro_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtPro_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtPro.Enter
 		System.Windows.Forms.SendKeys.Send("{home}+{End}")
 	End Sub
 	
 	
-	Private Sub txtPro_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtPro_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtPro.KeyPress
 		Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 		
 		If Comma And KeyAscii = 46 Then
@@ -273,7 +273,7 @@ PaidKpressErr:
 	End Sub
 	
 	
-	Private Sub txtPro_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtPro_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtPro.Leave
 		If Pool.FixC(txtPro.Text) > 9999 Then
 			RC = MsgBox("Pro extra fee cannot exceed " & DolSign & "10000.00", MsgBoxStyle.OkOnly, GameName)
 			txtPro.Text = "9999"
@@ -282,7 +282,7 @@ PaidKpressErr:
 	End Sub
 	
 	
-	Private Sub txtTime_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtTime_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtTime.KeyPress
 		Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 		
 		' Enter and both quote characters are dropped from the time text.
@@ -293,7 +293,7 @@ PaidKpressErr:
 	End Sub
 	
 	
-	Private Sub txtTime_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtTime_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtTime.Leave
 		If Trim(txtTime.Text) = "" Then
 			' The time text is padded to at least 50 characters. Longer text is kept whole, and a
 			' blank field becomes 50 spaces.
@@ -316,7 +316,7 @@ PaidKpressErr:
 		ReadDate = Pool.makeNum(Format(DTP.Value.Day, "00") & Format(DTP.Value.Month, "00") & Format(DTP.Value.Year - 2000, "00"), False)
 	End Function
 	
-	Private Sub Label12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Label12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label12.Click
 		Call SetDTP()
 	End Sub
 	
@@ -346,7 +346,7 @@ PaidKpressErr:
 		End If
 	End Sub
 	
-	Private Sub frmTour_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub frmTour_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
 		Dim KeyAscii As Short = Asc(e.KeyChar)
 		' The typed character code is compared with the Keys values for Control (17) and Escape
 		' (27).
@@ -355,7 +355,7 @@ PaidKpressErr:
 			If cmbHouseCut.Visible Then cmbHouseCut.Visible = False
 		End If
 	End Sub
-	Private Sub frmTour_Load(ByVal sender As Object, ByVal e As EventArgs)
+	Private Sub frmTour_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 		Me.Icon = Pool.Icon
 		Me.Text = MeText() & " / Tourney Setup"
 		
@@ -461,13 +461,13 @@ PaidKpressErr:
 	''' <summary>
 	''' MouseUp moves the button back up, so the two handlers must stay paired.
 	''' </summary>
-	Private Sub btnEditPayout_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+	Private Sub btnEditPayout_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles btnEditPayout.MouseDown
 		'sunken press
 		btnEditPayout.Top += 1
 	End Sub
 	
 	
-	Private Sub btnEditPayout_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs)
+	Private Sub btnEditPayout_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles btnEditPayout.MouseUp
 		'automatic option selection
 		btnEditPayout.Top -= 1
 		
@@ -486,11 +486,11 @@ PaidKpressErr:
 		PayoutOptionPref = 0
 		panMemFargo.Visible = FarGOenabled
 	End Sub
-	Private Sub btnDatabase_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+	Private Sub btnDatabase_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles btnDatabase.MouseDown
 		'sunken press
 		btnDatabase.Top += 1
 	End Sub
-	Private Sub btnDatabase_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs)
+	Private Sub btnDatabase_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles btnDatabase.MouseUp
 		'automatic option selection
 		btnDatabase.Top -= 1
 		

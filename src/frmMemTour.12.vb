@@ -475,7 +475,7 @@ Partial Public Class frmMemTour
         EditRecDat()
     End Sub
     '============================================================
-    Private Sub cmbTeam_SelectedIndexChanged(eventSender As Object, eventArgs As EventArgs)
+    Private Sub cmbTeam_SelectedIndexChanged(eventSender As Object, eventArgs As EventArgs) Handles cmbTeam.SelectedIndexChanged
         If SkipCode = True Then Exit Sub
         ' The combo index is 0-based, so index 0 means one member per team.
         Tour.TteamOf = cmbTeam.SelectedIndex + 1

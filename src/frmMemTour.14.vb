@@ -478,7 +478,7 @@ OptBreakC_Click_Err:
         Me.Focus()
     End Sub
 
-    Private Sub chkBar_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkBar_CheckedChanged(sender As Object, e As EventArgs) Handles chkBar.CheckedChanged
         If LoadingTour = True Then Exit Sub
         If SkipCode = True Then Exit Sub
         ' A closed tournament refuses the change and puts the box back to match the stored TFree.

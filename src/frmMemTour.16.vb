@@ -6,7 +6,7 @@ Partial Public Class frmMemTour
     Public WithEvents ckSSchoice4 As System.Windows.Forms.CheckBox
     Public WithEvents lblSpareOption As System.Windows.Forms.Label
 
-    Private Sub lblPro_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub lblPro_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblPro.MouseDown
         If e.Button = MouseButtons.Left Then
             ' A left click only explains the right-click action, and only when a pro fee is set.
             If Tour.TProFee > 0 Then
@@ -181,7 +181,7 @@ PROC_ERR:
         Resume Next
     End Sub
 
-    Private Sub List2_DDrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs)
+    Private Sub List2_DDrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles List2.DrawItem
         On Error GoTo PROC_ERR
         If e.Index = -1 Then Exit Sub
         e.DrawBackground()
@@ -226,7 +226,7 @@ PROC_ERR:
         Resume Next
     End Sub
 
-    Private Sub lblED4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lblED4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblED4.Click
         ' The label toggles the seed box only while that box is enabled.
         If chkSeed.Enabled Then
             chkSeed.Checked = Not chkSeed.Checked
@@ -251,7 +251,7 @@ PROC_ERR:
         chkBP.Checked = Not chkBP.Checked
     End Sub
 
-    Private Sub lblED5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lblED5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblED5.Click
         If NewBP = True Then
             Pool.RTticketCost(0, True, True, True, False)
         End If
@@ -442,11 +442,11 @@ PROC_ERR:
         SwitchPanel("SCORE")
     End Sub
 
-    Private Sub lblBattleUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lblBattleUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblSpareOption.Click
         SwitchPanel("OPTION")
     End Sub
 
-    Private Sub lblSS1print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lblSS1print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblSS1print.Click
         ' A tournament whose name contains "UNTITLED" (any case) must be saved first; printing
         ' stops if the save fails.
         If InStr(UCase(Trim(Tour.TourName)), "UNTITLED") Then
@@ -470,7 +470,7 @@ PROC_ERR:
         PrintingBlankSS = False
     End Sub
 
-    Private Sub lblSS2print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lblSS2print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblSS2print.Click
         If InStr(UCase(Trim(Tour.TourName)), "UNTITLED") Then
             RC = MsgBox("Please save this new tournament setup before continuing..." & IIf(Not SetStringVal, vbCrLf & vbCrLf & "(Note: Credits are only deducted when the draw takes place.  You may create, save and/or delete unlimited number of tournaments without affecting your credits.)", ""), MsgBoxStyle.OkOnly, GameName)
             If Not Pool.SaveTour(False, False, False) Then Exit Sub
@@ -487,7 +487,7 @@ PROC_ERR:
         PrintingBlankSS = False
     End Sub
 
-    Private Sub lblPAL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lblPAL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblPAL.Click
         If Shayla Then
             RC = MsgBox("You are opening the  Point-Compiler to issue complimentary " & Tour.Tweb & " tickets based on previous participation (optional).  Continue?" & vbCrLf & vbCrLf & "(NOTE: To delete previously issued participation tickets, click OK and hit the Eraser icon at the top-right of the Point-Compiler.)", MsgBoxStyle.OkCancel, GameName)
             ' 2 is Cancel.
@@ -517,7 +517,7 @@ PROC_ERR:
         End If
     End Sub
 
-    Private Sub lblBNR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lblBNR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblBNR.Click
         ' The explanation shows only when the label has text.
         If Shayla And lblBNR.Text <> "" Then
             RC = MsgBox("Any " & Tour.Tweb & " participation tickets issued from the Point-Compiler are displayed here.  Click the ticket-icon in section 8) to manage participation tickets.", MsgBoxStyle.OkOnly, GameName)

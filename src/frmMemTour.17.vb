@@ -64,7 +64,7 @@ Partial Public Class frmMemTour
         RC = MsgBox("You may select " + ChrW(34) + "Skill-B" + ChrW(34) + " in section 6) to distribute CHIPs as per Skill-B instead of the default option Skill-A.",, GameName)
     End Sub
 
-    Private Sub mnuAddToPayout_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuAddToPayout_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuAddToPayout.Click
         Dim P As Double
         If mnuAddToPayout.Checked = True Then
             ' If the item is already checked, it is not toggled. The user is only offered to make
@@ -94,7 +94,7 @@ Partial Public Class frmMemTour
         End If
     End Sub
 
-    Private Sub mnuKeepAsSep_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuKeepAsSep_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuKeepAsSep.Click
         Dim P As Double
         If mnuKeepAsSep.Checked = True Then
             If Newset.ShortVar(27) = 0 Then

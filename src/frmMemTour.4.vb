@@ -218,7 +218,7 @@ MyFirstErr:
 		Resume Next
 	End Sub
 	
-	Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
 		
 		picGuard.Focus()
 		System.Windows.Forms.Application.DoEvents()

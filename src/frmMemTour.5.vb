@@ -38,7 +38,7 @@ Partial Public Class frmMemTour
         End If
     End Sub
 
-    Private Sub Command5_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub Command5_Click(eventSender As Object, eventArgs As EventArgs) Handles Command5.Click
         MixSplitGo()
     End Sub
 
@@ -244,7 +244,7 @@ ErrorHandler:
         Resume Next
     End Sub
 
-    Private Sub frmTour_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub frmTour_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' The window position is stored first so it is kept even if the close is later cancelled.
         TourX = CShort(Me.Left)
         TourY = CShort(Me.Top)
@@ -309,7 +309,7 @@ ErrorHandler:
 		cmbTlevel.Focus()
     End Sub
 
-	Private Sub Label9_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub Label9_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Label9.Click, picLock.Click, picUnlock.Click
 
 		If chkLock.Checked Then
 			chkLock.Checked = False

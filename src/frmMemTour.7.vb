@@ -5,7 +5,7 @@ Option Explicit On
 Partial Public Class frmMemTour
     Inherits System.Windows.Forms.Form
 
-        Private Sub optSDD_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptSD3.CheckedChanged, OptSD2.CheckedChanged, OptSD1.CheckedChanged, OptSD0.CheckedChanged, OptSD4.CheckedChanged, OptSD7.CheckedChanged
+        Private Sub optSDD_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptSD3.CheckedChanged, OptSD2.CheckedChanged, OptSD1.CheckedChanged, OptSD0.CheckedChanged, OptSD4.CheckedChanged, OptSD7.CheckedChanged, OptSD5.CheckedChanged, OptSD6.CheckedChanged
             ' Any runtime error is reported and execution resumes at the next statement. A failing
             ' step therefore does not stop the rest of the layout from being applied.
             On Error GoTo L12

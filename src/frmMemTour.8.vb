@@ -76,7 +76,7 @@ Partial Public Class frmMemTour
         End If
     End Function
 
-    Private Sub Text1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Text1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text1.Click
         SendKeys.Send("{home}+{end}")
     End Sub
 
@@ -87,7 +87,7 @@ Partial Public Class frmMemTour
             eventArgs.Handled = True
         End If
     End Sub
-    Private Sub Text1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Text1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Text1.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         ' Enter or Escape moves focus on, so Leave runs the draw check.
         If KeyAscii = 13 Or KeyAscii = 27 Then
@@ -105,7 +105,7 @@ Partial Public Class frmMemTour
             eventArgs.Handled = True
         End If
     End Sub
-    Private Sub Text1_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Text1_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text1.Leave
         Call TicketDrawWrap()
     End Sub
     Private Sub TicketDrawWrap()
@@ -151,23 +151,23 @@ LocalErr:   ErrorNotice(Err.Number, "TicketDrawWrap")
     ''' <summary>
     ''' Timer5 fires once. It reveals the list, hides the image and re-enables Command5.
     ''' </summary>
-    Private Sub Timer5_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Timer5_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer5.Tick
         List2.Visible = True
         Timer5.Enabled = False
         Image1.Visible = False
         Command5.Enabled = True
         SetSplitRandomIcon()
     End Sub
-    Private Sub Timer6_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Timer6_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer6.Tick
         Timer6.Enabled = False
         picAdvise.Visible = False
     End Sub
 
-    Private Sub txtAdded_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtAdded_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtAdded.Click
         SendKeys.Send("{home}+{end}")
     End Sub
 
-    Private Sub txtAdded_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtAdded_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtAdded.Enter
         ' For a closed tournament, focus is pushed away so the added money cannot be edited.
         If Tour.Tclose = True Then
             RC = MsgBox("This tournament is now closed and compiled.  No modification allowed to Payout.", 0, GameName)
@@ -176,7 +176,7 @@ LocalErr:   ErrorNotice(Err.Number, "TicketDrawWrap")
         End If
     End Sub
 
-    Private Sub txtAdded_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtAdded_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtAdded.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         ' Both period and comma become the separator the Comma flag selects, so either key enters
         ' the decimal point.
@@ -202,7 +202,7 @@ LocalErr:   ErrorNotice(Err.Number, "TicketDrawWrap")
         End If
     End Sub
 
-    Private Sub txtAdded_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtAdded_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtAdded.Leave
         ' Fix drops the fraction before the test, so 99999.99 passes and only 100000 or more is
         ' capped.
         If Fix(Pool.FixC(txtAdded.Text)) > 99999.0# Then
@@ -245,13 +245,13 @@ LocalErr:   ErrorNotice(Err.Number, "CapIt")
         Resume Next
 
     End Function
-    Private Sub txtCurPot_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtCurPot_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtCurPot.Click
         SendKeys.Send("{home}+{end}")
     End Sub
-    Private Sub txtCurPot_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtCurPot_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtCurPot.Enter
         SendKeys.Send("{home}+{end}")
     End Sub
-    Private Sub txtCurPot_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtCurPot_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtCurPot.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         If KeyAscii = 13 Or KeyAscii = 27 Then
             ' Moving focus also fires Leave, which calls CheckBpot again. That second pass finds
@@ -271,7 +271,7 @@ LocalErr:   ErrorNotice(Err.Number, "CapIt")
             eventArgs.Handled = True
         End If
     End Sub
-    Private Sub txtCurPot_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtCurPot_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtCurPot.Leave
         Call CheckBpot()
     End Sub
     Private Sub CheckBpot(Optional ByVal DoHouseUpdate As Boolean = False)
@@ -347,14 +347,14 @@ LocalErr:   ErrorNotice(Err.Number, "CheckBPot")
         Resume Next
 
     End Sub
-    Private Sub txtBreakCost_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtBreakCost_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtBreakCost.Click
         SendKeys.Send("{home}+{end}")
     End Sub
-    Private Sub txtBreakCost_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtBreakCost_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtBreakCost.Enter
         SendKeys.Send("{home}+{end}")
     End Sub
 
-    Private Sub txtBreakCost_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtBreakCost_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtBreakCost.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         If KeyAscii = 13 Or KeyAscii = 27 Then
             ' This call and the Leave raised by the focus change both run BreakCostWrap. The
@@ -375,7 +375,7 @@ LocalErr:   ErrorNotice(Err.Number, "CheckBPot")
         End If
     End Sub
 
-    Private Sub txtBreakCost_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtBreakCost_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtBreakCost.Leave
         If Me.Visible Then
             picGuard.Focus()
             System.Windows.Forms.Application.DoEvents()
@@ -494,14 +494,14 @@ LocalErr:   ErrorNotice(Err.Number, "UpList2")
         Resume Next
 
     End Sub
-    Private Sub txtED_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtED_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtED.Click
         SendKeys.Send("{home}+{end}")
     End Sub
-    Private Sub txtED_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtED_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtED.Enter
         SendKeys.Send("{home}+{end}")
     End Sub
 
-    Private Sub txtED_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtED_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtED.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         ' Enter and Escape are swallowed and move focus, so Leave records the tickets bought.
         ' Other non-digits beep without a message.
@@ -518,7 +518,7 @@ LocalErr:   ErrorNotice(Err.Number, "UpList2")
         End If
     End Sub
 
-    Private Sub txtED_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtED_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtED.Leave
         Call WrapBreakBought()
     End Sub
 End Class

@@ -174,7 +174,7 @@ BreakErr:
 		Call ResetPBreak()
 	End Sub
 
-	Private Sub lblPBprint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblPBprint.Click
+	Private Sub lblPBprint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblPBprint.Click, LinkBPreport.LinkClicked
 		' Printing needs either the locked option panel or chkBP ticked.
 		If Tour.Tlock = False And chkBP.Checked = False Then
 			RC = MsgBox("You must hit the ""Padlock"" in section 10 and lock the option-panel prior to printing the " & Tour.Tweb & " status.", MsgBoxStyle.OkOnly, GameName)

@@ -269,6 +269,21 @@ Erreur:
         Resume Next
 
     End Sub
+    ''' <summary>
+    ''' After a compilation, brings back the player whose points were open before: his row is
+    ''' selected again by alias. Escape (CrashStop) skips it.
+    ''' </summary>
+    Private Sub GetPF()
+        If CrashStop Or AliasOn = "" Then Exit Sub
+        For I As Integer = 0 To GridPlay.Items.Count - 1
+            If Trim(Mid(GridPlay.Items(I), 1, 12)) = AliasOn Then
+                GridPlay.SelectedIndex = I
+                Exit Sub
+            End If
+        Next
+        GridPlayIndex = -1
+    End Sub
+
     Private Sub ClearHead()
 
         GridPlaySGL.Items.Clear()

@@ -365,7 +365,7 @@ Public Class frmPrint
         End If
         Exit Sub
 ERROR_HANDLER:
-        ErrorNotice(, "lblNeedReport")
+        ErrorNotice(Err.Number, "lblNeedReport")
     End Sub
 
     Private Sub PictureBox9_Click(sender As Object, e As EventArgs) Handles PictureBox9.Click

@@ -83,6 +83,7 @@ Partial Public Class frmRace
     End Sub
 
     Private Sub btnDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDefault.Click
+        Dim A, B As Short
         HideText()
         ' Lets HideText repaint before the copy loops run.
         Application.DoEvents()

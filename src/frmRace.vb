@@ -32,6 +32,11 @@ Partial Public Class frmRace
     Private LoadingCard As Boolean
     Private SelText As String
     Private Const PW As Short = 615, PH As Short = 225
+    Private Const SK1 As Short = 1, SK2 As Short = 2, SKAVG As Short = 3, RTG As Short = 4, FG As Short = 5, ELO As Short = 6
+    Private Const HndHDCP As Short = 0, NapaHDCP As Short = 14, ShayODDS As Short = 15
+    Private Const ShayHOT As Short = 1, ShayMED As Short = 2, ShayMILD As Short = 3
+    Private Const shortOne As Short = 1, shortTEN As Short = 10
+    Private Const TournInLimbo As Short = 0, TournInProgress As Short = 1
     'AVG UPDATE
     Private ChangeWarning As Boolean
     Private TourRace As Boolean

@@ -239,6 +239,59 @@ ExitSub:
     End Sub
 
 
+    ''' <summary>
+    ''' Loads a user's Auto-SMS log (Date, Event, SMS, PER, with payments and payment requests in
+    ''' the same file) into the statement: the lines newest first in lstSMS and mySMSitems (date in
+    ''' columns 1-10, the amount from column 41), the texts sent per month over the last 12 months
+    ''' in lstMonth, and the totals sent, cost, paid and still owed.
+    ''' </summary>
+    Private Sub AutoReport(ByVal TheFile As String)
+        On Error GoTo ErrHan
+        Dim t() As String, Row As String, MonthKey As String, MD As String
+        Dim Sent As Integer = 0
+        Dim Cost As Double = 0, Paid As Double = 0
+        Dim MonthSent As New Dictionary(Of String, Integer)
+
+        lstSMS.Items.Clear() : lstMonth.Items.Clear() : mySMSitems.Clear() : mySMSmonth.Clear()
+        If File.Exists(TheFile) Then
+            Dim Lines() As String = File.ReadAllLines(TheFile)
+            ' Line 0 is the header.
+            For i As Integer = Lines.Length - 1 To 1 Step -1
+                t = Split(Lines(i), ",")
+                If t.Length < 3 Then Continue For
+                If InStr(t(1), "PAYMENT") Then
+                    If InStr(t(1), "PAYMENT RCVD") Then Paid += Val(t(2))
+                    Row = MakeDate(Val(t(0)), True).PadRight(10, " ") & Make25Max(t(1), 27) & "   " & Trim(t(2))
+                Else
+                    Sent += Val(t(2))
+                    Cost += Val(t(2)) * Val(t(3))
+                    MD = MakeDate(Val(t(0)), False, False, True)
+                    MonthKey = MonthID(Val(Mid(MD, 1, 2))) & " 20" & Mid(MD, 7, 2)
+                    If MonthSent.ContainsKey(MonthKey) Then
+                        MonthSent(MonthKey) += Val(t(2))
+                    ElseIf MonthSent.Count < 12 Then
+                        MonthSent.Add(MonthKey, Val(t(2)))
+                    End If
+                    Row = MakeDate(Val(t(0)), True).PadRight(10, " ") & Make25Max(t(1), 27) & Trim(t(2)).PadLeft(3, " ") & Trim(t(3))
+                End If
+                mySMSitems.Add(Row)
+                lstSMS.Items.Add(Row)
+            Next
+        End If
+        For Each M As KeyValuePair(Of String, Integer) In MonthSent
+            mySMSmonth.Add(M.Key.PadRight(10, " ") & M.Value.ToString.PadLeft(5, " "))
+            lstMonth.Items.Add(M.Key.PadRight(10, " ") & M.Value.ToString.PadLeft(5, " "))
+        Next
+        labTtlSent.Text = CStr(Sent)
+        labTotalUse.Text = Format(Cost, "0.00")
+        labTtlPayment.Text = Format(Paid, "0.00")
+        labBalanceOwe.Text = Format(Cost - Paid, "0.00")
+        Exit Sub
+ErrHan:
+        ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod().Name)
+        Resume Next
+    End Sub
+
     Private Sub SMSpayment(IsRequest As Boolean, MyPay As Double)
         ' The trailing comma leaves the PER field empty.
         Dim LineToAdd As String = CStr(TodayNum) + ",PAYMENT RCVD," + Format(MyPay, "0.00") + ","

@@ -1,5 +1,4 @@
 Imports System.Drawing.Imaging
-Imports System.Windows
 
 Partial Friend Class frmSettings
     Inherits System.Windows.Forms.Form

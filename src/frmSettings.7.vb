@@ -123,7 +123,7 @@ Partial Friend Class frmSettings
         Exit Sub
 ' After an error, execution continues with the next statement.
 AXMISSYERR:
-        ErrorNotice(Err.Number)
+        ErrorNotice(Err.Number, "lblColor_Click")
         Resume Next
     End Sub
     Private Sub txtMyMess_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtMyMess.TextChanged

@@ -3,6 +3,17 @@ Imports VB = Microsoft.VisualBasic
 Partial Friend Class frmSettings
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>
+    ''' Opens the cell editor over PY(XX, YY); CellShow fills it from the table in use.
+    ''' </summary>
+    Private Sub FillPay(ByVal XX As Short, ByVal YY As Short)
+        txtGridPay.Left = PY(XX, YY).Left + 1
+        txtGridPay.Top = PY(XX, YY).Top + 2
+        txtGridPay.Tag = Format(XX, "00") + Format(YY, "00")
+        MyX = XX : MyY = YY
+        CellShow()
+    End Sub
+
     Private Sub CellShow()
         On Error GoTo ErrHandler
 

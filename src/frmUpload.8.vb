@@ -93,14 +93,14 @@ Partial Public Class frmUpload
 
             ' Fixed offsets slice the list line: alias 1-12, a space at 13, name 14-38, then city,
             ' state, country, league 104-106, gender 107-112, skill from 113.
-            ListString = ListString & "<TR><TD align='center'><font size='1'>" & Mid$(ONEline, 1, 12) & "</FONT></TD>" & Chr$(13) & Chr$(10) _
-            & "<TD align='center'><font size='1'>" & Mid$(ONEline, 14, 25) & "</FONT></TD>" & Chr$(13) & Chr$(10) _
-            & "<TD align='center'><font size='1'>" & Mid$(ONEline, 39, 25) & "</FONT></TD>" & Chr$(13) & Chr$(10) _
-            & "<TD align='center'><font size='1'>" & Mid$(ONEline, 64, 20) & "</FONT></TD>" & Chr$(13) & Chr$(10) _
-            & "<TD align='center'><font size='1'>" & Mid$(ONEline, 84, 20) & "</FONT></TD>" & Chr$(13) & Chr$(10) _
-            & "<TD align='center'><font size='1'>" & Mid$(ONEline, 104, 3) & "</FONT></TD>" & Chr$(13) & Chr$(10) _
-            & "<TD align='center'><font size='1'>" & Mid$(ONEline, 107, 6) & "</FONT></TD>" & Chr$(13) & Chr$(10) _
-            & "<TD align='center'><font size='1'>" & Mid$(ONEline, 113) & "</FONT></TD></TR>" & Chr$(13) & Chr$(10)
+            ListString = ListString & "<TR><TD align='center'><font size='1'>" & Mid$(ONEline, 1, 12) & "</FONT></TD>" & vbCrLf _
+            & "<TD align='center'><font size='1'>" & Mid$(ONEline, 14, 25) & "</FONT></TD>" & vbCrLf _
+            & "<TD align='center'><font size='1'>" & Mid$(ONEline, 39, 25) & "</FONT></TD>" & vbCrLf _
+            & "<TD align='center'><font size='1'>" & Mid$(ONEline, 64, 20) & "</FONT></TD>" & vbCrLf _
+            & "<TD align='center'><font size='1'>" & Mid$(ONEline, 84, 20) & "</FONT></TD>" & vbCrLf _
+            & "<TD align='center'><font size='1'>" & Mid$(ONEline, 104, 3) & "</FONT></TD>" & vbCrLf _
+            & "<TD align='center'><font size='1'>" & Mid$(ONEline, 107, 6) & "</FONT></TD>" & vbCrLf _
+            & "<TD align='center'><font size='1'>" & Mid$(ONEline, 113) & "</FONT></TD></TR>" & vbCrLf
 
         Next U
 

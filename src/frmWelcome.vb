@@ -156,7 +156,7 @@ Friend Class frmWelcome
 		If UserFileLogged = False Then
 			If Val(Mid(Pool.mnuTour.Text, 8)) > 0 Then
 				butRetry.Visible = True
-				If IDnotRecordedAtWelroto Then
+				If IDnotRecordedAtBudtour Then
 					lblLink3.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
 					lblLink3.Text = "Contact us for a temporary Membership trial-logon"
 					butRetry.Enabled = True
