@@ -1,0 +1,89 @@
+' The program as its users start it: Module1.Main on an STA thread, once for the whole test run, on the fresh
+' HOME that .ci/run gives the run. Tests work on its windows through the UI thread.
+Public Module Program
+    Private mainThread As Thread
+    Private mainError As Exception
+    Private mainWindow As Pool
+
+    ' The main window, after Main has run up to Pool.ShowDialog().
+    Public Function Window() As Pool
+        If mainThread Is Nothing Then
+            mainThread = New Thread(Sub()
+                                        Try
+                                            Module1.Main()
+                                        Catch ex As Exception
+                                            mainError = ex
+                                        End Try
+                                    End Sub)
+            mainThread.SetApartmentState(ApartmentState.STA)
+            mainThread.IsBackground = True
+            mainThread.Start()
+            Dim limit As Date = Now.AddSeconds(120)
+            Do While mainWindow Is Nothing AndAlso Now < limit AndAlso mainThread.IsAlive
+                Thread.Sleep(100)
+                mainWindow = Shown().OfType(Of Pool)().FirstOrDefault()
+            Loop
+        End If
+        If mainError IsNot Nothing Then Throw New Exception("Main failed", mainError)
+        If mainWindow Is Nothing Then Throw New Exception("The main window did not open")
+        Return mainWindow
+    End Function
+
+    ' Runs work on the UI thread and waits for it.
+    Public Sub OnUI(work As Action)
+        Window().Invoke(work)
+    End Sub
+
+    Public Function OnUI(Of T)(work As Func(Of T)) As T
+        Return CType(Window().Invoke(work), T)
+    End Function
+
+    ' Starts work on the UI thread without waiting (it may open a modal window) and returns the first window
+    ' that shows which was not there before, or Nothing.
+    Public Function Opens(work As Action, Optional seconds As Integer = 20) As Form
+        Dim before As List(Of Form) = Shown()
+        Window().BeginInvoke(work)
+        Dim limit As Date = Now.AddSeconds(seconds)
+        Do While Now < limit
+            Thread.Sleep(100)
+            Dim f As Form = Shown().FirstOrDefault(Function(x) Not before.Contains(x))
+            If f IsNot Nothing Then Return f
+        Loop
+        Return Nothing
+    End Function
+
+    ' Closes a window that Opens returned, on the UI thread.
+    Public Sub CloseIt(f As Form)
+        f.Invoke(Sub() f.Close())
+    End Sub
+
+    ' Closes the main window: Main returns. True when it did.
+    Public Function Ends() As Boolean
+        OnUI(Sub() mainWindow.Close())
+        Return mainThread.Join(30000)
+    End Function
+
+    Private Function Shown() As List(Of Form)
+        Do
+            Try
+                Return Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
+            Catch ex As InvalidOperationException
+            End Try
+        Loop
+    End Function
+End Module
+
+' Every test class joins this collection: the program starts once, and when the run is over its main window
+' closes and Main returns.
+<CollectionDefinition("program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of ProgramRun)
+End Class
+
+Public Class ProgramRun
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not Program.Ends() Then Throw New Exception("Main did not return after the main window closed")
+    End Sub
+End Class
