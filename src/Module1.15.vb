@@ -371,6 +371,9 @@ Partial Module Module1
 
 
 21308:	SponsorSet.Initialize()
+		GetSettings() : If Setting.Exist <> 999 Then LoadDefaultSettings() : SaveSettings()
+		GetHall() : GetNewSet() : If Newset.LoadFlag <> 99 Then InitNewSet() : SaveNewSet()
+		GetSponsorSet() : If SponsorSet.LoadFlag <> 99 Then InitSponsorSet() : SaveSponsorSet()
 
 21310:	Tour.Initialize()
 21312:	TourRR.Initialize()
@@ -422,6 +425,7 @@ Partial Module Module1
 210520:	End If
 
 		frmWait.Dispose() : Application.DoEvents()
+		frmSplash.Show() : Application.DoEvents()
 
 		qp = -1
 22050:	For i = 129 To 255 Step 2 : qp = qp + 1 : Grim(qp) = i : Next i
@@ -493,6 +497,7 @@ Partial Module Module1
 23000:	If Not File.Exists(GamePath & DataPath & "IPoolINIT.txt") Then CreateINITfile() Else InitDataLoading("")
 
 
+		frmSplash.Close()
 25000:	Pool.ShowDialog() : Pool.Hide()
 		Exit Sub
 Error1:

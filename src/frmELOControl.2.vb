@@ -491,6 +491,8 @@ err_Renamed:
     End Sub
 
     Private Sub SetLaptop()
+        ' A missing drive or folder leaves the lists where they are (error 68 / path not found).
+        On Error Resume Next
         FavPath = "C:\seldato\elorating"
         Drive1.Drive = FavPath
         Dir1.Path = FavPath

@@ -308,7 +308,7 @@ ErrorHandler:
                                 lstReporting.Items.Add("New user created :" & EloUser)
                                 Dim FirstValue As String
                                 FirstValue = "MatchDate/time,Match,Winner Name,Winner Alias,Elo-R,City,State,Cell,Email,Loser Name,Loser Alias,Elor-R,City,State,Cell,Email,Winner Games Won,Loser Games Won,Game,Hall,Event Name,Event Date,TID,,"
-                                Using WriteFile = System.IO.File.CreateText(InitialSingle & "\" & EloUser & "_Elolog.csv")
+                                Using WriteFile = System.IO.File.CreateText(InitialSingle & "\" & EloUser & "_EloLog.csv")
                                     WriteFile.WriteLine(FirstValue)
                                 End Using
                                 Logged = Logged + 1

@@ -1349,7 +1349,11 @@ PostA:
         End If
         If VersionForSubmit = "2222" Then RC = (MsgBox("To complete the Fargo submission process, you must forward the following " & IngX & " file to Fargorate.", MsgBoxStyle.OkOnly, GameName))
 
-        Process.Start("notepad.exe", outputfile)
+        Try
+            Process.Start("notepad.exe", outputfile)
+        Catch ex As Exception
+            RunShellExecute("open", outputfile, 0, 0, 1)
+        End Try
 
     End Sub
     Private Sub FargoUpload()

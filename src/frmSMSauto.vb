@@ -242,7 +242,8 @@ ExitSub:
     ''' <summary>
     ''' Loads a user's Auto-SMS log (Date, Event, SMS, PER, with payments and payment requests in
     ''' the same file) into the statement: the lines newest first in lstSMS and mySMSitems (date in
-    ''' columns 1-10, the amount from column 41), the texts sent per month over the last 12 months
+    ''' columns 1-10, the event in 11-40, the texts or amount in 41-45, then PER, as the invoice
+    ''' header lays them out), the texts sent per month over the last 12 months
     ''' in lstMonth, and the totals sent, cost, paid and still owed.
     ''' </summary>
     Private Sub AutoReport(ByVal TheFile As String)
@@ -261,7 +262,7 @@ ExitSub:
                 If t.Length < 3 Then Continue For
                 If InStr(t(1), "PAYMENT") Then
                     If InStr(t(1), "PAYMENT RCVD") Then Paid += Val(t(2))
-                    Row = MakeDate(Val(t(0)), True).PadRight(10, " ") & Make25Max(t(1), 27) & "   " & Trim(t(2))
+                    Row = MakeDate(Val(t(0)), True).PadRight(10, " ") & Make25Max(t(1), 30) & Trim(t(2))
                 Else
                     Sent += Val(t(2))
                     Cost += Val(t(2)) * Val(t(3))
@@ -272,7 +273,7 @@ ExitSub:
                     ElseIf MonthSent.Count < 12 Then
                         MonthSent.Add(MonthKey, Val(t(2)))
                     End If
-                    Row = MakeDate(Val(t(0)), True).PadRight(10, " ") & Make25Max(t(1), 27) & Trim(t(2)).PadLeft(3, " ") & Trim(t(3))
+                    Row = MakeDate(Val(t(0)), True).PadRight(10, " ") & Make25Max(t(1), 30) & Trim(t(2)).PadRight(5, " ") & Trim(t(3))
                 End If
                 mySMSitems.Add(Row)
                 lstSMS.Items.Add(Row)
@@ -421,7 +422,11 @@ ErrHan:
 
                 If chkShort.Checked = False Then sw.WriteLine("")
                 sw.Close()
-                Process.Start("notepad.exe", FinalFile)
+                Try
+                    Process.Start("notepad.exe", FinalFile)
+                Catch ex As Exception
+                    RunShellExecute("open", FinalFile, 0, 0, 1)
+                End Try
             End Using
         Else
             RC = MsgBox("This request already exist.", MsgBoxStyle.OkOnly, GameName)

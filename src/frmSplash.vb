@@ -68,7 +68,6 @@ Friend Class frmSplash
 
         If MyHall.Hcountry = vbNullString Then
             panFlag.Visible = False
-            Exit Sub
         Else
             If CountFlag.ContainsKey(MyHall.Hcountry) Then
                 PicFlagHold.Image = CountFlag(MyHall.Hcountry)

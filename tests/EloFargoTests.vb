@@ -1,0 +1,222 @@
+' Issue [elo-fargo]: the Elo and Fargo screens, the CHIP tables and the auto-text report, run from the main
+' window's menus (or from the screen the program opens them from).
+<Collection("program")>
+Public Class EloFargoTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseLeftovers()
+    End Sub
+
+    ' The Elo log line AppendElo's header describes: 25 fields, winner and loser aliases at 3 and 10, their
+    ' pre-match Elo at 4 and 11, games won at 16 and 17, TID at 22.
+    Private Shared Function EloLine(stamp As String, w As String, we As String, l As String, le As String, gw As Integer, gl As Integer, tid As String) As String
+        Return stamp & ",7-5," & w & " Smith," & w & "," & we & ",Town,ST,,," & l & " Blow," & l & "," & le & ",Town,ST,,," & gw & "," & gl & ",9-Ball,My Hall,Friday 9,Oct 12/24," & tid & ",,"
+    End Function
+
+    Private Shared Function Ctl(Of T As Control)(parent As Control, name As String) As T
+        For Each c As Control In parent.Controls
+            If c.Name = name AndAlso TypeOf c Is T Then Return CType(c, T)
+            Dim found As T = Ctl(Of T)(c, name)
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
+
+    ' Clicks the button of a message box that carries text and returns what the box said.
+    Private Shared Function Answer(box As Form, text As String) As String
+        Assert.NotNull(box)
+        ' Mono's message box draws its text: read it from the box's own string fields.
+        Dim said As String = String.Join(" ", box.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(box))))
+        Dim b As Button = box.Invoke(Function() box.Controls.OfType(Of Button)().First(Function(x) x.Text.Replace("&", "") = text))
+        box.Invoke(Sub() b.PerformClick())
+        Thread.Sleep(300)
+        Return said
+    End Function
+
+    ' Closes what a failed step left open, so the next test starts from the main window.
+    Private Shared Sub CloseLeftovers()
+        For Each f As Form In OnUI(Function() Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso Not TypeOf x Is Pool).Reverse().ToList())
+            Try
+                f.BeginInvoke(Sub() f.Close())
+                Thread.Sleep(300)
+            Catch
+            End Try
+        Next
+    End Sub
+
+    Private Shared Sub Press(f As Form, name As String)
+        Dim b As Button = f.Invoke(Function() Ctl(Of Button)(f, name))
+        f.Invoke(Sub() b.PerformClick())
+    End Sub
+
+    Private Shared Function Raise(target As Control, method As String, e As EventArgs) As Action
+        Return Sub() target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, New Object() {e})
+    End Function
+
+    <Fact>
+    Public Sub ChipTableEditedAndSavedAsHallDefault()
+        Dim w As Pool = Program.Window()
+        Dim f As Form = Opens(Sub() w.mnuEloConv.PerformClick())
+        Assert.Equal("frmFennerenRating", f.Name)
+        ' Start from the built-in table.
+        Assert.Contains("Seldato's buily-in default", Answer(Opens(Sub() Press(f, "cmdRelodSeldato")), "Yes"))
+        Dim grid As Control = f.Invoke(Function() Ctl(Of Control)(f, "PicGrid"))
+        Dim cell As Label = f.Invoke(Function() grid.Controls.OfType(Of Label)().First(Function(x) CStr(x.Tag) = "0201"))
+        Assert.Equal("8 chips", f.Invoke(Function() cell.Text))
+        ' Click the chips of Skill-A 1 and type 5.
+        f.Invoke(Raise(cell, "OnClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
+        Dim box As TextBox = f.Invoke(Function() Ctl(Of TextBox)(f, "txtGridPay"))
+        Assert.True(f.Invoke(Function() box.Visible))
+        f.Invoke(Sub() box.Text = "5")
+        f.Invoke(Raise(box, "OnKeyDown", New KeyEventArgs(Keys.Enter)))
+        Assert.Equal("5 chips", f.Invoke(Function() cell.Text))
+        Assert.Equal(Drawing.Color.Blue, f.Invoke(Function() cell.ForeColor))
+        Assert.Contains("Set new CHIP distribution default?", Answer(Opens(Sub() Press(f, "cmdSaveChipChange")), "Yes"))
+        Assert.Equal(5S, Newset.ShortVar(91))
+        ' It is in IPROXDefault.ipp.
+        OnUI(Sub()
+                 Newset.ShortVar(91) = 0
+                 GetNewSet()
+             End Sub)
+        Assert.Equal(5S, Newset.ShortVar(91))
+        Assert.False(f.Invoke(Function() Ctl(Of Button)(f, "cmdSaveChipChange").Enabled))
+        CloseIt(f)
+    End Sub
+
+    <Fact>
+    Public Sub ChipTableRefusesAFargoScaleOutOfOrder()
+        Dim w As Pool = Program.Window()
+        Dim f As Form = Opens(Sub() w.mnuEloConv.PerformClick())
+        Dim grid As Control = f.Invoke(Function() Ctl(Of Control)(f, "PicGrid"))
+        Dim cell As Label = f.Invoke(Function() grid.Controls.OfType(Of Label)().First(Function(x) CStr(x.Tag) = "0302"))
+        Dim before As Short = Newset.ShortVar(102)
+        f.Invoke(Raise(cell, "OnClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
+        Dim box As TextBox = f.Invoke(Function() Ctl(Of TextBox)(f, "txtGridPay"))
+        f.Invoke(Sub() box.Text = "1")
+        f.Invoke(Raise(box, "OnKeyDown", New KeyEventArgs(Keys.Enter)))
+        Assert.Contains("NOT properly ordered", Answer(Opens(Sub() Press(f, "cmdSaveChipChange")), "OK"))
+        Assert.Equal(before, Newset.ShortVar(102))
+        ' Closing with the change unsaved asks first.
+        Assert.Contains("not been saved", Answer(Opens(Sub() CloseIt(f)), "Yes"))
+    End Sub
+
+    <Fact>
+    Public Sub EloControlCompilesNewLogsAndCorrectsRatings()
+        Dim root As String = Path.Combine(Path.GetTempPath(), "elo" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Dim incoming As String = Path.Combine(root, "incoming")
+        Directory.CreateDirectory(Path.Combine(incoming, "single", "backup"))
+        ' One tournament sent by user "hallx": the second line carries the first line's Elo again, where
+        ' the compile must put the running rating (500 beats 480 7-5: +1 / -1).
+        File.WriteAllLines(Path.Combine(incoming, "ELO_hallx_T1.csv"), {"MatchDate/time,header",
+            EloLine("91001430", "bob", "500", "joe", "480", 7, 5, "T1"),
+            EloLine("91001530", "bob", "500", "joe", "480", 7, 5, "T1")})
+        Dim w As Pool = Program.Window()
+        Dim f As Form = Opens(Sub() w.mnuEloControl.PerformClick())
+        Assert.Equal("frmELOControl", f.Name)
+        Dim dirs As Microsoft.VisualBasic.Compatibility.VB6.DirListBox = f.Invoke(Function() Ctl(Of Microsoft.VisualBasic.Compatibility.VB6.DirListBox)(f, "Dir1"))
+        f.Invoke(Sub()
+                     dirs.Path = root
+                     dirs.SelectedIndex = dirs.Items.Count - 1
+                 End Sub)
+        Assert.Equal(incoming, f.Invoke(Function() Ctl(Of Label)(f, "LabInitial").Text))
+        Assert.Contains("Compilation completed.", Answer(Opens(Sub() Press(f, "cmdAppendNew")), "OK"))
+        Dim log() As String = File.ReadAllLines(Path.Combine(incoming, "single", "hallx_EloLog.csv"))
+        Assert.Equal(3, log.Length)
+        Assert.StartsWith("MatchDate/", log(0))
+        Assert.Equal({"500", "480"}, {log(1).Split(","c)(4), log(1).Split(","c)(11)})
+        Assert.Equal({"501", "479"}, {log(2).Split(","c)(4), log(2).Split(","c)(11)})
+        ' Sending the same tournament again adds nothing.
+        File.WriteAllLines(Path.Combine(incoming, "ELO_hallx_T1b.csv"), {"MatchDate/time,header", EloLine("91011430", "bob", "501", "joe", "479", 7, 5, "T1")})
+        Directory.Delete(Path.Combine(incoming, "single", "backup"), True)
+        Directory.CreateDirectory(Path.Combine(incoming, "single", "backup"))
+        Answer(Opens(Sub() Press(f, "cmdAppendNew")), "OK")
+        Assert.Equal(3, File.ReadAllLines(Path.Combine(incoming, "single", "hallx_EloLog.csv")).Length)
+        Assert.Contains("Skip TID T1 /Already exist in hallx", f.Invoke(Function() String.Join("|", Ctl(Of ListBox)(f, "lstReporting").Items.Cast(Of Object)())))
+        CloseIt(f)
+        Directory.Delete(root, True)
+    End Sub
+
+    <Fact>
+    Public Sub EloStandingReportRatesEachLoggedPlayer()
+        Dim w As Pool = Program.Window()
+        Dim log As String = GamePath & EloLogPath & SessionUser & "_EloLog" & IngX
+        Dim db As String = GamePath & DataPath & "player.ipp"
+        Dim dbLength As Long = New FileInfo(db).Length
+        Dim report As String = GamePath & HTMLPath & "temp.html"
+        If File.Exists(report) Then File.Delete(report)
+        Try
+            ' Nothing logged yet: no report.
+            Dim f As Form = Opens(Sub() w.mnuEloStanding.PerformClick())
+            Assert.Contains("No completed event logged yet", Answer(Opens(Sub() f.Invoke(Raise(Ctl(Of Label)(f, "lblRunReport"), "OnClick", EventArgs.Empty))), "OK"))
+            Assert.False(File.Exists(report))
+            ' Two Elo-rated players in the database, one logged match: 500 beats 480 7-5.
+            OnUI(Sub()
+                     AppendElo(EloLine("91001430", "eloBob", "500", "eloJoe", "480", 7, 5, "T9"))
+                     FileOpen(20, db, OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, Len(PlayM))
+                     Dim n As Integer = CInt(LOF(20) \ Len(PlayM))
+                     For Each a As String In {"eloBob", "eloJoe"}
+                         Dim p As New PlInfo
+                         p.NickName = a : p.FullName = a & " Player" : p.Handicap = 5 : p.SpareBool3 = True
+                         n += 1
+                         FilePut(20, p, n)
+                     Next
+                     FileClose(20)
+                 End Sub)
+            f = Opens(Sub() w.mnuEloStanding.PerformClick())
+            f.Invoke(Raise(Ctl(Of Label)(f, "lblRunReport"), "OnClick", EventArgs.Empty))
+            Dim html As String = File.ReadAllText(report)
+            Assert.Matches("<TD align='center'>1-</TD><TD align='center'>501</TD><TD>eloBob", html)
+            Assert.Matches("<TD align='center'>2-</TD><TD align='center'>479</TD><TD>eloJoe", html)
+        Finally
+            File.Delete(log)
+            Using s As New FileStream(db, FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite)
+                s.SetLength(dbLength)
+            End Using
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FargoRefusesTooFewPlayersAndTeams()
+        Dim w As Pool = Program.Window()
+        Assert.Equal("", Trim(Tour.TourFullPath))
+        Try
+            ' A closed 9-ball team event of 3 entries.
+            OnUI(Sub()
+                     FarGOenabled = True
+                     Tour.TourFullPath = "fargo.tmn" : Tour.TDefinition(3) = 4100 : Tour.Tstatus = 2 : Tour.Tclose = True
+                     Tour.Tsingle = 1 : Tour.Tteam = True : Tour.TGameType = 1 : Tour.TRecordGame = True
+                     For i As Integer = 1 To 3 : Tour.Tsex(i) = 1 : Next
+                     Fargo.QuickCheckStatus(True, False, False, False)
+                 End Sub)
+            Dim info As String = OnUI(Function() Fargo.txtInfo.Text)
+            Assert.Contains("less than " & MinPlayerForSubmission & " participants", info)
+            Assert.Contains("This Is a Team Event", info)
+            Assert.True(OnUI(Function() Fargo.CheckBadFormat))
+            Assert.Same(w.lblFBbad.Image, OnUI(Function() w.labFBullet.Image))
+            Assert.False(OnUI(Function() Fargo.lblSubmit.Enabled))
+        Finally
+            OnUI(Sub()
+                     FarGOenabled = False
+                     Tour.TourFullPath = "" : Tour.TDefinition(3) = 0 : Tour.Tstatus = 0 : Tour.Tclose = False
+                     Tour.Tsingle = 0 : Tour.Tteam = False : Tour.TGameType = 0 : Tour.TRecordGame = False
+                     For i As Integer = 1 To 3 : Tour.Tsex(i) = 0 : Next
+                 End Sub)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FargoWelcomeFollowsTheMembershipWindow()
+        Dim w As Pool = Program.Window()
+        PopFargo = True
+        Dim welcome As Form = Opens(Sub() w.mnuMyMembership.PerformClick())
+        Assert.NotNull(welcome)
+        Dim f As Form = Opens(Sub() CloseIt(welcome))
+        Assert.Equal("frmFargoWelcome", f.Name)
+        Assert.EndsWith("/ Fargo Functions", f.Invoke(Function() f.Text))
+        Assert.Equal("Reach Support for activation", f.Invoke(Function() Ctl(Of Label)(f, "lblLink3").Text))
+        f.Invoke(Raise(Ctl(Of Label)(f, "lblGotIt"), "OnClick", EventArgs.Empty))
+        Assert.False(PopFargo)
+    End Sub
+
+End Class
