@@ -342,6 +342,7 @@ Partial Module Module1
 
 
 		If IngX <> ".csv" Then If File.Exists(GamePath & EloLogPath & SessionUser & "_EloLog.csv") Then My.Computer.FileSystem.RenameFile(GamePath & EloLogPath & SessionUser & "_EloLog.csv", SessionUser & "_EloLog" & IngX)
+		ELO_OPEN_AND_ELOLOGALL()
 
 
 		Dim theProcess As Process = checkInstance()
@@ -373,6 +374,8 @@ Partial Module Module1
 21308:	SponsorSet.Initialize()
 		GetSettings() : If Setting.Exist <> 999 Then LoadDefaultSettings() : SaveSettings()
 		GetHall() : GetNewSet() : If Newset.LoadFlag <> 99 Then InitNewSet() : SaveNewSet()
+		If Not MyHall.HcpOK Then LoadDefaultHcpTable() : SaveHall()
+		LoadNAPAtable()
 		GetSponsorSet() : If SponsorSet.LoadFlag <> 99 Then InitSponsorSet() : SaveSponsorSet()
 
 21310:	Tour.Initialize()
@@ -480,6 +483,10 @@ Partial Module Module1
 22170:	WRatingX(1) = "Novice. Knows nothing about the game except maybe a few rules of play."
 
 22400:	SEX(1) = "M" : SEX(2) = "F" : SEX(3) = "T"
+		'	HANDICAP TABLE NAMES (cmbRace of frmRace, HandiInfo), index = Tour.TPassTable
+		RaceDesc(0) = "No Handicap" : RaceDesc(1) = "Tuned Races 2-7" : RaceDesc(2) = "The Equalizer 8-Ball" : RaceDesc(3) = "The Equalizer 9-Ball" : RaceDesc(4) = "Spot Handicap"
+		For i = 1 To 3 : RaceDesc(4 + i) = "Custom Race Table " & i : RaceDesc(7 + i) = "Custom Score Table " & i : RaceDesc(10 + i) = "Custom HCP Table " & i : Next i
+		RaceDesc(14) = "NAPA Handicap" : RaceDesc(15) = "FargoRate Fair-Match" : RaceDesc(16) = "Elo Equal-Match"
 22410:	r = CInt(Now.TimeOfDay.TotalSeconds)
 
 
@@ -497,6 +504,7 @@ Partial Module Module1
 23000:	If Not File.Exists(GamePath & DataPath & "IPoolINIT.txt") Then CreateINITfile() Else InitDataLoading("")
 
 
+		frmTable = New frmRace : frmTable.LoadRaceTable()
 		frmSplash.Close()
 25000:	Pool.ShowDialog() : Pool.Hide()
 		Exit Sub

@@ -448,8 +448,8 @@ Partial Module Module1
     Public FromWelcome As Boolean = False
     Public LastSQL As Integer = 0
     Public PassConnState As Boolean = False
-    Public DR(14) As String
-    Public DS(14) As String
+    Public DR() As String = {"", "1st place", "2nd place", "3rd place", "4th place", "5th - 6th", "7th - 8th", "9 to 12th", "13 to 16th", "17th to 24th", "25th to 32nd", "33rd to 48th", "49th to 64th", "65th to 96th", "97th to 128th"}
+    Public DS() As String = {"", "1st place", "2nd place", "3rd - 4th", "5 to 8th", "9 to 16th", "17 to 32nd", "33 to 64th", "65 to 128th", "", "", "", "", "", ""}
     Public Dev As Boolean = True
     Public LoadingComp As Boolean = False
     Public UpdateHandicap As Boolean = False

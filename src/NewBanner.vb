@@ -377,7 +377,8 @@ CatchIt: ErrorNotice(Err.Number, System.Reflection.MethodInfo.GetCurrentMethod.N
         FS = New System.IO.FileStream(OpenFileDialog1.FileName, IO.FileMode.Open, IO.FileAccess.Read)
         picHold.Image = System.Drawing.Image.FromStream(FS) : FS.Close()
         Call FitMyPic(picHold, imaBan)
-        imaBan.Image.Save(TargetFile, System.Drawing.Imaging.ImageFormat.Jpeg)
+        FS = New System.IO.FileStream(TargetFile, IO.FileMode.Create)
+        imaBan.Image.Save(FS, System.Drawing.Imaging.ImageFormat.Jpeg) : FS.Close()
         Setting.Banner(Index) = TargetFile
         Call SetBanLocText(Index)
         imaBan.BackgroundImage = imaBan.Image

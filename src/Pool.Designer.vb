@@ -182,6 +182,7 @@ Partial Public Class Pool
         Me.mnuOrgInfo = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuRRSettings = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuPreDraw = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuOpenTour = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuGraphics = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuBil = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuTool = New System.Windows.Forms.ToolStripMenuItem()
@@ -259,7 +260,7 @@ Partial Public Class Pool
         '
         'mnuSetup
         '
-        Me.mnuSetup.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuTourSetup, Me.mnuPrefer, Me.mnuOrgInfo, Me.mnuRRSettings, Me.mnuPreDraw, Me.mnuGraphics})
+        Me.mnuSetup.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuTourSetup, Me.mnuOpenTour, Me.mnuPrefer, Me.mnuOrgInfo, Me.mnuRRSettings, Me.mnuPreDraw, Me.mnuGraphics})
         Me.mnuSetup.Name = "mnuSetup"
         Me.mnuSetup.Text = "Setup"
         '
@@ -282,6 +283,11 @@ Partial Public Class Pool
         '
         Me.mnuRRSettings.Name = "mnuRRSettings"
         Me.mnuRRSettings.Text = "Round-Robin Settings"
+        '
+        'mnuOpenTour
+        '
+        Me.mnuOpenTour.Name = "mnuOpenTour"
+        Me.mnuOpenTour.Text = "Open Tournament..."
         '
         'mnuPreDraw
         '
@@ -2332,6 +2338,7 @@ Partial Public Class Pool
     Friend WithEvents mnuOrgInfo As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuRRSettings As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuPreDraw As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOpenTour As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuGraphics As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuBil As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuTool As System.Windows.Forms.ToolStripMenuItem

@@ -47,6 +47,7 @@ Partial Public Class Pool
         Enjoy(Setting.BackCol)
         CurrentBackGround = Setting.BackCol
         SetTableName()
+        BracketJoin()
         TimerAutoScroll.Interval = IIf(Newset.ShortVar(5) > 0, Newset.ShortVar(5) * 1000, 5000)
         Timer21.Enabled = True
 
@@ -354,7 +355,7 @@ L0:     ThePic.Image = labWhite.Image
 
     Public Sub SetTableName()
         Dim x As Short
-        Dim Sch As Short = Newset.SponsorName(1)
+        Dim Sch As Short = Val(Newset.SponsorName(1))
         If Sch < 1 Or Sch > 12 Then Sch = 1
         If SponsorSet.LoadFlag <> 99 Then Exit Sub
         For x = 1 To CShort(MaxTable)
@@ -501,6 +502,10 @@ L0:     ErrorNotice(Err.Number, "MakeNumExp")
         If frmtour Is Nothing OrElse frmtour.IsDisposed Then frmtour = New frmMemTour
         frmtour.Show()
         frmtour.BringToFront()
+    End Sub
+
+    Private Sub mnuOpenTour_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuOpenTour.Click
+        OpenTour("")
     End Sub
 
     Private Sub mnuOrgInfo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuOrgInfo.Click

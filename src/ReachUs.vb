@@ -68,6 +68,17 @@ lLinkD_ClickErr:
         ErrorNotice(Err.Number, "lLinkD ReachUs")
     End Sub
 
+    ' shell32 is a Windows DLL: where it is missing the mail link opens through OpenEmail, or the user is told
+    ' where to write.
+    Private Function ShellExecute(ByVal hWnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
+        Try
+            Return Module1.ShellExecute(hWnd, lpOperation, lpFile, lpParameters, lpDirectory, nShowCmd)
+        Catch ex As Exception When TypeOf ex Is DllNotFoundException Or TypeOf ex Is EntryPointNotFoundException
+            If Not OpenEmail(lpFile) Then RC = MsgBox("No mail program could be opened.  Please send your message to " & Mid(lpFile, 8, InStr(lpFile, "?") - 8) & " (" & Mid(lpFile, InStr(lpFile, "?") + 1) & ").", vbOKOnly, GameName)
+            Return 33
+        End Try
+    End Function
+
     Private Sub Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label2.Click
         OnlineF()
     End Sub

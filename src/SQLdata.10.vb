@@ -106,20 +106,216 @@ Partial Public Class SQLdata
         Return CShort(Count)
     End Function
 
+    ''' <summary>
+    ''' Loads record ID of player.ipp into the form (0: the record picked in the grid, lblIDgrid)
+    ''' and holds it for this station (DataBaseID = MyComp) until UnlockRec frees it. A record
+    ''' held by another station is not loaded.
+    ''' </summary>
     Public Sub GetIt(ByVal ID As Integer)
-        Throw New NotImplementedException("[sqldata]")
+        On Error GoTo ErrorHandler
+        If ID = 0 Then ID = CInt(Val(lblIDgrid.Text))
+        If ID < 1 Or ID > LOF(PlayerFileNum) \ Len(PlayMan) Then Exit Sub
+        If Not SkipCheckBase And Val(lblID.Text) <> ID Then UnlockRec()
+        FileGet(PlayerFileNum, PlayMan, ID)
+        If Not SkipCheckBase Then
+            If Mid(Trim(PlayMan.DataBaseID), 1, 1) = "*" And Trim(PlayMan.DataBaseID) <> Trim(MyComp) Then
+                RC = MsgBox("Record #" & ID & " is in use by another station (" & Trim(PlayMan.DataBaseID) & ").  If it is not, select it and click ""UnlockRecord"" in the database settings.", MsgBoxStyle.OkOnly, GameName)
+                Exit Sub
+            End If
+            PlayMan.DataBaseID = MyComp
+            FilePut(PlayerFileNum, PlayMan, ID)
+        End If
+
+        LoadRecord = True
+        ClearRec(True)
+        EnableView(True)
+        lblID.Text = ID : RDCurRecord = ID
+        txtNickName.Text = Trim(PlayMan.NickName)
+        txtName.Text = Trim(PlayMan.FullName)
+        If LongName Then txtGivenName.Text = Trim(PlayMan.WagerIDinfo)
+        txtStreet.Text = Trim(PlayMan.Street) : txtStreet.Enabled = Not PlayMan.IsAteam
+        txtCity.Text = Trim(PlayMan.City) : txtState.Text = Trim(PlayMan.State) : txtCountry.Text = Trim(PlayMan.Country) : txtPostal.Text = Trim(PlayMan.Postal)
+        txtWorkN.Text = Trim(PlayMan.Wnumber) : txtWorkExtN.Text = Trim(PlayMan.Wextension) : txtHomeN.Text = Trim(PlayMan.Hnumber) : txtEmail.Text = Trim(PlayMan.Email)
+        txtFargoID.Text = Trim(PlayMan.WagerMemo) : txtAddInfo.Text = Trim(Mid(PlayMan.AddInfo, 1, 70)) : txtGroup.Text = RTleagueC(PlayMan.spareLong)
+        txtGRating.Text = IIf(PlayMan.LastHandiFactor = 0, "", PlayMan.LastHandiFactor)
+        txtNewRating.Text = Trim(Mid(PlayMan.Last25match, 1, 5))
+        SkipCode = True
+        chkTeam.Checked = PlayMan.IsAteam
+        radMale.Checked = PlayMan.Male : radFemale.Checked = PlayMan.Female : radMix.Checked = PlayMan.Mixed
+        If PlayMan.Handicap >= 0 And PlayMan.Handicap < cmbSkill.Items.Count Then cmbSkill.SelectedIndex = CInt(PlayMan.Handicap)
+        If Val(Mid(PlayMan.Last25match, 6, 5)) >= 0 And Val(Mid(PlayMan.Last25match, 6, 5)) < cmbSkillB.Items.Count Then cmbSkillB.SelectedIndex = CInt(Val(Mid(PlayMan.Last25match, 6, 5)))
+        SkipCode = False
+        chkTemp.Checked = PlayMan.SpareBool1 : chkEmail.Checked = PlayMan.TourAdvise : chkUnder.Checked = PlayMan.SpareBool2
+        chkTemp.Visible = Not PlayMan.IsAteam : PictureBox6.Visible = chkTemp.Visible
+        LoadCountState()
+
+        If PlayMan.IsAteam Then
+            labELO.Text = "" : labEloGames.Text = ""
+            labReport1.Enabled = False : labRating.Enabled = False
+        Else
+            EloGamesLogged = 0
+            labELO.Text = EloCurrentFromCSV(Trim(PlayMan.NickName), PlayMan.Handicap)
+            If PlayMan.SpareBool3 Then labELO.Text = labELO.Text.Replace(NewEloChar, "")
+            labEloGames.Text = EloGamesLogged
+            labRedFlag.Enabled = Pool.EloToSKA(Val(labELO.Text)) <> cmbSkill.SelectedIndex
+            Timer2.Enabled = labRedFlag.Enabled
+        End If
+
+        If IO.File.Exists(GamePath & PicPath & Trim(PlayMan.NickName) & ".jpg") Then
+            Dim fStream As New System.IO.FileStream(GamePath & PicPath & Trim(PlayMan.NickName) & ".jpg", IO.FileMode.Open, IO.FileAccess.Read)
+            CropBitmap.Image = New Bitmap(New Bitmap(fStream))
+            fStream.Close()
+            picPLay.Image = CropBitmap.Image
+            lblPicSize.Text = "2000" : chkDelete.Visible = True
+        End If
+
+        If LongName And Not PlayMan.IsAteam Then
+            If SplitName(Trim(PlayMan.FullName)) Then PlayMan.NumRec = strIPVersionShort : FilePut(PlayerFileNum, PlayMan, ID)
+        End If
+        lblDelete.Visible = True : lblDel.Visible = True
+        labTeam.Visible = PlayMan.IsAteam : labSingle.Visible = Not PlayMan.IsAteam
+        chkTeam.Enabled = True : radMix.Enabled = PlayMan.IsAteam
+        lblMembership.Visible = Not PlayMan.IsAteam
+        RTMFT(IIf(PlayMan.IsAteam, PlayMan.Street, ""))
+        butClear.Enabled = True
+        lblRecall.Visible = Val(lblTeamEdit.Text) <> ID
+        If picMember.Visible And Not PlayMan.IsAteam Then lblAdd.Visible = list4.Items.Count < 10 And (lblSexy.Text = "Mixed team" Or (lblSexy.Text = "Male only" And PlayMan.Male) Or (lblSexy.Text = "Female only" And PlayMan.Female))
+        picCard.Visible = IsSigned(Trim(PlayMan.NickName), False)
+        labStamp.Visible = picCard.Visible
+        LoadRecord = False
+        btnUpdate.Enabled = False
+        Exit Sub
+ErrorHandler:
+        ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod().Name)
+        Resume Next
     End Sub
 
+    ''' <summary>
+    ''' Writes the form to player.ipp: a new record ("Insert") after the last one, or the loaded
+    ''' record in place. A team keeps the member marks and list that SaveTeam wrote. A photo or
+    ''' flag change is then saved under the alias (NewInPic).
+    ''' </summary>
     Private Sub UpdateRec()
-        Throw New NotImplementedException("[sqldata]")
+        Dim Rec As Integer, OldAlias As String = "", TeamMarks As String = StrDup(40, " ")
+        SaveCountry()
+        If btnUpdate.Text = "Insert" Then
+            Rec = NewFindLastRecordNo()
+            PlayMan.DataBaseID = IIf(SkipCheckBase, "FREE", MyComp)
+            PlayMan.NumRec = 0 : PlayMan.TTLteamMember = 0
+            PlayMan.TL1 = 0 : PlayMan.TL2 = 0 : PlayMan.TL3 = 0 : PlayMan.TL4 = 0 : PlayMan.TL5 = 0 : PlayMan.TL6 = 0 : PlayMan.TL7 = 0 : PlayMan.TL8 = 0 : PlayMan.TL9 = 0 : PlayMan.TL10 = 0
+            PlayMan.SpareBool3 = False : PlayMan.AliasChange = False : PlayMan.HasPic = False
+            PlayMan.WagerIDinfo = StrDup(20, " ")
+        Else
+            Rec = CInt(Val(lblID.Text))
+            FileGet(PlayerFileNum, PlayMan, Rec)
+            OldAlias = Trim(PlayMan.NickName)
+            If PlayMan.IsAteam Then TeamMarks = PlayMan.Street
+        End If
+        LoadPlayman()
+        If PlayMan.IsAteam Then PlayMan.Street = TeamMarks
+        If LongName Then PlayMan.NumRec = strIPVersionShort
+        FilePut(PlayerFileNum, PlayMan, Rec)
+        lblID.Text = Rec : RDCurRecord = Rec
+
+        If OldAlias = "" Then
+            AlCount += 1
+            AlArray(AlCount) = UCase(PlayMan.NickName).PadRight(12, " "c) & UCase(RTFName(2))
+            If Rec > HowManyRecordInDatabase Then HowManyRecordInDatabase = Rec
+            lblDelete.Visible = True : lblDel.Visible = True
+            labTeam.Visible = PlayMan.IsAteam : labSingle.Visible = Not PlayMan.IsAteam
+            lblMembership.Visible = Not PlayMan.IsAteam
+            RTMFT(IIf(PlayMan.IsAteam, PlayMan.Street, ""))
+        Else
+            UpGridData(OldAlias, PlayMan.IsAteam)
+        End If
+        If PicUp Or FlagUp Then NewInPic(Trim(txtNickName.Text))
+        PicUp = False : FlagUp = False
+        lblAliasH.Visible = False
     End Sub
 
+    ''' <summary>
+    ''' Imports an older player database (DBfile, PlInfo records) through file number 5. Its
+    ''' records go after the last record of player.ipp, so team member numbers move by the same
+    ''' amount; an alias already in use is not taken again (that record stays deleted). A skill
+    ''' outside 1 to 7 is brought in range and noted in Add Info (e.g. "V2.3SL: 12"). RC holds
+    ''' the number of records imported.
+    ''' </summary>
     Public Sub OpenFile5(ByVal DBfile As String)
-        Throw New NotImplementedException("[sqldata]")
+        Dim Base As Integer, J As Integer, Count As Short = 0, Nick As String, Known As String = "|"
+        RC = 0
+        OpenFile3()
+        Base = NewFindLastRecordNo() - 1
+        For J = 1 To Base
+            FileGet(PlayerFileNum, PlayM, J)
+            If Not PlayM.Used Then Known &= UCase(Trim(PlayM.NickName)) & "|"
+        Next
+        FileClose(5)
+        FileOpen(5, DBfile, OpenMode.Random, OpenAccess.Read, OpenShare.Shared, Len(PlayMan))
+        J = 0
+        Do While Not EOF(5)
+            J += 1
+            FileGet(5, PlayM, J)
+            Nick = UCase(Trim(PlayM.NickName))
+            If Not PlayM.Used Then
+                If Nick = "" Or InStr(Known, "|" & Nick & "|") > 0 Then
+                    PlayM.Used = True
+                Else
+                    Known &= Nick & "|"
+                    If Not PlayM.IsAteam And (PlayM.Handicap < 1 Or PlayM.Handicap > 7) Then
+                        PlayM.AddInfo = Trim(Trim(Mid(PlayM.AddInfo, 1, 70)) & " V2.3SL: " & PlayM.Handicap).PadRight(100)
+                        PlayM.Handicap = IIf(PlayM.Handicap < 1, 1, 7)
+                    End If
+                    LoadTLM()
+                    For K As Integer = 1 To 10
+                        If PlayMTL(K) > 0 Then PlayMTL(K) += Base
+                    Next
+                    PlayM.TL1 = PlayMTL(1) : PlayM.TL2 = PlayMTL(2) : PlayM.TL3 = PlayMTL(3) : PlayM.TL4 = PlayMTL(4) : PlayM.TL5 = PlayMTL(5)
+                    PlayM.TL6 = PlayMTL(6) : PlayM.TL7 = PlayMTL(7) : PlayM.TL8 = PlayMTL(8) : PlayM.TL9 = PlayMTL(9) : PlayM.TL10 = PlayMTL(10)
+                    Count += 1
+                End If
+            End If
+            PlayM.DataBaseID = "FREE"
+            FilePut(PlayerFileNum, PlayM, Base + J)
+        Loop
+        FileClose(5)
+        AlCount = 0
+        HowManyRecordInDatabase = RecInDatabase(False, True)
+        RefreshGrid("", False, False)
+        RC = Count
     End Sub
 
+    ''' <summary>
+    ''' Lists every match of HisAlias in the user's Elo log as HTML\<alias>_EloLog.html and opens
+    ''' it; HisElo is his current rating, shown in the heading.
+    ''' </summary>
     Private Sub EloCompile(ByVal HisAlias As String, ByVal HisElo As String)
-        Throw New NotImplementedException("[sqldata]")
+        On Error GoTo ErrorHandler
+        Dim LogFile As String = GamePath & EloLogPath & SessionUser & "_EloLog" & IngX
+        Dim OutFile As String = GamePath & HTMLPath & Trim(HisAlias) & "_EloLog.html"
+        Dim t() As String, Rows As String = "", Count As Integer = 0
+        HisAlias = Trim(HisAlias)
+        If IO.File.Exists(LogFile) Then
+            Dim Lines() As String = IO.File.ReadAllLines(LogFile)
+            For i As Integer = 1 To Lines.Length - 1 '   line 0 is the header
+                t = Split(Lines(i), ",")
+                If t.Length > 20 AndAlso (Trim(t(3)) = HisAlias Or Trim(t(10)) = HisAlias) Then
+                    Count += 1
+                    Rows &= "<TR><TD>" & MakeDate(CInt(Val(Mid(t(0), 1, 4))), True) & "</TD><TD>" & t(1) & "</TD><TD>" & t(2) & " (" & t(3) & ")</TD><TD align='center'>" & t(4) & "</TD><TD>" & IIf(Val(t(16)) = 0, "BY FORFEIT", "DEFEATED") & "</TD><TD>" & t(9) & " (" & t(10) & ")</TD><TD align='center'>" & t(11) & "</TD><TD align='center'>" & IIf(Val(t(16)) < 1, "-- to --", t(16) & " to " & t(17)) & "</TD><TD>" & t(18) & "</TD><TD>" & t(19) & "</TD><TD>" & t(20) & "</TD></TR>" & vbCrLf
+                End If
+            Next
+        End If
+        If Count = 0 Then
+            RC = MsgBox("No match of " & HisAlias & " in the Elo-Log yet.", MsgBoxStyle.OkOnly, GameName)
+            Exit Sub
+        End If
+        IO.File.WriteAllText(OutFile, "<HTML><HEAD><meta http-equiv='cache-control' content='no-cache'></HEAD><BODY><TABLE BORDER=1 CELLPADDING=2 align='center'>" & vbCrLf &
+            "<TR bgcolor='#C6DEF4'><TD colspan=11 align='center'>" & HisAlias & " (Elo " & Trim(HisElo.Replace(NewEloChar, "")) & ") / " & Count & " match(es) / Log: " & SessionUser & "</TD></TR>" & vbCrLf &
+            "<TR bgcolor='#C6DEF4'><TD>Match Date</TD><TD>Race</TD><TD>Winner</TD><TD>Elo</TD><TD></TD><TD>Loser</TD><TD>Elo</TD><TD>Results</TD><TD>Game</TD><TD>Hall</TD><TD>Tour</TD></TR>" & vbCrLf &
+            Rows & "</TABLE></BODY></HTML>")
+        RunShellExecute("open", OutFile, 0, 0, SW_SHOWNORMAL)
+        Exit Sub
+ErrorHandler:
+        ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod().Name)
     End Sub
 
     Private Sub btnGetPic_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGetPic.Click

@@ -119,7 +119,7 @@ Partial Public Class SQLdata
     ''' Wired to DoubleClick, not Click. The user name check ignores case.
     ''' </summary>
     Private Sub labFennerenImport_Click(sender As Object, e As EventArgs) Handles labFennerenImport.DoubleClick
-        If UCase(SessionUser) = "DEVADMIN" Then SavePLayMan()
+        If UCase(SessionUser) = "DEVADMIN" Then SavePLayMan() : OpenFile3() : RefreshGrid("", False, False)
     End Sub
 
     ''' <summary>

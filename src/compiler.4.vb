@@ -425,6 +425,11 @@ ErrHandler1:
         ' The first 40 characters hold the padded name from MakeList; trimmed and given ".tmn",
         ' they rebuild the file name.
         TempOpen = TheTemp & Trim(Mid(grid1.Items(grid1.SelectedIndex), 1, 40)) & ".tmn"
+        ' The row holds the name in capitals; the listed file of that name is opened whatever its
+        ' case, as Windows does (a case-sensitive file system would otherwise create a new file).
+        For Each F As String In File1.Items
+            If UCase(TheTemp & Trim(F)) = UCase(TempOpen) Then TempOpen = TheTemp & Trim(F)
+        Next
         OpenTourFile(TempOpen)
 
         ' Only closed tours carry final rankings, so open ones stop here before Grid2 is filled.

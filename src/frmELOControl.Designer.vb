@@ -816,9 +816,9 @@ Partial Class frmELOControl
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(984, 665)
+        Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.labInfo)
-        Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.panFocus)
         Me.Controls.Add(Me.Dir1)
         Me.Controls.Add(Me.Drive1)

@@ -126,7 +126,7 @@ NotifyError:
         Else : RC = MsgBox("Effective as of this match, " & Tour.TPlayFullName(GetLineID) & " will continue competing as an Elo-Rated " & Tour.Tskill(GetLineID) & " (Equivalent of " & Pool.EloToSKA(Tour.Tskill(GetLineID)) & ")." & vbCrLf & vbCrLf & "Seldato will automatically update " & IIf(Tour.Tsex(GetLineID) = 1, "his", "her") & " database record with " & IIf(Tour.Tsex(GetLineID) = 1, "his", "her") & " final Elo skill value at the end of this event, at which point you may also get a suggestion (red-flag) to adjust " & IIf(Tour.Tsex(GetLineID) = 1, "his", "her") & " Skill-A accordingly.", vbOKOnly, GameName)
         End If
 
-        MyBase.Dispose()
+        Me.Close()
         Exit Sub
 
 NotifyError:

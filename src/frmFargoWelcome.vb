@@ -59,9 +59,8 @@ Public Class frmFargoWelcome
     End Sub
 
     Private Sub lblGotIt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblGotIt.Click
-        ' Disposing closes the dialog and ends this instance; a new one is needed to show it
-        ' again.
-        Me.Dispose()
+        ' Closing ends the dialog; LoadTheForm sets the texts again before the next showing.
+        Me.Close()
     End Sub
 
     Private Sub lblLogo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblHTTP.Click, lblLogo.Click

@@ -110,7 +110,9 @@ TheEnd:
         FrmFindSuccess = False
         Pool.FindPlayer(lstFind.Text, False)
         If FrmFindSuccess Then
-            Me.Dispose()
+            ' Close ends the dialog (its FormClosing disposes it); a Dispose from inside the modal
+            ' loop leaves Mono's message loop unable to end the program later.
+            Me.Close()
         Else
             Me.Cursor = Cursors.Default
             txtFind.Enabled = True
@@ -142,7 +144,7 @@ SkipSearch:
         FrmFindSuccess = False
         Pool.FindPlayer(UCase(Trim(txtFind.Text)), True)
         If FrmFindSuccess Then
-            Me.Dispose()
+            Me.Close()
             Exit Sub
         End If
         '> now try match name to select ...
@@ -150,7 +152,7 @@ SkipSearch:
         For i = 0 To lstFind.Items.Count - 1
             If InStr(UCase(lstFind.Items(i)), UCase(TheTextUC)) Then
                 Pool.FindPlayer(lstFind.Items(i), False)
-                Me.Dispose()
+                Me.Close()
                 Exit Sub
             End If
         Next

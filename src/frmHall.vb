@@ -323,7 +323,9 @@ L0:
         ' The chosen image is always re-saved as JPEG to this one file, overwriting the previous
         ' logo. The stored path points at this copy, not at the user's original.
         Dim Q As String = GamePath & PicPath & "halllogo.jpg"
-        imaHallLogo.Image.Save(Q, Imaging.ImageFormat.Jpeg)
+        Dim Fs2 As New FileStream(Q, FileMode.Create)
+        imaHallLogo.Image.Save(Fs2, Imaging.ImageFormat.Jpeg)
+        Fs2.Close()
         MyHall.HHallLogo = Q
         Pool.picWEB.Image = imaHallLogo.Image
         SaveHall()

@@ -35,7 +35,16 @@ Public Class frmHhelp
 
 
     Private Sub lblMain_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblMain.Click
-        HTMLHelp_BaseCall(0, GamePath & HelpName & "::/" & Topics, 1, 0)
+        Try
+            HTMLHelp_BaseCall(0, GamePath & HelpName & "::/" & Topics, 1, 0)
+        Catch ex As Exception When TypeOf ex Is DllNotFoundException Or TypeOf ex Is EntryPointNotFoundException
+            ' The CHM viewer is a Windows DLL: elsewhere the topic's page opens if the program ships it.
+            If System.IO.File.Exists(GamePath & Topics) Then
+                RunShellExecute("open", GamePath & Topics, 0, 0, 1)
+            Else
+                RC = MsgBox("The help viewer is not available on this system, so topic """ & Topics & """ of " & HelpName & " cannot be shown.", vbOKOnly, GameName)
+            End If
+        End Try
         Dispose()
     End Sub
 

@@ -358,6 +358,10 @@ PaidKpressErr:
 	Private Sub frmTour_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 		Me.Icon = Pool.Icon
 		Me.Text = MeText() & " / Tourney Setup"
+		If Trim(Tour.TourName) = "" And Trim(Tour.Tname) = "" Then Pool.NewTour()
+		LoadingTour = True
+		tourUP()
+		LoadTour()
 		
 		'system restrictions/limits:
 		NUDchip.Maximum = MaxChip

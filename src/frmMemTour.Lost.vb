@@ -862,4 +862,78 @@ EditErr:
         AdvisePlayer(False)
     End Sub
 
+    ''' <summary>
+    ''' Shows the tournament in memory (Tour) on the setup controls, as it was saved or made new.
+    ''' LoadingTour keeps the handlers that the controls raise from prompting or saving.
+    ''' </summary>
+    Public Sub LoadTour()
+        On Error GoTo LoadErr
+        LoadingTour = True
+        SkipCode = False
+        Label32.Text = Trim(Tour.Tname) & "  / Settings"
+        If Tour.TRanMan = 1 Then OptRandom0.Checked = True
+        If Tour.TRanMan = 2 Then OptRandom1.Checked = True
+        If Tour.TRanMan = 3 Then OptRandom2.Checked = True
+        If Tour.TRanMan = 4 Then OptRandom3.Checked = True
+        Select Case Tour.Tsingle
+            Case 1 : OptSD0.Checked = True
+            Case 2 : OptSD1.Checked = True
+            Case 3 : OptSD2.Checked = True
+            Case 4 : OptSD3.Checked = True
+            Case 5
+                If Tour.TRaceArr(3, 1) = 0 Then
+                    OptSD4.Checked = True
+                ElseIf Tour.TRaceArr(3, 2) = 0 Then
+                    OptSD5.Checked = True
+                ElseIf Tour.TRaceArr(3, 9) = 1 Then
+                    OptSD7.Checked = True
+                Else
+                    OptSD6.Checked = True
+                End If
+        End Select
+        Select Case Tour.TGameType
+            Case 1 : OptType0.Checked = True
+            Case 2 : OptType1.Checked = True
+            Case 3 : OptType2.Checked = True
+            Case 4 : OptType3.Checked = True
+        End Select
+        txtOther.Text = Trim(Tour.TGameSType)
+        If Tour.TMen Then chkWho0.Checked = True
+        If Tour.Twomen Then chkWho1.Checked = True
+        If Tour.Tpro Then chkWho2.Checked = True
+        If Tour.Tamateur Then chkWho3.Checked = True
+        If Tour.Tteam Then chkWho4.Checked = True
+        If Tour.EventDate > 0 Then SetDTP()
+        cmbTime.SelectedIndex = cmbTime.Items.IndexOf(Trim(Tour.TDrawTime))
+        If Tour.TminEntry >= 2 And Tour.TminEntry <= 128 Then cmbMin.SelectedIndex = Tour.TminEntry - 2
+        If Tour.Tmaxentry >= 2 And Tour.Tmaxentry <= 128 Then cmbEntry.SelectedIndex = Tour.Tmaxentry - 1
+        If Tour.Calcutta = 1 Then OptCalc0.Checked = True
+        If Tour.Calcutta = 2 Then OptCalc1.Checked = True
+        If Tour.BreakPool = 1 Then OptBreak0.Checked = True
+        If Tour.BreakPool = 2 Then OptBreak1.Checked = True
+        txtFee.Text = IIf(Tour.TentryFee < 0, "", Format(Tour.TentryFee, "###0.00"))
+        txtGreen.Text = Format(Tour.TgreenFee, "###0.00")
+        txtPro.Text = Format(Tour.TProFee, "###0.00")
+        txtAdded.Text = Format(IIf(Tour.Tadded < 0, 0, Tour.Tadded), "###0.00")
+        txtBreakCost.Text = Format(Tour.TBreakFee, "##0.00")
+        txtCurPot.Text = Format(Tour.TBreakPOT, "###0.00")
+        Text1.Text = IIf(Tour.TbreakDrawn = -1, "", CStr(Tour.TbreakDrawn))
+        txtBBACK.Text = IIf(Tour.Flow > 0, CStr(Tour.Flow), "")
+        txtAI1.Text = Trim(Tour.Trules(1))
+        txtAI2.Text = Trim(Tour.Trules(2))
+        txtAI3.Text = Trim(Tour.Trules(3))
+        txtAI4.Text = Trim(Tour.Trules(4))
+        txtAI5.Text = Trim(Tour.Trules(5))
+        txtPublic.Text = Trim(Tour.TpublicNote)
+        HoldPlay = ""
+        RefillList2()
+        LockMe(True)
+        LoadingTour = False
+        TourStat()
+        Exit Sub
+LoadErr:
+        ErrorNotice(Err.Number, "LoadTour")
+        Resume Next
+    End Sub
+
 End Class

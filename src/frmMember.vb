@@ -91,7 +91,7 @@ L1:
         Dim myDate As String
         Dim CodeFragment(8) As String
         Dim Code As Short
-        regKey = Registry.CurrentUser.OpenSubKey("Software\" & regCleanKey, True)
+        regKey = Registry.CurrentUser.CreateSubKey("Software\" & regCleanKey)
         hidenum = regKey.GetValue("SoftCode", 0)
         regKey.Close()
         ' Slots 1-7 of CodeFragment are used and slot 0 is never used. If SoftCode is shorter than

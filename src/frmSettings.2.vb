@@ -13,6 +13,7 @@ Partial Friend Class frmSettings
 #Region "Windows Form Designer generated code "
 	<System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
 		MyBase.New()
+		LoadingSet = True
 		'This call is required by the Windows Form Designer.
 		InitializeComponent()
 	End Sub

@@ -603,7 +603,7 @@ BeenDone:
 
         If Setting.MiscBool(2) = False And Not Tour.Tsingle = 5 Then
             For Xa = 1 To 21
-                If Pool.PlayRoot(PosiMODT(Xa)).Enabled Then
+                If PosiMODT(Xa) > 0 AndAlso Pool.PlayRoot(PosiMODT(Xa)).Enabled Then
                     Pool.lblLine(Xa).Visible = True
                 Else
                     Pool.lblLine(Xa).Visible = False

@@ -89,6 +89,92 @@ Partial Friend Class frmSettings
         End Select
     End Sub
 
+    Private Sub picHelp_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles picHelp1.Click, picHelp2.Click, picHelp3.Click, picHelp4.Click, picHelp5.Click, picHelp6.Click, picHelp7.Click, picHelp9.Click, picHelp10.Click, picHelp11.Click, picHelp13.Click, picHelp14.Click, picHelp15.Click, picHelp16.Click, picHelp17.Click, picHelp18.Click, picHelp19.Click, picHelp21.Click, picHelp23.Click, picHelp24.Click, picHelp25.Click, picHelp26.Click, picHelp27.Click, picHelp28.Click, picHelp29.Click, picHelp30.Click, picHelp31.Click, picHelp32.Click, picHelp33.Click, picHelp34.Click, picHelp35.Click, picHelp36.Click, picHelp37.Click, picHelp38.Click, picHelp39.Click, picHelp40.Click, picHelp41.Click, picHelp42.Click, picHelp43.Click, picHelp45.Click
+        ' picHelp8, 12, 20 and 22 are members of imHelp, and picHelp44 downloads backgrounds (labIM_Click).
+        Select Case CType(eventSender, PictureBox).Name
+            Case "picHelp1"
+                RC = MsgBox("Shows the match results on the bracket.  Since the introduction of Fargo & Elo ratings, we strongly recommend leaving this option ""ON"". This allows players to see all logged results on screen, and raise a flag right away if they suspect an error.  Once the results are submitted, they can no longer be modified.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp2"
+                RC = MsgBox("Select to show the scheduled time on the bracket in military (24 hours) format.  If you display the time in ""AM/PM"" format, the scheduled " & GameApparatus & " # cannot be shown on the bracket due to space constraint (as set in the scheduling window).  Dispatch will still display the " & GameApparatus & " # once the players are at the " & GameApparatus & ".", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp3"
+                RC = MsgBox("Select to assign the players on the bracket from top to bottom, in the order of the players list, instead of their drawn positions.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp4"
+                RC = MsgBox("Select to format the scheduled date shown on the bracket as MM/DD.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp5"
+                RC = MsgBox("Select to hide the vertical lines joining the matches on the bracket.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp6"
+                RC = MsgBox("Select if the " & GameApparatus & "s must not scroll automatically.  Check ""Fast Scroll"" for a faster refresh of the lines and caret on the bracket.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp7"
+                RC = MsgBox("Select to turn Scheduling ON by default on all new tournament setup." & vbNewLine & vbNewLine & "Please Note: When the brackets are in condensed mode, scheduling will be hidden (if in use) and bracket match-info will be turned off.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp9"
+                RC = MsgBox("When this option is selected, an alert is given when a player is sent to the same " & GameApparatus & " back-to-back.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp10"
+                RC = MsgBox("When this option is selected, an alert is given when a player is sent to the same " & GameApparatus & " more than the number of times selected in the drop-down (once, twice or 3 times).", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp11"
+                RC = MsgBox("Select to make the Double KO the default on all new double elimination tournament setup.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp13"
+                RC = MsgBox("Aliases are used to positively identify players, and CANNOT BE MODIFIED afterward.  When this option is selected, the database asks you to confirm the alias of each new record before saving it.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp14"
+                RC = MsgBox("Shows the player's picture beside the name on the bracket (active membership required).  Pictures and flags cannot be shown together, and player's pictures cannot be turned ON during a " & DoubleID & " event.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp15"
+                RC = MsgBox("Shows the player's flag beside the name on the bracket (active membership required).  Flags and pictures cannot be shown together, and player's flags cannot be turned ON during a " & DoubleID & " event.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp16"
+                RC = MsgBox("Sets the Skill level from which the Pro Fee is charged (""NONE"" for no Pro Fee).  The PRO Up-charge is always based on database main Skill ""A"".  Changing the Pro Fee charge level will affect all non started tournaments.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp17"
+                RC = MsgBox("Move the slider to set the speed at which the main bracket scrolls.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp18"
+                RC = MsgBox("Click ""Edit default Tourney Features"" to enter the Additional Default Tournament Info (5 lines of 40 chars each) given to every new tournament.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp19"
+                RC = MsgBox("When this option is selected, an applause is heard when the winner is declared (Sound must be on).", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp21"
+                RC = MsgBox("When this option is selected, a bleep is heard when a match is dispatched to a " & GameApparatus & " (Sound must be on).", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp23"
+                RC = MsgBox("Shows the " & GameApparatus & " timers' readings on the bracket.  Don't forget to turn the timers ON to show live timer values on bracket! (Top-left icon at the top of the " & GameApparatus & "s column)", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp24"
+                RC = MsgBox("Select to display the Skill-Level without its Letter-Rating.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp25"
+                RC = MsgBox("Select to shuffle the returning positions of the back-to-win players on the ""Modified"" format.  Any tournament where the returning-positions were shuffled shows the ""SHUFFLE"" box and position #.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp26"
+                RC = MsgBox("Enter the name you give the Calcutta.  " & GameName & " then refers to the Calcutta as """ & MyAuction & """ (or the name entered) on all screens and reports.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp27"
+                RC = MsgBox("Shares one player database between the PCs of this account through an online Master-Copy (active membership and Internet connection required)." & vbNewLine & vbNewLine & "Please ensure that all users sharing the database are from separate PC, and running version 4.0.5.7H or higher.  To create the online Master-Copy, start the database on the PC with the most current database, and click ""Create Master-Copy"" at the top-left.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp28"
+                RC = MsgBox("Enabling this option will clear all saved custom dispatch window locations. The dispatchs will open in their default location the next time they are launched.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp29"
+                RC = MsgBox("Turns the FargoRate functions ON.  FargoRate requires you to record the ""Games Won & Lost"" for all matches.  The ""Confirm Winner / Score Recording"" option should be turned ON, otherwise you will get Fargo error from the status indicator at the bottom-right of the bracket window.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp30"
+                RC = MsgBox("Sets the odds given by the Elo Equal-Match handicap, from 50/50 to 75/25." & vbNewLine & vbNewLine & "The Elo ""Odds"" setting should not be changed while a tournament using Elo Equal-Match is in-progress.  It will not affect completed matches, but may change the races on any match in-progress.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp31"
+                RC = MsgBox("Elo monitors the Skill-A of each player, and raises a red flag when, according to the evolution of the player's Elo-Rating, Skill-A should be adjusted.  Select to stop this monitoring.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp32"
+                RC = MsgBox("Select to apply the Equal-Match pacing factor: when both players' Elo-Ratings are below the race range, the race is shortened to suit the players.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp33"
+                RC = MsgBox("Select to hide the Buy-Back Pot $ amount from the main screen.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp34"
+                RC = MsgBox("Sets the Volatility-Factor (1 to 6) used by Elo when monitoring the Skill-A of the players.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp35"
+                RC = MsgBox("Select to display the players' aliases instead of their full names on the online bracket.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp36"
+                RC = MsgBox("Select to show the " & MyAuction & " bids in the Roster listings.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp37"
+                RC = MsgBox("Scroll on-screen bracket automatically.  To be turned ON by the TD when the tourney is idling, allowing the audience to view different sections of the bracket." & vbNewLine & vbNewLine & "Move the slider to set the delay in seconds between scrolls.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp38"
+                RC = MsgBox("Select to disable the automatic backup of the player Database and ELO log (active membership required).", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp39"
+                RC = MsgBox("CHIP default: turns the Wins-in-a-row feat ON, for the number of wins in a row selected in the drop-down.  The Win-in-a-row is inactive and bypassed when the loser stays at the " & GameApparatus & ".", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp40"
+                RC = MsgBox("CHIP default: turns the monitoring of players meeting back-to-back ON.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp41"
+                RC = MsgBox("CHIP default: the loser stays at the " & GameApparatus & ".  The Win-in-a-row is then inactive and bypassed.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp42"
+                RC = MsgBox("CHIP default: displays each player's chip count as text.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp43"
+                RC = MsgBox("CHIP default for the 50% CHIPS Buy-Back: the extra chips, 50% the quantity issued prior to the buy-back, are rounded UP.  When not selected, they are rounded DOWN, with a minimum of 1.", MsgBoxStyle.OkOnly, GameName)
+            Case "picHelp45"
+                RC = MsgBox("Displays the game-time averages.  " & GameName & " uses the timers information to calculate the average minutes per game; the game-time average cannot be compiled without the 'Games Won & Lost' results data.", MsgBoxStyle.OkOnly, GameName)
+        End Select
+    End Sub
+
     Private Sub lblColor_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblColor.Click
         Dim Index As Short = lblColor.GetIndex(eventSender)
         Dim I As Short

@@ -322,7 +322,7 @@ Partial Friend Class frmSettings
         Return full.StartsWith(root, StringComparison.OrdinalIgnoreCase)
     End Function
 
-    Private Sub labIM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles labIM.Click
+    Private Sub labIM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles labIM.Click, picHelp44.Click
         On Error GoTo PROC_ERR
 
         Dim WillDownload As Short

@@ -613,7 +613,7 @@ Err_Handler:
 		Dim x, y As Short
 		Dim thesub(8) As String
 
-		regKey = Registry.CurrentUser.OpenSubKey("Software\" & OLEKey, True)
+		regKey = Registry.CurrentUser.CreateSubKey("Software\" & OLEKey)
 		hidenum = regKey.GetValue("SoftCode", 0)
 		regKey.Close()
 		For x = 1 To 7

@@ -57,6 +57,18 @@ Public Class EloFargoTests
     <Fact>
     Public Sub ChipTableEditedAndSavedAsHallDefault()
         Dim w As Pool = Program.Window()
+        Dim was() As Short = CType(Newset.ShortVar.Clone(), Short())
+        Try
+            ChipTableEdited(w)
+        Finally
+            OnUI(Sub()
+                     Newset.ShortVar = was
+                     SaveNewSet()
+                 End Sub)
+        End Try
+    End Sub
+
+    Private Shared Sub ChipTableEdited(w As Pool)
         Dim f As Form = Opens(Sub() w.mnuEloConv.PerformClick())
         Assert.Equal("frmFennerenRating", f.Name)
         ' Start from the built-in table.
@@ -114,6 +126,9 @@ Public Class EloFargoTests
         Dim w As Pool = Program.Window()
         Dim f As Form = Opens(Sub() w.mnuEloControl.PerformClick())
         Assert.Equal("frmELOControl", f.Name)
+        ' The compiler is under "Misc. tasks Fargo & ELO Compiler".
+        f.Invoke(Sub() Ctl(Of RadioButton)(f, "RBFargoElo").Checked = True)
+        Assert.False(f.Invoke(Function() Ctl(Of Panel)(f, "Panel1").Visible))
         Dim dirs As Microsoft.VisualBasic.Compatibility.VB6.DirListBox = f.Invoke(Function() Ctl(Of Microsoft.VisualBasic.Compatibility.VB6.DirListBox)(f, "Dir1"))
         f.Invoke(Sub()
                      dirs.Path = root
@@ -179,7 +194,7 @@ Public Class EloFargoTests
     <Fact>
     Public Sub FargoRefusesTooFewPlayersAndTeams()
         Dim w As Pool = Program.Window()
-        Assert.Equal("", Trim(Tour.TourFullPath))
+        Dim was As Object() = OnUI(Function() New Object() {FarGOenabled, Tour.TourFullPath, Tour.TDefinition(3), Tour.Tstatus, Tour.Tclose, Tour.Tsingle, Tour.Tteam, Tour.TGameType, Tour.TRecordGame, Tour.Tsex.Clone()})
         Try
             ' A closed 9-ball team event of 3 entries.
             OnUI(Sub()
@@ -197,10 +212,10 @@ Public Class EloFargoTests
             Assert.False(OnUI(Function() Fargo.lblSubmit.Enabled))
         Finally
             OnUI(Sub()
-                     FarGOenabled = False
-                     Tour.TourFullPath = "" : Tour.TDefinition(3) = 0 : Tour.Tstatus = 0 : Tour.Tclose = False
-                     Tour.Tsingle = 0 : Tour.Tteam = False : Tour.TGameType = 0 : Tour.TRecordGame = False
-                     For i As Integer = 1 To 3 : Tour.Tsex(i) = 0 : Next
+                     FarGOenabled = was(0)
+                     Tour.TourFullPath = was(1) : Tour.TDefinition(3) = was(2) : Tour.Tstatus = was(3) : Tour.Tclose = was(4)
+                     Tour.Tsingle = was(5) : Tour.Tteam = was(6) : Tour.TGameType = was(7) : Tour.TRecordGame = was(8)
+                     Tour.Tsex = was(9)
                  End Sub)
         End Try
     End Sub
@@ -211,12 +226,78 @@ Public Class EloFargoTests
         PopFargo = True
         Dim welcome As Form = Opens(Sub() w.mnuMyMembership.PerformClick())
         Assert.NotNull(welcome)
-        Dim f As Form = Opens(Sub() CloseIt(welcome))
+        Thread.Sleep(500)
+        Dim f As Form = Opens(Sub() If welcome.Visible Then welcome.Close())
+        If f Is Nothing Then f = OnUI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.Name = "frmFargoWelcome"))
         Assert.Equal("frmFargoWelcome", f.Name)
         Assert.EndsWith("/ Fargo Functions", f.Invoke(Function() f.Text))
         Assert.Equal("Reach Support for activation", f.Invoke(Function() Ctl(Of Label)(f, "lblLink3").Text))
         f.Invoke(Raise(Ctl(Of Label)(f, "lblGotIt"), "OnClick", EventArgs.Empty))
+        Thread.Sleep(500)
         Assert.False(PopFargo)
+        Assert.False(OnUI(Function() f.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub EloPickSetsAPlayersCurrentElo()
+        Dim w As Pool = Program.Window()
+        Dim was As Object() = OnUI(Function() New Object() {Tour.TPlayName(1), Tour.TPlayFullName(1), Tour.GameComment(1), Tour.Tskill(1), Tour.Tsex(1), w.PlayRoot(1).Text, SelectedFromMenu})
+        Try
+            ' The bracket's right-click menu names the player of slot 1.
+            OnUI(Sub()
+                     Tour.TPlayName(1) = "eloBob" : Tour.TPlayFullName(1) = "Bob Smith" : Tour.Tsex(1) = 1 : Tour.Tskill(1) = 5
+                     Tour.GameComment(1) = Space(130) & "500  "
+                     w.PlayRoot(1).Text = "eloBob" : SelectedFromMenu = 1
+                 End Sub)
+            Dim f As Form = Opens(Sub() Call New frmEloPick().ShowDialog())
+            Assert.Equal("frmEloPick", f.Name)
+            Thread.Sleep(500)
+            Dim list As ListBox = f.Invoke(Function() Ctl(Of ListBox)(f, "lstEloPick"))
+            Assert.Equal(500, (CInt(f.Invoke(Function() list.SelectedIndex)) * 10) + 80)
+            f.Invoke(Sub() list.SelectedIndex = list.FindString("520"))
+            Assert.Contains("Elo-Rated 520", Answer(Opens(Sub() Press(f, "butUpElo")), "OK"))
+            Assert.Equal("520 " & ForceEloChar, Mid(Tour.GameComment(1), 131, 5))
+            Assert.False(OnUI(Function() f.Visible))
+        Finally
+            OnUI(Sub()
+                     Tour.TPlayName(1) = was(0) : Tour.TPlayFullName(1) = was(1) : Tour.GameComment(1) = was(2) : Tour.Tskill(1) = was(3) : Tour.Tsex(1) = was(4)
+                     w.PlayRoot(1).Text = was(5) : SelectedFromMenu = was(6)
+                 End Sub)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EloBackupDropsRecordsOlderThanThreeYears()
+        Dim w As Pool = Program.Window()
+        Dim folder As String = GamePath & EloLogPath
+        Dim log As String = folder & SessionUser & "_EloLog" & IngX
+        Dim backupDay As Short = Newset.ShortVar(20)
+        Try
+            OnUI(Sub()
+                     AppendElo(EloLine(CStr(TodayNum - 1200) & "1430", "eloBob", "500", "eloJoe", "480", 7, 5, "T7"))
+                     AppendElo(EloLine(CStr(TodayNum - 10) & "1430", "eloBob", "501", "eloJoe", "479", 7, 5, "T8"))
+                     Newset.ShortVar(20) = 0
+                 End Sub)
+            Assert.Contains("first backup", Answer(Opens(Sub() w.mnuBackupElo.PerformClick()), "Yes"))
+            Dim limit As Date = Now.AddSeconds(60)
+            Do While OnUI(Function() BusyShuffling) AndAlso Now < limit
+                Thread.Sleep(200)
+            Loop
+            Dim kept() As String = File.ReadAllLines(log)
+            Assert.Equal(2, kept.Length)
+            Assert.EndsWith(",T8,,", kept(1))
+            ' The log as it was is kept beside it under a time-stamped name.
+            Assert.Single(Directory.GetFiles(folder, "*" & SessionUser & "_EloLog" & IngX).Where(Function(x) Path.GetFileName(x).StartsWith(" ")))
+        Finally
+            For Each x As String In Directory.GetFiles(folder, "*_EloLog" & IngX)
+                File.Delete(x)
+            Next
+            OnUI(Sub()
+                     Newset.ShortVar(20) = backupDay
+                     SaveNewSet()
+                     ELO_OPEN_AND_ELOLOGALL()
+                 End Sub)
+        End Try
     End Sub
 
 End Class

@@ -1,0 +1,313 @@
+' Race and handicap, Calcutta, call windows, buy-back, attendance and rating screens (issue [race-calcutta]).
+<Collection("program")>
+Public Class RaceCalcuttaTests
+    Implements IDisposable
+
+    ' Closes what a test left open (message boxes, dialogs) so the next one finds the main window free.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In OnUI(Function() Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso Not TypeOf x Is Pool AndAlso Not TypeOf x Is frmGang AndAlso Not TypeOf x Is frmMemTour).Reverse().ToList())
+            Try
+                f.BeginInvoke(Sub() f.Close())
+                Thread.Sleep(300)
+            Catch
+            End Try
+        Next
+        ' No tournament stays in memory: the next test starts from the program's empty state.
+        OnUI(Sub()
+                 If frmtour IsNot Nothing AndAlso Not frmtour.IsDisposed Then frmtour.Dispose()
+                 Window().ResetOperatingVariable()
+                 Window().Present()
+             End Sub)
+    End Sub
+
+    ' Eight players drawn on the bracket as frmMemTour.AssignGo draws them.
+    Private Shared Sub Draw8()
+        Dim w As Pool = Program.Window()
+        OnUI(Sub()
+                 Tour = New TourDetail
+                 Tour.Initialize()
+                 Tour.Tname = "RaceCalc" : Tour.TourName = "RaceCalc"
+                 Tour.TourFullPath = Path.Combine(Path.GetTempPath(), "RaceCalc.tmn")
+                 Tour.Tsingle = 1
+                 For K As Short = 1 To 8
+                     Tour.TPlayName(K) = "P" & K : Tour.TPlayNameMainID(K) = K : Tour.TPlayFullName(K) = "Player " & K : Tour.Tsex(K) = 1
+                 Next
+                 Player = 8
+                 w.Startup(False)
+                 SetByeLine(8)
+                 For K As Short = 1 To 8
+                     w.SetRoot(StartList(K), 0)
+                     w.PlayRoot(StartList(K)).Text = Tour.TPlayName(UpLine(K))
+                 Next
+                 w.PrepLabel(False, False)
+                 For K As Short = 9 To 128
+                     w.SetRoot(StartList(K), 6)
+                     w.PlayRoot(StartList(K)).Text = ByeName
+                 Next
+                 w.PrepTour(8, True, False)
+                 w.AssignBye(False)
+             End Sub)
+    End Sub
+
+    ' Four registered players in the open tournament, as the setup screen leaves them.
+    Private Shared Sub Register4()
+        OnUI(Sub()
+                 Dim names() As String = {"", "Ann", "Bob", "Cy", "Dee"}
+                 For i As Integer = 1 To 128
+                     Tour.Tsex(i) = 0 : Tour.TPlayName(i) = "" : Tour.TPlayFullName(i) = ""
+                     Tour.TCalcAmount(i) = 0 : Tour.TCalcOwner(i) = Space(25) : Tour.TWagerNote(i) = ""
+                 Next
+                 For i As Integer = 1 To 4
+                     Tour.Tsex(i) = IIf(i Mod 2 = 1, 2, 1)
+                     Tour.TPlayName(i) = names(i)
+                     Tour.TPlayFullName(i) = names(i) & " Smith"
+                     Tour.TPlayNameMainID(i) = i
+                     Tour.Tskill(i) = i + 2
+                 Next
+                 Tour.Tstatus = 0
+                 Tour.Tsingle = 1
+             End Sub)
+    End Sub
+
+    ' A mouse click as the user gives it (the grids' Click handlers take MouseEventArgs).
+    Private Shared Sub Clicks(c As Control)
+        Dim m = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        m.Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)})
+    End Sub
+
+    Private Shared Function Find(f As Form, name As String) As Control
+        Return f.Controls.Find(name, True)(0)
+    End Function
+
+    Private Shared Sub Keys(c As Control, k As System.Windows.Forms.Keys)
+        Dim m = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        m.Invoke(c, {New KeyEventArgs(k)})
+    End Sub
+
+    ' Edits the hall's custom race table 1 outside a tournament, saves it as default, and finds it after the
+    ' hall file is read again as at the next start.
+    <Fact>
+    Public Sub CustomTableSavedAsHallDefault()
+        Program.Window()
+        OnUI(Sub() Tour.TourFullPath = "")
+        Dim f As Form = Opens(Sub()
+                                  PassTable = 5
+                                  frmTable.SetTable(False)
+                              End Sub)
+        Assert.IsType(Of frmRace)(f)
+        f.Invoke(Sub()
+                     Clicks(frmTable.HT(2, 5))
+                     Find(f, "txtGrid").Text = "4/6"
+                     Keys(Find(f, "txtGrid"), System.Windows.Forms.Keys.Enter)
+                     CType(Find(f, "btnDefault"), Button).PerformClick()
+                 End Sub)
+        Assert.Equal("4/6", OnUI(Function() MyHall.CustHand1(5, 2)))   ' the mirror cell too
+        Dim box As Form = Opens(Sub() Clicks(Find(f, "lblHandiHtml")))   ' HTML of the table, after its notice
+        CloseIt(box)
+        Thread.Sleep(500)
+        Dim html As String = File.ReadAllText(OnUI(Function() GamePath & HTMLPath & "handi.html"))
+        Assert.Contains("Custom Race Table 1", html)
+        Assert.Contains("4/6", html)
+        CloseIt(f)
+        OnUI(Sub()
+                 MyHall.CustHand1(2, 5) = "" : MyHall.CustHand1(5, 2) = ""
+                 GetHall()
+             End Sub)
+        Assert.Equal("4/6", OnUI(Function() MyHall.CustHand1(2, 5)))
+        f = Opens(Sub() frmTable.SetTable(False))
+        Assert.Equal("4/6", f.Invoke(Function() frmTable.HT(2, 5).Text))
+        CloseIt(f)
+    End Sub
+
+    ' The race a match gets from a table: the tuned table clamps skills to 2..7 and lifts the race to the
+    ' minimum; a race "a/b" turns into a spot "+d/max"; a bad race is an error.
+    <Fact>
+    Public Sub RaceFromHandicapTable()
+        Program.Window()
+        OnUI(Sub() Tour.TourFullPath = "")
+        Dim f As Form = Opens(Sub()
+                                  PassTable = 1
+                                  frmTable.SetTable(False)
+                              End Sub)
+        f.Invoke(Sub() CType(Find(f, "numDown1"), NumericUpDown).Value = 6)
+        Assert.Equal("+2/6", f.Invoke(Function() frmTable.HT(3, 5).Text))
+        Assert.Equal("+5/7", f.Invoke(Function() frmTable.HT(9, 1).Text))
+        Assert.Equal("+0/6", f.Invoke(Function() frmTable.HT(4, 4).Text))
+        ' The hall's built-in tables are there from the first start: the Equalizer and the NAPA matrix.
+        f.Invoke(Sub() CType(Find(f, "cmbRace"), ComboBox).SelectedIndex = 2)
+        Assert.Equal("4/2", f.Invoke(Function() frmTable.HT(5, 3).Text))
+        f.Invoke(Sub() CType(Find(f, "cmbRace"), ComboBox).SelectedIndex = 14)
+        Assert.Equal("39 19 +0/2", f.Invoke(Function() frmTable.HT(1, 1).Text))
+        Assert.True(f.Invoke(Function() CType(Find(f, "DGH"), DataGridView).RowCount > 10))
+        CloseIt(f)
+        OnUI(Sub() Tour.TPassTable = 5)
+        Assert.Equal("+2/7", OnUI(Function() frmTable.RtSpot("5/7")))
+        Assert.Equal("+2/7", OnUI(Function() frmTable.RtSpot("7-5")))
+        Assert.Equal("+0/5", OnUI(Function() frmTable.RtSpot("5/5")))
+        Assert.Equal("+2/7", OnUI(Function() frmTable.RtSpot("+2/7")))
+        Assert.Equal("ERROR", OnUI(Function() frmTable.RtSpot("+7/7")))
+        Assert.Equal("ERROR", OnUI(Function() frmTable.RtSpot("")))
+    End Sub
+
+    ' What a message box says, then clicks its button.
+    Private Shared Function Answer(box As Form, button As String) As String
+        Assert.NotNull(box)
+        Dim said As String = String.Join(" ", box.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(box))))
+        box.Invoke(Sub() box.Controls.OfType(Of Button)().First(Function(x) x.Text.Replace("&", "") = button).PerformClick())
+        Thread.Sleep(300)
+        Return said
+    End Function
+
+    ' The window of that type now showing, waiting up to 3 s.
+    Private Shared Function Shown(type As String) As Form
+        Dim limit As Date = Now.AddSeconds(3)
+        Do While Now < limit
+            Dim f As Form = OnUI(Function() Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = type))
+            If f IsNot Nothing Then Return f
+            Thread.Sleep(100)
+        Loop
+        Return Nothing
+    End Function
+
+    ' A saved tournament of four players with a Calcutta.
+    Private Shared Sub SetupWith4()
+        Dim w As Pool = Program.Window()
+        OnUI(Sub()
+                 w.NewTour()
+                 Tour.TourName = "RaceCalc" : Tour.Tname = "RaceCalc"
+                 Tour.TourFullPath = Path.Combine(GamePath & DataPath, "RaceCalc.tmn")
+                 Tour.Tsingle = 1 : Tour.TGameType = 1 : Tour.TDrawTime = "07:00 PM" : Tour.TMen = True : Tour.Twomen = True
+                 Tour.Tpro = True : Tour.Tamateur = True : Tour.TentryFee = 0 : Tour.Calcutta = 1 : Tour.BreakPool = 2 : Tour.TRanMan = 1
+                 Dim names() As String = {"", "Ann", "Bob", "Cy", "Dee"}
+                 For i As Integer = 1 To 4
+                     Tour.Tsex(i) = IIf(i Mod 2 = 1, 2, 1) : Tour.TPlayName(i) = names(i) : Tour.TPlayFullName(i) = names(i) & " Smith"
+                     Tour.TPlayNameMainID(i) = i : Tour.Tskill(i) = i + 2
+                 Next
+                 Assert.True(w.SaveTour(False, False, False))
+             End Sub)
+    End Sub
+
+    ' Four competitors auctioned; the purse is the allotted share of the wagers, paid by the hall's payout
+    ' table, the first prize taking the rounding; a wager without amount is refused.
+    <Fact>
+    Public Sub CalcuttaAuctionAndPayouts()
+        SetupWith4()
+        ' As the setup screen's manager label opens it (frmMemTour.labManager_Click: save, then the dialog).
+        Opens(Sub() CType(Activator.CreateInstance(GetType(Pool).Assembly.GetType("WeldeRa.frmCalcutta")), Form).ShowDialog())
+        ' A new event has no payout table yet: the manager says so (once per look at the prizes).
+        Do
+            Dim b As Form = Shown("MessageBoxForm")
+            If b Is Nothing Then Exit Do
+            Assert.Contains("payout table", Answer(b, "OK"))
+        Loop
+        Dim f As Form = Shown("frmCalcutta")
+        Assert.NotNull(f)
+        ' The payout table: the program's default, then done.
+        f.Invoke(Sub() CType(Find(f, "Command5"), Button).PerformClick())
+        Answer(Opens(Sub() CType(Find(f, "Command2"), Button).PerformClick()), "Yes")
+        f.Invoke(Sub()
+                     CType(Find(f, "Command5"), Button).PerformClick()
+                     Find(f, "txtRetain").Text = "80"
+                 End Sub)
+        Dim lst As ListBox = Find(f, "lstPLR")
+        Dim bids() As String = {"100", "60", "40", "35"}
+        For i As Integer = 0 To 3
+            Dim k As Integer = i
+            f.Invoke(Sub()
+                         lst.SelectedIndex = k
+                         Clicks(lst)
+                         Find(f, "_txtWager_0").Text = "Buyer " & k
+                         Find(f, "_txtWager_4").Text = bids(k)
+                         CType(Find(f, "Command6"), Button).PerformClick()
+                     End Sub)
+        Next
+        Assert.Equal(235.0, OnUI(Function() Tour.TCalcAmount(1) + Tour.TCalcAmount(2) + Tour.TCalcAmount(3) + Tour.TCalcAmount(4)))
+        Assert.Equal("Buyer 2", OnUI(Function() Trim(Tour.TCalcOwner(3))))
+        Assert.Equal("188.00", f.Invoke(Function() Find(f, "txtpurse").Text))     ' 80 % of 235, cents dropped
+        Assert.Equal("188.00", f.Invoke(Function() Find(f, "_txtDcent_0").Text))  ' 190 rounded to 5, less 2
+        ' A name without an amount is refused and the competitor stays as he was.
+        Dim box As Form = Opens(Sub()
+                                    lst.SelectedIndex = 1
+                                    Clicks(lst)
+                                    Find(f, "_txtWager_0").Text = "Nobody"
+                                    Find(f, "_txtWager_4").Text = "0"
+                                    CType(Find(f, "Command6"), Button).PerformClick()
+                                End Sub)
+        Assert.Contains("AMOUNT", Answer(box, "OK"))
+        Assert.Equal("Buyer 1", OnUI(Function() Trim(Tour.TCalcOwner(2))))
+        Assert.Contains("wager info", Answer(Opens(Sub() f.Close()), "No"))
+        Thread.Sleep(500)
+        Assert.Equal(80.0, OnUI(Function() Tour.Tallotment))
+    End Sub
+
+    ' The event's handicap chosen on the tables window is the event's, saved with it.
+    <Fact>
+    Public Sub HandicapSelectedForTheEvent()
+        SetupWith4()
+        Dim f As Form = Opens(Sub()
+                                  PassTable = Tour.TPassTable
+                                  frmTable.SetTable(False)
+                              End Sub)
+        f.Invoke(Sub()
+                     CType(Find(f, "cmbRace"), ComboBox).SelectedIndex = 4
+                     CType(Find(f, "btnSelect"), Button).PerformClick()
+                 End Sub)
+        Assert.False(f.Invoke(Function() f.Visible))
+        Assert.Equal(4S, OnUI(Function() Tour.TPassTable))
+        Dim t As TourDetail
+        FileOpen(77, OnUI(Function() Trim(Tour.TourFullPath)), OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
+        FileGet(77, t, -1)
+        FileClose(77)
+        Assert.Equal(4S, t.TPassTable)
+    End Sub
+
+    ' A call window shows the match it calls; its own close label frees it and its place on the screen.
+    <Fact>
+    Public Sub CallWindowShowsTheMatchAndCloses()
+        Draw8()
+        Dim w As Pool = Program.Window()
+        Dim s As Short = OnUI(Function() CShort(Enumerable.Range(1, 510).First(Function(x) w.PlayRoot(x).Visible AndAlso w.PlayRoot(x).BackColor = SchemeCol(2) AndAlso x Mod 2 = 1)))
+        OnUI(Sub()
+                 CardData.MenuSelectX = s
+                 w.DoCallNEW(w.PlayRoot(s).Text, w.PlayRoot(s + 1).Text, -1, w.HornTime, 0, False, False)
+             End Sub)
+        Dim g As frmGang = OnUI(Function() FDC(1))
+        Assert.True(OnUI(Function() g.Visible))
+        Assert.Equal(OnUI(Function() w.PlayRoot(s).Text), OnUI(Function() g.lblCA1.Text))
+        OnUI(Sub() Clicks(g.Controls.Find("Label1", True)(0)))
+        OnUI(Sub()
+                 Assert.True(g.IsFree)
+                 Assert.False(g.Visible)
+                 Assert.False(w.labCHorn.Visible)
+                 For c As Integer = 1 To 20
+                     For r As Integer = 1 To 20
+                         Assert.NotEqual(1S, SCgang(GangX, c, r))
+                     Next
+                 Next
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AttendanceChecksPlayersInAndOut()
+        Dim window As Pool = Program.Window()
+        Register4()
+        Dim f As Form = Opens(Sub() window.mnuAttend.PerformClick())
+        Assert.NotNull(f)
+        Dim lst As CheckedListBox = f.Controls.Find("lstAttend", True)(0)
+        f.Invoke(Sub()
+                     For Each i As Integer In {0, 1, 2}
+                         lst.SelectedIndex = i
+                         lst.SetItemChecked(i, True)
+                     Next
+                     lst.SelectedIndex = 1
+                     lst.SetItemChecked(1, False)
+                 End Sub)
+        Dim notes() As String = OnUI(Function() Tour.TWagerNote.ToArray())
+        Assert.Equal("1", Mid(notes(1), 35, 1))   ' Ann
+        Assert.Equal("0", Mid(notes(2), 35, 1))   ' Bob, checked in then out
+        Assert.Equal("1", Mid(notes(3), 35, 1))   ' Cy
+        Assert.NotEqual("1", Mid(notes(4), 35, 1)) ' Dee never came
+        Assert.True(f.Invoke(Function() f.Controls.Find("labAllOut", True)(0).Visible))
+        CloseIt(f)
+    End Sub
+End Class
