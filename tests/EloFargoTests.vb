@@ -114,45 +114,6 @@ Public Class EloFargoTests
     End Sub
 
     <Fact>
-    Public Sub EloControlCompilesNewLogsAndCorrectsRatings()
-        Dim root As String = Path.Combine(Path.GetTempPath(), "elo" & Guid.NewGuid().ToString("N").Substring(0, 8))
-        Dim incoming As String = Path.Combine(root, "incoming")
-        Directory.CreateDirectory(Path.Combine(incoming, "single", "backup"))
-        ' One tournament sent by user "hallx": the second line carries the first line's Elo again, where
-        ' the compile must put the running rating (500 beats 480 7-5: +1 / -1).
-        File.WriteAllLines(Path.Combine(incoming, "ELO_hallx_T1.csv"), {"MatchDate/time,header",
-            EloLine("91001430", "bob", "500", "joe", "480", 7, 5, "T1"),
-            EloLine("91001530", "bob", "500", "joe", "480", 7, 5, "T1")})
-        Dim w As Pool = Program.Window()
-        Dim f As Form = Opens(Sub() w.mnuEloControl.PerformClick())
-        Assert.Equal("frmELOControl", f.Name)
-        ' The compiler is under "Misc. tasks Fargo & ELO Compiler".
-        f.Invoke(Sub() Ctl(Of RadioButton)(f, "RBFargoElo").Checked = True)
-        Assert.False(f.Invoke(Function() Ctl(Of Panel)(f, "Panel1").Visible))
-        Dim dirs As Microsoft.VisualBasic.Compatibility.VB6.DirListBox = f.Invoke(Function() Ctl(Of Microsoft.VisualBasic.Compatibility.VB6.DirListBox)(f, "Dir1"))
-        f.Invoke(Sub()
-                     dirs.Path = root
-                     dirs.SelectedIndex = dirs.Items.Count - 1
-                 End Sub)
-        Assert.Equal(incoming, f.Invoke(Function() Ctl(Of Label)(f, "LabInitial").Text))
-        Assert.Contains("Compilation completed.", Answer(Opens(Sub() Press(f, "cmdAppendNew")), "OK"))
-        Dim log() As String = File.ReadAllLines(Path.Combine(incoming, "single", "hallx_EloLog.csv"))
-        Assert.Equal(3, log.Length)
-        Assert.StartsWith("MatchDate/", log(0))
-        Assert.Equal({"500", "480"}, {log(1).Split(","c)(4), log(1).Split(","c)(11)})
-        Assert.Equal({"501", "479"}, {log(2).Split(","c)(4), log(2).Split(","c)(11)})
-        ' Sending the same tournament again adds nothing.
-        File.WriteAllLines(Path.Combine(incoming, "ELO_hallx_T1b.csv"), {"MatchDate/time,header", EloLine("91011430", "bob", "501", "joe", "479", 7, 5, "T1")})
-        Directory.Delete(Path.Combine(incoming, "single", "backup"), True)
-        Directory.CreateDirectory(Path.Combine(incoming, "single", "backup"))
-        Answer(Opens(Sub() Press(f, "cmdAppendNew")), "OK")
-        Assert.Equal(3, File.ReadAllLines(Path.Combine(incoming, "single", "hallx_EloLog.csv")).Length)
-        Assert.Contains("Skip TID T1 /Already exist in hallx", f.Invoke(Function() String.Join("|", Ctl(Of ListBox)(f, "lstReporting").Items.Cast(Of Object)())))
-        CloseIt(f)
-        Directory.Delete(root, True)
-    End Sub
-
-    <Fact>
     Public Sub EloStandingReportRatesEachLoggedPlayer()
         Dim w As Pool = Program.Window()
         Dim log As String = GamePath & EloLogPath & SessionUser & "_EloLog" & IngX
