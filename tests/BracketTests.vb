@@ -159,6 +159,24 @@ Public Class BracketTests
     End Sub
 
     <Fact>
+    Public Sub SwitchPlayerFromTheBracketMenu()
+        Draw(16)
+        Dim w As Pool = Program.Window()
+        Dim old As String = Txt(227)
+        Dim f As Form = FromMenu(227, Function(p) p.mnuSwithPlayer)
+        Assert.NotNull(f)
+        f.Invoke(Sub()
+                     ReplacementData.TPlayName = "NEWGUY" : ReplacementData.TPlayFullName = "New Guy" : ReplacementData.TPlayNameMainID = 77
+                     w.mnuSwithPlayer.Tag = 77
+                 End Sub)
+        CloseIt(f)
+        Thread.Sleep(500)
+        Assert.Equal("NEWGUY", Txt(227))
+        Assert.Equal("NEWGUY", OnUI(Function() Trim(Tour.TPlayName(Array.IndexOf(Tour.TPlayName, "NEWGUY")))))
+        Assert.DoesNotContain(old, OnUI(Function() Tour.TPlayName.Select(Function(x) Trim(x)).ToList()))
+    End Sub
+
+    <Fact>
     Public Sub BuyBackBoughtAndDeclined()
         Draw(16, 2, 20)
         Dim w As Pool = Program.Window()
