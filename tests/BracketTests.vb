@@ -165,12 +165,13 @@ Public Class BracketTests
         Dim old As String = Txt(227)
         Dim f As Form = FromMenu(227, Function(p) p.mnuSwithPlayer)
         Assert.NotNull(f)
+        Thread.Sleep(1000)
         f.Invoke(Sub()
                      ReplacementData.TPlayName = "NEWGUY" : ReplacementData.TPlayFullName = "New Guy" : ReplacementData.TPlayNameMainID = 77
                      w.mnuSwithPlayer.Tag = 77
+                     f.Close()
                  End Sub)
-        CloseIt(f)
-        Thread.Sleep(500)
+        WaitFor(Function() Txt(227) = "NEWGUY")
         Assert.Equal("NEWGUY", Txt(227))
         Assert.Equal("NEWGUY", OnUI(Function() Trim(Tour.TPlayName(Array.IndexOf(Tour.TPlayName, "NEWGUY")))))
         Assert.DoesNotContain(old, OnUI(Function() Tour.TPlayName.Select(Function(x) Trim(x)).ToList()))

@@ -57,6 +57,14 @@ Public Module Program
         f.Invoke(Sub() f.Close())
     End Sub
 
+    ' Waits up to seconds for done to hold.
+    Public Sub WaitFor(done As Func(Of Boolean), Optional seconds As Integer = 10)
+        Dim limit As Date = Now.AddSeconds(seconds)
+        Do Until done() OrElse Now > limit
+            Thread.Sleep(100)
+        Loop
+    End Sub
+
     ' Closes the main window: Main returns. True when it did.
     Public Function Ends() As Boolean
         OnUI(Sub() mainWindow.Close())
