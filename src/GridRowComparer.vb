@@ -46,7 +46,8 @@ Public Class GridRowComparer
         ElseIf Not (TypeOf o1 Is System.Drawing.Bitmap) AndAlso TypeOf o2 Is System.Drawing.Bitmap Then
             compareResult_Renamed = 1 * sort_order
         ElseIf TypeOf o1 Is System.Drawing.Bitmap AndAlso TypeOf o2 Is System.Drawing.Bitmap Then
-            compareResult_Renamed = 0
+            ' Two pictures tie, so the next listed column decides.
+            compareResult_Renamed = If(i <> _columnList.Count - 1, compareResult(DataGridViewRow1, DataGridViewRow2, i + 1), 0)
         Else
             s1 = Convert.ToString(DataGridViewRow1.Cells(dataGridViewColumn.Index).Value)
             s2 = Convert.ToString(DataGridViewRow2.Cells(dataGridViewColumn.Index).Value)
@@ -66,12 +67,12 @@ Public Class GridRowComparer
             End If
             If s1 Is Nothing OrElse s1 = String.Empty Then
                 If s2 Is Nothing OrElse s2 = String.Empty Then
-                    compareResult_Renamed = 0
+                    compareResult_Renamed = If(i <> _columnList.Count - 1, compareResult(DataGridViewRow1, DataGridViewRow2, i + 1), 0)
                     Return compareResult_Renamed
                 End If
             End If
 
-            If dataGridViewColumn.HeaderText = "ROBIN-ROUND" Then
+            If dataGridViewColumn.HeaderText = "RND" Then
                 If Convert.ToDouble(s1) > Convert.ToDouble(s2) Then
                     compareValue = 1
                 ElseIf Convert.ToDouble(s1) < Convert.ToDouble(s2) Then

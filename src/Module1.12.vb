@@ -237,6 +237,7 @@ nextnum:
         If Rebuilding Then Exit Sub
         On Error GoTo ERR
         Dim temp As String
+        If Not IO.File.Exists(GamePath & MediaPath & MySound) Then Exit Sub
 
         ' WaitToComplete blocks the caller until the sound ends.
         If DoItAll Then

@@ -374,7 +374,7 @@ Partial Module Module1
 21308:	SponsorSet.Initialize()
 		GetSettings() : If Setting.Exist <> 999 Then LoadDefaultSettings() : SaveSettings()
 		GetHall() : GetNewSet() : If Newset.LoadFlag <> 99 Then InitNewSet() : SaveNewSet()
-		If Not MyHall.HcpOK Then LoadDefaultHcpTable() : SaveHall()
+		If Not MyHall.HcpOK Then LoadDefaultHcpTable() : ResetPayout() : SaveHall()
 		LoadNAPAtable()
 		GetSponsorSet() : If SponsorSet.LoadFlag <> 99 Then InitSponsorSet() : SaveSponsorSet()
 

@@ -8,7 +8,6 @@ Partial Public Class Pool
     Private WinStart() As Short = {0, 1, 129, 193, 225, 241, 249, 253, 255}
     Private BrackJoined As Boolean = False
     Private CrampOn As Boolean = False
-    Private HideWaiters As Boolean = False
     Private CallSlot(64) As Short
 
     ' First slot of a game: 2 x game - 1; game 128 is slot 255 and game 255 is slot 256 (frmHistory.TopPlayID).
@@ -116,6 +115,7 @@ Partial Public Class Pool
     Private Function PairReady(ByVal Slot As Short) As Boolean
         Dim p As Short = Partner(Slot)
         If Slot = 511 Then Return False
+        If ChipSession() Then Return Slot <= PassUboundWheel + 1 And Filled(Slot) And Filled(p) And PlayRoot(Slot).BackColor = SchemeCol(2) And PlayRoot(p).BackColor = SchemeCol(2)
         If Not (Filled(Slot) And Filled(p)) Then Return False
         If IsBye(Slot) Or IsBye(p) Then Return False
         Return Not GameDone(TopOf(Slot))
@@ -124,7 +124,7 @@ Partial Public Class Pool
     Private Function GameDone(ByVal Top As Short) As Boolean
         If Top = 255 Then Return Filled(511) Or Filled(256)
         If Top = 256 Then Return Filled(511)
-        Return Filled(WinNext(Top, False))
+        Return Filled(IIf(Tour.Tsingle = 4, WinNextBreak(Top, False), WinNext(Top, False)))
     End Function
 
     Private Function WinRound(ByVal Slot As Short) As Short
@@ -174,8 +174,12 @@ Partial Public Class Pool
         Return LoseStart(2 * (w - 1)) + 2 * (k - 1) + 1
     End Function
 
-    ' Modified brackets: winners follow the plain tree.
+    ' Modified brackets: the winners of the cut-off round (MODAfter) land in the second slot of each pair of the
+    ' landing round, against the losers' side survivors (MODLast); the landing winners go on in the winners' round
+    ' after the cut-off, single elimination to the winner at 255.
     Public Function WinNextBreak(ByVal Slot As Short, ByVal b As Boolean) As Short
+        If MODAfter1 > 0 And Slot >= MODAfter1 And Slot <= MODAfter2 Then Return MODLanding1 + 2 * ((Slot - MODAfter1) \ 2) + 1
+        If MODLanding1 > 0 And Slot >= MODLanding1 And Slot <= MODLanding2 Then Return WinStart(WinRound(MODAfter1) + 1) + (Slot - MODLanding1) \ 2
         Return WinNext(Slot, b)
     End Function
 
@@ -197,13 +201,14 @@ Partial Public Class Pool
         If Brack = 16 And MODcutoff < 249 Then MODcutoff = 249
         If Brack = 32 And MODcutoff < 241 Then MODcutoff = 241
         If Brack = 64 And MODcutoff < 225 Then MODcutoff = 225
+        ' The cut-off round (its losers are out), the last losers round (after the last players dropped from the
+        ' winners side) and the landing round where the survivors of both sides meet.
         MODAfter1 = MODcutoff
         MODAfter2 = WinStart(WinRound(MODcutoff) + 1) - 1
-        ' The losers round the players cut from the winners side meet, and where its winners land.
-        MODLast1 = Losenext(WinStart(WinRound(MODcutoff) - 1), False, False, False, False)
-        MODLast2 = LoseStart(LoseRound(MODLast1) + 1) - 1
-        MODLanding1 = WinNext(MODLast1, False)
-        MODLanding2 = WinNext(MODLast2, False)
+        MODLast1 = LoseStart(2 * WinRound(MODcutoff) - 3)
+        MODLast2 = LoseStart(2 * WinRound(MODcutoff) - 2) - 1
+        MODLanding1 = LoseStart(2 * WinRound(MODcutoff) - 2)
+        MODLanding2 = MODLanding1 + MODAfter2 - MODAfter1
     End Sub
 
     ' 0 player, 1 match to come, 2 in progress, 3 waiting, 4 finished, 5 no draw, 6 bye / blocked.
@@ -229,6 +234,7 @@ Partial Public Class Pool
     Private Function SlotShown(ByVal s As Short) As Boolean
         If s >= 1 And s <= 255 Then Return s >= FirstRootVisible
         If Tour.Tsingle < 2 Or Tour.Tsingle = 5 Then Return False
+        If Tour.Tsingle = 4 Then Return s >= LoseStart(2 * (FirstRound() - 1) + 1) And s <= MODLanding2
         If s >= 257 And s <= 509 Then Return s >= LoseStart(2 * (FirstRound() - 1) + 1)
         If s = 511 Then Return True
         Return (s = 256 Or s = 510) And Not Tour.TkickOut
@@ -241,6 +247,7 @@ Partial Public Class Pool
         Dim X(512) As Integer, Y(512) As Integer
         Dim H As Integer = 16, ColW As Integer, MaxY As Integer = 0
         BracketJoin()
+        If Tour.Tsingle = 5 Then UpTime() : Exit Sub
         Bk = BrackSize()
         Select Case Bk
             Case 128 : FirstRootVisible = 1 : NotCenterStart = 129
@@ -248,6 +255,7 @@ Partial Public Class Pool
             Case 32 : FirstRootVisible = 193 : NotCenterStart = 225
             Case Else : FirstRootVisible = 225 : NotCenterStart = 241
         End Select
+        If Tour.Tsingle = 4 Then SetModCutoff(Tour.TDefinition(6), Tour.TDefinition(7), Bk, 0)
         labWidth = IIf(CrampOn, 90, 120)
         ColW = labWidth + 34
         w0 = FirstRound()
@@ -322,6 +330,7 @@ L0:     ErrorNotice(Err.Number, "Bracket")
     End Sub
 
     Public Sub BracketChange()
+        If ChipSession() Then ChipDeclined()
         Bracket(True, False)
     End Sub
 
@@ -369,6 +378,12 @@ L0:     ErrorNotice(Err.Number, "Bracket")
     Public Sub AssignBye(ByVal b As Boolean)
         Dim s As Short
         BracketJoin()
+        If Tour.Tsingle = 5 Then
+            If Tour.Tstatus = 0 Then Tour.Tstatus = 1
+            If ChipSession() Then ChipLine.Clear() : ChipSeat()
+            UpTime()
+            Exit Sub
+        End If
         For s = 129 To 511
             PlayRoot(s).Text = "" : SetRoot(s, 5)
         Next
@@ -403,10 +418,10 @@ L0:     ErrorNotice(Err.Number, "Bracket")
             L.Add(s)
         Next
         If Tour.Tsingle >= 2 And Tour.Tsingle <= 4 Then
-            For s = LoseStart(2 * (FirstRound() - 1) + 1) To 507 Step 2
+            For s = LoseStart(2 * (FirstRound() - 1) + 1) To IIf(Tour.Tsingle = 4, MODLanding2, 507) Step 2
                 L.Add(s)
             Next
-            L.Add(255) : L.Add(256)
+            If Tour.Tsingle < 4 Then L.Add(255) : L.Add(256)
         End If
         Return L
     End Function
@@ -414,7 +429,7 @@ L0:     ErrorNotice(Err.Number, "Bracket")
     ' A player who arrives at Slot: waits for the opponent, or the game is ready for a table.
     Private Sub Arrive(ByVal Slot As Short)
         Dim p As Short = Partner(Slot), t As Short = TopOf(Slot)
-        If Slot = 511 Or (Slot = 255 And Tour.Tsingle < 2) Then
+        If Slot = 511 Or (Slot = 255 And (Tour.Tsingle < 2 Or Tour.Tsingle = 4)) Then
             SetRoot(Slot, 0)
             imaTroph.SetBounds(PlayRoot(Slot).Left + labWidth + 4, PlayRoot(Slot).Top - 12, 40, 40)
             imaTroph.Visible = True
@@ -432,6 +447,7 @@ L0:     ErrorNotice(Err.Number, "Bracket")
     ' Byes and blocked (declined buy-back) players lose their games without play.
     Private Sub AutoAdvance()
         Dim Again As Boolean = True, t As Short, p As Short
+        If ChipSession() Then Exit Sub
         Do While Again
             Again = False
             For Each t In GameTops()
@@ -461,7 +477,7 @@ L0:     ErrorNotice(Err.Number, "Bracket")
                 Exit Sub
             End If
         Else
-            d = WinNext(Slot, False)
+            d = IIf(Tour.Tsingle = 4, WinNextBreak(Slot, False), WinNext(Slot, False))
             If Tour.Tsingle >= 2 And Tour.Tsingle <= 4 And t < 255 Then
                 ld = IIf(Tour.Tsingle = 4, LoseNextBreak(p, False, False), Losenext(p, False, False, False, False))
             End If
@@ -480,6 +496,7 @@ L0:     ErrorNotice(Err.Number, "Bracket")
     Public Sub mnuWinGo(ByVal FromMenu As Boolean, ByVal Slot As Short, ByVal b3 As Boolean)
         On Error GoTo L0
         Dim t As Short = TopOf(Slot), g As Short, f As Short, ld As Short
+        If Tour.Tsingle = 4 Then SetModCutoff(Tour.TDefinition(6), Tour.TDefinition(7), Bk, 0)
         If Not PairReady(Slot) Then Exit Sub
         g = GameID(t)
         f = TableOf(t)
@@ -490,7 +507,12 @@ L0:     ErrorNotice(Err.Number, "Bracket")
         End If
         If Tour.TWinScore(g) = 0 Then Tour.TWinScore(g) = -1 : Tour.TLoseScore(g) = -1
         ClearCall(PlayRoot(Slot).Text)
-        Advance(Slot, False)
+        If ChipSession() Then
+            ChipDefaultNo()
+            ChipCommit(Slot)
+        Else
+            Advance(Slot, False)
+        End If
         If Tour.Tsingle >= 2 And Tour.Tsingle <= 3 And t < 255 And Tour.Flow >= MinBuyBack Then
             ld = Losenext(Partner(Slot), False, False, False, False)
             If BBpending(ld) And FromMenu And Not IsTourSim Then
@@ -510,6 +532,10 @@ L0:     ErrorNotice(Err.Number, "mnuWinGo")
     ' A player who dropped to the losers side and has not yet answered the buy-back.
     Private Function BBpending(ByVal Slot As Short) As Boolean
         Dim Line As Short
+        If ChipSession() Then
+            Line = LineOf(PlayRoot(Slot).Text)
+            Return Line > 0 AndAlso ChipIssued(Line) > 0 And ChipLeft(Line) = 0 And ChipOutOrder(Line) = 0 And Not Tour.TbyEmail(Line)
+        End If
         If Slot < 257 Or Slot > 508 Then Return False
         If Tour.Flow < MinBuyBack Or Tour.Tsingle < 2 Or Tour.Tsingle > 3 Then Return False
         If Not Filled(Slot) Or IsBye(Slot) Or PlayRoot(Slot).BackColor = SchemeCol(4) Then Return False
@@ -531,6 +557,8 @@ L0:     ErrorNotice(Err.Number, "mnuWinGo")
     Public Sub UpTime()
         On Error GoTo L0
         Dim t As Short, p As Short, f As Short, g As Short
+        If ChipSession() Then ChipUpdate("", 0)
+        If Tour.Tsingle = 4 Then SetModCutoff(Tour.TDefinition(6), Tour.TDefinition(7), Bk, 0)
         AutoAdvance()
         For Each t In GameTops()
             p = Partner(t)
@@ -687,8 +715,17 @@ L0:     ErrorNotice(Err.Number, "DoCallNEW")
             RC = MsgBox("The Buy-Back of " & IIf(BBpending(s), PlayRoot(s).Text, PlayRoot(Partner(s)).Text) & " is not answered yet.  Use ""Buy-Back Options..."" first.", MsgBoxStyle.OkOnly, GameName)
             Exit Sub
         End If
-        RC = MsgBox("Record " & Trim(PlayRoot(s).Text) & " as the winner against " & Trim(PlayRoot(Partner(s)).Text) & "?", MsgBoxStyle.YesNo, GameName)
-        If RC = MsgBoxResult.Yes Then mnuWinGo(True, s, False)
+        ' With "Confirm Winner" the winner is confirmed and the games won and lost are kept (TWinScore/TLoseScore).
+        If Setting.Confirm Then
+            RC = MsgBox("Record " & Trim(PlayRoot(s).Text) & " as the winner against " & Trim(PlayRoot(Partner(s)).Text) & "?", MsgBoxStyle.YesNo, GameName)
+            If RC <> MsgBoxResult.Yes Then Exit Sub
+            Dim Score As String = InputBox("Games won by " & Trim(PlayRoot(s).Text) & " - games won by " & Trim(PlayRoot(Partner(s)).Text) & " (e.g. 7-5), blank when not kept:", GameName, "")
+            If InStr(Score, "-") > 1 Then
+                Tour.TWinScore(GameID(TopOf(s))) = Val(Mid(Score, 1, InStr(Score, "-") - 1))
+                Tour.TLoseScore(GameID(TopOf(s))) = Val(Mid(Score, InStr(Score, "-") + 1))
+            End If
+        End If
+        mnuWinGo(True, s, False)
     End Sub
 
     Private Sub mnuBuyBack_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuBuyBack.Click
@@ -697,6 +734,7 @@ L0:     ErrorNotice(Err.Number, "DoCallNEW")
             Exit Sub
         End If
         LoserToBB = SelectedFromMenu
+        If ChipSession() Then ProcessingCHIPBB = ChipBBCount(LineOf(PlayRoot(SelectedFromMenu).Text))
         ' frmBuyBack disposes itself once answered, so it is shown owned rather than with ShowDialog (under Mono a
         ' dialog disposed inside ShowDialog leaves the main window's own modal loop unable to end).
         Dim BB As New frmBuyBack
@@ -927,32 +965,356 @@ L0:     ErrorNotice(Err.Number, "DoCallNEW")
         SaveTour(False, False, False)
     End Sub
 
-    Public Sub AddRemChip(ByVal Slot As Short, ByVal AddIt As Boolean, ByVal b3 As Boolean, ByVal b4 As Boolean, ByVal b5 As Boolean)
-        Throw New NotImplementedException("[pool-bracket]")
-    End Sub
+    ' CHIP stacks by Tour line: chips issued (draw, late entry, buy-back), chips left, order of elimination (1 first out).
+    Private ChipIssued(128) As Short
+    Private ChipLeft(128) As Short
+    Private ChipOutOrder(128) As Short
 
-    Public Sub BattleUpdate()
-        Throw New NotImplementedException("[pool-bracket]")
-    End Sub
-
-    Public Sub CHIPassignment(ByVal TheAlias As String, ByVal TheLine As Short, ByVal TheSkill As Short)
-        Throw New NotImplementedException("[pool-bracket]")
-    End Sub
-
-    Public Function CHIPthrough(ByVal b1 As Boolean, ByVal b2 As Boolean) As Short
-        Throw New NotImplementedException("[pool-bracket]")
+    Private Function ChipSession() As Boolean
+        Return Tour.Tsingle = 5 And Tour.TRaceArr(3, 1) = 1 And Tour.TRaceArr(3, 2) <> 0
     End Function
 
+    ' Cell of the CHIP distribution table (frmFennerenRating): row 1 skill, 2 its chips, 3 Fargo bound, 4 its chips;
+    ' the rows an event inherited from a template (TRaceArr(4, 21) 2 skill, 3 Fargo) are in TRaceArr(4, 1..20).
+    Private Function ChipTable(ByVal Row As Short, ByVal k As Short) As Short
+        If (Tour.TRaceArr(4, 21) = 2 And Row <= 2) Or (Tour.TRaceArr(4, 21) = 3 And Row >= 3) Then
+            Return Tour.TRaceArr(4, k + IIf(Row Mod 2 = 0, 10, 0))
+        End If
+        Return Newset.ShortVar(70 + Row * 10 + k)
+    End Function
+
+    ' Skill 1-10 the chips go by: Skill-A, or Skill-B when it is the skill in use; Elo is converted to Skill-A.
+    Private Function ChipSkill(ByVal TheLine As Short) As Short
+        Dim f As Integer
+        Select Case Tour.TcalcRando
+            Case 1, 2 : Return Tour.Tskill(TheLine)
+            Case 6 : Return EloToSKA(Tour.Tskill(TheLine))
+        End Select
+        f = FreeFile()
+        FileOpen(f, GamePath & DataPath & "player.ipp", OpenMode.Random, OpenAccess.Read, OpenShare.Shared, Len(PlayM))
+        FileGet(f, PlayM, Tour.TPlayNameMainID(TheLine))
+        FileClose(f)
+        Return Math.Round(PlayM.Handicap)
+    End Function
+
+    ' Chips of a player by section 11 (TRaceArr(3, 3)): 1 the fixed count, 2 by skill, 3 by Fargo rating (400 when none).
+    Private Function ChipsFor(ByVal TheLine As Short, ByVal Skill As Short) As Short
+        Dim k As Short, Rating As Short, n As Short = Tour.TRaceArr(3, 2)
+        Select Case Tour.TRaceArr(3, 3)
+            Case 2
+                For k = 1 To 10
+                    n = ChipTable(2, k)
+                    If Skill <= ChipTable(1, k) Then Exit For
+                Next
+            Case 3
+                Rating = IIf(Tour.TcalcRando = 5, Tour.Tskill(TheLine), Val(Mid(Tour.GameComment(TheLine), 126, 3)))
+                If Rating = 0 Then Rating = 400
+                For k = 1 To 10
+                    n = ChipTable(4, k)
+                    If Rating <= ChipTable(3, k) Then Exit For
+                Next
+        End Select
+        Return Math.Max(1, n)
+    End Function
+
+    ' Hands out the chips when the session starts ("", 0, 0: every player), or to one late entry (its Skill-A given).
+    Public Sub CHIPassignment(ByVal TheAlias As String, ByVal TheLine As Short, ByVal TheSkill As Short)
+        On Error GoTo L0
+        Dim x As Short
+        If TheLine > 0 Then
+            If Tour.TcalcRando = 1 Or Tour.TcalcRando = 2 Or Tour.TcalcRando = 6 Then TheSkill = ChipSkill(TheLine)
+            ChipIssued(TheLine) = ChipsFor(TheLine, TheSkill)
+            ChipLeft(TheLine) = ChipIssued(TheLine)
+            ChipOutOrder(TheLine) = 0
+            ChipUpdate(TheAlias, 0)
+            Exit Sub
+        End If
+        For x = 1 To 128
+            ChipIssued(x) = 0 : ChipLeft(x) = 0 : ChipOutOrder(x) = 0
+            If Trim(Tour.TPlayName(x)) <> "" Then
+                ChipIssued(x) = ChipsFor(x, If(Tour.TRaceArr(3, 3) = 2, ChipSkill(x), 0))
+                ChipLeft(x) = ChipIssued(x)
+            End If
+        Next
+        ProcessingCHIPBB = -1
+        ChipUpdate("", 0)
+        Exit Sub
+L0:     ErrorNotice(Err.Number, "CHIPassignment")
+        Resume Next
+    End Sub
+
+    ' Chips of the player: a stack, remaining in colour and spent in grey, or the count when set so (Newset.ShortVar(15))
+    ' or when the stack is higher than MaxChip; the eliminated icon once out.
+    Private Function ChipImage(ByVal L As Short) As Image
+        Dim k As Short, B As Bitmap
+        If ChipOutOrder(L) > 0 Then Return IIf(PoolChipDead Is Nothing, labSword.Image, PoolChipDead)
+        If Newset.ShortVar(15) = 1 Or ChipIssued(L) > MaxChip Then
+            B = New Bitmap(34, 14)
+            Using g As Graphics = Graphics.FromImage(B)
+                g.DrawString(ChipLeft(L) & "/" & ChipIssued(L), New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 0, 1)
+            End Using
+            Return B
+        End If
+        B = New Bitmap(6 + 5 * Math.Max(ChipIssued(L), 1), 14)
+        Using g As Graphics = Graphics.FromImage(B)
+            For k = 1 To ChipIssued(L)
+                g.FillEllipse(IIf(k <= ChipLeft(L), Brushes.Gold, Brushes.Gray), (k - 1) * 5, 2, 10, 10)
+                g.DrawEllipse(Pens.Black, (k - 1) * 5, 2, 10, 10)
+            Next
+        End Using
+        Return B
+    End Function
+
+    ' Adds n chips to a player (negative: spent), then shows the chips of that player, or of all ("", 0).
     Public Sub ChipUpdate(ByVal TheAlias As String, ByVal n As Short)
-        Throw New NotImplementedException("[pool-bracket]")
+        Dim s As Short, L As Short
+        If Trim(TheAlias) <> "" And n <> 0 Then
+            L = LineOf(TheAlias)
+            If L > 0 Then
+                If n > 0 Then ChipIssued(L) += n
+                ChipLeft(L) = Math.Max(0, ChipLeft(L) + n)
+            End If
+        End If
+        For s = 1 To 511
+            If Filled(s) And PlayRoot(s).Text <> ByeName And (Trim(TheAlias) = "" Or Trim(PlayRoot(s).Text) = Trim(TheAlias)) Then
+                L = LineOf(PlayRoot(s).Text)
+                If L > 0 Then
+                    If ChipOutOrder(L) > 0 And PlayRoot(s).BackColor <> SchemeCol(6) Then SetRoot(s, 6)
+                    PlayRoot(s).ImageAlign = ContentAlignment.MiddleRight
+                    PlayRoot(s).Image = ChipImage(L)
+                    If WaitIsHidden And PlayRoot(s).BackColor = SchemeCol(3) Then PlayRoot(s).ForeColor = PlayRoot(s).BackColor
+                    ToolTip1.SetToolTip(PlayRoot(s), Trim(PlayRoot(s).Text) & ": " & IIf(ChipOutOrder(L) > 0, "ELIMINATED", ChipLeft(L) & " of " & ChipIssued(L) & " " & ChipName & "(s) left"))
+                End If
+            ElseIf Trim(TheAlias) = "" And Not Filled(s) And PlayRoot(s).Image IsNot Nothing Then
+                PlayRoot(s).Image = Nothing
+                ToolTip1.SetToolTip(PlayRoot(s), "")
+            End If
+        Next
     End Sub
 
-    Public Sub HideWaiter(ByVal b As Boolean)
-        Throw New NotImplementedException("[pool-bracket]")
+    ' One chip more (a buy-back: the ProcessingCHIPBB chips) or one less for the player of Slot. Out of chips, the
+    ' player is offered the buy-back once when the event has one (frmBuyBack), else he is eliminated.
+    Public Sub AddRemChip(ByVal Slot As Short, ByVal AddIt As Boolean, ByVal b3 As Boolean, ByVal b4 As Boolean, ByVal FromBuyBack As Boolean)
+        Dim TheAlias As String = Trim(PlayRoot(Slot).Text), L As Short = LineOf(TheAlias)
+        If L = 0 Then Exit Sub
+        If AddIt Then
+            ChipUpdate(TheAlias, IIf(FromBuyBack And ProcessingCHIPBB > 0, ProcessingCHIPBB, 1))
+            If FromBuyBack Then ProcessingCHIPBB = -1 : LoserToBB = 0
+            Exit Sub
+        End If
+        ChipUpdate(TheAlias, -1)
+        If ChipLeft(L) > 0 Then Exit Sub
+        If CHIPBBack And Tour.Flow >= MinBuyBack And Not Tour.TbyEmail(L) Then
+            ProcessingCHIPBB = ChipBBCount(L)
+            LoserToBB = Slot
+            Dim BB As New frmBuyBack
+            BB.Show(Me)
+        Else
+            ChipEliminate(L)
+        End If
     End Sub
 
+    ' Chips of a buy-back: 50% of the chips issued so far (rounded up or down, at least 1, at most MaxBuyBackChips),
+    ' or 1 do-or-die chip.
+    Private Function ChipBBCount(ByVal L As Short) As Short
+        If Tour.TRaceArr(3, 16) = 1 Then Return 1
+        Return Math.Min(MaxBuyBackChips, Math.Max(1, IIf(Newset.ShortVar(19) = 1, (ChipIssued(L) + 1) \ 2, ChipIssued(L) \ 2)))
+    End Function
+
+    ' The player of Tour line L is out: his slots are blocked.
+    Private Sub ChipEliminate(ByVal L As Short)
+        Dim x As Short, Out As Short = 0
+        For x = 1 To 128
+            If ChipOutOrder(x) > Out Then Out = ChipOutOrder(x)
+        Next
+        ChipOutOrder(L) = Out + 1
+        If LoserToBB > 0 AndAlso LineOf(PlayRoot(LoserToBB).Text) = L Then LoserToBB = 0 : ProcessingCHIPBB = -1
+        LbLTemp(Trim(Tour.TPlayName(L)) & " is ELIMINATED")
+        ChipUpdate(Tour.TPlayName(L), 0)
+        ChipChampion()
+    End Sub
+
+    ' The last player with chips wins the session.
+    Private Sub ChipChampion()
+        Dim x As Short, L As Short = 0, Left As Short = 0, s As Short
+        For x = 1 To 128
+            If ChipIssued(x) > 0 And ChipOutOrder(x) = 0 Then Left += 1 : L = x
+        Next
+        If Left <> 1 Then Exit Sub
+        For s = 1 To 510
+            If PlayRoot(s).Visible And Trim(PlayRoot(s).Text) = Trim(Tour.TPlayName(L)) Then
+                SetRoot(s, 0)
+                imaTroph.SetBounds(PlayRoot(s).Left + labWidth + 4, PlayRoot(s).Top - 12, 40, 40)
+                If Not imaTroph.Visible Then LbLTemp(Trim(Tour.TPlayName(L)) & " wins " & Trim(Tour.Tname))
+                imaTroph.Visible = True
+                Exit For
+            End If
+        Next
+    End Sub
+
+    ' Before the next match is recorded, a player still out of chips who left the buy-back undecided has said NO.
+    Private Sub ChipDefaultNo()
+        Dim x As Short
+        For x = 1 To 128
+            If ChipIssued(x) > 0 And ChipLeft(x) = 0 And ChipOutOrder(x) = 0 Then ChipEliminate(x)
+        Next
+    End Sub
+
+    ' A declined CHIP buy-back (frmBuyBack leaves LoserToBB set, "NOT SURE YET" clears it) eliminates the player.
+    Private Sub ChipDeclined()
+        If LoserToBB < 1 Or ProcessingCHIPBB < 0 Then Exit Sub
+        Dim L As Short = LineOf(PlayRoot(LoserToBB).Text)
+        If L > 0 AndAlso ChipLeft(L) = 0 And ChipOutOrder(L) = 0 And Not Tour.TbyEmail(L) Then ChipEliminate(L)
+    End Sub
+
+    ' The CHIP session's legend and view options, the chips of every player; with "Statistics" each player's
+    ' tooltip and the status line count the players in play and out.
+    Public Sub BattleUpdate()
+        Dim x As Short, InPlay As Short = 0, Out As Short = 0
+        Dim Show As Boolean = ChipSession() And Tour.Tstatus > 0
+        OptAR.Visible = Show : OptBW.Visible = Show : OptStat.Visible = Show
+        lblCommitCHIP.Visible = Show : lblProgressCHIP.Visible = Show : lblWaitingCHIP.Visible = Show
+        lblCommitCHIP.BackColor = SchemeCol(4) : lblProgressCHIP.BackColor = SchemeCol(2) : lblWaitingCHIP.BackColor = SchemeCol(3)
+        If Not Show Then Exit Sub
+        ChipUpdate("", 0)
+        If Not OptStat.Checked Then Exit Sub
+        For x = 1 To 128
+            If ChipIssued(x) > 0 Then
+                If ChipOutOrder(x) > 0 Then Out += 1 Else InPlay += 1
+            End If
+        Next
+        LbLTemp(InPlay & " player(s) with " & ChipName & "s, " & Out & " eliminated")
+    End Sub
+
+    ' The "Battle" and "Statistics" views of a CHIP session (frmMemTour checks "Battle" under SkipCode, then updates).
+    Private Sub OptBW_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptBW.CheckedChanged, OptStat.CheckedChanged
+        If SkipCode Or Not CType(sender, RadioButton).Checked Then Exit Sub
+        BattleUpdate()
+    End Sub
+
+    ' Results of the CHIP session for Fargo: (True, x) the contact check of the players who played (0 no record,
+    ' 1 address, 2 name, 3 OK); (False, True) counts the recorded matches (RecordedCHIPMatchCount) and returns 1
+    ' when some match was committed without its score (the session's log, Tour's match arrays from 257 on).
+    Public Function CHIPthrough(ByVal Contact As Boolean, ByVal b2 As Boolean) As Short
+        On Error GoTo L0
+        Dim g As Short, x As Short, Code As Short = 3, NoScore As Short = 0
+        RecordedCHIPMatchCount = 0
+        For g = 257 To CShort(MatchStartDimension)
+            If Tour.TWinScore(g) > 0 Then
+                RecordedCHIPMatchCount += 1
+            ElseIf Tour.TWinScore(g) = -1 Then
+                NoScore = 1
+            End If
+        Next
+        If Not Contact Then Return NoScore
+        For x = 1 To 128
+            If ChipIssued(x) > 0 And ChipLeft(x) < ChipIssued(x) Then
+                If GetContact(Tour.TPlayName(x), False, False, True, False, False, False, False) = "XXX" Then Return 0
+                If FargoCSV.Player1State = "?" Or FargoCSV.Player1City = "?" Then Code = Math.Min(Code, 1)
+                If Not ValidateFullName(FargoCSV.Player1Name) Then Code = Math.Min(Code, 2)
+            End If
+        Next
+        Return Code
+L0:     ErrorNotice(Err.Number, "CHIPthrough")
+        Resume Next
+    End Function
+
+    ' CHIP session: the waiting line (first in front), shown below the tables from slot 257 on; the player who last
+    ' left each table.
+    Private ChipLine As New List(Of String)
+    Private ChipLeftTable(64) As String
+
+    ' A CHIP match is committed: it goes to the session's log (Tour's match arrays from 257 on), the loser spends a
+    ' chip; the winner (the loser when set so, Newset.ShortVar(14)) stays at the table on the left, the other goes to
+    ' the back of the waiting line, and the first in line takes the open seat.
+    Private Sub ChipCommit(ByVal Slot As Short)
+        Dim t As Short = TopOf(Slot), p As Short = Partner(Slot), g As Short = GameID(t), n As Short = 257
+        Dim Winner As String = Trim(PlayRoot(Slot).Text), Loser As String = Trim(PlayRoot(p).Text), Stay As String, Go As String
+        Do While n < MatchStartDimension AndAlso Tour.TWinScore(n) <> 0
+            n += 1
+        Loop
+        CHIPlastGameID = n
+        Tour.TWinScore(n) = Tour.TWinScore(g) : Tour.TLoseScore(n) = Tour.TLoseScore(g)
+        Tour.MachStartAt(n) = Format(Now, "MM/dd/yy hh:mm tt").PadRight(42, " "c) & Trim(Mid(Tour.MachStartAt(g), 43, 12)) & "," & Winner & "," & Loser & "," & Tour.TWinScore(g) & "," & Tour.TLoseScore(g)
+        Tour.TWinScore(g) = 0 : Tour.TLoseScore(g) = 0
+        SetRoot(Slot, 4) : SetRoot(p, 4)
+        AddRemChip(p, False, False, False, False)
+        Stay = IIf(Newset.ShortVar(14) = 1 And ChipOutOrder(LineOf(Loser)) = 0, Loser, Winner)
+        Go = IIf(Stay = Winner, Loser, Winner)
+        PlayRoot(t).Text = Stay : PlayRoot(t + 1).Text = ""
+        If ChipOutOrder(LineOf(Go)) = 0 Then ChipLine.Add(Go)
+        ChipLeftTable(g) = Go
+        ChipSeat()
+    End Sub
+
+    ' Eliminated players leave their seats; open seats take the first in line (not the one who last left that
+    ' table, unless no other table is playing); a table's players play, a lone player waits; the line is laid out below.
+    Private Sub ChipSeat()
+        Dim t As Short, k As Short, x As Short, Busy As Boolean = False, Who As String
+        For t = 1 To PassUboundWheel Step 2
+            If Filled(t) And Filled(t + 1) And PlayRoot(t).BackColor = SchemeCol(2) Then Busy = True
+        Next
+        ChipLine.RemoveAll(Function(a) LineOf(a) = 0 OrElse ChipOutOrder(LineOf(a)) > 0)
+        For t = 1 To PassUboundWheel + 1
+            If Filled(t) AndAlso ChipOutOrder(LineOf(PlayRoot(t).Text)) > 0 Then PlayRoot(t).Text = ""
+        Next
+        ' Nobody in line: the players waiting alone at other tables than the first come to it.
+        k = IIf(ChipLine.Count = 0, 0, -1)
+        For t = 1 To PassUboundWheel Step 2
+            If k >= 0 And Filled(t) And Not Filled(t + 1) Then
+                If k > 0 Then ChipLine.Insert(0, Trim(PlayRoot(t).Text)) : PlayRoot(t).Text = "" Else k = t
+            End If
+        Next
+        For t = 1 To PassUboundWheel Step 2
+            If Filled(t + 1) And Not Filled(t) Then PlayRoot(t).Text = PlayRoot(t + 1).Text : PlayRoot(t + 1).Text = ""
+            For k = 0 To 1
+                If Not Filled(t + k) Then
+                    Who = ChipLine.FirstOrDefault(Function(a) a <> ChipLeftTable(GameID(t)))
+                    If Who Is Nothing And Not Busy Then Who = ChipLine.FirstOrDefault()
+                    If Who IsNot Nothing Then PlayRoot(t + k).Text = Who : ChipLine.Remove(Who)
+                End If
+            Next
+            If Filled(t) And Filled(t + 1) Then
+                SetRoot(t, 2) : SetRoot(t + 1, 2)
+            Else
+                SetRoot(t, IIf(Filled(t), 3, 5)) : SetRoot(t + 1, 5)
+            End If
+            PlayRoot(t).Visible = Filled(t) : PlayRoot(t + 1).Visible = Filled(t + 1)
+            RRlblLine(t).Visible = Filled(t) And Filled(t + 1)
+        Next
+        ' Below the line, the eliminated players, who no longer move.
+        Dim Shown As New List(Of String)(ChipLine)
+        For k = 1 To 128
+            For x = 1 To 128
+                If ChipOutOrder(x) = k Then Shown.Add(Trim(Tour.TPlayName(x)))
+            Next
+        Next
+        For x = 0 To 253
+            If x < Shown.Count Then
+                PlayRoot(257 + x).Text = Shown(x)
+                SetRoot(257 + x, IIf(x < ChipLine.Count, 3, 6))
+                PlayRoot(257 + x).SetBounds(PlayRoot(1).Left, PlayRoot(1).Top + ((PassUboundWheel + 1) \ 2) * 24 + 30 + x * 18, labWidth, 16)
+                PlayRoot(257 + x).Visible = True
+            ElseIf PlayRoot(257 + x).Visible Or Filled(257 + x) Then
+                PlayRoot(257 + x).Text = "" : PlayRoot(257 + x).Visible = False
+            End If
+        Next
+        ChipUpdate("", 0)
+        ChipChampion()
+    End Sub
+
+    ' Turns the hidden waiting list off (True) or on: the names of the waiting players show again or are hidden.
+    Public Sub HideWaiter(ByVal ShowThem As Boolean)
+        Dim s As Short
+        WaitIsHidden = Not ShowThem
+        For s = 1 To 511
+            If PlayRoot(s).BackColor = SchemeCol(3) Then PlayRoot(s).ForeColor = IIf(WaitIsHidden, SchemeCol(3), Color.Black)
+        Next
+    End Sub
+
+    ' The CHIP distribution icon: the distribution tables (frmFennerenRating tells they were applied at the start).
     Public Sub LabTruck_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabTruck.Click
-        Throw New NotImplementedException("[pool-bracket]")
+        frmFennerenRating.ShowDialog()
     End Sub
 
 #End Region

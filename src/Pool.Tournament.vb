@@ -32,6 +32,7 @@ Partial Public Class Pool
         For i = 1 To 5
             Tour.Trules(i) = Trim(Setting.Hrules(i))
         Next i
+        For i = 1 To 16 : For k As Integer = 1 To 8 : Tour.DblTable(i, k) = MyHall.PayOut(i, k) : Next : Next
         Present()
     End Sub
 
@@ -99,10 +100,10 @@ L0:
             If Tour.Tsex(i) > 0 Then LoadPlayList(i, False)
         Next i
         If Tour.Tsingle = 5 Then
-            If RoundInPlay = 0 Then RoundInPlay = 1
-            GoRound = RoundInPlay
+            RoundInPlay = 0 : GoRoundRobin(0)
+        Else
+            Bracket(True, False)
         End If
-        Bracket(True, False)
         UpTime()
         mnuPreDraw.Enabled = True
         If (Tour.Tsingle = 2 Or Tour.Tsingle = 3) And Tour.TknockOut = 0 Then chkKO.Visible = True Else chkKO.Visible = False

@@ -92,7 +92,7 @@ Partial Public Class RRsheet
         Col = Col + 1
 
         DG1.Columns(ColSRound).Width = 40
-        DG1.Columns(ColSHiddenRound).Width = 0
+        DG1.Columns(ColSHiddenRound).Visible = False
         DG1.Columns(ColSRace).Width = 40
         DG1.Columns(ColSHand).Width = 320
         DG1.Columns(ColSSplit).Width = 40

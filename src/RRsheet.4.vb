@@ -191,6 +191,8 @@ ExitSub:
         'Lower adjustments
         TourRR.TPointsSysMinPlayerAVG = 5
         TourRR.TPointsSysRoundHCP = True
+        txtMinCAVG.Text = TourRR.TPointsSysMinPlayerAVG
+        chkRoundHCP.Checked = TourRR.TPointsSysRoundHCP
 
         DGLoadSettings()
     End Sub
@@ -232,6 +234,8 @@ ExitSub:
         'Lower adjustments
         TourRR.TPointsSysMinPlayerAVG = 5
         TourRR.TPointsSysRoundHCP = True
+        txtMinCAVG.Text = TourRR.TPointsSysMinPlayerAVG
+        chkRoundHCP.Checked = TourRR.TPointsSysRoundHCP
 
         DGLoadSettings()
     End Sub

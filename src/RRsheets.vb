@@ -93,8 +93,10 @@ Partial Public Class RRsheet
         End If
         chkRoundHCP.Checked = TourRR.TPointsSysRoundHCP
         txtMaxHCP.Text = TourRR.TPointsSysMaxHCPgiven
-        txtMinCAVG.Text = TourRR.TPointsSysMinPlayerAVG
-        txtNewAVG.Text = TourRR.TPointsSysFFNEWAVG
+        ' 0 is never a setting (the lowest allowed is 2): a round robin never set here starts at the
+        ' help's minimum AVG of 4 and the 17-point system's forfeit and new AVG of 10.
+        txtMinCAVG.Text = IIf(TourRR.TPointsSysMinPlayerAVG = 0, 4, TourRR.TPointsSysMinPlayerAVG)
+        txtNewAVG.Text = IIf(TourRR.TPointsSysFFNEWAVG = 0, 10, TourRR.TPointsSysFFNEWAVG)
 
         chkSportsmanship.Checked = TourRR.TPointsSysRateSPHP
         chkFirstRoundAVG.Checked = TourRR.TPointsSysNoAVGonFirst
@@ -106,8 +108,10 @@ Partial Public Class RRsheet
         NUDero.Value = TourRR.TPointsSysEROpoints
         NUDzip.Value = TourRR.TPointsSys10ZIPpoints
 
-        NUrPm.Value = CShort(TourRR.TRRMatchPerRnd(1))
-        NUDgpr.Value = CShort(TourRR.TRRSGLGamesPerRound(1))
+        ' A round robin never set here holds 0, below the controls' minimum of 1; it starts at the
+        ' defaults the help gives (2 rounds per match, 5 games per round).
+        NUrPm.Value = CShort(IIf(TourRR.TRRMatchPerRnd(1) = 0, 2, TourRR.TRRMatchPerRnd(1)))
+        NUDgpr.Value = CShort(IIf(TourRR.TRRSGLGamesPerRound(1) = 0, 5, TourRR.TRRSGLGamesPerRound(1)))
 
         'if the user already decided the scoring system then freeze criteria no matters which scoring
         'system is in play.  For a points scoring, you first need to make sure no scorecard has been filled and confirmed for round #1.
@@ -273,7 +277,7 @@ OnErrorResumeNext:
         ' RowIndex -1 is the column header row; header clicks only show help and never change
         ' data.
         If e.RowIndex = -1 Then
-            ' Only the ROUND sheet has header help; header clicks on ROSTER and STAT do nothing.
+            ' Only the ROUND sheet has header help; a header click on ROSTER or STAT opens the sort.
             Select Case LastSheetOpen
 
                 Case "ROUND"
@@ -342,6 +346,10 @@ OnErrorResumeNext:
                     End Select
 
                 Case Else
+                    ' The roster and statistics sheets sort by the columns picked in SortColumnsForm.
+                    Using SortForm As New SortColumnsForm(Me, DG1.Columns.Cast(Of DataGridViewColumn)().ToList())
+                        If SortForm.ShowDialog(Me) = DialogResult.OK AndAlso SortForm.SortOrderList.Count > 0 Then PerformSort(SortForm.SortOrderList)
+                    End Using
 
             End Select
         Else

@@ -317,6 +317,7 @@ ErrorHandler:  ' Error-handling routine.
             End If
         End If
         labGoodRegister.Visible = False
+        lblSQLhead.Text = IIf(Pool.TourSim, "Tournament Simulation", IIf(Pool.TourON Or IsTourUp(), IIf(Trim(Tour.Tname) = "", "UNTITLED", UCase(Trim(Tour.Tname))), "No Open Tournament"))
         Application.DoEvents()
     End Sub
 

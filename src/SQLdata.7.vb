@@ -104,7 +104,6 @@ Lock1:
             lblED5.Cursor = Cursors.Hand
         End If
         lblED5.Text = Tour.Tweb & ":"
-        lblSQLhead.Text = IIf(Pool.TourSim, "Tournament Simulation", IIf(Pool.TourON Or IsTourUp(), IIf(Trim(Tour.Tname) = "", "UNTITLED", UCase(Trim(Tour.Tname))), "No Open Tournament"))
         ' LearnFlag(30) selects the web database option; the Else branch is the local-file option.
         If Setting.LearnFlag(30) Then
 

@@ -20,7 +20,7 @@ Public Class SortColumnsForm
         cmbField.DataSource = _allColumnsList
     End Sub
 
-    Private Sub SortColumnsForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SortColumnsForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If (dgvSortColumns.Rows.Count = 0) Then
             AddRow()
         End If
@@ -77,7 +77,7 @@ Public Class SortColumnsForm
             dgvSortColumns.Rows.Remove(dgvRow)
         Next
     End Sub
-    Private Sub dataGridViewSortColumns_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dataGridViewSortColumns_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSortColumns.CellClick
         If (e.ColumnIndex = -1) Then
             Return
         End If
@@ -174,7 +174,7 @@ Public Class SortColumnsForm
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
 End Class

@@ -282,6 +282,9 @@ Public Class frmImage
         lblZoomPerc.Text = ZoomPerc * 100 & "%"
         SetZoomButton()
     End Sub
+    Private Sub frmImage_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        Dispose()
+    End Sub
     Private Sub frmImage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ZoomPerc = 1
         GotChanged = False
@@ -333,12 +336,12 @@ Public Class frmImage
         End If
 
 
-        Dispose()
+        Close()
     End Sub
 
     Private Sub lblcancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblCancel.Click
         SQLbase.btnUpdate.Enabled = UpdateBtnStat
-        Dispose()
+        Close()
     End Sub
     Private Sub SetContrastButton()
         If myContrast >= 1.5 Then labContPlus.Enabled = False Else labContPlus.Enabled = True

@@ -336,7 +336,7 @@ ErrForgive:
 
 		' Reformatting through Val turns blank or partly numeric text into a number before it
 		' is compared, so blank becomes 0.00.
-		txtFee.Text = Format(VB.Val(txtFee.Text), "###0.00")
+		If Trim(txtFee.Text) <> "" Then txtFee.Text = Format(VB.Val(txtFee.Text), "###0.00")
 		txtGreen.Text = Format(VB.Val(txtGreen.Text), "###0.00")
 		txtPro.Text = Format(VB.Val(txtPro.Text), "###0.00")
 
@@ -397,8 +397,8 @@ ErrForgive:
 			End If
 		End If
 
-		' An entry fee of -1 is kept as it is rather than overwritten from the box.
-		If Tour.TentryFee > -1 Then
+		' An entry fee never set (-1) is kept while its box is blank.
+		If Tour.TentryFee > -1 Or Trim(txtFee.Text) <> "" Then
 			If (Trim(txtFee.Text) = "") Or (Pool.FixC(Trim(txtFee.Text)) = 0) Then
 				Tour.TentryFee = 0
 				txtFee.Text = Format(Tour.TentryFee, "###0.00")

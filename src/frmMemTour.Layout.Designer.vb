@@ -247,6 +247,7 @@ Partial Public Class frmMemTour
         Me.panTtl = New System.Windows.Forms.Panel()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.lblTC = New System.Windows.Forms.Label()
+        Me.lblCPot = New System.Windows.Forms.Label()
         Me.lblTB = New System.Windows.Forms.Label()
         Me.lblBD = New System.Windows.Forms.Label()
         Me.lblRosterHtml = New System.Windows.Forms.Label()
@@ -2600,11 +2601,12 @@ Partial Public Class frmMemTour
         Me.panTtl.Controls.Add(Me.lblBD)
         Me.panTtl.Controls.Add(Me.lblTB)
         Me.panTtl.Controls.Add(Me.lblTC)
+        Me.panTtl.Controls.Add(Me.lblCPot)
         Me.panTtl.Controls.Add(Me.Label3)
         Me.panTtl.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.panTtl.Location = New System.Drawing.Point(696, 346)
         Me.panTtl.Name = "panTtl"
-        Me.panTtl.Size = New System.Drawing.Size(304, 28)
+        Me.panTtl.Size = New System.Drawing.Size(304, 42)
         Me.panTtl.TabIndex = 226
         '
         'Label3
@@ -2624,6 +2626,15 @@ Partial Public Class frmMemTour
         Me.lblTC.Size = New System.Drawing.Size(60, 14)
         Me.lblTC.TabIndex = 228
         Me.lblTC.Text = "0.00"
+        '
+        'lblCPot
+        '
+        Me.lblCPot.AutoSize = False
+        Me.lblCPot.Location = New System.Drawing.Point(44, 24)
+        Me.lblCPot.Name = "lblCPot"
+        Me.lblCPot.Size = New System.Drawing.Size(60, 14)
+        Me.lblCPot.TabIndex = 232
+        Me.lblCPot.Text = "0.00"
         '
         'lblTB
         '

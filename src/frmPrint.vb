@@ -347,7 +347,7 @@ Public Class frmPrint
 
         ' HTML output ends the window's use. butHTML has already shown "closing" in the header.
         If BuildHTML Then
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
     Private Sub lblNeedReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblNeedReport.Click
@@ -455,7 +455,7 @@ ERROR_HANDLER:
         If RBprt8.Checked And (Tour.Tsingle = 5) And (TourRR.TScoringSystem = 1) Then
             RC = MsgBox("""HTML"" outputs results for current round only, but includes all scorecards detail.  ""Printer"" prints results for all completed and active rounds, but no scorecard details.", MsgBoxStyle.OkOnly, GameName)
         End If
-        ' DoEvents repaints the header before the report work starts, since the window is disposed
+        ' DoEvents repaints the header before the report work starts, since the window closes
         ' at the end of CallReport.
         lblHead.Text = "Print Window Closing..."
         System.Windows.Forms.Application.DoEvents()

@@ -68,6 +68,18 @@ Public Class BracketTests
         Return L
     End Function
 
+    ' The input box the program opened (a window with a text box).
+    Private Shared Function Asking() As Form
+        Dim f As Form = Nothing
+        Dim limit As Date = Now.AddSeconds(10)
+        Do While f Is Nothing And Now < limit
+            Thread.Sleep(100)
+            f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso Not TypeOf x Is Pool AndAlso AllControls(x).OfType(Of TextBox)().Any())
+        Loop
+        Assert.NotNull(f)
+        Return f
+    End Function
+
     ' Right-clicks a bracket slot and picks an item of its menu.
     Private Shared Function FromMenu(s As Short, item As Func(Of Pool, ToolStripMenuItem)) As Form
         Dim w As Pool = Program.Window()
@@ -81,9 +93,17 @@ Public Class BracketTests
         Dim w As Pool = Program.Window()
         Assert.Equal(8, Ready().Count)
         Assert.True(OnUI(Function() w.PlayRoot(225).Visible And w.PlayRoot(481).Visible And w.PlayRoot(511).Visible And Not w.PlayRoot(1).Visible))
-        ' The first game through the bracket menu: Record Result, then Yes.
+        ' The first game through the bracket menu: Record Result, Yes, and its score 7-5.
         Click(FromMenu(225, Function(p) p.mnuRecord), "Yes")
-        Thread.Sleep(300)
+        Dim ask As Form = Asking()
+        ask.Invoke(Sub()
+                       AllControls(ask).OfType(Of TextBox)().First().Text = "7-5"
+                       AllControls(ask).OfType(Of Button)().First(Function(x) x.Text.Contains("OK")).PerformClick()
+                   End Sub)
+        WaitFor(Function() Txt(241) <> "")
+        Assert.Equal(7, OnUI(Function() Tour.TWinScore(113)))
+        Assert.Equal(5, OnUI(Function() Tour.TLoseScore(113)))
+        Assert.Equal("7-5", OnUI(Function() w.PlayTime(225).Text))
         Dim games As Integer = 1
         ' The top player wins, until the champion stands; in the final the losers' champion wins both sets.
         Do While Txt(511) = "" And games < 40
@@ -228,5 +248,152 @@ Public Class BracketTests
                  Assert.False(Tour.TableOn(3))
                  Assert.Equal("", w.lblP1(3).Text)
              End Sub)
+    End Sub
+    ' A CHIP session of n players drawn the way frmMemTour.AssignGo draws one: the wheel, the chips, the start.
+    Private Shared Sub DrawChip(n As Short, chips As Short, Optional flow As Double = 0, Optional byTable As Short = 1)
+        Dim w As Pool = Program.Window()
+        OnUI(Sub()
+                 Dim K As Short
+                 w.ResetOperatingVariable()
+                 PassUboundWheel = 0 : RobinRound = 0
+                 Tour.Tname = "ChipTest" : Tour.TourName = "ChipTest"
+                 Tour.TourFullPath = Path.Combine(Path.GetTempPath(), "ChipTest.tmn")
+                 Tour.Tsingle = 5 : Tour.TDefaultRace = 5 : Tour.Flow = flow : Tour.TcalcRando = 1
+                 Tour.TRaceArr(3, 1) = 1 : Tour.TRaceArr(3, 2) = chips : Tour.TRaceArr(3, 3) = byTable : Tour.TRaceArr(3, 16) = 0
+                 For K = 1 To n
+                     Tour.TPlayName(K) = "C" & K : Tour.TPlayNameMainID(K) = K : Tour.TPlayFullName(K) = "Chip " & K : Tour.Tsex(K) = 1 : Tour.Tskill(K) = K
+                 Next
+                 Player = n
+                 w.Startup(False)
+                 SetByeLine(n)
+                 For K = 1 To n
+                     w.SetRoot(StartList(K), 0)
+                     w.PlayRoot(StartList(K)).Text = Tour.TPlayName(UpLine(K))
+                 Next
+                 For K = n + 1 To 128
+                     w.SetRoot(StartList(K), 6)
+                     w.PlayRoot(StartList(K)).Text = ByeName
+                 Next
+                 w.PrepTour(n, True, False)
+                 GoRound = 1
+                 w.GoRoundRobin(GoRound)
+                 Tour.EnableScheduling = True : Tour.TimeLock = 2
+                 w.CHIPassignment("", 0, 0)
+                 w.AssignBye(False)
+                 SkipCode = True : w.OptBW.Checked = True : SkipCode = False
+                 w.BattleUpdate()
+             End Sub)
+    End Sub
+
+    ' Chips the tooltip of the player's slot tells ("C1: 2 of 3 Chip(s) left" or "ELIMINATED").
+    Private Shared Function Chips(who As String) As String
+        Dim w As Pool = Program.Window()
+        Return OnUI(Function()
+                        For s As Short = 1 To 511
+                            If w.PlayRoot(s).Text = who Then Return Mid(w.ToolTip1.GetToolTip(w.PlayRoot(s)), Len(who) + 3)
+                        Next
+                        Return ""
+                    End Function)
+    End Function
+
+    ' CHIP session of 4 with 2 chips each: every recorded loss costs a chip, a player out of chips is eliminated
+    ' and blocked (his later matches are won without play); the last player with chips wins.
+    <Fact>
+    Public Sub ChipSessionPlaysToItsWinner()
+        Dim w As Pool = Program.Window()
+        DrawChip(4, 2)
+        Assert.True(OnUI(Function() w.OptBW.Visible And w.lblWaitingCHIP.Visible And Tour.Tstatus = 1))
+        Assert.Equal("2 of 2 Chip(s) left", Chips("C1"))
+        ' The player on the left (odd slot) wins each match in progress; he stays, the loser goes to the waiting line.
+        Dim games As Integer = 0
+        Do While Not OnUI(Function() w.imaTroph.Visible) And games < 20
+            Dim L As List(Of Short) = Ready()
+            Assert.NotEmpty(L)
+            OnUI(Sub() w.mnuWinGo(False, L(0), False))
+            games += 1
+            If games = 1 Then
+                Assert.Equal("1 of 2 Chip(s) left", Chips(Txt(257)))
+                Assert.Equal(SchemeCol(3), OnUI(Function() w.PlayRoot(1).BackColor))
+            End If
+        Loop
+        ' 3 players lose both chips: 6 losses.
+        Assert.Equal(6, games)
+        Assert.Equal(3, {"C1", "C2", "C3", "C4"}.Count(Function(c) Chips(c) = "ELIMINATED"))
+        Assert.True(OnUI(Function() w.imaTroph.Visible))
+        OnUI(Sub() w.ResetOperatingVariable())
+    End Sub
+
+    ' Chips go by the distribution of section 11: the skill table (Skill-A 1 and 2: 8, 3: 7, 4: 6 by default), a late
+    ' entry gets his share at once; out of chips with a buy-back in play, the buy-back offers 50% of the chips issued.
+    <Fact>
+    Public Sub ChipsFollowTheTableAndTheBuyBack()
+        Dim w As Pool = Program.Window()
+        DrawChip(4, 3, 20, 2)
+        Assert.Equal({"8 of 8 Chip(s) left", "8 of 8 Chip(s) left", "7 of 7 Chip(s) left", "6 of 6 Chip(s) left"}, {"C1", "C2", "C3", "C4"}.Select(Function(c) Chips(c)).ToArray())
+        OnUI(Sub()
+                 Tour.TPlayName(5) = "C5" : Tour.TPlayNameMainID(5) = 5 : Tour.Tskill(5) = 5
+                 w.CHIPassignment("C5", 5, 5)
+                 w.PlayRoot(6).Text = "C5"
+                 w.ChipUpdate("", 0)
+             End Sub)
+        Assert.Equal("5 of 5 Chip(s) left", Chips("C5"))
+        ' C4 loses 5 chips and is out of chips on the 6th: the buy-back window offers 3 (50% of 6).
+        Dim s4 As Short = OnUI(Function() CShort(Enumerable.Range(1, 4).First(Function(s) w.PlayRoot(s).Text = "C4")))
+        OnUI(Sub()
+                 For k As Integer = 1 To 5
+                     w.AddRemChip(s4, False, False, False, False)
+                 Next
+             End Sub)
+        Assert.Equal("1 of 6 Chip(s) left", Chips("C4"))
+        Dim bb As Form = Opens(Sub() w.AddRemChip(s4, False, False, False, False))
+        Assert.Equal("frmBuyBack", bb.GetType().Name)
+        Assert.Equal(3, ProcessingCHIPBB)
+        Dim ok As Form = Opens(Sub() CType(bb.Controls.Find("butBB", True)(0), Button).PerformClick())
+        Click(ok, "OK")
+        WaitFor(Function() Chips("C4") = "3 of 9 Chip(s) left")
+        Assert.Equal("3 of 9 Chip(s) left", Chips("C4"))
+        Assert.Equal(20, TTLbuyB)
+        ' Bought once: out of chips again, he is eliminated.
+        OnUI(Sub()
+                 For k As Integer = 1 To 3
+                     w.AddRemChip(s4, False, False, False, False)
+                 Next
+             End Sub)
+        Assert.Equal("ELIMINATED", Chips("C4"))
+        Assert.Equal(SchemeCol(6), OnUI(Function() w.PlayRoot(s4).BackColor))
+        OnUI(Sub() w.ResetOperatingVariable())
+    End Sub
+
+    ' Modified double elimination (Pro Finals, cut at 249): losers before the cut drop to the losers' side, from
+    ' the cut on they are out; the cut round's winners meet the losers' side survivors in the landing round, whose
+    ' winners play the final at 253, the champion is at 255.
+    <Fact>
+    Public Sub ModifiedDoubleElimination16()
+        Dim w As Pool = Program.Window()
+        OnUI(Sub()
+                 w.SetModCutoff(2, 0, 64, 0)
+                 Assert.Equal({225, 240, 449, 464, 465, 480}, {MODAfter1, MODAfter2, MODLast1, MODLast2, MODLanding1, MODLanding2})
+                 w.SetModCutoff(1, 0, 16, 0)
+                 Assert.Equal({249, 252, 497, 500, 501, 504}, {MODAfter1, MODAfter2, MODLast1, MODLast2, MODLanding1, MODLanding2})
+             End Sub)
+        Draw(16, 4)
+        OnUI(Sub()
+                 Assert.Equal(490S, w.LoseNextBreak(241, False, False))
+                 Assert.Equal(0S, w.LoseNextBreak(249, False, False))
+                 Assert.Equal(502S, w.WinNextBreak(250, False))
+                 Assert.Equal(254S, w.WinNextBreak(503, False))
+                 Assert.False(w.PlayRoot(505).Visible Or w.PlayRoot(511).Visible)
+             End Sub)
+        Dim games As Integer = 0
+        Do While Not OnUI(Function() w.imaTroph.Visible) And games < 40
+            Dim L As List(Of Short) = Ready()
+            Assert.NotEmpty(L)
+            OnUI(Sub() w.mnuWinGo(False, L(0), False))
+            games += 1
+        Loop
+        ' Winners' side 8 + 4 + 2 + the final, losers' side 4 + 4 + 2, landing 2.
+        Assert.Equal(27, games)
+        Assert.NotEqual("", Txt(255))
+        Assert.Equal("", Txt(505) & Txt(511))
     End Sub
 End Class

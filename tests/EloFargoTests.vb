@@ -261,4 +261,31 @@ Public Class EloFargoTests
         End Try
     End Sub
 
+    ' Ratings recomputed from the log in match order: the second match starts from the first one's outcome
+    ' (501.5 / 478.5), not from the Elo logged with it, and the event's players get the result.
+    <Fact>
+    Public Sub EloRecomputedFromTheLogInMatchOrder()
+        Dim w As Pool = Program.Window()
+        Dim log As String = GamePath & EloLogPath & SessionUser & "_EloLog" & IngX
+        Dim was As Object() = OnUI(Function() New Object() {Tour.TPlayName(1), Tour.TPlayName(2), Tour.TPlayNameMainID(1), Tour.TPlayNameMainID(2), Tour.GameComment(1), Tour.GameComment(2)})
+        Try
+            OnUI(Sub()
+                     AppendElo(EloLine("91002000", "eloJoe", "480", "eloAl", "500", 7, 3, "T8"))
+                     AppendElo(EloLine("91001430", "eloAl", "500", "eloJoe", "480", 7, 5, "T7"))
+                     Tour.TPlayName(1) = "eloAl" : Tour.TPlayName(2) = "eloJoe" : Tour.TPlayNameMainID(1) = 1 : Tour.TPlayNameMainID(2) = 2
+                     Tour.GameComment(1) = Space(130) & "500  " : Tour.GameComment(2) = Space(130) & "480  "
+                     w.RunThroughLog("", 3, 0, True, False, False, 0, False)
+                 End Sub)
+            Assert.Equal({494, 486}, OnUI(Function() New Integer() {Val(Mid(Tour.GameComment(1), 131, 5)), Val(Mid(Tour.GameComment(2), 131, 5))}))
+            OnUI(Sub() w.RunThroughLog("eloJoe", 1, 2, False, False, False, 0, False))
+            Assert.Contains("eloJoe: Elo 486 after 2 logged match(es)", File.ReadAllText(GamePath & HTMLPath & "EloReport.html"))
+        Finally
+            File.Delete(log)
+            OnUI(Sub()
+                     Tour.TPlayName(1) = was(0) : Tour.TPlayName(2) = was(1) : Tour.TPlayNameMainID(1) = was(2) : Tour.TPlayNameMainID(2) = was(3)
+                     Tour.GameComment(1) = was(4) : Tour.GameComment(2) = was(5)
+                 End Sub)
+        End Try
+    End Sub
+
 End Class

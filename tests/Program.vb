@@ -65,6 +65,12 @@ Public Module Program
         Loop
     End Sub
 
+    ' Waits until a window that Opens returned has finished loading (Mono marks it when Shown is raised).
+    Public Sub Settle(f As Form)
+        Dim shown = GetType(Form).GetField("shown_raised", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        WaitFor(Function() f.IsDisposed OrElse CBool(shown.GetValue(f)), 20)
+    End Sub
+
     ' Closes the main window: Main returns. True when it did.
     Public Function Ends() As Boolean
         OnUI(Sub() mainWindow.Close())

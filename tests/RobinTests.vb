@@ -42,4 +42,125 @@ Public Class RobinTests
         Assert.Equal(New Boolean() {True, True, False, False, False, True, True}, got)
     End Sub
 
+    ' A round robin of n players drawn the way frmMemTour.AssignGo draws one (after its prompts and gates).
+    Private Shared Sub DrawRR(n As Short)
+        Dim w As Pool = Window()
+        OnUI(Sub()
+                 Dim K As Short
+                 w.ResetOperatingVariable()
+                 PassUboundWheel = 0 : RobinRound = 0
+                 Tour.Tname = "RobinTest" : Tour.TourName = "RobinTest"
+                 Tour.TourFullPath = Path.Combine(Path.GetTempPath(), "RobinTest.tmn")
+                 Tour.Tsingle = 5 : Tour.TDefaultRace = 5
+                 For K = 1 To n
+                     Tour.TPlayName(K) = "R" & K : Tour.TPlayNameMainID(K) = K : Tour.TPlayFullName(K) = "Robin " & K : Tour.Tsex(K) = 1
+                 Next
+                 Player = n
+                 w.Startup(False)
+                 SetByeLine(n)
+                 For K = 1 To n
+                     w.SetRoot(StartList(K), 0)
+                     w.PlayRoot(StartList(K)).Text = Tour.TPlayName(UpLine(K))
+                 Next
+                 For K = n + 1 To 128
+                     w.SetRoot(StartList(K), 6)
+                     w.PlayRoot(StartList(K)).Text = ByeName
+                 Next
+                 w.PrepTour(n, True, False)
+                 GoRound = 1
+                 w.GoRoundRobin(GoRound)
+                 w.AssignBye(False)
+                 w.SessionInfo(False)
+                 w.CloseAllTable()
+             End Sub)
+    End Sub
+
+    ' Pairs of the round on screen, as their first slots, and the names of a pair.
+    Private Shared Function Pairs() As List(Of Short)
+        Dim w As Pool = Window()
+        Return OnUI(Function()
+                        Dim L As New List(Of Short)
+                        For s As Short = 1 To PassUboundWheel Step 2
+                            If w.PlayRoot(s).Visible And w.PlayRoot(s + 1).Visible Then L.Add(s)
+                        Next
+                        Return L
+                    End Function)
+    End Function
+
+    ' Round robin of 6: 5 rounds of 3 matches; each result is recorded from the bracket, the rounds change through
+    ' the round selector, every pair meets once and the rounds read as complete.
+    <Fact>
+    Public Sub RoundRobinOfSixIsPlayedRoundByRound()
+        Dim w As Pool = Window()
+        DrawRR(6)
+        Assert.Equal(5, OnUI(Function() w.cmbRound.Items.Count))
+        Assert.True(OnUI(Function() w.cmbRound.Visible And w.labRaceHead.Text.StartsWith("Round #1")))
+        Dim Met As New HashSet(Of String)
+        For r As Short = 1 To 5
+            Dim rr As Short = r
+            If r > 1 Then OnUI(Sub() w.cmbRound.SelectedIndex = rr - 1)
+            Assert.Equal(r, RoundInPlay)
+            Dim L As List(Of Short) = Pairs()
+            Assert.Equal(3, L.Count)
+            For Each s As Short In L
+                Met.Add(String.Join("-", OnUI(Function() {w.PlayRoot(s).Text, w.PlayRoot(s + 1).Text}).OrderBy(Function(x) x)))
+                Assert.Equal(SchemeCol(2), OnUI(Function() w.PlayRoot(s).BackColor))
+                OnUI(Sub() w.mnuWinGo(False, s, False))
+                Assert.Equal(SchemeCol(4), OnUI(Function() w.PlayRoot(s).BackColor))
+            Next
+            Assert.Equal(2S, OnUI(Function() w.RTroundStatus(rr, False)))
+        Next
+        Assert.Equal(15, Met.Count)
+        Assert.Equal(5S, OnUI(Function() w.RTlastCompletedRound()))
+        Assert.Equal(5S, OnUI(Function() w.LastRobinRoundWithSomeCompleted()))
+        ' Back to round 2: its results are still there.
+        OnUI(Sub() w.cmbRound.SelectedIndex = 1)
+        Assert.True(OnUI(Function() Pairs().All(Function(s) w.PlayRoot(s).BackColor = SchemeCol(4))))
+        ' The finished round robin's FargoRate CSV: a header and the 15 matches.
+        Dim csv As String = Path.Combine(GamePath & HTMLPath, "RRT6_Submitted.csv")
+        OnUI(Sub()
+                 Tour.Tid = "RRT6"
+                 w.FargoOut(False, False, True, True)
+             End Sub)
+        Dim lines() As String = File.ReadAllLines(csv)
+        File.Delete(csv)
+        Assert.Equal(16, lines.Length)
+        Assert.StartsWith("player1, Player2, Won1, Won2", lines(0))
+        Assert.Equal(15, lines.Skip(1).Select(Function(x) String.Join("-", x.Split(","c).Take(2).OrderBy(Function(y) y))).Distinct().Count())
+        OnUI(Sub() w.ResetOperatingVariable())
+    End Sub
+
+    ' Five players: the wheel's last slot is the bye, so one player sits out each round and is no match; split
+    ' sessions on one open table put each match in its own session; a withdrawn result puts the match back in play.
+    <Fact>
+    Public Sub OddRoundRobinSessionsAndWithdrawnResult()
+        Dim w As Pool = Window()
+        DrawRR(5)
+        Assert.Equal(5, OnUI(Function() w.cmbRound.Items.Count))
+        Dim L As List(Of Short) = Pairs()
+        Assert.Equal(2, L.Count)
+        Assert.Equal(SchemeCol(0), OnUI(Function() w.PlayRoot(5).BackColor))
+        Assert.False(OnUI(Function() w.PlayRoot(6).Visible))
+        OnUI(Sub()
+                 TourRR.NeedSessions(1) = True : TourRR.TableOn(1, 1) = True
+                 w.SessionInfo(True)
+             End Sub)
+        Assert.Equal({2S, 1S}, OnUI(Function() New Short() {w.WhichSessionAmI(1, True, 0), w.WhichSessionAmI(4, True, 0)}))
+        Assert.StartsWith("Session #2", OnUI(Function() w.RTSessionInfo(1, 1)))
+        Dim a As String = OnUI(Function() w.PlayRoot(1).Text), b As String = OnUI(Function() w.PlayRoot(2).Text)
+        OnUI(Sub()
+                 Tour.TWinScore(1) = 5 : Tour.TLoseScore(1) = 3
+                 w.mnuWinGo(False, 2, False)
+             End Sub)
+        Assert.Equal({3S, 5S}, OnUI(Function() New Short() {w.RTgameWon(1, 1, a, False), w.RTgameWon(1, 1, b, False)}))
+        Assert.Equal(1S, OnUI(Function() w.RTroundStatus(1, False)))
+        Assert.Equal(1S, OnUI(Function() w.RTroundForMatchPair(b, a, 0)))
+        Assert.Equal(0S, OnUI(Function() w.RTlastCompletedRound()))
+        OnUI(Sub() w.RTgameTOprogress(2, False, True))
+        Assert.Equal(SchemeCol(2), OnUI(Function() w.PlayRoot(1).BackColor))
+        Assert.Equal(0S, OnUI(Function() w.RTroundStatus(1, False)))
+        Assert.Equal(0S, OnUI(Function() w.LastRobinRoundWithSomeCompleted()))
+        OnUI(Sub() w.ResetOperatingVariable())
+    End Sub
+
 End Class

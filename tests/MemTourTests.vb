@@ -1,0 +1,201 @@
+' Issue [memtour]: the tournament setup screen (frmMemTour, global frmtour), opened from Setup > Tourney Setup.
+<Collection("program")>
+Public Class MemTourTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        OnUI(Sub()
+                 If frmtour IsNot Nothing AndAlso Not frmtour.IsDisposed Then frmtour.Dispose()
+                 Window().ResetOperatingVariable()
+                 Window().Present()
+             End Sub)
+    End Sub
+
+    ' Runs work on the UI thread and answers the message boxes it raises (the next of answers, else the first
+    ' button); an error box (MyMsgbox) is closed and noted as "ERROR: ...". Returns the texts shown.
+    Friend Shared Function Run(work As Action, ParamArray answers() As String) As List(Of String)
+        Dim said As New List(Of String), done As Boolean = False, k As Integer = 0
+        Dim before As List(Of Form) = OnUI(Function() Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToList())
+        Window().BeginInvoke(Sub()
+                                 Try
+                                     work()
+                                 Finally
+                                     done = True
+                                 End Try
+                             End Sub)
+        Dim limit As Date = Now.AddSeconds(60)
+        Do While Not done And Now < limit
+            Thread.Sleep(150)
+            Dim box As Form = Nothing
+            Try
+                box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible And Not before.Contains(x) And (x.GetType().Name = "MessageBoxForm" Or TypeOf x Is MyMsgbox))
+            Catch ex As InvalidOperationException
+            End Try
+            If box Is Nothing Then Continue Do
+            If TypeOf box Is MyMsgbox Then
+                said.Add("ERROR: " & MsgRecord)
+                box.Invoke(Sub() box.Close())
+                Continue Do
+            End If
+            said.Add(CStr(box.Invoke(Function() box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))))
+            Dim want As String = If(k < answers.Length, answers(k), "")
+            k += 1
+            box.Invoke(Sub()
+                           Dim bs As List(Of Button) = box.Controls.OfType(Of Button)().ToList()
+                           Dim pick As Button = If(bs.FirstOrDefault(Function(x) x.Text.Replace("&", "") = want), bs.First())
+                           pick.PerformClick()
+                       End Sub)
+        Loop
+        For Each t As String In said
+            Console.WriteLine("BOX: " & t.Replace(vbCrLf, " "))
+        Next
+        Assert.True(done, "still busy; boxes: " & String.Join(" | ", said))
+        Return said
+    End Function
+
+    ' A click on a control, through its own event.
+    Friend Shared Sub Click(c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
+    End Sub
+
+    ' Opens the setup screen from its menu on a new, saved tournament of n players.
+    Private Shared Function Setup(name As String, n As Short) As frmMemTour
+        Dim w As Pool = Window()
+        OnUI(Sub()
+                 If frmtour IsNot Nothing AndAlso Not frmtour.IsDisposed Then frmtour.Dispose()
+                 w.NewTour()
+                 Tour.TourName = name : Tour.Tname = name
+                 Tour.TourFullPath = Path.Combine(GamePath & DataPath & "Tourney" & Year(Now), name & ".tmn")
+                 Tour.TMen = True : Tour.Twomen = True
+                 ' n players of the database, registered as SQLdata.RegisterMe leaves them.
+                 Dim r As PlInfo = Nothing
+                 FileOpen(41, GamePath & DataPath & "player.ipp", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, Len(r))
+                 Dim first As Integer = CInt(LOF(41) \ Len(r)) + 1
+                 For i As Short = 1 To n
+                     r.NickName = "P" & i : r.FullName = "Player " & i : r.Male = True : r.Handicap = 3
+                     r.AddInfo = "" : r.Last25match = "" : r.Street = ""
+                     FilePut(41, r, first + i - 1)
+                     Tour.TPlayName(i) = "P" & i : Tour.TPlayFullName(i) = "Player " & i : Tour.Tsex(i) = 1
+                     Tour.TPlayNameMainID(i) = first + i - 1 : Tour.Tskill(i) = 3
+                 Next
+                 FileClose(41)
+                 Assert.True(w.SaveTour(False, False, False))
+             End Sub)
+        Run(Sub() w.mnuTourSetup.PerformClick())
+        Assert.True(OnUI(Function() frmtour.Visible))
+        Return frmtour
+    End Function
+
+    ' Types text into a box, key by key through its KeyPress, then leaves it.
+    Friend Shared Function Type(box As TextBox, text As String, Optional answer As String = "") As List(Of String)
+        Return Run(Sub()
+                       box.Text = ""
+                       For Each c As Char In text
+                           Dim e As New KeyPressEventArgs(c)
+                           GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, New Object() {e})
+                           If Not e.Handled Then box.Text &= e.KeyChar
+                       Next
+                       GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, New Object() {EventArgs.Empty})
+                   End Sub, answer)
+    End Function
+
+    ' Format, game, time and entrants that ValidTour asks for.
+    Private Shared Sub Define(s As frmMemTour)
+        Run(Sub() s.OptSD1.Checked = True)
+        Run(Sub() s.OptType0.Checked = True)
+        Run(Sub() s.cmbTime.SelectedIndex = 77)
+        Run(Sub() s.chkWho3.Checked = True)
+        Run(Sub() s.OptCalc1.Checked = True)
+        Run(Sub() s.OptBreak1.Checked = True)
+        Run(Sub() s.OptRandom0.Checked = True)
+    End Sub
+
+    <Fact>
+    Public Sub DrawADoubleEliminationOfSixteen()
+        Dim w As Pool = Window()
+        Dim s As frmMemTour = Setup("Double Sixteen", 16)
+        Define(s)
+        Type(s.txtFee, "20")
+        ' Without membership or a demo credit the draw is refused.
+        Dim said As List(Of String) = Run(Sub() Click(s.cmdAssign), "Yes", "Yes", "Yes", "Yes")
+        Assert.Contains("do not dispose of any Tournament Demo-Credit", said.Last())
+        Assert.Equal(0, Tour.Tstatus)
+        ' An installed copy (its ID#) with an active membership draws.
+        SetStringVal = True : DataSheet = True
+        Try
+            said = Run(Sub() Click(s.cmdAssign), "Yes", "Yes", "Yes", "Yes")
+        Finally
+            SetStringVal = False : DataSheet = False
+        End Try
+        Assert.Equal(1, Tour.Tstatus)
+        Assert.Equal(2, Tour.Tsingle)
+        Assert.True(File.Exists(GamePath & BackupPath & "BUDouble Sixteen.tmn"))
+        Assert.Equal(16, Enumerable.Range(225, 16).Count(Function(k) OnUI(Function() w.PlayRoot(k).Text).StartsWith("P")))
+    End Sub
+    <Fact>
+    Public Sub FeesPurseAndPayoutTable()
+        Dim s As frmMemTour = Setup("Fee Cup", 16)
+        Define(s)
+        ' A letter in the fee is refused and the rest typed stays.
+        Dim said As List(Of String) = Type(s.txtFee, "2x0")
+        Assert.Contains("Only Digits", said(0))
+        Assert.Equal(20.0, Tour.TentryFee)
+        Type(s.txtPprize, "50")
+        Type(s.txtAdded, "40")
+        ' Total-Fee 16 x 20, half of it plus the 40 added to the purse, paid 60/25/10/5 % for 16 entries.
+        Assert.Equal("320.00", OnUI(Function() s.lblTtlReg.Text))
+        Assert.Equal("200.00", OnUI(Function() s.txtPurse.Text))
+        Assert.Equal({120.0, 50.0, 20.0, 10.0, 0.0}, Enumerable.Range(0, 5).Select(Function(i) Tour.PayData(i)).ToArray())
+        ' A percentage over 100 is refused and the former one comes back.
+        Assert.Contains("between 0 And 100", Type(s.txtPprize, "150")(0))
+        Assert.Equal(50.0, Tour.TPercPrize)
+        ' An emptied fee is a free event, not an error.
+        Type(s.txtFee, "")
+        Assert.Equal(0.0, Tour.TentryFee)
+        Assert.Equal("0.00", OnUI(Function() s.lblTtlReg.Text))
+        ' Manual payouts: the boxes open and keep what is typed.
+        Run(Sub() s.RBman.Checked = True)
+        Assert.True(Tour.TpayManual)
+        Type(s.txtPZ0, "75")
+        Type(s.txtPZ1, "25")
+        Assert.Equal({75.0, 25.0}, {Tour.PayManData(0), Tour.PayManData(1)})
+        Assert.Equal("75.00", OnUI(Function() s.txtPZ0.Text))
+    End Sub
+
+    <Fact>
+    Public Sub RemoveRandomizeLockAndRename()
+        Dim s As frmMemTour = Setup("Roster Cup", 6)
+        Define(s)
+        ' The fourth entry leaves; the fifth and sixth move up.
+        Run(Sub()
+                s.List2.SelectedIndex = 3
+                s.List2Select()
+            End Sub)
+        Run(Sub() Click(s.Command1), "Yes", "OK")
+        Assert.Equal(5, OnUI(Function() s.List2.Items.Count))
+        Assert.Equal("P5", Trim(Tour.TPlayName(4)))
+        Assert.Equal("", Trim(Tour.TPlayName(6)))
+        ' Randomize keeps the same five entries.
+        Run(Sub() Click(s.Command5), "Yes", "OK")
+        Assert.Equal(1, Tour.Trandomized)
+        Assert.Equal({"P1", "P2", "P3", "P5", "P6"}, Enumerable.Range(1, 5).Select(Function(i) Trim(Tour.TPlayName(i))).OrderBy(Function(x) x).ToArray())
+        ' The padlock shows the flyer of the locked setup, and opens it again.
+        Run(Sub() Click(s.picUnlock))
+        Assert.True(Tour.Tlock)
+        Assert.True(OnUI(Function() s.panFlyer.Visible))
+        Assert.Equal("Roster Cup", OnUI(Function() s.lblTour.Text))
+        Run(Sub() Click(s.picLock))
+        Assert.False(Tour.Tlock)
+        ' Rename: the file follows the new name.
+        Dim old As String = Trim(Tour.TourFullPath)
+        Run(Sub() Click(s.labPen))
+        Run(Sub()
+                s.txtRename.Text = "Roster Open"
+                GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(s.txtRename, New Object() {New KeyPressEventArgs(ChrW(13))})
+            End Sub)
+        Assert.Equal("Roster Open", Trim(Tour.Tname))
+        Assert.False(File.Exists(old))
+        Assert.True(File.Exists(Path.Combine(Path.GetDirectoryName(old), "Roster Open.tmn")))
+        Assert.Equal("Roster Open  / Settings", OnUI(Function() s.Label32.Text))
+    End Sub
+End Class

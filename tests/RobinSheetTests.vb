@@ -1,0 +1,215 @@
+' Issue [robin-sheet]: the round-robin settings sheet (Setup > Round-Robin Settings) with its scoring choice, round
+' settings and multi-column sort, and the two spinning wheels of the Tool menu.
+<Collection("program")>
+Public Class RobinSheetTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In OnUI(Function() Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso Not TypeOf x Is Pool).Reverse().ToList())
+            Try
+                f.BeginInvoke(Sub() f.Close())
+                Thread.Sleep(300)
+            Catch
+            End Try
+        Next
+        OnUI(Sub()
+                 IsTourSim = False
+                 Window().ResetOperatingVariable()
+             End Sub)
+    End Sub
+
+    Private Shared Function Folder() As String
+        Return GamePath & DataPath & "Tourney" & Year(Now)
+    End Function
+
+    ' A saved tournament of n players, as the setup screen leaves one.
+    Private Shared Sub MakeSaved(name As String, n As Short)
+        OnUI(Sub()
+                 Window().ResetOperatingVariable()
+                 Tour.TourName = name : Tour.Tname = name
+                 Tour.TourFullPath = Path.Combine(Folder(), name & ".tmn")
+                 Tour.Tsingle = 1 : Tour.TGameType = 1 : Tour.TRanMan = 1 : Tour.TentryFee = 10
+                 For i As Short = 1 To n
+                     Tour.TPlayName(i) = "P" & i : Tour.TPlayFullName(i) = "Player " & i : Tour.Tsex(i) = 1
+                 Next
+                 Player = n
+                 Assert.True(Window().SaveTour(False, False, False))
+             End Sub)
+    End Sub
+
+    ' An 8-Ball round robin of six players drawn the way frmMemTour.AssignGo draws one, saved under its name.
+    Private Shared Sub DrawRR()
+        Dim w As Pool = Window()
+        OnUI(Sub()
+                 Dim K As Short
+                 w.ResetOperatingVariable()
+                 PassUboundWheel = 0 : RobinRound = 0
+                 Tour.Tname = "Sheet League" : Tour.TourName = "Sheet League"
+                 Tour.TourFullPath = Path.Combine(Folder(), "Sheet League.tmn")
+                 IO.File.Delete(Tour.TourFullPath & ".rrc")
+                 Tour.Tsingle = 5 : Tour.TDefaultRace = 5 : Tour.TGameType = GType._8Ball
+                 For K = 1 To 6
+                     Tour.TPlayName(K) = "R" & K : Tour.TPlayNameMainID(K) = K : Tour.TPlayFullName(K) = "Robin " & K
+                     Tour.Tsex(K) = 1 : Tour.Tskill(K) = IIf(K Mod 2 = 0, 50, 30)
+                 Next
+                 Player = 6
+                 w.Startup(False)
+                 SetByeLine(6)
+                 For K = 1 To 6
+                     w.SetRoot(StartList(K), 0)
+                     w.PlayRoot(StartList(K)).Text = Tour.TPlayName(UpLine(K))
+                 Next
+                 For K = 7 To 128
+                     w.SetRoot(StartList(K), 6)
+                     w.PlayRoot(StartList(K)).Text = ByeName
+                 Next
+                 w.PrepTour(6, True, False)
+                 GoRound = 1
+                 w.GoRoundRobin(GoRound)
+                 w.AssignBye(False)
+                 w.SessionInfo(False)
+                 w.CloseAllTable()
+             End Sub)
+    End Sub
+
+    Private Shared Function OpenSheet() As RRsheet
+        Dim f As RRsheet = Opens(Sub() Window().mnuRRSettings.PerformClick())
+        Assert.NotNull(f)
+        Return f
+    End Function
+
+    ' Closes the sheet as its close box does; its settings go to the round robin and the file.
+    Private Shared Sub CloseSheet(f As RRsheet)
+        f.BeginInvoke(Sub() f.Close())
+        WaitFor(Function() Not RRSheetIsUp AndAlso OnUI(Function() f.IsDisposed))
+        Assert.False(RRSheetIsUp)
+    End Sub
+
+    ' A click on a cell of the sheet's grid (RowIndex -1: its header), as the grid raises it.
+    Private Shared Sub ClickCell(g As DataGridView, col As Integer, row As Integer)
+        If row >= 0 Then g.CurrentCell = g(col, row)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New DataGridViewCellEventArgs(col, row)})
+    End Sub
+
+    Private Shared Sub ClickLabel(l As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l, {EventArgs.Empty})
+    End Sub
+
+    ' Answers the message box now showing with the button that carries text; returns what it said.
+    Private Shared Function Answer(text As String) As String
+        Dim box As Form = Nothing
+        WaitFor(Function()
+                    box = OnUI(Function() Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Visible AndAlso x.Controls.OfType(Of Button)().Any(Function(b) b.Text.Replace("&", "") = text)))
+                    Return box IsNot Nothing
+                End Function)
+        Assert.NotNull(box)
+        Dim said As String = String.Join(" ", box.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(box))))
+        box.BeginInvoke(Sub() box.Controls.OfType(Of Button)().First(Function(x) x.Text.Replace("&", "") = text).PerformClick())
+        Thread.Sleep(300)
+        Return said
+    End Function
+
+    Private Shared Function Column(f As RRsheet, col As Integer) As String()
+        Return OnUI(Function() f.DG1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells(col).Value)).ToArray())
+    End Function
+
+
+    ' The points system is 8-Ball only and not for a simulation: either refusal leaves the standard tables on.
+    <Fact>
+    Public Sub PointsScoringIsRefusedOutsideEightBallAndInSimulation()
+        DrawRR()
+        OnUI(Sub() Tour.TGameType = 1)
+        Dim f As RRsheet = OpenSheet()
+        f.BeginInvoke(Sub() f.chkChoice1.Checked = True)
+        Assert.Contains("applies only to 8-Ball", Answer("OK"))
+        Assert.Equal(0S, TourRR.TScoringSystem)
+        Assert.True(OnUI(Function() f.chkChoice0.Checked AndAlso Not f.panOption1.Visible))
+
+        OnUI(Sub()
+                 Tour.TGameType = GType._8Ball
+                 IsTourSim = True
+             End Sub)
+        f.BeginInvoke(Sub() f.chkChoice1.Checked = True)
+        Assert.Contains("not available in simulation", Answer("OK"))
+        Assert.Equal(0S, TourRR.TScoringSystem)
+        Assert.True(OnUI(Function() f.chkChoice0.Checked))
+        OnUI(Sub() IsTourSim = False)
+        CloseSheet(f)
+    End Sub
+
+
+
+    ' GridRowComparer: pictures before text and blanks before values when ascending, all reversed when descending;
+    ' the round column compares as numbers; a tie (pictures, blanks or values) goes to the next column.
+    <Fact>
+    Public Sub SortOrderRules()
+        Dim got = OnUI(Function()
+                           Using g As New DataGridView()
+                               g.Columns.Add(New DataGridViewImageColumn())
+                               g.Columns.Add("RND", "RND")
+                               g.Columns.Add("TEAM", "TEAM")
+                               g.AllowUserToAddRows = False
+                               Dim pic As New Drawing.Bitmap(1, 1)
+                               g.Rows.Add(pic, "10", "B")
+                               g.Rows.Add(pic, "9", "")
+                               g.Rows.Add(Nothing, "2", "")
+                               g.Rows.Add(Nothing, "3", "A")
+                               Dim Order = Function(keys() As KeyValuePair(Of DataGridViewColumn, Boolean))
+                                               g.Sort(New GridRowComparer(keys.ToList()))
+                                               Return String.Join(",", g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(1).Value))
+                                           End Function
+                               Dim K = Function(c As Integer, asc As Boolean) New KeyValuePair(Of DataGridViewColumn, Boolean)(g.Columns(c), asc)
+                               Return {Order({K(0, True), K(1, True)}), Order({K(2, False), K(1, False)}), Order({K(1, True)})}
+                           End Using
+                       End Function)
+        Assert.Equal({"9,10,2,3", "10,3,9,2", "2,3,9,10"}, got)
+    End Sub
+
+    ' Tool > Spinning Wheel (Testing): each spin turns the round-robin wheel by one; with an even count the last
+    ' player stays in the centre.
+    <Fact>
+    Public Sub RoundRobinWheelTurnsOnEachSpin()
+        Dim w As Pool = Window()
+        MakeSaved("Wheel Test", 6)
+        Dim f As frmRoundRobin = Opens(Sub() w.mnuRoundRobin.PerformClick())
+        Assert.NotNull(f)
+        Dim names = Function() OnUI(Function() String.Join(",", f.picWindow.Controls.OfType(Of Label)().Where(Function(x) x.Name = "lblBul" AndAlso x.Visible).Select(Function(x) x.Text)) & "/" & f.labCenter.Text)
+        WaitFor(Function() names() = "P1,P2,P3,P4,P5/P6")
+        Assert.Equal("P1,P2,P3,P4,P5/P6", names())
+        f.Invoke(Sub() f.cmdSpin.PerformClick())
+        Assert.Equal("P2,P3,P4,P5,P1/P6", names())
+        CloseIt(f)
+        WaitFor(Function() OnUI(Function() f.IsDisposed))
+        Assert.True(OnUI(Function() f.IsDisposed))
+    End Sub
+
+    ' Tool > Spinning Wheel: a spin over five names marks one winner, shows it and saves the tournament.
+    <Fact>
+    Public Sub DoorPrizeWheelDrawsOneOfFiveAndSaves()
+        Dim w As Pool = Window()
+        MakeSaved("Wheel Night", 5)
+        Dim back As Short = Setting.BackCol
+        OnUI(Sub() Setting.BackCol = 3)
+        Dim f As frmWheel = Opens(Sub() w.mnuWheel.PerformClick())
+        Assert.NotNull(f)
+        Assert.Same(OnUI(Function() w.picBack3.Image), OnUI(Function() f.picWindow.BackgroundImage))
+        WaitFor(Function() OnUI(Function() f.Opacity = 1 AndAlso f.cmdSpin.CanSelect), 30)
+        Assert.True(OnUI(Function() f.cmdSpin.CanSelect))
+        Assert.Equal("Ready to Spin!", OnUI(Function() f.lblWheel.Text))
+        f.Invoke(Sub() f.cmdSpin.PerformClick())
+        WaitFor(Function() Tour.Tspin.Count(Function(x) x) = 1, 30)
+        Dim won As Integer = Array.FindIndex(Tour.Tspin, Function(x) x)
+        Assert.InRange(won, 1, 5)
+        Assert.Equal("#" & won & " - P" & won, OnUI(Function() f.lblWheel.Text))
+        Dim t As TourDetail
+        FileOpen(77, Tour.TourFullPath, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
+        FileGet(77, t, -1)
+        FileClose(77)
+        Assert.Equal(won, Array.FindIndex(t.Tspin, Function(x) x))
+        CloseIt(f)
+        WaitFor(Function() OnUI(Function() f.IsDisposed))
+        Assert.True(OnUI(Function() f.IsDisposed))
+        Setting.BackCol = back
+    End Sub
+
+End Class
