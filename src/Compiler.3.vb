@@ -375,7 +375,7 @@ ErrHandle:
         FileClose(CountDown)
         CountDown(0) = 9
         FileClose(CountDown)
-        Me.Dispose()
+        BeginInvoke(New MethodInvoker(AddressOf Dispose))
     End Sub
 
     Private Sub LoadPointLbl()

@@ -543,7 +543,7 @@ CatchIt:
         End If
         SaveSettings(False)
         SaveNewSet()
-        MyBase.Dispose()
+        BeginInvoke(New MethodInvoker(AddressOf Dispose))
     End Sub
 
     Private Sub NewBanner_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -30,7 +30,7 @@ Public Class SMS
 	Private Sub SMS_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 		' The tip window is disposed together with this form when it is showing.
 		If TipOn Then DidYou.Dispose()
-		Me.Dispose()
+		BeginInvoke(New MethodInvoker(AddressOf Dispose))
 	End Sub
 	Private Function CleanString(ByVal TempTxt As String) As String
 		TempTxt = TempTxt.Replace("&", "and") ' an amp kills the textbox
@@ -194,7 +194,7 @@ Public Class SMS
 		System.Windows.Forms.Application.DoEvents()
 	End Sub
 	Private Sub lblExit_Click(ByVal sender As Object, ByVal eventArgs As System.EventArgs) Handles lblExit.Click
-		Me.Dispose()
+		Close()
 	End Sub
 	
 	

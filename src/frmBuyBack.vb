@@ -12,7 +12,7 @@ Public Class frmBuyBack
     Dim PlayerVSDeciding As Short = Pool.Partner(PlayerDeciding)
 
     Private Sub frmBuyBack_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        Me.Dispose()
+        BeginInvoke(New MethodInvoker(AddressOf Dispose))
     End Sub
     Private Sub frmBuyBack_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Resume Next reports a failing statement and carries on with the next one, so the form
@@ -126,7 +126,7 @@ ErrHandler:
             RC = MsgBox("To bring back the " + Chr(34) + "Buy-Back" + Chr(34) + " decision window, right-click the match, and select the 1st menu item.  The window will popup following " + Chr(34) + "Save" + Chr(34) + "." + vbCrLf + vbCrLf + "IMPORTANT: If no decision is made prior to the next Commit/Shuffle action leading to the next round, a final NO is registered by default.", , GameName)
         End If
 
-        Me.Dispose()
+        Close()
 
     End Sub
 
@@ -164,7 +164,7 @@ ErrHandler:
         ButDec.Enabled = False : butBB.Enabled = False
         Pool.LbLTemp(Trim(Pool.PlayRoot(PlayerDeciding).Text) + " bought the Buy-Back")
         Pool.UpdateStatus(False, False, False)
-        Me.Dispose()
+        Close()
     End Sub
 
     Private Sub ButDec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButDec.Click
@@ -189,7 +189,7 @@ ErrHandler:
 
         ' Dispose does not leave the sub, so a CHIP decline still runs the bracket updates below.
         If CHIPBBack = True And ProcessingCHIPBB > -1 Then
-            Me.Dispose()
+            Close()
         End If
 
         ' Held True only across the root and score changes and reset before UpdateStatus.
@@ -215,7 +215,7 @@ ErrHandler:
         Pool.UpdateStatus(False, False, False)
 
         Pool.BracketChange() 'with BB assigned its a bracket change
-        Me.Dispose()
+        Close()
     End Sub
 
     Private Sub ButDec_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButDec.MouseEnter

@@ -1,7 +1,7 @@
 Public Class frmFindPlayer
 
     Private Sub frmFindPlayer_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        Me.Dispose()
+        BeginInvoke(New MethodInvoker(AddressOf Dispose))
     End Sub
 
     Private Sub frmFindPlayer_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -92,7 +92,7 @@ Public Class frmHistory
     End Function
 
     Private Sub frmHistory_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Me.Dispose()
+        BeginInvoke(New MethodInvoker(AddressOf Dispose))
     End Sub
 
     Private Sub LoadPLayerData(ByVal TheAlias As String)
@@ -657,7 +657,7 @@ On Error GoTo ErrHand:
         ' With no matching record the form is disposed and never shown.
         If Not FoundPLayerRecord Then
             RC = MsgBox("Not able to retrieve " & AliasHistory & "'s database record.", MsgBoxStyle.OkOnly, GameName)
-            Me.Dispose() : Exit Sub
+            Close() : Exit Sub
         End If
 
         labFull.Text = RTFName(1, False)
@@ -707,7 +707,7 @@ ErrHand:
         End If
         If RR = 2 Then
             RC = MsgBox("Unable to access directory structure.", MsgBoxStyle.OkOnly, GameName)
-            Me.Dispose()
+            Close()
         End If
         ErrorNotice(Err.Number, System.Reflection.MethodInfo.GetCurrentMethod.Name)
         Resume Next

@@ -183,7 +183,7 @@ L1:
         ' disposed.
         If SwitchErrReg = 2 Then
             RC = MsgBox("Unable to access directory structure.", MsgBoxStyle.OkOnly, GameName)
-            Me.Dispose()
+            Close()
         End If
 
         ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod().Name)

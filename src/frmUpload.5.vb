@@ -410,7 +410,7 @@ Skip14:
         End If
         ' Cleared so later closes do not repeat the notice.
         NewTourney = False
-        Dispose()
+        Close()
     End Sub
 
     Private Sub chkUP_CheckedChanged(sender As Object, e As EventArgs) Handles chkUP.CheckedChanged

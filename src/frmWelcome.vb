@@ -72,7 +72,7 @@ Friend Class frmWelcome
 	End Sub
 
 	Private Sub frmWelcome_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-		Me.Dispose()
+		BeginInvoke(New MethodInvoker(AddressOf Dispose))
 	End Sub
 
 	Private Sub frmWelcome_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load

@@ -200,7 +200,7 @@ L0:
 
 
     Private Sub frmWheel_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Me.Dispose()
+        BeginInvoke(New MethodInvoker(AddressOf Dispose))
     End Sub
 
     Private Sub Enjoy(ByRef MyPic As Short)

@@ -52,9 +52,13 @@ Public Module Program
         Return Nothing
     End Function
 
-    ' Closes a window that Opens returned, on the UI thread.
+    ' Closes a window that Opens returned the way the user does, with a posted WM_CLOSE: Mono's dialog loop then
+    ' sees the close before what the window's closing hands on (BeginInvoke) runs. Waits until it has gone.
     Public Sub CloseIt(f As Form)
-        f.Invoke(Sub() f.Close())
+        Dim post = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethods(Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).First(Function(m) m.Name = "PostMessage" AndAlso m.GetParameters().Length = 4)
+        Dim h As IntPtr = CType(f.Invoke(Function() f.Handle), IntPtr)
+        post.Invoke(Nothing, {h, [Enum].ToObject(post.GetParameters()(1).ParameterType, &H10), IntPtr.Zero, IntPtr.Zero})
+        WaitFor(Function() f.IsDisposed OrElse Not f.Visible, 5)
     End Sub
 
     ' Waits up to seconds for done to hold.

@@ -48,4 +48,42 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
 
     End Class
 
+    ' The typed part that ButtonArray, LabelArray and PictureBoxArray share: Click of any element is raised here
+    ' with that element as sender.
+    Public MustInherit Class ClickControlArray(Of T As Control)
+        Inherits BaseControlArray
+
+        Public Event Click As EventHandler
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(ByVal Container As IContainer)
+            MyBase.New(Container)
+        End Sub
+
+        Default Public ReadOnly Property Item(ByVal Index As Short) As T
+            Get
+                Return CType(BaseGetItem(Index), T)
+            End Get
+        End Property
+
+        Public Sub SetIndex(ByVal o As T, ByVal Index As Short)
+            BaseSetIndex(o, Index)
+        End Sub
+
+        Public Function GetIndex(ByVal o As T) As Short
+            Return BaseGetIndex(o)
+        End Function
+
+        Protected Overrides Sub HookUpControlEvents(ByVal o As Object)
+            AddHandler CType(o, T).Click, AddressOf Element_Click
+        End Sub
+
+        Private Sub Element_Click(ByVal sender As Object, ByVal e As EventArgs)
+            RaiseEvent Click(sender, e)
+        End Sub
+
+    End Class
+
 End Namespace

@@ -3,38 +3,13 @@
 Namespace Microsoft.VisualBasic.Compatibility.VB6
 
     Public Class LabelArray
-        Inherits BaseControlArray
-
-        Public Event Click As EventHandler
+        Inherits ClickControlArray(Of Label)
 
         Public Sub New()
         End Sub
 
         Public Sub New(ByVal Container As IContainer)
             MyBase.New(Container)
-        End Sub
-
-        Default Public ReadOnly Property Item(ByVal Index As Short) As Label
-            Get
-                Return CType(BaseGetItem(Index), Label)
-            End Get
-        End Property
-
-        Public Sub SetIndex(ByVal o As Label, ByVal Index As Short)
-            BaseSetIndex(o, Index)
-        End Sub
-
-        Public Function GetIndex(ByVal o As Label) As Short
-            Return BaseGetIndex(o)
-        End Function
-
-        Protected Overrides Sub HookUpControlEvents(ByVal o As Object)
-            Dim ctl As Label = CType(o, Label)
-            AddHandler ctl.Click, AddressOf Element_Click
-        End Sub
-
-        Private Sub Element_Click(ByVal sender As Object, ByVal e As EventArgs)
-            RaiseEvent Click(sender, e)
         End Sub
 
     End Class
