@@ -427,6 +427,11 @@ ErrHandler:
         FromMNUcall = False
     End Sub
 
+    Private Sub panAssociation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles panAssociation.Click
+        ' The panel shows the logo of the association edition in use (Tag "CCS"); the regular edition ("BUD") shows none.
+        If panAssociation.Tag = "CCS" Then RC = MsgBox("CCS Member Limited Edition", MsgBoxStyle.OkOnly, GameName)
+    End Sub
+
     Private Sub labData_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles labData1.Click, labData2.Click
         ' The "Rolodex" icon of a team header opens the team's database record, where its lineup
         ' is changed. An unconfirmed card is then built again from it.

@@ -1676,6 +1676,7 @@ Partial Public Class frmMemTour
         'cmbHouseCut
         '
         Me.cmbHouseCut.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbHouseCut.Items.AddRange(New Object() {"0%", "5%", "10%", "15%", "20%", "25%", "50%"})
         Me.cmbHouseCut.Location = New System.Drawing.Point(118, 22)
         Me.cmbHouseCut.Name = "cmbHouseCut"
         Me.cmbHouseCut.Size = New System.Drawing.Size(60, 21)
@@ -1722,6 +1723,7 @@ Partial Public Class frmMemTour
         'cmbBreak
         '
         Me.cmbBreak.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbBreak.Items.AddRange(New Object() {"   Shoot-Out", "   <Not Won>"})
         Me.cmbBreak.Location = New System.Drawing.Point(142, 44)
         Me.cmbBreak.Name = "cmbBreak"
         Me.cmbBreak.Size = New System.Drawing.Size(94, 21)

@@ -911,6 +911,9 @@ EditErr:
         If Tour.Calcutta = 2 Then OptCalc1.Checked = True
         If Tour.BreakPool = 1 Then OptBreak0.Checked = True
         If Tour.BreakPool = 2 Then OptBreak1.Checked = True
+        cmbHouseCut.SelectedIndex = Tour.TRaceArr(3, 15)
+        labHouseCut.Text = HouseCutPer(Tour.TRaceArr(3, 15))
+        lblBC.Text = Tour.TRandoBreak
         txtFee.Text = IIf(Tour.TentryFee < 0, "", Format(Tour.TentryFee, "###0.00"))
         txtGreen.Text = Format(Tour.TgreenFee, "###0.00")
         txtPro.Text = Format(Tour.TProFee, "###0.00")

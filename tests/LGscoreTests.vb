@@ -20,7 +20,8 @@ Public Class LGscoreTests
 
     ' An 8-ball round robin of n database players, drawn the way frmMemTour.AssignGo draws one, with the
     ' 10/17 points system chosen in its settings (RRsheet).
-    Private Shared Sub DrawRR(n As Short)
+    ' With team > 0 the entrants are teams of that many database members ("M<team>-<member>").
+    Private Shared Sub DrawRR(n As Short, Optional rated As Boolean = False, Optional team As Short = 0)
         Dim w As Pool = Window()
         OnUI(Sub()
                  Dim K As Short
@@ -32,14 +33,27 @@ Public Class LGscoreTests
                      If File.Exists(Tour.TourFullPath & f) Then File.Delete(Tour.TourFullPath & f)
                  Next
                  Tour.Tsingle = 5 : Tour.TDefaultRace = 5 : Tour.TGameType = 3 : Tour.TMen = True : Tour.Tamateur = True
+                 Tour.TentryFee = 20
                  Dim r As PlInfo = Nothing
                  FileOpen(41, GamePath & DataPath & "player.ipp", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, Len(r))
                  Dim first As Integer = CInt(LOF(41) \ Len(r)) + 1
+                 Tour.Tteam = team > 0 : Tour.TteamOf = team
                  For K = 1 To n
+                     Dim rec As Integer = first + (K - 1) * (team + 1)
+                     Dim ids(10) As Short
+                     For j As Short = 1 To team
+                         r.NickName = "M" & K & "-" & j : r.FullName = "Member " & K & "-" & j : r.Male = True : r.Handicap = 3
+                         r.AddInfo = "" : r.Last25match = "" : r.Street = "" : r.IsAteam = False
+                         FilePut(41, r, rec + j)
+                         ids(j) = rec + j
+                     Next
                      r.NickName = "L" & K : r.FullName = "League " & K : r.Male = True : r.Handicap = 3
-                     r.AddInfo = "" : r.Last25match = "" : r.Street = ""
-                     FilePut(41, r, first + K - 1)
-                     Tour.TPlayName(K) = "L" & K : Tour.TPlayNameMainID(K) = first + K - 1 : Tour.TPlayFullName(K) = "League " & K : Tour.Tsex(K) = 1
+                     r.AddInfo = "" : r.Last25match = "" : r.IsAteam = team > 0
+                     r.Street = StrDup(team, "/")
+                     r.TL1 = ids(1) : r.TL2 = ids(2) : r.TL3 = ids(3) : r.TL4 = ids(4) : r.TL5 = ids(5)
+                     r.TL6 = ids(6) : r.TL7 = ids(7) : r.TL8 = ids(8) : r.TL9 = ids(9) : r.TL10 = ids(10)
+                     FilePut(41, r, rec)
+                     Tour.TPlayName(K) = "L" & K : Tour.TPlayNameMainID(K) = rec : Tour.TPlayFullName(K) = "League " & K : Tour.Tsex(K) = If(team > 0, 3, 1)
                  Next
                  FileClose(41)
                  Player = n
@@ -64,6 +78,11 @@ Public Class LGscoreTests
         Dim sheet As Form = Opens(Sub() w.mnuRRSettings.PerformClick())
         Assert.NotNull(sheet)
         MemTourTests.Run(Sub() CType(sheet.Controls.Find("chkChoice1", True)(0), RadioButton).Checked = True)
+        ' Payment reception and sportsmanship rating, when the test asks for them.
+        MemTourTests.Run(Sub()
+                             CType(sheet.Controls.Find("chkPaymentReceipt", True)(0), CheckBox).Checked = rated
+                             CType(sheet.Controls.Find("chkSportsmanship", True)(0), CheckBox).Checked = rated
+                         End Sub)
         Assert.Equal(1S, TourRR.TScoringSystem)
         MemTourTests.Run(Sub() sheet.Close())
     End Sub
@@ -133,5 +152,96 @@ Public Class LGscoreTests
         Assert.False(OnUI(Function() f.Visible))
         Assert.Equal("Good match", Trim(Mid(Tour.GameComment(Window().GameID(1)), 1, 125)))
         Assert.True(File.Exists(Trim(Tour.TourFullPath) & ".rrc"))
+    End Sub
+
+    <Fact>
+    Public Sub FeesPaidAndSportsmanship()
+        DrawRR(4, True)
+        Dim f As frmLGscore = Card()
+        WaitFor(Function() OnUI(Function() f.Visible And f.Top >= 0))
+        Assert.True(OnUI(Function() f.chkHomePaid.Visible And f.labSS1.Visible))
+        Dim line As Short = CardData.Line1, match As Short = CShort(OnUI(Function() Field(f, "RoundMatchNUmber")))
+        ' The home team pays its entry fee at the table.
+        MemTourTests.Run(Sub() MemTourTests.Click(f.chkHomePaid))
+        Assert.True(OnUI(Function() f.chkHomePaid.Checked))
+        Assert.Equal(20.0, Tour.TPlayFeePaid(line))
+        ' A click on the rating opens its list over it; the pick shows in its place.
+        MemTourTests.Run(Sub() MemTourTests.Click(f.labSS1))
+        Assert.True(OnUI(Function() f.CBSS1.Visible))
+        MemTourTests.Run(Sub() f.CBSS1.SelectedIndex = 8)
+        Assert.Equal("8", OnUI(Function() f.labSS1.Text))
+        Assert.False(OnUI(Function() f.CBSS1.Visible))
+        MemTourTests.Run(Sub() f.Close())
+        Assert.True(RCard.HasPaid(1, match, 1))
+        Assert.False(RCard.HasPaid(1, match, 2))
+        Assert.Equal(8S, RCard.HVsportsRating(1, match, 1))
+        ' The card opened again shows what was recorded.
+        Dim g As frmGang = OnUI(Function() FDC(1))
+        f = Opens(Sub() MemTourTests.Click(g.Controls.Find("lblPrint", True)(0)))
+        WaitFor(Function() OnUI(Function() f.Visible And f.Top >= 0))
+        Assert.True(OnUI(Function() f.chkHomePaid.Checked And Not f.chkVisiPaid.Checked))
+        Assert.Equal("8", OnUI(Function() f.labSS1.Text))
+        Assert.Equal("______", OnUI(Function() f.LabSS2.Text))
+        ' Unticked again, the fee is no longer recorded as paid.
+        MemTourTests.Run(Sub() MemTourTests.Click(f.chkHomePaid))
+        Assert.Equal(0.0, Tour.TPlayFeePaid(line))
+        MemTourTests.Run(Sub() f.Close())
+    End Sub
+
+    <Fact>
+    Public Sub TeamLineUp()
+        DrawRR(4, False, 3)
+        Dim f As frmLGscore = Card()
+        WaitFor(Function() OnUI(Function() f.Visible And f.Top >= 0))
+        Dim home As Integer = Tour.TPlayNameMainID(CardData.Line1)
+        Assert.True(OnUI(Function() f.labTeam.Visible))
+        Assert.StartsWith("M" & CardData.Line1 & "-1 ", OnUI(Function() CStr(f.DGH(CType(Field(f, "ColHVTeam"), Short), CType(Field(f, "RowH"), Short())(1)).Value)))
+        ' The line-up of both teams; the home team's first member moves down one slot.
+        Dim u As Form = Opens(Sub() MemTourTests.Click(f.labTeam))
+        Assert.IsType(Of frmLineUp)(u)
+        Dim l As frmLineUp = u
+        Assert.Equal({"1. M" & CardData.Line1 & "-1 / Member " & CardData.Line1 & "-1", "2. M" & CardData.Line1 & "-2 / Member " & CardData.Line1 & "-2", "3. M" & CardData.Line1 & "-3 / Member " & CardData.Line1 & "-3"},
+                     OnUI(Function() l.lstTeam1.Items.Cast(Of Object)().Select(Function(x) CStr(x)).ToArray()))
+        Assert.Equal(3, OnUI(Function() l.lstTeam2.Items.Count))
+        OnUI(Sub() l.lstTeam1.SelectedIndex = 0)
+        OnUI(Sub() l.butDown.PerformClick())
+        Assert.StartsWith("2. M" & CardData.Line1 & "-1 ", OnUI(Function() CStr(l.lstTeam1.Items(1))))
+        CloseIt(l)
+        ' The team's record keeps the new order, and the card shows it.
+        Dim r As PlInfo = Nothing
+        FileOpen(41, GamePath & DataPath & "player.ipp", OpenMode.Random, OpenAccess.Read, OpenShare.Shared, Len(r))
+        FileGet(41, r, home)
+        FileClose(41)
+        Assert.Equal({home + 2, home + 1, home + 3}, {CInt(r.TL1), CInt(r.TL2), CInt(r.TL3)})
+        WaitFor(Function() OnUI(Function() CStr(f.DGH(CType(Field(f, "ColHVTeam"), Short), CType(Field(f, "RowH"), Short())(1)).Value)).StartsWith("M" & CardData.Line1 & "-2 "))
+        Assert.StartsWith("M" & CardData.Line1 & "-2 ", OnUI(Function() CStr(f.DGH(CType(Field(f, "ColHVTeam"), Short), CType(Field(f, "RowH"), Short())(1)).Value)))
+        ' A confirmed line-up is shown but no longer moved.
+        MemTourTests.Run(Sub() f.chkRosterConfirmed.Checked = True)
+        u = Opens(Sub() MemTourTests.Click(f.labTeam))
+        Assert.False(OnUI(Function() l.butUp.Enabled Or l.butDown.Enabled))
+        CloseIt(u)
+        MemTourTests.Run(Sub() f.Close())
+    End Sub
+
+    <Fact>
+    Public Sub AssociationLogo()
+        DrawRR(4)
+        ' The regular edition's card shows no logo and its blank panel says nothing.
+        Dim f As frmLGscore = Card()
+        WaitFor(Function() OnUI(Function() f.Visible And f.Top >= 0))
+        Assert.Empty(MemTourTests.Run(Sub() MemTourTests.Click(f.panAssociation)))
+        MemTourTests.Run(Sub() f.Close())
+        ' The CCS edition's card carries its logo, which names the edition.
+        Setting.MiscBool(18) = True
+        Try
+            Dim g As frmGang = OnUI(Function() FDC(1))
+            f = Opens(Sub() MemTourTests.Click(g.Controls.Find("lblPrint", True)(0)))
+            WaitFor(Function() OnUI(Function() f.Visible And f.Top >= 0))
+            Assert.Same(OnUI(Function() f.labCCS.Image), OnUI(Function() f.panAssociation.BackgroundImage))
+            Assert.Equal({"CCS Member Limited Edition"}, MemTourTests.Run(Sub() MemTourTests.Click(f.panAssociation)))
+            MemTourTests.Run(Sub() f.Close())
+        Finally
+            Setting.MiscBool(18) = False
+        End Try
     End Sub
 End Class

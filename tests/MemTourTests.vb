@@ -198,4 +198,53 @@ Public Class MemTourTests
         Assert.True(File.Exists(Path.Combine(Path.GetDirectoryName(old), "Roster Open.tmn")))
         Assert.Equal("Roster Open  / Settings", OnUI(Function() s.Label32.Text))
     End Sub
+
+    <Fact>
+    Public Sub BreakAndRunTickets()
+        Dim w As Pool = Window()
+        Dim s As frmMemTour = Setup("Break Cup", 4)
+        Define(s)
+        Type(s.txtFee, "20")
+        ' Section 8 set to Yes: tickets at 5.00, a starting pot of 100, the house keeping 10 % of the sales.
+        Run(Sub() s.OptBreak0.Checked = True)
+        Assert.Equal(1S, Tour.BreakPool)
+        Type(s.txtBreakCost, "5")
+        Assert.Equal(5.0, Tour.TBreakFee)
+        Assert.Empty(Type(s.txtCurPot, "100"))
+        Assert.Equal(100.0, Tour.TBreakPOT)
+        Run(Sub() Click(s.labHouseCut))
+        Assert.True(OnUI(Function() s.cmbHouseCut.Visible))
+        Run(Sub() s.cmbHouseCut.SelectedIndex = 2)
+        Assert.Equal(2S, Tour.TRaceArr(3, 15))
+        ' The second entry buys three tickets and the fourth one, on top of the entry fee.
+        For Each sale In {New With {.Row = 1, .Tickets = "3"}, New With {.Row = 3, .Tickets = "1"}}
+            Dim row As Integer = sale.Row
+            Run(Sub()
+                    s.List2.SelectedIndex = row
+                    s.List2Select()
+                End Sub)
+            Type(s.txtED, sale.Tickets)
+        Next
+        Assert.Equal({0S, 3S, 0S, 1S}, Enumerable.Range(1, 4).Select(Function(i) Tour.TBreakBought(i)).ToArray())
+        Assert.Equal("25.00", OnUI(Function() s.lblTotalDue.Text))
+        ' Pot: 100 + 4 x 5 less the house's 2.
+        Assert.Equal("118.00", OnUI(Function() s.txtBPot.Text))
+        ' Two of the four tickets are drawn and shown on the main window.
+        Assert.Contains("must specify the number", Run(Sub() Click(s.labPBdraw))(0))
+        Type(s.Text1, "2")
+        Assert.Equal(2S, Tour.TbreakDrawn)
+        Assert.Contains("draw of 2 tickets", Run(Sub() Click(s.labPBdraw), "Yes")(0))
+        Assert.Equal(1S, Tour.TRandoBreak)
+        Assert.Equal({2S, 2S, 2S, 4S}, Tour.TRandoList.Skip(1).Take(4).OrderBy(Function(x) x).ToArray())
+        Dim shown As String = OnUI(Function() w.labPBreak.Text)
+        Assert.Contains("01. P" & Tour.TRandoList(1), shown)
+        Assert.Contains("02. P" & Tour.TRandoList(2), shown)
+        Assert.True(OnUI(Function() w.PanBreak.Visible And s.cmbBreak.Visible))
+        ' Tickets are not sold once drawn; the draw is reset.
+        Assert.Contains("already took place", Type(s.txtED, "5")(0))
+        Assert.Equal(1S, Tour.TBreakBought(4))
+        Run(Sub() Click(s.lblResetPB), "Yes")
+        Assert.Equal(0S, Tour.TRandoBreak)
+        OnUI(Sub() w.PanBreak.Visible = False)
+    End Sub
 End Class
