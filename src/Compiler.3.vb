@@ -375,7 +375,7 @@ ErrHandle:
         FileClose(CountDown)
         CountDown(0) = 9
         FileClose(CountDown)
-        BeginInvoke(New MethodInvoker(AddressOf Dispose))
+        DisposeLater(Me)
     End Sub
 
     Private Sub LoadPointLbl()

@@ -194,7 +194,7 @@ Public Class DidYou
     ''' </summary>
     Private Sub butHide_Click(sender As Object, e As EventArgs) Handles butHide.Click
         TipOn = False
-        Dispose()
+        Close()
     End Sub
 
     ''' <summary>
@@ -212,7 +212,7 @@ Public Class DidYou
     Private Sub DidYou_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         TipOn = False
         Timer1.Enabled = False
-        Dispose()
+        DisposeLater(Me)
     End Sub
 
     ''' <summary>

@@ -374,8 +374,8 @@ Partial Module Module1
 21308:	SponsorSet.Initialize()
 		GetSettings() : If Setting.Exist <> 999 Then LoadDefaultSettings() : SaveSettings()
 		GetHall() : GetNewSet() : If Newset.LoadFlag <> 99 Then InitNewSet() : SaveNewSet()
-		If Not MyHall.HcpOK Then LoadDefaultHcpTable() : ResetPayout() : SaveHall()
 		LoadNAPAtable()
+		If Not MyHall.HcpOK Then LoadDefaultHcpTable() : ResetPayout() : LoadDefPoint() : SaveHall()
 		GetSponsorSet() : If SponsorSet.LoadFlag <> 99 Then InitSponsorSet() : SaveSponsorSet()
 
 21310:	Tour.Initialize()

@@ -309,6 +309,31 @@ problem:
         Resume Next
 done:
     End Sub
+    Public Sub AppendEloGame(ByVal W As Short, ByVal L As Short, ByVal g As Short) '   game g with its games-won recorded goes to the ELO log at the Elo both lines play at, then both go on at their new Elo
+        On Error GoTo problem
+        Dim EloW As String = Trim(Mid(Tour.GameComment(W), 131, 5)), EloL As String = Trim(Mid(Tour.GameComment(L), 131, 5))
+        Dim GW As Double = Tour.TWinScore(g), GL As Double = Tour.TLoseScore(g)
+        If GetContact(Trim(Tour.TPlayName(W)), False, False, True) = "XXX" Or GetContact(Trim(Tour.TPlayName(L)), False, False, False, True) = "XXX" Then Exit Sub
+        With FargoCSV
+            AppendElo(Trim(Str(TodayNum)) & Format(Now, "HHmm") & "," & Trim(Mid(Tour.MachStartAt(g), 43, 12)).Replace(",", " ") & "," & .Player1Name & "," & Trim(Tour.TPlayName(W)) & "," & EloW & "," & .Player1City & "," & .Player1State & "," & .Player1Cell & "," & .Player1Email & "," _
+                & .Player2Name & "," & Trim(Tour.TPlayName(L)) & "," & EloL & "," & .Player2City & "," & .Player2State & "," & .Player2Cell & "," & .Player2Email & "," _
+                & GW & "," & GL & "," & ReturnGame() & "," & Trim(MyHall.Hall).Replace(",", " ") & "," & Trim(Tour.Tname).Replace(",", " ") & "," & MakeDate(Tour.EventDate, True).Replace(",", " ") & "," & Pool.RTtheTID("") & ",,")
+        End With
+        ' The step of EloCurrentFromCSV: K = 7 + 4 per game, at most 30, and an expected score on a 333 scale.
+        Dim K As Double = 7 + (GW + GL) * 4
+        If K > 30 Then K = 30
+        Dim E1 As Double = 10 ^ (Val(EloW) / 333) / (10 ^ (Val(EloW) / 333) + 10 ^ (Val(EloL) / 333))
+        Dim NewElo() As Integer = {CInt(Val(EloW) + K * (GW / (GW + GL) - E1)), CInt(Val(EloL) + K * (GL / (GW + GL) - (1 - E1)))}
+        Dim x As Short = 0
+        For Each i As Short In {W, L}
+            Tour.GameComment(i) = Mid(Tour.GameComment(i).PadRight(130), 1, 130) & Trim(Str(NewElo(x))).PadRight(5, " "c) & Mid(Tour.GameComment(i), 136)
+            If Tour.TcalcRando = 6 Then Tour.Tskill(i) = NewElo(x)
+            x += 1
+        Next
+        Exit Sub
+problem:
+        ErrorNotice(Err.Number, GetCurrentMethod.Name)
+    End Sub
     Public Function IsTidAlreadyLog(TheTid As String) As Boolean '   To make sure the tid is not already in ELO log when sent by another pool game
         ' Searches the in-memory EloLogAll, not the file on disk.
         strReader = New StringReader(EloLogAll)

@@ -356,4 +356,16 @@ ErrorHandler:
 
     End Function
 
+    ' Under Mono a dialog that disposes itself while its ShowDialog loop still runs leaves that loop running on a
+    ' dead window, and the main window with it: the dialog is disposed once its loop has ended (no longer Modal).
+    Public Sub DisposeLater(ByVal f As Form)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 1}
+        AddHandler t.Tick, Sub()
+                               If f.Modal Then Exit Sub
+                               t.Dispose()
+                               f.Dispose()
+                           End Sub
+        t.Start()
+    End Sub
+
 End Module

@@ -543,7 +543,7 @@ CatchIt:
         End If
         SaveSettings(False)
         SaveNewSet()
-        BeginInvoke(New MethodInvoker(AddressOf Dispose))
+        DisposeLater(Me)
     End Sub
 
     Private Sub NewBanner_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -324,6 +324,10 @@ Partial Public Class Pool
         chkKO.Checked = Not Tour.TkickOut
         LoadPosition(False)
         UpTime()
+        lblGuyLate.Visible = False
+        For s = FirstRootVisible To FirstRootVisible + Bk - 1
+            If Tour.Tstatus = 1 And IsBye(s) Then lblGuyLate.Visible = True
+        Next
         Exit Sub
 L0:     ErrorNotice(Err.Number, "Bracket")
         Resume Next
@@ -507,6 +511,7 @@ L0:     ErrorNotice(Err.Number, "Bracket")
         End If
         If Tour.TWinScore(g) = 0 Then Tour.TWinScore(g) = -1 : Tour.TLoseScore(g) = -1
         ClearCall(PlayRoot(Slot).Text)
+        If EloRateON And Tour.TWinScore(g) > 0 And Not IsTourSim Then AppendEloGame(LineOf(PlayRoot(Slot).Text), LineOf(PlayRoot(Partner(Slot)).Text), g)
         If ChipSession() Then
             ChipDefaultNo()
             ChipCommit(Slot)
@@ -658,7 +663,8 @@ L0:     ErrorNotice(Err.Number, "UpTime")
             .CardDat.MenuSelectX = CardData.MenuSelectX
             .CardDat.Alias1 = a1 : .CardDat.Alias2 = a2
             .CardDat.Fname1 = CardData.Fname1 : .CardDat.Fname2 = CardData.Fname2
-            .CardDat.Race = CardData.Race : .CardDat.Line1 = CardData.Line1 : .CardDat.Line2 = CardData.Line2
+            .CardDat.Race = CardData.Race : .CardDat.Line1 = LineOf(a1) : .CardDat.Line2 = LineOf(a2)
+            .CardDat.FileID1 = Tour.TPlayNameMainID(.CardDat.Line1) : .CardDat.FileID2 = Tour.TPlayNameMainID(.CardDat.Line2)
             .CardDat.Skill1 = CardData.Skill1 : .CardDat.Skill2 = CardData.Skill2
             .lblCA1.Text = a1 : .lblCA2.Text = a2
             .lblMatchNumber.Text = "#" & GameID(CardData.MenuSelectX)

@@ -320,7 +320,7 @@ L0:
 
     Public Function IsFirstMatch() As Short
         ' 1: player 1 of the current match plays his first match of the event, 2: player 2, 3: both.
-        Dim t As Short = TopPlayID(CardData.MatchNumber)
+        Dim t As Short = TopOf(CardData.MenuSelectX)
         Return IIf(NoMatchYet(PlayRoot(t).Text, t), 1, 0) + IIf(NoMatchYet(PlayRoot(Partner(t)).Text, t), 2, 0)
     End Function
 

@@ -65,6 +65,7 @@ Partial Public Class Pool
             FileClose(1)
         End If
         If Tour.Tstatus > 0 Then LoadBracket()
+        UpdateELOicon()
         Present()
         Return True
 L0:
@@ -124,7 +125,7 @@ L0:
 
     Public Sub BackMyBase(ByVal b1 As Boolean, ByVal b2 As Boolean)
         On Error GoTo L0
-        Dim ZipName As String = Trim(SessionUser).PadRight(12, " "c) & Trim(Str(SOFTIDV3)) & ".zip"
+        Dim ZipName As String = "BU_" & Trim(SessionUser).PadRight(12, " "c) & Trim(Str(SOFTIDV3)) & ".zip"
         If FluentUp = False Then
             RC = MsgBox("The online backup is not available at this time.", MsgBoxStyle.OkOnly, GameName)
             Exit Sub

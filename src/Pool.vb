@@ -528,6 +528,21 @@ L0:     ErrorNotice(Err.Number, "MakeNumExp")
         SQLbase.ShowDialog()
     End Sub
 
+    ' "Select Player..." (top-left of the bracket while a bye is open): the player database for a late entry,
+    ' whose Late Entry button stages the loaded player here; the X drops the staged one.
+    Private Sub lblGuyLate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblGuyLate.Click
+        PickLate = True
+        SQLbase.cmdLate.Visible = True
+        SQLbase.ShowDialog()
+    End Sub
+
+    Private Sub lblKillLate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblKillLate.Click
+        lblGuyLate.Text = "Select Player..."
+        lblGuyLate.Tag = 0
+        lblKillLate.Visible = False
+        PickLate = False
+    End Sub
+
     Private Sub mnuFindPlayer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuFindPlayer.Click
         frmFindPlayer.ShowDialog()
     End Sub
@@ -605,6 +620,14 @@ L0:     ErrorNotice(Err.Number, "MakeNumExp")
 
     Private Sub mnuEloControl_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuEloControl.Click
         frmELOControl.ShowDialog()
+    End Sub
+
+    ' The FargoRate bullet of the status bar opens the submission check of the event.
+    Private Sub labFBullet_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles labFBullet.Click
+        FromPoolBulletClick = True
+        Fargo.Show()
+        Fargo.QuickCheckStatus(True, False, False, False)
+        FromPoolBulletClick = False
     End Sub
 
     Private Sub mnuSMS_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSMS.Click

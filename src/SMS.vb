@@ -30,7 +30,7 @@ Public Class SMS
 	Private Sub SMS_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 		' The tip window is disposed together with this form when it is showing.
 		If TipOn Then DidYou.Dispose()
-		BeginInvoke(New MethodInvoker(AddressOf Dispose))
+		DisposeLater(Me)
 	End Sub
 	Private Function CleanString(ByVal TempTxt As String) As String
 		TempTxt = TempTxt.Replace("&", "and") ' an amp kills the textbox

@@ -276,7 +276,7 @@ Partial Public Class SQLdata
             EnteringLate = False
             SQLbase.cmdLate.Visible = False
             UnBlockDatabase()
-            Me.Hide()
+            Close()
         End If
     End Sub
 

@@ -43,7 +43,7 @@ Public Class frmAttend
     End Sub
 
     Private Sub frmAttend_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dispose()
+        DisposeLater(Me)
     End Sub
 
     Private Sub frmAttend_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
@@ -208,7 +208,7 @@ ErrorRoutine:
         Exit Sub
 Whatever:
         RC = MsgBox("Error recording Check-In/Out.  Closing attendance window.", , GameName)
-        Dispose()
+        Close()
         Resume Next
     End Sub
     Private Sub UpdateAllMark()

@@ -12,7 +12,7 @@ Public Class frmBuyBack
     Dim PlayerVSDeciding As Short = Pool.Partner(PlayerDeciding)
 
     Private Sub frmBuyBack_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        BeginInvoke(New MethodInvoker(AddressOf Dispose))
+        DisposeLater(Me)
     End Sub
     Private Sub frmBuyBack_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Resume Next reports a failing statement and carries on with the next one, so the form

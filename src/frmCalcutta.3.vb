@@ -385,7 +385,7 @@ LoadCalcutta:
 
 
     Private Sub frmCalcutta_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        MyBase.Dispose()
+        DisposeLater(Me)
     End Sub
 
     Private Sub imaHelp_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles imaHelp.Click

@@ -9,7 +9,7 @@ Public Class frmELOselect
             Newset.ShortVar(7) = Val(txtTopDisplay.Text)
             SaveNewSet()
         End If
-        Me.Dispose()
+        DisposeLater(Me)
         Pool.Focus()
     End Sub
 

@@ -31,7 +31,7 @@ Partial Public Class frmFennerenRating
                 Exit Sub
             End If
         End If
-        Me.Dispose()
+        DisposeLater(Me)
     End Sub
 
     Private Sub frmFennerenRating_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load

@@ -1,7 +1,7 @@
 Public Class frmFindPlayer
 
     Private Sub frmFindPlayer_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        BeginInvoke(New MethodInvoker(AddressOf Dispose))
+        DisposeLater(Me)
     End Sub
 
     Private Sub frmFindPlayer_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -92,7 +92,7 @@ Public Class frmHistory
     End Function
 
     Private Sub frmHistory_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        BeginInvoke(New MethodInvoker(AddressOf Dispose))
+        DisposeLater(Me)
     End Sub
 
     Private Sub LoadPLayerData(ByVal TheAlias As String)

@@ -284,7 +284,7 @@ RRError:
     Private Sub frmLGscore_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' After a database failure the card is not saved. The flag is reset, file 6 closed and the
         ' form disposed.
-        If BadDataBaseCrash Then BadDataBaseCrash = False : FileClose(6) : Pool.HighlightMatch(False, 0) : BeginInvoke(New MethodInvoker(AddressOf Dispose)) : Exit Sub
+        If BadDataBaseCrash Then BadDataBaseCrash = False : FileClose(6) : Pool.HighlightMatch(False, 0) : DisposeLater(Me) : Exit Sub
         ' The manager comment fills the first 125 characters of GameComment, and the text from 126
         ' on is kept. A note "Late" is stored as "Late" plus 121 spaces, followed by the old tail.
         RegisterAction() : LGX = CShort(Me.Left) : LGY = CShort(Me.Top) : LGscoreIsUp = False : Tour.GameComment(RoundMatchNUmber) = Trim(txtMgrCom.Text).PadRight(125, " "c) & Mid(Tour.GameComment(RoundMatchNUmber), 126)
@@ -311,7 +311,7 @@ RRError:
         Pool.SaveTour(False, False, False)
         If RefreshScrollingStatOnExit Then Pool.PrepLabel(True, False)
         Pool.HighlightMatch(False, 0) : FileClose(6) : If TipOn Then DidYou.Dispose()
-        BeginInvoke(New MethodInvoker(AddressOf Dispose)) 'if this line is not included, the form will never really close
+        DisposeLater(Me) 'if this line is not included, the form will never really close
     End Sub
     Private Sub LoadTLM()
         ' Copies TL1 to TL10 from whatever record was last read into PlayM.

@@ -4,7 +4,7 @@ Imports Microsoft.Win32
 Public Class frmMember
 	Inherits System.Windows.Forms.Form
 	Private Sub frmMember_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        BeginInvoke(New MethodInvoker(AddressOf Dispose))
+        DisposeLater(Me)
 	End Sub
 	Private Sub frmMember_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Left = (Lwidth - Me.Width) / 2

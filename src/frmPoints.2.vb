@@ -60,7 +60,7 @@ Partial Public Class frmPoints
     End Sub
 
     Private Sub frmPoints_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        BeginInvoke(New MethodInvoker(AddressOf Dispose))
+        DisposeLater(Me)
     End Sub
 
     Private Sub frmPoints_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress

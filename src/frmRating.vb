@@ -334,7 +334,7 @@ L1:     ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod().
         Else
             Pool.UpdateTableTime(0, False)
         End If
-        Me.Dispose()
+        DisposeLater(Me)
     End Sub
 
     Private Sub frmRating_Load(sender As Object, e As EventArgs) Handles MyBase.Load

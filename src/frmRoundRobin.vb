@@ -177,7 +177,7 @@ L0:     ErrorNotice(Err.Number, "LoadBull")
     End Sub
 
     Private Sub frmWheel_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        BeginInvoke(New MethodInvoker(AddressOf Dispose))
+        DisposeLater(Me)
     End Sub
     Public Sub Enjoy(ByRef MyPic As Short)
         On Error GoTo L0

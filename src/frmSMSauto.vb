@@ -18,6 +18,7 @@ Public Class frmSMSauto
         Me.Icon = Pool.Icon
 
         Text = MeText() & " / Auto-Text report"
+        If Not Directory.Exists(MainSMS) Then MainSMS = Mid(MainSMS, 3) '   Mono knows no drive letter: the same folder from the root
 
         lstFolder.DataSource = New DirectoryInfo(MainSMS).GetDirectories
         lstFolder.DisplayMember = "Name"
@@ -31,7 +32,7 @@ Public Class frmSMSauto
     End Sub
 
     Private Sub frmSMSauto_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        Dispose()
+        DisposeLater(Me)
     End Sub
 
     Private Sub butLog_Click(ByVal sender As Object, ByVal e As EventArgs) Handles butLog.Click
@@ -91,9 +92,9 @@ Public Class frmSMSauto
             RC = MsgBox("Select a user.", MsgBoxStyle.OkOnly, GameName)
             Exit Sub
         End If
-        UserFolder = MainSMS + lstFolder.SelectedItem.ToString + "\" + lstFolder.SelectedItem.ToString + "_SMS.txt"
-        UserDirOnly = MainSMS + lstFolder.SelectedItem.ToString + "\"
-        UserName = lstFolder.SelectedItem.ToString
+        UserFolder = MainSMS + lstFolder.Text + "\" + lstFolder.Text + "_SMS.txt"
+        UserDirOnly = MainSMS + lstFolder.Text + "\"
+        UserName = lstFolder.Text
         Label3.Text = "AUTO-TEXT USAGE STATEMENT / " + UserName
         ClearInter()
         AddNewFiles()

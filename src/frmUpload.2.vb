@@ -210,6 +210,6 @@ PictSkip:
     End Sub
     Private Sub frmUpload_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The form is disposed whenever it closes, so it cannot be shown again after that.
-        BeginInvoke(New MethodInvoker(AddressOf Dispose))
+        DisposeLater(Me)
     End Sub
 End Class

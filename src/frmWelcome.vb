@@ -72,7 +72,7 @@ Friend Class frmWelcome
 	End Sub
 
 	Private Sub frmWelcome_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-		BeginInvoke(New MethodInvoker(AddressOf Dispose))
+		DisposeLater(Me)
 	End Sub
 
 	Private Sub frmWelcome_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load

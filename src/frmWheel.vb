@@ -200,7 +200,7 @@ L0:
 
 
     Private Sub frmWheel_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        BeginInvoke(New MethodInvoker(AddressOf Dispose))
+        DisposeLater(Me)
     End Sub
 
     Private Sub Enjoy(ByRef MyPic As Short)

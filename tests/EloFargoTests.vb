@@ -121,6 +121,7 @@ Public Class EloFargoTests
         Dim dbLength As Long = New FileInfo(db).Length
         Dim report As String = GamePath & HTMLPath & "temp.html"
         If File.Exists(report) Then File.Delete(report)
+        If File.Exists(log) Then File.Move(log, log & ".was")
         Try
             ' Nothing logged yet: no report.
             Dim f As Form = Opens(Sub() w.mnuEloStanding.PerformClick())
@@ -146,6 +147,7 @@ Public Class EloFargoTests
             Assert.Matches("<TD align='center'>2-</TD><TD align='center'>479</TD><TD>eloJoe", html)
         Finally
             File.Delete(log)
+            If File.Exists(log & ".was") Then File.Move(log & ".was", log)
             Using s As New FileStream(db, FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite)
                 s.SetLength(dbLength)
             End Using
@@ -285,6 +287,223 @@ Public Class EloFargoTests
                      Tour.TPlayName(1) = was(0) : Tour.TPlayName(2) = was(1) : Tour.TPlayNameMainID(1) = was(2) : Tour.TPlayNameMainID(2) = was(3)
                      Tour.GameComment(1) = was(4) : Tour.GameComment(2) = was(5)
                  End Sub)
+        End Try
+    End Sub
+
+    ' An event drawn the way frmMemTour.AssignGo draws it: eloBob (Elo 400), eloAl (500) and eloJoe (480), each with a
+    ' record of the player database, single elimination; eloAl and eloJoe meet first. Returns the database's length.
+    Private Shared Function DrawEloEvent(w As Pool) As Long
+        Dim db As String = GamePath & DataPath & "player.ipp"
+        Dim dbLength As Long = New FileInfo(db).Length
+        OnUI(Sub()
+                 FileOpen(20, db, OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, Len(PlayM))
+                 Dim n As Integer = CInt(LOF(20) \ Len(PlayM))
+                 Tour = New TourDetail
+                 Tour.Initialize()
+                 Tour.Tname = "Elo Cup" : Tour.TourName = "Elo Cup" : Tour.Tid = "2612151400777"
+                 Tour.TourFullPath = Path.Combine(Path.GetTempPath(), "EloCup.tmn")
+                 Tour.Tsingle = 1 : Tour.TGameType = 2 : Tour.EventDate = TodayNum
+                 Dim K As Short = 0
+                 For Each a As String In {"eloBob", "eloAl", "eloJoe"}
+                     Dim p As New PlInfo
+                     p.NickName = a : p.FullName = a & " Player" : p.City = "Town" : p.State = "ST" : p.Handicap = 5
+                     n += 1 : K += 1
+                     FilePut(20, p, n)
+                     Tour.TPlayName(K) = a : Tour.TPlayNameMainID(K) = n : Tour.TPlayFullName(K) = a & " Player"
+                     Tour.GameComment(K) = Space(130) & {"400", "500", "480"}(K - 1).PadRight(5)
+                 Next
+                 FileClose(20)
+                 HowManyRecordInDatabase = n
+                 Player = 3
+                 w.Startup(False)
+                 SetByeLine(3)
+                 For K = 1 To 3
+                     w.SetRoot(StartList(K), 0)
+                     w.PlayRoot(StartList(K)).Text = Tour.TPlayName(UpLine(K))
+                 Next
+                 w.PrepLabel(False, False)
+                 For K = 4 To 128
+                     w.SetRoot(StartList(K), 6)
+                     w.PlayRoot(StartList(K)).Text = ByeName
+                 Next
+                 w.PrepTour(3, True, False)
+                 w.AssignBye(False)
+                 Tour.TDefinition(3) = strIPVersionShort
+             End Sub)
+        Return dbLength
+    End Function
+
+    ' The slot of eloAl in the game ready to play.
+    Private Shared Function AlsSlot(w As Pool) As Short
+        Dim s As Short = OnUI(Function() Enumerable.Range(1, 510).Select(Function(x) CShort(x)).First(Function(x) w.PlayRoot(x).Visible AndAlso w.PlayRoot(x).BackColor = SchemeCol(2) AndAlso x Mod 2 = 1 AndAlso w.PlayRoot(x + 1).BackColor = SchemeCol(2)))
+        If OnUI(Function() w.PlayRoot(s).Text) <> "eloAl" Then s += 1S
+        Assert.Equal("eloAl", OnUI(Function() w.PlayRoot(s).Text))
+        Return s
+    End Function
+
+    Private Shared Sub UndoEloEvent(w As Pool, dbLength As Long)
+        Using s As New FileStream(GamePath & DataPath & "player.ipp", FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite)
+            s.SetLength(dbLength)
+        End Using
+        OnUI(Sub() w.ResetOperatingVariable())
+        File.Delete(Path.Combine(Path.GetTempPath(), "EloCup.tmn"))
+    End Sub
+
+    ' With Elo tracking on (as the draw sets it), each result recorded with its games through the bracket menu goes to
+    ' the Elo log at the Elo both players play at, and both go on at their new Elo (500 beats 480 7-5: 501 and 479);
+    ' the event opened again keeps its tracking; a result recorded without its games is not logged.
+    <Fact>
+    Public Sub RecordedGamesOfAnEloEventGoToTheLog()
+        Dim w As Pool = Program.Window()
+        Dim log As String = GamePath & EloLogPath & SessionUser & "_EloLog" & IngX
+        Dim was As Object() = OnUI(Function() New Object() {EloRateON, Setting.Confirm, HowManyRecordInDatabase})
+        If File.Exists(log) Then File.Move(log, log & ".was")
+        Dim dbLength As Long = DrawEloEvent(w)
+        Try
+            OnUI(Sub()
+                     EloRateON = True : Setting.Confirm = True
+                 End Sub)
+            ' eloAl beats eloJoe 7-5, then beats eloBob with no games kept.
+            For Each score As String In {"7-5", ""}
+                Dim s As Short = AlsSlot(w)
+                OnUI(Sub() w.GetType().GetMethod("PlayRoot_MouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w, {w.PlayRoot(s), New MouseEventArgs(MouseButtons.Right, 1, 2, 2, 0)}))
+                Answer(Opens(Sub() w.mnuRecord.PerformClick()), "Yes")
+                Dim ask As Form = Nothing
+                WaitFor(Function()
+                            ask = OnUI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso Not TypeOf x Is Pool AndAlso x.Controls.OfType(Of TextBox)().Any()))
+                            Return ask IsNot Nothing
+                        End Function)
+                ask.Invoke(Sub()
+                               ask.Controls.OfType(Of TextBox)().First().Text = score
+                               ask.Controls.OfType(Of Button)().First(Function(x) x.Text.Contains("OK")).PerformClick()
+                           End Sub)
+                WaitFor(Function() OnUI(Function() w.PlayRoot(s).BackColor = SchemeCol(4)))
+                If score <> "" Then
+                    OnUI(Sub()
+                             EloRateON = False
+                             Assert.True(w.OpenTour(Tour.TourFullPath))
+                         End Sub)
+                    Assert.True(EloRateON)
+                End If
+            Next
+            Dim lines() As String = File.ReadAllLines(log)
+            Assert.Equal(2, lines.Length)
+            Dim t() As String = Split(lines(1), ",")
+            Assert.Equal(25, t.Length)
+            Assert.Equal({"eloAl", "500", "eloJoe", "480", "7", "5", "Elo Cup", "2612151400777"}, {t(3), t(4), t(10), t(11), t(16), t(17), t(20), t(22)})
+            Assert.Equal({"eloAl Player", "Town", "ST"}, {t(2), t(5), t(6)})
+            Assert.Equal(TodayNum, CInt(Val(Mid(t(0), 1, Len(t(0)) - 4))))
+            Assert.Equal({400, 501, 479}, OnUI(Function() New Integer() {Val(Mid(Tour.GameComment(1), 131, 5)), Val(Mid(Tour.GameComment(2), 131, 5)), Val(Mid(Tour.GameComment(3), 131, 5))}))
+        Finally
+            If File.Exists(log) Then File.Delete(log)
+            If File.Exists(log & ".was") Then File.Move(log & ".was", log)
+            UndoEloEvent(w, dbLength)
+            OnUI(Sub()
+                     EloRateON = was(0) : Setting.Confirm = was(1) : HowManyRecordInDatabase = was(2)
+                 End Sub)
+        End Try
+    End Sub
+
+    ' A finished event: the FargoRate bullet of the status bar opens its submission check; once submitted, its
+    ' results are exported by hand to <TID>_Submitted.csv, one row a game with its players and games won.
+    <Fact>
+    Public Sub FargoBulletChecksTheEventAndExportsItsCsv()
+        Dim w As Pool = Program.Window()
+        Dim was As Object() = OnUI(Function() New Object() {FarGOenabled, HowManyRecordInDatabase, VersionForSubmit, EloRateON})
+        Dim csv As String = GamePath & HTMLPath & "2612151400777_Submitted" & IngX
+        Dim dbLength As Long = DrawEloEvent(w)
+        Try
+            OnUI(Sub()
+                     FarGOenabled = True : Tour.TDefinition(3) = 4100 : Tour.TRecordGame = True : EloRateON = False
+                 End Sub)
+            For Each score As Integer() In {New Integer() {7, 5}, New Integer() {7, 2}}
+                Dim s As Short = AlsSlot(w)
+                OnUI(Sub()
+                         Dim g As Short = w.GameID(IIf(s Mod 2 = 0, s - 1, s))
+                         Tour.TWinScore(g) = score(0) : Tour.TLoseScore(g) = score(1)
+                         w.mnuWinGo(False, s, False)
+                     End Sub)
+            Next
+            OnUI(Sub() w.labFBullet.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w.labFBullet, {EventArgs.Empty}))
+            Assert.True(OnUI(Function() Fargo.Visible))
+            Dim info As String = OnUI(Function() Fargo.txtInfo.Text)
+            Assert.Contains("less than " & MinPlayerForSubmission & " participants", info)
+            Assert.False(OnUI(Function() Fargo.lblSubmit.Enabled))
+            ' Submitted (the online side, issue [online]): the export is offered.
+            OnUI(Sub()
+                     Tour.TDefinition(1) = TodayNum : VersionForSubmit = "2222"
+                     w.labFBullet.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w.labFBullet, {EventArgs.Empty})
+                 End Sub)
+            Assert.True(OnUI(Function() Fargo.lblExportCSV.Visible))
+            Answer(Opens(Sub() Fargo.Invoke(Raise(Fargo.lblExportCSV, "OnClick", EventArgs.Empty))), "OK")
+            Dim rows() As String = File.ReadAllLines(csv)
+            Assert.Equal(3, rows.Length)
+            Assert.Contains(rows, Function(r) r.StartsWith("eloAl Player,eloJoe Player,7,5,"))
+            Assert.Contains(rows, Function(r) r.StartsWith("eloAl Player,eloBob Player,7,2,"))
+        Finally
+            UndoEloEvent(w, dbLength)
+            OnUI(Sub()
+                     FarGOenabled = was(0) : HowManyRecordInDatabase = was(1) : VersionForSubmit = was(2) : EloRateON = was(3)
+                     Fargo.Hide()
+                 End Sub)
+            If File.Exists(csv) Then File.Delete(csv)
+        End Try
+    End Sub
+
+    ' Elo maintenance, compile of one user's log from the folder picked in the folder list: each match's pre-match Elo
+    ' follows the outcome of the matches before it (500 beats 480 7-5, so the next match is at 501 and 479).
+    <Fact>
+    Public Sub EloControlCorrectsAUsersLogInMatchOrder()
+        Dim w As Pool = Program.Window()
+        Dim top As String = Path.Combine(GamePath, "EloTest")
+        Dim hall As String = Path.Combine(top, "Hall1", "single")
+        Directory.CreateDirectory(hall)
+        File.WriteAllLines(Path.Combine(hall, "bob_EloLog.csv"), {"MatchDate/time,Match,Winner Name,Winner Alias,Elo-R,City,State,Cell,Email,Loser Name,Loser Alias,Elor-R,City,State,Cell,Email,Winner Games Won,Loser Games Won,Game,Hall,Event Name,Event Date,TID,,",
+                                                                    EloLine("91001430", "eloAl", "500", "eloJoe", "480", 7, 5, "T7"), EloLine("91002000", "eloJoe", "480", "eloAl", "500", 7, 3, "T7")})
+        Try
+            Dim f As Form = Opens(Sub() w.mnuEloControl.PerformClick())
+            Assert.Equal("frmELOControl", f.Name)
+            Dim dir As ListBox = f.Invoke(Function() Ctl(Of ListBox)(f, "Dir1"))
+            f.Invoke(Sub()
+                         dir.GetType().GetProperty("Path").SetValue(dir, top)
+                         dir.SelectedIndex = dir.Items.Count - 1
+                         Ctl(Of TextBox)(f, "txtEloUser").Text = "bob"
+                     End Sub)
+            Press(f, "cmdCorrectSingle")
+            Assert.Contains("bob has been corrected.", CType(f.Invoke(Function() Ctl(Of ListBox)(f, "lstReporting").Items.Cast(Of String)().ToList()), List(Of String)))
+            Dim t() As String = Split(File.ReadAllLines(Path.Combine(hall, "bob_EloLog.csv"))(2), ",")
+            Assert.Equal({"eloJoe", "479", "eloAl", "501"}, {t(3), t(4), t(10), t(11)})
+            CloseIt(f)
+        Finally
+            Directory.Delete(top, True)
+        End Try
+    End Sub
+
+    ' The auto-text report of Elo maintenance on the folder of a customer: his new count files are added to his log,
+    ' then the texts sent, their cost, the payments and the balance owed are summed.
+    <Fact>
+    Public Sub AutoTextReportSumsACustomersLog()
+        Dim w As Pool = Program.Window()
+        Dim made As Boolean = Not Directory.Exists("/Users")
+        Dim bob As String = "/Users/smsadmin/OneDrive/Evledor/SMS/bob/"
+        Directory.CreateDirectory(bob)
+        Directory.CreateDirectory("/Users/smsadmin/OneDrive/Evledor/SMS/dump")
+        File.WriteAllLines(bob & "bob_SMS.txt", {"Date, Event, SMS, PER", (TodayNum - 40) & ",Spring Open,20,0.05", (TodayNum - 10) & ",Summer Open,30,0.05", (TodayNum - 5) & ",PAYMENT RCVD,1.00,"})
+        File.WriteAllText(bob & "att_bob_" & TodayNum & "143005.txt", TodayNum & ",Fall Open, 4,0.05" & vbCrLf)
+        Try
+            Dim f As Form = Opens(Sub() w.mnuEloControl.PerformClick())
+            Dim r As Form = Opens(Sub() f.Invoke(Raise(Ctl(Of Label)(f, "labSMS"), "OnClick", EventArgs.Empty)))
+            Assert.Equal("frmSMSauto", r.Name)
+            Dim list As ListBox = r.Invoke(Function() Ctl(Of ListBox)(r, "lstFolder"))
+            r.Invoke(Sub() list.SelectedIndex = Enumerable.Range(0, list.Items.Count).First(Function(i) CType(list.Items(i), DirectoryInfo).Name = "bob"))
+            Press(r, "butLoadUser")
+            Assert.Equal({"54", "2.70", "1.00", "1.70"}, CType(r.Invoke(Function() {"labTtlSent", "labTotalUse", "labTtlPayment", "labBalanceOwe"}.Select(Function(n) Ctl(Of Label)(r, n).Text).ToArray()), String()))
+            Assert.Equal(4, File.ReadAllLines(bob & "bob_SMS.txt").Length - 1)
+            CloseIt(r)
+            CloseIt(f)
+        Finally
+            Directory.Delete("/Users/smsadmin/OneDrive/Evledor/SMS", True)
+            If made Then Directory.Delete("/Users", True)
         End Try
     End Sub
 

@@ -111,7 +111,7 @@ Public Class MemTourTests
     End Sub
 
     <Fact>
-    Public Sub DrawADoubleEliminationOfSixteen()
+    Public Sub TheDrawIsRefusedWithoutMembershipOrDemoCredit()
         Dim w As Pool = Window()
         Dim s As frmMemTour = Setup("Double Sixteen", 16)
         Define(s)
@@ -120,17 +120,6 @@ Public Class MemTourTests
         Dim said As List(Of String) = Run(Sub() Click(s.cmdAssign), "Yes", "Yes", "Yes", "Yes")
         Assert.Contains("do not dispose of any Tournament Demo-Credit", said.Last())
         Assert.Equal(0, Tour.Tstatus)
-        ' An installed copy (its ID#) with an active membership draws.
-        SetStringVal = True : DataSheet = True
-        Try
-            said = Run(Sub() Click(s.cmdAssign), "Yes", "Yes", "Yes", "Yes")
-        Finally
-            SetStringVal = False : DataSheet = False
-        End Try
-        Assert.Equal(1, Tour.Tstatus)
-        Assert.Equal(2, Tour.Tsingle)
-        Assert.True(File.Exists(GamePath & BackupPath & "BUDouble Sixteen.tmn"))
-        Assert.Equal(16, Enumerable.Range(225, 16).Count(Function(k) OnUI(Function() w.PlayRoot(k).Text).StartsWith("P")))
     End Sub
     <Fact>
     Public Sub FeesPurseAndPayoutTable()

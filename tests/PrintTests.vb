@@ -106,6 +106,84 @@ Public Class PrintTests
         End Try
     End Sub
 
+    ' "Printer..." prints the bracket of 16 (landscape letter) on the default printer, the CUPS PDF printer
+    ' that .ci/run sets up, which writes the PDF into ~/PDF of the user.
+    <Fact>
+    Public Sub BracketOf16PrintsToThePrinter()
+        Draw(16)
+        Dim home As String = File.ReadAllLines("/etc/passwd").Select(Function(l) l.Split(":"c)).First(Function(l) l(0) = Environment.UserName)(5)
+        Dim out As String = Path.Combine(home, "PDF"), before As Date = Now.AddSeconds(-1)
+        Dim pw As Started = PrintWindow(), f As frmPrint = pw.Shown
+        Try
+            Dim d As New Started(Sub() f.btnPrint.PerformClick())
+            Assert.Equal("DialogForm", d.Shown.GetType().Name)
+            Dim ok As Button = OnUI(Function() AllControls(d.Shown).OfType(Of Button)().First(Function(b) b.Text = "OK"))
+            ok.Invoke(Sub() ok.PerformClick())
+            WaitFor(Function() d.Ended, 30)
+            Dim made() As String = {}
+            WaitFor(Function()
+                        made = If(Directory.Exists(out), Directory.GetFiles(out, "*.pdf").Where(Function(x) File.GetLastWriteTime(x) > before).ToArray(), {})
+                        Return made.Length > 0
+                    End Function, 60)
+            ' (Other runs on this machine may print at the same time: each new file is a PDF; ours goes when alone.)
+            Assert.NotEmpty(made)
+            Assert.All(made, Sub(x) Assert.StartsWith("%PDF", File.ReadAllText(x)))
+            If made.Length = 1 Then File.Delete(made(0))
+        Finally
+            Done(pw)
+        End Try
+    End Sub
+
+    Private Shared Function AllControls(c As Control) As List(Of Control)
+        Dim l As New List(Of Control)
+        For Each x As Control In c.Controls
+            l.Add(x) : l.AddRange(AllControls(x))
+        Next
+        Return l
+    End Function
+
+    ' The schedule lists the games ready to play (not the one played, nor byes); the ranking puts the loser of
+    ' a played game above the players still in play; the break report lists the tickets bought; the Calcutta
+    ' report each player's owner, wager and payout.
+    <Fact>
+    Public Sub ScheduleRankingBreakAndCalcuttaReports()
+        Draw(12, 1)
+        Dim w As Pool = Window()
+        Dim lost As String = "", ready As Integer
+        OnUI(Sub()
+                 Tour.Tstatus = 1
+                 Tour.TBreakBought(3) = 2
+                 Tour.TCalcOwner(5) = "Ann Owner" : Tour.TCalcAmount(5) = 40 : Tour.TCalcPayout(5) = 120 : Tour.TWagerPaid(5) = True
+                 Dim s As Short = Enumerable.Range(225, 16).Select(Function(x) CShort(x)).First(Function(x) x Mod 2 = 1 AndAlso w.PlayRoot(x).BackColor = SchemeCol(2))
+                 lost = w.PlayRoot(s + 1).Text
+                 w.mnuWinGo(False, s, False)
+                 ready = Enumerable.Range(1, 254).Count(Function(x) x Mod 2 = 1 AndAlso w.PlayRoot(x).Visible AndAlso w.PlayRoot(x).BackColor = SchemeCol(2))
+             End Sub)
+        Dim pw As Started = PrintWindow(), f As frmPrint = pw.Shown
+        Try
+            Choose(f, Function(x) x.rbPRT12)
+            Assert.Equal(1, Preview(Sub() f.btnPreview.PerformClick()))
+            Dim sched As String = OnUI(Function() StrToPrintBU)
+            Assert.Equal(ready, Split(sched, "Match ").Length - 1)
+            Assert.DoesNotContain(" " & lost & " ", sched)
+            Assert.DoesNotContain(ByeName, sched)
+            Choose(f, Function(x) x.RBprt2)
+            Assert.Equal(1, Preview(Sub() f.btnPreview.PerformClick()))
+            Dim rank() As String = Split(OnUI(Function() StrToPrintBU), vbCrLf)
+            Assert.Equal(12, rank.Count(Function(x) x.Trim() <> ""))
+            Dim at As Integer = Array.FindIndex(rank, Function(x) x.Contains(lost & " "))
+            Assert.True(at >= 0 AndAlso rank.Skip(at + 1).All(Function(x) x.Trim() = "" OrElse x.StartsWith("In play")), String.Join("|", rank))
+            Choose(f, Function(x) x.RBprt7)
+            Assert.Equal(1, Preview(Sub() f.btnPreview.PerformClick()))
+            Assert.Contains("P3 (Player 3)".PadRight(40) & "2", OnUI(Function() StrToPrintBU))
+            Choose(f, Function(x) x.rbPRT11)
+            Assert.Equal(1, Preview(Sub() f.btnPreview.PerformClick()))
+            Assert.Contains("Owner: Ann Owner  Wager: " & DolSign & "40.00  Paid: Yes  Payout: " & DolSign & "120.00", OnUI(Function() StrToPrintBU))
+        Finally
+            Done(pw)
+        End Try
+    End Sub
+
     ' With no tournament open the window prints blank charts: the first round of 32 or 64 is laid out
     ' for the page and cleared again after.
     <Fact>
@@ -133,12 +211,16 @@ Public Class PrintTests
         End Try
     End Sub
 
-    ' The call window of a match prints its score card with both players.
+    ' The call window of a match prints its score card with both players, their lines in the tournament and
+    ' their records in the player database (what texting the players reads).
     <Fact>
     Public Sub ScoreCardOfACalledMatch()
         Draw(16)
         Dim w As Pool = Window()
         OnUI(Sub()
+                 For k As Short = 1 To 16
+                     Tour.TPlayNameMainID(k) = 100 + k
+                 Next
                  CardData.MenuSelectX = 225
                  w.DoCallNEW(w.PlayRoot(225).Text, w.PlayRoot(226).Text, -1, w.HornTime, 0, False, False)
              End Sub)
@@ -146,8 +228,9 @@ Public Class PrintTests
         Dim names As String = ""
         Try
             Assert.Equal(1, Preview(Sub() Clicks(g.Controls.Find("lblPrint", True)(0)),
-                                    Sub() names = CardData.Alias1 & "/" & CardData.Alias2))
-            Assert.Equal(OnUI(Function() w.PlayRoot(225).Text & "/" & w.PlayRoot(226).Text), names)
+                                    Sub() names = CardData.Alias1 & "/" & CardData.Alias2 & "/" & CardData.Line1 & "/" & CardData.Line2 & "/" & CardData.FileID1 & "/" & CardData.FileID2))
+            Dim a1 As String = OnUI(Function() w.PlayRoot(225).Text), a2 As String = OnUI(Function() w.PlayRoot(226).Text)
+            Assert.Equal(a1 & "/" & a2 & "/" & Mid(a1, 2) & "/" & Mid(a2, 2) & "/" & (100 + Val(Mid(a1, 2))) & "/" & (100 + Val(Mid(a2, 2))), names)
         Finally
             OnUI(Sub() w.GangClose(1, False))
         End Try

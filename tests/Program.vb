@@ -53,12 +53,25 @@ Public Module Program
     End Function
 
     ' Closes a window that Opens returned the way the user does, with a posted WM_CLOSE: Mono's dialog loop then
-    ' sees the close before what the window's closing hands on (BeginInvoke) runs. Waits until it has gone.
+    ' sees the close before what the window's closing hands on (BeginInvoke) runs. Mono passes over a close while
+    ' another window counts as the active dialog, so the window is activated and the close asked again until it
+    ' has gone.
     Public Sub CloseIt(f As Form)
         Dim post = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethods(Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).First(Function(m) m.Name = "PostMessage" AndAlso m.GetParameters().Length = 4)
-        Dim h As IntPtr = CType(f.Invoke(Function() f.Handle), IntPtr)
-        post.Invoke(Nothing, {h, [Enum].ToObject(post.GetParameters()(1).ParameterType, &H10), IntPtr.Zero, IntPtr.Zero})
-        WaitFor(Function() f.IsDisposed OrElse Not f.Visible, 5)
+        For i As Integer = 1 To 5
+            If f.IsDisposed OrElse Not f.Visible Then Exit Sub
+            Dim h As IntPtr
+            Try
+                h = CType(f.Invoke(Function()
+                                       f.Activate()
+                                       Return f.Handle
+                                   End Function), IntPtr)
+            Catch ex As Exception When TypeOf ex Is ObjectDisposedException OrElse TypeOf ex Is InvalidOperationException
+                Exit Sub
+            End Try
+            post.Invoke(Nothing, {h, [Enum].ToObject(post.GetParameters()(1).ParameterType, &H10), IntPtr.Zero, IntPtr.Zero})
+            WaitFor(Function() f.IsDisposed OrElse Not f.Visible, 3)
+        Next
     End Sub
 
     ' Waits up to seconds for done to hold.
@@ -76,8 +89,14 @@ Public Module Program
     End Sub
 
     ' Closes the main window: Main returns. True when it did.
+    ' Windows the tests left hidden are disposed first: Mono would finalize them after Main, when their fonts are gone.
     Public Function Ends() As Boolean
-        OnUI(Sub() mainWindow.Close())
+        OnUI(Sub()
+                 For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot mainWindow).ToList()
+                     f.Dispose()
+                 Next
+                 mainWindow.Close()
+             End Sub)
         Return mainThread.Join(30000)
     End Function
 

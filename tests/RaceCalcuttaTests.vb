@@ -124,7 +124,11 @@ Public Class RaceCalcuttaTests
     <Fact>
     Public Sub RaceFromHandicapTable()
         Program.Window()
-        OnUI(Sub() Tour.TourFullPath = "")
+        ' The hall read again from its file (Organization Info does so) still holds the built-in NAPA matrix.
+        OnUI(Sub()
+                 Tour.TourFullPath = ""
+                 GetHall()
+             End Sub)
         Dim f As Form = Opens(Sub()
                                   PassTable = 1
                                   frmTable.SetTable(False)
@@ -244,6 +248,10 @@ Public Class RaceCalcuttaTests
     <Fact>
     Public Sub HandicapSelectedForTheEvent()
         SetupWith4()
+        Dim head As String = OnUI(Function()
+                                      Program.Window().ScoreANDrace()
+                                      Return Program.Window().labRaceHead.Text
+                                  End Function)
         Dim f As Form = Opens(Sub()
                                   PassTable = Tour.TPassTable
                                   frmTable.SetTable(False)
@@ -254,6 +262,8 @@ Public Class RaceCalcuttaTests
                  End Sub)
         Assert.False(f.Invoke(Function() f.Visible))
         Assert.Equal(4S, OnUI(Function() Tour.TPassTable))
+        Assert.Equal(OnUI(Function() HandiInfo(0, False)), OnUI(Function() Program.Window().labRaceHead.Text))
+        Assert.NotEqual(head, OnUI(Function() Program.Window().labRaceHead.Text))
         Dim t As TourDetail
         FileOpen(77, OnUI(Function() Trim(Tour.TourFullPath)), OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
         FileGet(77, t, -1)
@@ -309,5 +319,54 @@ Public Class RaceCalcuttaTests
         Assert.NotEqual("1", Mid(notes(4), 35, 1)) ' Dee never came
         Assert.True(f.Invoke(Function() f.Controls.Find("labAllOut", True)(0).Visible))
         CloseIt(f)
+    End Sub
+
+    ' A player's rating edited on his FargoRate card (bracket menu "Edit FargoRate Info..."): kept in the event and saved.
+    <Fact>
+    Public Sub PlayersRatingEditedFromTheBracket()
+        Draw8()
+        Dim w As Pool = Program.Window()
+        Dim db As String = OnUI(Function() GamePath & DataPath & "player.ipp")
+        Dim dbLength As Long = New FileInfo(db).Length
+        Dim was As Integer = OnUI(Function() HowManyRecordInDatabase)
+        Try
+            OnUI(Sub()
+                     Dim r As PlInfo = Nothing
+                     FileOpen(41, db, OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, Len(r))
+                     Dim rec As Integer = CInt(LOF(41) \ Len(r)) + 1
+                     r.NickName = "P1" : r.FullName = "Player 1" : r.Male = True : r.Handicap = 3
+                     r.AddInfo = "" : r.Last25match = "" : r.Street = ""
+                     FilePut(41, r, rec)
+                     FileClose(41)
+                     Tour.TPlayNameMainID(Array.IndexOf(Tour.TPlayName, "P1")) = rec
+                     HowManyRecordInDatabase = rec
+                     Tour.TDefinition(3) = strIPVersionShort
+                     ' Right-clicked on the bracket, as the menu is opened.
+                     Dim slot As Label = w.PlayRoot(Enumerable.Range(1, 511).First(Function(x) w.PlayRoot(x).Text = "P1"))
+                     GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(slot, {New MouseEventArgs(MouseButtons.Right, 1, 2, 2, 0)})
+                 End Sub)
+            Dim f As Form = Opens(Sub() w.mnuEditFargo.PerformClick())
+            Assert.Equal("frmRating", f.GetType().Name)
+            Settle(f)
+            f.Invoke(Sub()
+                         Find(f, "txtSkill1").Text = "650"
+                         Find(f, "txtSkill1").Focus()
+                         Find(f, "panGuard").Focus()
+                     End Sub)
+            Assert.Equal("650", f.Invoke(Function() Find(f, "lblSkill1").Text))
+            CloseIt(f)
+            Dim L As Short = OnUI(Function() CShort(Array.IndexOf(Tour.TPlayName, "P1")))
+            Assert.Equal("650", OnUI(Function() Mid(Tour.GameComment(L), 126, 3)))
+            Dim t As TourDetail
+            FileOpen(77, OnUI(Function() Trim(Tour.TourFullPath)), OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
+            FileGet(77, t, -1)
+            FileClose(77)
+            Assert.Equal("650", Mid(t.GameComment(L), 126, 3))
+        Finally
+            Using fs As New FileStream(db, FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite)
+                fs.SetLength(dbLength)
+            End Using
+            OnUI(Sub() HowManyRecordInDatabase = was)
+        End Try
     End Sub
 End Class

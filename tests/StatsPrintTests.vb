@@ -109,8 +109,9 @@ Public Class StatsPrintTests
     ' Answers the message box that is up with the button of that caption; returns its text (Mono's
     ' message box keeps it in a private field).
     Private Shared Function Answer(ByVal Caption As String) As String
-        Dim f As Form = WaitFor(Function(x) x.GetType().Name.Contains("MessageBox"))
-        Assert.NotNull(f)
+        Assert.NotNull(WaitFor(Function(x) x.GetType().Name.Contains("MessageBox")))
+        ' The newest one, should an earlier box still be up.
+        Dim f As Form = OnUI(Function() Application.OpenForms.Cast(Of Form)().Last(Function(x) x.Visible AndAlso x.GetType().Name.Contains("MessageBox")))
         Dim Text As String = f.Invoke(Function() String.Join(" ", f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))))
         Dim b As Button = f.Invoke(Function() Flat(f).OfType(Of Button).First(Function(x) x.Text.Replace("&", "") = Caption))
         b.Invoke(Sub() b.PerformClick())
@@ -136,6 +137,9 @@ Public Class StatsPrintTests
         Try
             WaitUntil(Function() Rows(p.GridTour).Count = 3 AndAlso OnUI(Function() p.GridPlay.Visible))
             Assert.Equal(3, Rows(p.GridTour).Count)
+            ' The hall's default points tables, set on the program's first start (LoadDefPoint).
+            Assert.Equal({6, 5, 4, 2, 1, 1, 1, 1}, OnUI(Function() p.ND.Skip(1).Select(Function(n) CInt(n.Value)).ToArray()))
+            Assert.Equal({6, 5, 4, 3, 2, 1, 1, 1, 1, 1, 1, 1, 1, 1}, OnUI(Function() p.NDD.Skip(1).Select(Function(n) CInt(n.Value)).ToArray()))
             Dim Table() As Integer = {10, 7, 5, 3, 1, 0, 0, 0}
             p.Invoke(Sub()
                          For i As Integer = 1 To 8 : p.ND(i).Value = Table(i - 1) : Next
@@ -162,8 +166,9 @@ Public Class StatsPrintTests
             Assert.Equal("Total Points: 15", OnUI(Function() p.labPoint.Text))
 
             ' Its print preview (with no printer installed the program says so and prints nothing).
+            Dim HasPrinter As Boolean = Drawing.Printing.PrinterSettings.InstalledPrinters.Count > 0
             ClickOpens(p.picPrint2)
-            If Drawing.Printing.PrinterSettings.InstalledPrinters.Count > 0 Then
+            If HasPrinter Then
                 Dim Preview As Form = WaitFor(Function(x) TypeOf x Is PrintPreviewDialog)
                 Assert.NotNull(Preview)
                 CloseIt(Preview)
@@ -329,6 +334,38 @@ Public Class StatsPrintTests
             Assert.True(f.IsDisposed)
             Assert.Equal(237S, OnUI(Function() window.Flash1))
         Finally
+            OnUI(Sub() window.ResetOperatingVariable())
+        End Try
+    End Sub
+
+    ' Hard Copy Reports > Printer...: the roster of the open tournament goes through the print dialog to
+    ' the default printer (.ci/run makes it the CUPS PDF printer, which writes into ~/PDF of the user).
+    <Fact>
+    Public Sub RosterPrintsThroughThePrintDialogToThePrinter()
+        Dim window As Pool = Program.Window()
+        Data()
+        Dim Home As String = File.ReadAllLines("/etc/passwd").Select(Function(l) l.Split(":"c)).First(Function(l) l(0) = Environment.UserName)(5)
+        Dim Out As String = Path.Combine(Home, "PDF")
+        Dim Before As Date = Now.AddSeconds(-1)
+        Dim f As frmPrint = Nothing
+        Try
+            Assert.True(OnUI(Function() window.OpenTour(StatsFolder & "Gamma.tmn")))
+            f = Opens(Sub() window.mnuPrint.PerformClick(), 30)
+            Assert.IsType(Of frmPrint)(f)
+            f.Invoke(Sub() f.RBprt6.Checked = True)
+            ClickOpens(f.btnPrint)
+            ' Mono's print dialog (OK, Cancel, Help) on the default printer.
+            Dim d As Form = WaitFor(Function(x) x.GetType().Name = "DialogForm")
+            Assert.NotNull(d)
+            Dim Ok As Button = OnUI(Function() Flat(d).OfType(Of Button).First(Function(b) b.Text = "OK"))
+            Ok.Invoke(Sub() Ok.PerformClick())
+            WaitUntil(Function() Directory.Exists(Out) AndAlso Directory.GetFiles(Out, "*.pdf").Any(Function(x) File.GetLastWriteTime(x) > Before), 60)
+            Dim Made As String = If(Directory.Exists(Out), Directory.GetFiles(Out, "*.pdf").Where(Function(x) File.GetLastWriteTime(x) > Before).OrderBy(Function(x) File.GetLastWriteTime(x)).LastOrDefault(), Nothing)
+            Assert.NotNull(Made)
+            Assert.Equal("%PDF", File.ReadAllText(Made).Substring(0, 4))
+            File.Delete(Made)
+        Finally
+            If f IsNot Nothing Then CloseIt(f)
             OnUI(Sub() window.ResetOperatingVariable())
         End Try
     End Sub
