@@ -18,19 +18,7 @@ Public Class BracketTests
                  For K = 1 To n
                      Tour.TPlayName(K) = "P" & K : Tour.TPlayNameMainID(K) = K : Tour.TPlayFullName(K) = "Player " & K
                  Next
-                 Player = n
-                 w.Startup(False)
-                 SetByeLine(n)
-                 For K = 1 To n
-                     w.SetRoot(StartList(K), 0)
-                     w.PlayRoot(StartList(K)).Text = Tour.TPlayName(UpLine(K))
-                 Next
-                 w.PrepLabel(False, False)
-                 For K = n + 1 To 128
-                     w.SetRoot(StartList(K), 6)
-                     w.PlayRoot(StartList(K)).Text = ByeName
-                 Next
-                 w.PrepTour(n, True, False)
+                 Seat(w, n, True)
                  w.AssignBye(False)
              End Sub)
     End Sub
@@ -263,18 +251,7 @@ Public Class BracketTests
                  For K = 1 To n
                      Tour.TPlayName(K) = "C" & K : Tour.TPlayNameMainID(K) = K : Tour.TPlayFullName(K) = "Chip " & K : Tour.Tsex(K) = 1 : Tour.Tskill(K) = K
                  Next
-                 Player = n
-                 w.Startup(False)
-                 SetByeLine(n)
-                 For K = 1 To n
-                     w.SetRoot(StartList(K), 0)
-                     w.PlayRoot(StartList(K)).Text = Tour.TPlayName(UpLine(K))
-                 Next
-                 For K = n + 1 To 128
-                     w.SetRoot(StartList(K), 6)
-                     w.PlayRoot(StartList(K)).Text = ByeName
-                 Next
-                 w.PrepTour(n, True, False)
+                 Seat(w, n)
                  GoRound = 1
                  w.GoRoundRobin(GoRound)
                  Tour.EnableScheduling = True : Tour.TimeLock = 2

@@ -56,18 +56,7 @@ Public Class LGscoreTests
                      Tour.TPlayName(K) = "L" & K : Tour.TPlayNameMainID(K) = rec : Tour.TPlayFullName(K) = "League " & K : Tour.Tsex(K) = If(team > 0, 3, 1)
                  Next
                  FileClose(41)
-                 Player = n
-                 w.Startup(False)
-                 SetByeLine(n)
-                 For K = 1 To n
-                     w.SetRoot(StartList(K), 0)
-                     w.PlayRoot(StartList(K)).Text = Tour.TPlayName(UpLine(K))
-                 Next
-                 For K = n + 1 To 128
-                     w.SetRoot(StartList(K), 6)
-                     w.PlayRoot(StartList(K)).Text = ByeName
-                 Next
-                 w.PrepTour(n, True, False)
+                 Seat(w, n)
                  GoRound = 1
                  w.GoRoundRobin(GoRound)
                  w.AssignBye(False)

@@ -14,11 +14,14 @@ Public Class MemTourTests
     ' Runs work on the UI thread and answers the message boxes it raises (the next of answers, else the first
     ' button); an error box (MyMsgbox) is closed and noted as "ERROR: ...". Returns the texts shown.
     Friend Shared Function Run(work As Action, ParamArray answers() As String) As List(Of String)
-        Dim said As New List(Of String), done As Boolean = False, k As Integer = 0
+        Dim said As New List(Of String), done As Boolean = False, k As Integer = 0, failed As Exception = Nothing
         Dim before As List(Of Form) = OnUI(Function() Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToList())
+        ' An exception of the work is kept for the test, not left to end the program's message loop.
         Window().BeginInvoke(Sub()
                                  Try
                                      work()
+                                 Catch ex As Exception
+                                     failed = ex
                                  Finally
                                      done = True
                                  End Try

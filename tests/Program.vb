@@ -89,15 +89,40 @@ Public Module Program
     End Sub
 
     ' Closes the main window: Main returns. True when it did.
-    ' Windows the tests left hidden are disposed first: Mono would finalize them after Main, when their fonts are gone.
+    ' Seats Tour's first n players on the bracket and byes on the other seats, the way the draw does (UI thread).
+    Public Sub Seat(w As Pool, n As Short, Optional prepLabel As Boolean = False)
+        Player = n
+        w.Startup(False)
+        SetByeLine(n)
+        For K As Short = 1 To n
+            w.SetRoot(StartList(K), 0)
+            w.PlayRoot(StartList(K)).Text = Tour.TPlayName(UpLine(K))
+        Next
+        If prepLabel Then w.PrepLabel(False, False)
+        For K As Short = n + 1 To 128
+            w.SetRoot(StartList(K), 6)
+            w.PlayRoot(StartList(K)).Text = ByeName
+        Next
+        w.PrepTour(n, True, False)
+    End Sub
+
+    ' Mono's ShowDialog leaves each dialog owned by the window that was active, and a dialog that is never disposed
+    ' is finalized when the process ends, after its owner's fonts: that fails the run. So the dialogs still held
+    ' (My.Forms, open windows) are disposed, and the dropped ones finalized, while everything is alive.
     Public Function Ends() As Boolean
         OnUI(Sub()
-                 For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot mainWindow).ToList()
-                     f.Dispose()
+                 Dim all = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+                 Dim held = GetType(Pool).Assembly.GetType("WeldeRa.My.MyProject+MyForms").GetFields(all Or Reflection.BindingFlags.Instance).Where(Function(x) GetType(Form).IsAssignableFrom(x.FieldType)).Select(Function(x) CType(x.GetValue(WeldeRa.My.MyProject.Forms), Form)).Concat(
+                     GetType(Pool).Assembly.GetTypes().SelectMany(Function(t) t.GetFields(all Or Reflection.BindingFlags.Static)).Where(Function(x) GetType(Form).IsAssignableFrom(x.FieldType) AndAlso Not x.DeclaringType.ContainsGenericParameters).Select(Function(x) CType(x.GetValue(Nothing), Form)))
+                 For Each f As Form In held.Concat(Application.OpenForms.Cast(Of Form)()).Where(Function(x) x IsNot Nothing AndAlso x IsNot mainWindow).ToList()
+                     If Not f.IsDisposed Then f.Dispose()
                  Next
+                 GC.Collect() : GC.WaitForPendingFinalizers()
                  mainWindow.Close()
              End Sub)
-        Return mainThread.Join(30000)
+        Dim ended As Boolean = mainThread.Join(30000)
+        If ended Then mainWindow.Dispose() : GC.Collect() : GC.WaitForPendingFinalizers()
+        Return ended
     End Function
 
     Private Function Shown() As List(Of Form)

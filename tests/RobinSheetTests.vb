@@ -54,18 +54,7 @@ Public Class RobinSheetTests
                      Tour.TPlayName(K) = "R" & K : Tour.TPlayNameMainID(K) = K : Tour.TPlayFullName(K) = "Robin " & K
                      Tour.Tsex(K) = 1 : Tour.Tskill(K) = IIf(K Mod 2 = 0, 50, 30)
                  Next
-                 Player = 6
-                 w.Startup(False)
-                 SetByeLine(6)
-                 For K = 1 To 6
-                     w.SetRoot(StartList(K), 0)
-                     w.PlayRoot(StartList(K)).Text = Tour.TPlayName(UpLine(K))
-                 Next
-                 For K = 7 To 128
-                     w.SetRoot(StartList(K), 6)
-                     w.PlayRoot(StartList(K)).Text = ByeName
-                 Next
-                 w.PrepTour(6, True, False)
+                 Seat(w, 6)
                  GoRound = 1
                  w.GoRoundRobin(GoRound)
                  w.AssignBye(False)

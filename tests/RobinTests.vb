@@ -55,18 +55,7 @@ Public Class RobinTests
                  For K = 1 To n
                      Tour.TPlayName(K) = "R" & K : Tour.TPlayNameMainID(K) = K : Tour.TPlayFullName(K) = "Robin " & K : Tour.Tsex(K) = 1
                  Next
-                 Player = n
-                 w.Startup(False)
-                 SetByeLine(n)
-                 For K = 1 To n
-                     w.SetRoot(StartList(K), 0)
-                     w.PlayRoot(StartList(K)).Text = Tour.TPlayName(UpLine(K))
-                 Next
-                 For K = n + 1 To 128
-                     w.SetRoot(StartList(K), 6)
-                     w.PlayRoot(StartList(K)).Text = ByeName
-                 Next
-                 w.PrepTour(n, True, False)
+                 Seat(w, n)
                  GoRound = 1
                  w.GoRoundRobin(GoRound)
                  w.AssignBye(False)

@@ -3,50 +3,9 @@
 Public Class SqlDataTests
     Private Const Ch As Integer = 41
 
-    ' Runs work on the UI thread and answers the message boxes it raises (the next of answers, else the first
-    ' button); an error box (MyMsgbox) is closed and noted as "ERROR: ...". Returns the texts shown.
+    ' Runs work and answers its message boxes (MemTourTests.Run).
     Private Shared Function Run(work As Action, ParamArray answers() As String) As List(Of String)
-        Dim said As New List(Of String), done As Boolean = False, k As Integer = 0, failed As Exception = Nothing
-        Dim before As List(Of Form) = OnUI(Function() Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToList())
-        ' An exception of the work is kept for the test, not left to end the program's message loop.
-        Program.Window().BeginInvoke(Sub()
-                                         Try
-                                             work()
-                                         Catch ex As Exception
-                                             failed = ex
-                                         Finally
-                                             done = True
-                                         End Try
-                                     End Sub)
-        Dim limit As Date = Now.AddSeconds(60)
-        Do While Not done And Now < limit
-            Thread.Sleep(150)
-            Dim box As Form = Nothing
-            Try
-                box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible And Not before.Contains(x) And (x.GetType().Name = "MessageBoxForm" Or TypeOf x Is MyMsgbox))
-            Catch ex As InvalidOperationException
-            End Try
-            If box Is Nothing Then Continue Do
-            If TypeOf box Is MyMsgbox Then
-                said.Add("ERROR: " & MsgRecord)
-                box.Invoke(Sub() box.Close())
-                Continue Do
-            End If
-            said.Add(CStr(box.Invoke(Function() box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))))
-            Dim want As String = If(k < answers.Length, answers(k), "")
-            k += 1
-            box.Invoke(Sub()
-                           Dim bs As List(Of Button) = box.Controls.OfType(Of Button)().ToList()
-                           Dim pick As Button = If(bs.FirstOrDefault(Function(x) x.Text.Replace("&", "") = want), bs.First())
-                           pick.PerformClick()
-                       End Sub)
-        Loop
-        For Each t As String In said
-            Console.WriteLine("BOX: " & t.Replace(vbCrLf, " "))
-        Next
-        Assert.True(done, "still busy; boxes: " & String.Join(" | ", said))
-        If failed IsNot Nothing Then Throw New Exception("The work failed", failed)
-        Return said
+        Return MemTourTests.Run(work, answers)
     End Function
 
     ' A click (or double click) on a control, through its own event.
