@@ -178,11 +178,7 @@ L0:
                 For g = 1 To (PassUboundWheel + 1) \ 2
                     TourRR.GridIDNick(r, 128 + g) = Trim(Tour.GridIDNick(128 + g))
                     TourRR.GridPos(r, 128 + g) = Tour.GridPos(128 + g)
-                    TourRR.TWinScore(r, g) = Tour.TWinScore(g)
-                    TourRR.TLoseScore(r, g) = Tour.TLoseScore(g)
-                    TourRR.TBothScore1(r, g) = Tour.TBothScore(g, 1)
-                    TourRR.TBothScore2(r, g) = Tour.TBothScore(g, 2)
-                    TourRR.MatchTime(r, g) = Tour.MachStartAt(g)
+                    KeepResult(r, g)
                 Next g
                 Exit Sub
             End If
@@ -201,12 +197,17 @@ L0:
         For g = 1 To (PassUboundWheel + 1) \ 2
             TourRR.GridIDNick(r, 128 + g) = PlayRoot(128 + g).Text
             TourRR.GridPos(r, 128 + g) = GridPosOf(PlayRoot(128 + g).BackColor)
-            TourRR.TWinScore(r, g) = Tour.TWinScore(g)
-            TourRR.TLoseScore(r, g) = Tour.TLoseScore(g)
-            TourRR.TBothScore1(r, g) = Tour.TBothScore(g, 1)
-            TourRR.TBothScore2(r, g) = Tour.TBothScore(g, 2)
-            TourRR.MatchTime(r, g) = Tour.MachStartAt(g)
+            KeepResult(r, g)
         Next g
+    End Sub
+
+    ' Keeps game g's result and start time in round r of TourRR.
+    Private Sub KeepResult(ByVal r As Short, ByVal g As Short)
+        TourRR.TWinScore(r, g) = Tour.TWinScore(g)
+        TourRR.TLoseScore(r, g) = Tour.TLoseScore(g)
+        TourRR.TBothScore1(r, g) = Tour.TBothScore(g, 1)
+        TourRR.TBothScore2(r, g) = Tour.TBothScore(g, 2)
+        TourRR.MatchTime(r, g) = Tour.MachStartAt(g)
     End Sub
 
     ' Puts round r on screen from TourRR; a round never shown gets its pairs ready to play.
