@@ -80,6 +80,7 @@ Partial Public Class Pool
         mnuBuyBack.Enabled = BBpending(i)
         mnuSwithPlayer.Enabled = Trim(PlayRoot(i).Text) <> "" And PlayRoot(i).Text <> ByeName
         mnuComment.Enabled = PlayRoot(i).Text <> ""
+        mnuCloseTour.Enabled = Tour.Tstatus = 2 And Not Tour.Tclose And (i = 511 Or (i = 255 And Not Filled(511)))
     End Sub
 
     Public Function Partner(ByVal Slot As Short) As Short
@@ -438,6 +439,7 @@ L0:     ErrorNotice(Err.Number, "Bracket")
             imaTroph.SetBounds(PlayRoot(Slot).Left + labWidth + 4, PlayRoot(Slot).Top - 12, 40, 40)
             imaTroph.Visible = True
             LbLTemp(Trim(PlayRoot(Slot).Text) & " wins " & Trim(Tour.Tname))
+            Tour.Tstatus = 2
             Exit Sub
         End If
         If PlayRoot(Slot).Text = ByeName Then SetRoot(Slot, 6) : Exit Sub
@@ -745,6 +747,15 @@ L0:     ErrorNotice(Err.Number, "DoCallNEW")
         ' dialog disposed inside ShowDialog leaves the main window's own modal loop unable to end).
         Dim BB As New frmBuyBack
         BB.Show(Me)
+    End Sub
+
+    ' The winner is confirmed and the tournament closed: the points compiler and the FargoRate submission take
+    ' closed tournaments only.
+    Private Sub mnuCloseTour_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuCloseTour.Click
+        RC = MsgBox("Confirm " & Trim(PlayRoot(SelectedFromMenu).Text) & " as the winner and close " & Trim(Tour.Tname) & "?  The payouts can no longer be modified.", MsgBoxStyle.YesNo, GameName)
+        If RC <> MsgBoxResult.Yes Then Exit Sub
+        Tour.Tclose = True
+        SaveTour(False, False, False)
     End Sub
 
     Private Sub mnuComment_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuComment.Click
@@ -1153,6 +1164,8 @@ L0:     ErrorNotice(Err.Number, "CHIPassignment")
                 imaTroph.SetBounds(PlayRoot(s).Left + labWidth + 4, PlayRoot(s).Top - 12, 40, 40)
                 If Not imaTroph.Visible Then LbLTemp(Trim(Tour.TPlayName(L)) & " wins " & Trim(Tour.Tname))
                 imaTroph.Visible = True
+                ' The session closes when one player is left standing.
+                Tour.Tstatus = 2 : Tour.Tclose = True
                 Exit For
             End If
         Next

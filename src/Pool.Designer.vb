@@ -228,6 +228,7 @@ Partial Public Class Pool
         Me.mnuComment = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToProgress = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSwithPlayer = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuCloseTour = New System.Windows.Forms.ToolStripMenuItem()
         Me.ImageList3 = New System.Windows.Forms.ImageList(Me.components)
         Me.ImageList4 = New System.Windows.Forms.ImageList(Me.components)
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
@@ -531,9 +532,14 @@ Partial Public Class Pool
         Me.mnuSwithPlayer.Text = "Switch Player"
         Me.mnuSwithPlayer.Tag = 0
         '
+        'mnuCloseTour
+        '
+        Me.mnuCloseTour.Name = "mnuCloseTour"
+        Me.mnuCloseTour.Text = "Confirm Winner && Close Tournament"
+        '
         'mnuBracket
         '
-        Me.mnuBracket.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuRecord, Me.mnuBuyBack, Me.mnuEditElo, Me.mnuEditFargo, Me.mnuComment, Me.mnuToProgress, Me.mnuSwithPlayer})
+        Me.mnuBracket.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuRecord, Me.mnuBuyBack, Me.mnuEditElo, Me.mnuEditFargo, Me.mnuComment, Me.mnuToProgress, Me.mnuSwithPlayer, Me.mnuCloseTour})
         Me.mnuBracket.Name = "mnuBracket"
         '
         'PanScreen
@@ -2384,6 +2390,7 @@ Partial Public Class Pool
     Friend WithEvents mnuComment As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToProgress As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSwithPlayer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCloseTour As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PanScreen As System.Windows.Forms.Panel
     Friend WithEvents panTable As System.Windows.Forms.Panel
     Friend WithEvents panStatus As System.Windows.Forms.Panel

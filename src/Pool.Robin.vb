@@ -443,7 +443,7 @@ L0:
             If Filled(Partner(d)) And d <> 511 Then SetRoot(Partner(d), 3)
         End If
         PlayRoot(d).Text = "" : SetRoot(d, 5)
-        If d = 511 Then imaTroph.Visible = False
+        If d = 511 Or (d = 255 And (Tour.Tsingle < 2 Or Tour.Tsingle = 4)) Then imaTroph.Visible = False : Tour.Tstatus = 1 : Tour.Tclose = False
         SetRoot(t, 2) : SetRoot(p, 2)
         Tour.TWinScore(GameID(t)) = 0 : Tour.TLoseScore(GameID(t)) = 0
         UpTime()

@@ -106,6 +106,11 @@ Public Class BracketTests
         Assert.Equal(Txt(510), Txt(511))
         Assert.True(OnUI(Function() w.imaTroph.Visible))
         Assert.Empty(Ready())
+        ' The event is completed; confirming the winner from his menu closes it.
+        Assert.Equal(2S, OnUI(Function() Tour.Tstatus))
+        Click(FromMenu(511, Function(p) p.mnuCloseTour), "Yes")
+        WaitFor(Function() OnUI(Function() Tour.Tclose))
+        Assert.True(OnUI(Function() Tour.Tclose))
     End Sub
 
     <Fact>
