@@ -56,6 +56,7 @@ Partial Public Class Pool
             PlayRoot(i).AutoSize = False
             PlayRoot(i).TextAlign = ContentAlignment.MiddleLeft
             AddHandler PlayRoot(i).MouseDown, AddressOf PlayRoot_MouseDown
+            PlayRoot(i).AllowDrop = True : AddHandler PlayRoot(i).DragEnter, AddressOf Late_DragEnter : AddHandler PlayRoot(i).DragDrop, AddressOf Late_DragDrop
         Next
         For i = 1 To 64
             For Each c As Control In New Control() {TabNum(i), lblName(i), lblTimer(i), lblP1(i), lblP2(i)}
@@ -324,14 +325,45 @@ Partial Public Class Pool
         chkKO.Checked = Not Tour.TkickOut
         LoadPosition(False)
         UpTime()
-        lblGuyLate.Visible = False
+        Dim LateSpot As Boolean = False
         For s = FirstRootVisible To FirstRootVisible + Bk - 1
-            If Tour.Tstatus = 1 And IsBye(s) Then lblGuyLate.Visible = True
+            LateSpot = LateSpot Or LateOpen(s)
         Next
+        lblGuyLate.Visible = LateSpot : imaPay.Visible = LateSpot
         Exit Sub
 L0:     ErrorNotice(Err.Number, "Bracket")
         Resume Next
     End Sub
+
+    ' A late entry may take the bye of Slot (first visible round) while its later results came from byes only,
+    ' and until the first declined buy-back (score -2, frmBuyBack).
+    Private Function LateOpen(ByVal Slot As Short) As Boolean
+        Return Tour.Tstatus = 1 And Slot >= FirstRootVisible And Slot < FirstRootVisible + Bk AndAlso IsBye(Slot) And ByeOnly(Slot) And Not Tour.TWinScore.Contains(-2S)
+    End Function
+
+    ' Slot can be emptied: its game is on no table and, when over, was won by a bye (no score), as are the next ones.
+    Private Function ByeOnly(ByVal Slot As Short) As Boolean
+        Dim t As Short = TopOf(Slot)
+        If Slot < 1 OrElse Not Filled(Slot) Then Return True
+        If TableOf(t) > 0 Or (GameDone(t) And (t >= 255 Or Tour.TWinScore(GameID(t)) <> 0)) Then Return False
+        Return Not GameDone(t) OrElse (ByeOnly(NextOf(t, False)) And ByeOnly(NextOf(t, True)))
+    End Function
+
+    ' Empties Slot and the slots its game's results went to; its opponent waits again (Arrive), AutoAdvance redoes the byes.
+    Private Sub UnBye(ByVal Slot As Short)
+        Dim t As Short = TopOf(Slot)
+        If Slot < 1 OrElse Not Filled(Slot) Then Exit Sub
+        If GameDone(t) Then UnBye(NextOf(t, False)) : UnBye(NextOf(t, True))
+        PlayRoot(Slot).Text = "" : SetRoot(Slot, 5)
+        If Filled(Partner(Slot)) Then Arrive(Partner(Slot))
+    End Sub
+
+    ' Where Advance sends the winner (or the loser, 0 when out) of the game of Top.
+    Private Function NextOf(ByVal Top As Short, ByVal Loser As Boolean) As Short
+        If Not Loser Then Return IIf(Tour.Tsingle = 4, WinNextBreak(Top, False), WinNext(Top, False))
+        If Tour.Tsingle < 2 Or Tour.Tsingle > 4 Then Return 0
+        Return IIf(Tour.Tsingle = 4, LoseNextBreak(Top, False, False), Losenext(Top, False, False, False, False))
+    End Function
 
     Public Sub BracketChange()
         If ChipSession() Then ChipDeclined()

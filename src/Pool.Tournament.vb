@@ -370,6 +370,7 @@ L0:
         PanBreak.Visible = False
         lblGuyLate.Visible = False
         lblKillLate.Visible = False
+        imaPay.Visible = False
         chkKO.Visible = False
         mnuPreDraw.Enabled = False
     End Sub

@@ -543,6 +543,38 @@ L0:     ErrorNotice(Err.Number, "MakeNumExp")
         PickLate = False
     End Sub
 
+    ' The staged alias is dragged onto an open bye; once confirmed, RegisterMe writes him to the next Tour line
+    ' (EnterLateRegistration) and he takes the bye's place, whose later bye results are undone and redone.
+    Private Sub lblGuyLate_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lblGuyLate.MouseDown
+        If Val(lblGuyLate.Tag) > 0 Then lblGuyLate.DoDragDrop(lblGuyLate.Text, DragDropEffects.Move)
+    End Sub
+
+    Private Sub Late_DragEnter(ByVal sender As Object, ByVal e As DragEventArgs)
+        If e.Data.GetDataPresent(DataFormats.Text) AndAlso CStr(e.Data.GetData(DataFormats.Text)) = lblGuyLate.Text Then e.Effect = DragDropEffects.Move
+    End Sub
+
+    Private Sub Late_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs)
+        Dim s As Short = Val(Mid(CType(sender, Label).Name, 10)), L As String = lblGuyLate.Text
+        If Val(lblGuyLate.Tag) = 0 Or CStr(e.Data.GetData(DataFormats.Text)) <> L Then Exit Sub
+        If Not LateOpen(s) Then
+            RC = MsgBox("Drop " & L & " on an available " & ByeName & " of the first round.", MsgBoxStyle.OkOnly, GameName)
+            Exit Sub
+        End If
+        RC = MsgBox("Enter " & L & " in place of this " & ByeName & "?  Remember to collect Entry fee!", MsgBoxStyle.YesNo, GameName)
+        If RC <> MsgBoxResult.Yes Then Exit Sub
+        EnterLateRegistration = Val(lblGuyLate.Tag)
+        SQLbase.RegisterMe()
+        EnterLateRegistration = 0
+        If LineOf(L) = 0 Then Exit Sub
+        UnBye(s)
+        PlayRoot(s).Text = L
+        Arrive(s)
+        LoadPlayList(LineOf(L), False)
+        lblKillLate_Click(Nothing, Nothing)
+        Bracket(True, False)
+        SaveTour(False, False, False)
+    End Sub
+
     Private Sub mnuFindPlayer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuFindPlayer.Click
         frmFindPlayer.ShowDialog()
     End Sub

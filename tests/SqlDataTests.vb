@@ -264,7 +264,14 @@ Public Class SqlDataTests
             Assert.Equal("GusW", OnUI(Function() window.lblGuyLate.Text))
             Assert.Equal(IdOf("GusW"), CInt(OnUI(Function() window.lblGuyLate.Tag)))
             Assert.Equal(0, CInt(Tour.Tsex(3)))
-            OnUI(Sub() Click(window.lblKillLate))
+            Assert.True(OnUI(Function() window.imaPay.Visible))
+            ' Dropped on the bye at 227 and confirmed: GusW takes Tour line 3 and the bye's place, so EveH, whom the
+            ' byes had sent on, now waits for him at 241.
+            Run(Sub() GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(window.PlayRoot(227),
+                    {New DragEventArgs(New DataObject(DataFormats.Text, "GusW"), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)}), "Yes")
+            Assert.Equal({"GusW", "EveH", "GusW", ""}, OnUI(Function() {227, 241, 242, 249}.Select(Function(k) window.PlayRoot(k).Text).ToArray()))
+            Assert.Equal(IdOf("GusW"), CInt(Tour.TPlayNameMainID(3)))
+            Assert.Equal("GusW", Trim(Tour.TPlayName(3)))
             Assert.Equal("Select Player...", OnUI(Function() window.lblGuyLate.Text))
             Assert.False(OnUI(Function() window.lblKillLate.Visible))
         Finally
