@@ -215,6 +215,5 @@ Public Class TournamentTests
         Assert.Equal(OnUI(Function() w.PlayRoot(230).BackColor), SchemeCol(6))
         Assert.True(OnUI(Function() w.mnuPreDraw.Enabled))
         Assert.Contains("In Progress", OnUI(Function() w.lblTourID.Text))
-        Shell("import -window root /tmp/pt-bracket.png", AppWinStyle.Hide, True)
     End Sub
 End Class
