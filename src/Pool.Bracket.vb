@@ -980,6 +980,20 @@ L0:     ErrorNotice(Err.Number, "DoCallNEW")
         Return Tour.Tsingle = 5 And Tour.TRaceArr(3, 1) = 1 And Tour.TRaceArr(3, 2) <> 0
     End Function
 
+    ' The stacks are saved with the event in TourRR (the .rrb), in its spare strings of round 0 (rounds start at 1):
+    ' "issued,left,out" by Tour line. Restore reads them back; a blank (older file, no event) is no chips.
+    Public Sub ChipKeep(ByVal Restore As Boolean)
+        Dim x As Short, s() As String
+        For x = 1 To 128
+            If Restore Then
+                s = Split(TourRR.TPointsSysSPAREstringValue(0, x) & ",,", ",")
+                ChipIssued(x) = Val(s(0)) : ChipLeft(x) = Val(s(1)) : ChipOutOrder(x) = Val(s(2))
+            ElseIf ChipSession() Then
+                TourRR.TPointsSysSPAREstringValue(0, x) = ChipIssued(x) & "," & ChipLeft(x) & "," & ChipOutOrder(x)
+            End If
+        Next
+    End Sub
+
     ' Cell of the CHIP distribution table (frmFennerenRating): row 1 skill, 2 its chips, 3 Fargo bound, 4 its chips;
     ' the rows an event inherited from a template (TRaceArr(4, 21) 2 skill, 3 Fargo) are in TRaceArr(4, 1..20).
     Private Function ChipTable(ByVal Row As Short, ByVal k As Short) As Short

@@ -63,6 +63,7 @@ Partial Public Class Pool
             FileOpen(1, TheFile & ".rrb", OpenMode.Binary, OpenAccess.Default, OpenShare.Default, -1)
             FileGet(1, TourRR, -1)
             FileClose(1)
+            ChipKeep(True)
         End If
         If Tour.Tstatus > 0 Then LoadBracket()
         UpdateELOicon()
@@ -358,6 +359,7 @@ L0:
         Tour.Initialize()
         TourRR = New RobinDetail
         TourRR.Initialize()
+        ChipKeep(True)
         IsTourSim = False
         PicSim.Visible = False
         RoundInPlay = 0
@@ -421,6 +423,7 @@ L0:
         FilePut(1, Tour, 1)
         FileClose(1)
         If Tour.Tsingle = 5 Then
+            ChipKeep(False)
             FileOpen(1, Trim(Tour.TourFullPath) & ".rrb", OpenMode.Binary, OpenAccess.Default, OpenShare.Default, -1)
             FilePut(1, TourRR, 1)
             FileClose(1)
