@@ -544,6 +544,7 @@ L0:     ErrorNotice(Err.Number, "Bracket")
             Tour.TableTime(f) = 0 : Tour.TableMatch(f) = 0
         End If
         If Tour.TWinScore(g) = 0 Then Tour.TWinScore(g) = -1 : Tour.TLoseScore(g) = -1
+        If Not ChipSession() Then Tour.MachStartAt(g) = ResultOf(g, Slot)
         ClearCall(PlayRoot(Slot).Text)
         If EloRateON And Tour.TWinScore(g) > 0 And Not IsTourSim Then AppendEloGame(LineOf(PlayRoot(Slot).Text), LineOf(PlayRoot(Partner(Slot)).Text), g)
         If ChipSession() Then
@@ -567,6 +568,13 @@ L0:     ErrorNotice(Err.Number, "Bracket")
 L0:     ErrorNotice(Err.Number, "mnuWinGo")
         Resume Next
     End Sub
+
+    ' Game g with its result after the 42 columns of its start: race, winner, loser, games won and lost, the table
+    ' size ("Table Size": none kept) and the Elo both played at; frmFargo and frmRace read it back.
+    Private Function ResultOf(ByVal g As Short, ByVal Slot As Short) As String
+        Dim W As String = Trim(PlayRoot(Slot).Text), L As String = Trim(PlayRoot(Partner(Slot)).Text)
+        Return Mid(Tour.MachStartAt(g), 1, 42).PadRight(42, " "c) & Trim(Mid(Tour.MachStartAt(g), 43, 12)) & "," & W & "," & L & "," & Tour.TWinScore(g) & "," & Tour.TLoseScore(g) & ",Table Size," & Trim(Mid(Tour.GameComment(LineOf(W)), 131, 5)) & "," & Trim(Mid(Tour.GameComment(LineOf(L)), 131, 5))
+    End Function
 
     ' A player who dropped to the losers side and has not yet answered the buy-back.
     Private Function BBpending(ByVal Slot As Short) As Boolean

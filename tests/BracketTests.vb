@@ -92,6 +92,8 @@ Public Class BracketTests
         Assert.Equal(7, OnUI(Function() Tour.TWinScore(113)))
         Assert.Equal(5, OnUI(Function() Tour.TLoseScore(113)))
         Assert.Equal("7-5", OnUI(Function() w.PlayTime(225).Text))
+        ' The result stays with the game for frmFargo and frmRace: winner, loser, games won and lost.
+        Assert.Matches("^ {42}," & Txt(241) & ",P\d+,7,5,Table Size,", OnUI(Function() Tour.MachStartAt(113)))
         Dim games As Integer = 1
         ' The top player wins, until the champion stands; in the final the losers' champion wins both sets.
         Do While Txt(511) = "" And games < 40

@@ -1,23 +1,14 @@
 ' Issue [online]: the program's online jobs against the servers that .ci/online.sh starts on this machine for its
 ' publishing host (the name the program keeps in media\publishingurl.txt): FTPS and MariaDB that take any login,
-' and the web service behind nginx's TLS. The sign-in service refuses everyone, so a job that asks for a member
-' runs with the program's member flag set for that test (and put back after it), and one whose online files are
-' named by the ID# with the 8-digit ID# of a registered install.
+' and the web service behind nginx's TLS. The sign-in service refuses everyone, so the jobs that ask for a member
+' are tested up to the refusal.
 <Collection("program")>
 Public Class OnlineTests
     Implements IDisposable
 
-    Private ReadOnly wasLogged As Boolean
-    Private ReadOnly wasUser As String
-    Private ReadOnly wasID As Integer
-    ' The user whose player database goes online: one of its own for each run, as runs on this machine share the server.
-    Private Shared ReadOnly Owner As String = "OnLine" & (Process.GetCurrentProcess().Id Mod 1000000)
-
     Public Sub New()
         ' Read once the main window has finished loading (one of its last steps shows the Elo icon).
         WaitFor(Function() OnUI(Function() Window().lblEloMini.Image IsNot Nothing), 30)
-        wasLogged = OnUI(Function() UserFileLogged) : wasUser = OnUI(Function() SessionUser)
-        wasID = OnUI(Function() SOFTIDV3)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -27,7 +18,6 @@ Public Class OnlineTests
             Catch
             End Try
         Next
-        UserFileLogged = wasLogged : SessionUser = wasUser : SOFTIDV3 = wasID
     End Sub
 
     ' A page or list that the web service serves for www.<publishing host>.

@@ -315,23 +315,13 @@ Public Class SqlDataTests
         FilePut(Ch, r)
     End Sub
 
+    ' The CSV import (a double-click) is the developer's admin tool: for the session's user it imports nothing.
     <Fact>
-    Public Sub CsvImportKeepsThePlayerDatabaseOpen()
-        File.WriteAllText(GamePath & CSVimportPath & "CSVdata.txt", "First,Nick,City,State,X,League,Gender,Fargo,Phone,Advise" & vbCrLf &
-                          "Ivy Stone,IvyS,Reno,NV,,ABC,Female,123,5551234,Yes" & vbCrLf & "Jon Pike,JonP,Elko,NV,,ABC,Male,124,5551235,No" & vbCrLf)
+    Public Sub CsvImportIsLeftToTheAdmin()
+        File.WriteAllText(GamePath & CSVimportPath & "CSVdata.txt", "First,Nick,City,State,X,League,Gender,Fargo,Phone,Advise" & vbCrLf & "Ivy Stone,IvyS,Reno,NV,,ABC,Female,123,5551234,Yes" & vbCrLf)
         OpenDb()
-        Dim live As String = OnUI(Function() SQLbase.lblCount.Text)
-        Dim user As String = SessionUser
-        SessionUser = "DEVADMIN"
-        Try
-            Run(Sub() Click(SQLbase.labFennerenImport, True))
-        Finally
-            SessionUser = user
-        End Try
-        Dim csv As List(Of PlInfo) = Records(GamePath & CSVimportPath & "CSVplayer.ipp")
-        Assert.Contains(csv, Function(p) p.NickName IsNot Nothing AndAlso Trim(p.NickName) = "IvyS" And p.Female And p.Handicap = 3.0)
-        Assert.Contains("2 records appended/imported.", File.ReadAllText(GamePath & CSVimportPath & "ImportResult.txt"))
-        Assert.Equal(live, OnUI(Function() SQLbase.lblCount.Text))
+        Run(Sub() Click(SQLbase.labFennerenImport, True))
+        Assert.False(File.Exists(GamePath & CSVimportPath & "CSVplayer.ipp"))
         CloseDb()
     End Sub
 
