@@ -34,6 +34,8 @@ Public Class frmFargo
     End Sub
 
     Private Sub frmFargo_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' Only hidden: the one Fargo instance stays for the status bullet and the checks of other screens.
+        e.Cancel = True
         Me.Hide()
         Pool.Focus()
     End Sub

@@ -309,7 +309,7 @@ Public Class EloFargoTests
                      p.NickName = a : p.FullName = a & " Player" : p.City = "Town" : p.State = "ST" : p.Handicap = 5
                      n += 1 : K += 1
                      FilePut(20, p, n)
-                     Tour.TPlayName(K) = a : Tour.TPlayNameMainID(K) = n : Tour.TPlayFullName(K) = a & " Player"
+                     Tour.TPlayName(K) = a : Tour.TPlayNameMainID(K) = n : Tour.TPlayFullName(K) = a & " Player" : Tour.Tsex(K) = 1
                      Tour.GameComment(K) = Space(130) & {"400", "500", "480"}(K - 1).PadRight(5)
                  Next
                  FileClose(20)
@@ -340,6 +340,18 @@ Public Class EloFargoTests
         Assert.Equal("eloAl", OnUI(Function() w.PlayRoot(s).Text))
         Return s
     End Function
+
+    ' eloAl wins both his games, 7-5 and 7-2, recorded with their games: the champion stands.
+    Private Shared Sub PlayEloEvent(w As Pool)
+        For Each score As Integer() In {New Integer() {7, 5}, New Integer() {7, 2}}
+            Dim s As Short = AlsSlot(w)
+            OnUI(Sub()
+                     Dim g As Short = w.GameID(IIf(s Mod 2 = 0, s - 1, s))
+                     Tour.TWinScore(g) = score(0) : Tour.TLoseScore(g) = score(1)
+                     w.mnuWinGo(False, s, False)
+                 End Sub)
+        Next
+    End Sub
 
     Private Shared Sub UndoEloEvent(w As Pool, dbLength As Long)
         Using s As New FileStream(GamePath & DataPath & "player.ipp", FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite)
@@ -416,14 +428,7 @@ Public Class EloFargoTests
             OnUI(Sub()
                      FarGOenabled = True : Tour.TDefinition(3) = 4100 : Tour.TRecordGame = True : EloRateON = False
                  End Sub)
-            For Each score As Integer() In {New Integer() {7, 5}, New Integer() {7, 2}}
-                Dim s As Short = AlsSlot(w)
-                OnUI(Sub()
-                         Dim g As Short = w.GameID(IIf(s Mod 2 = 0, s - 1, s))
-                         Tour.TWinScore(g) = score(0) : Tour.TLoseScore(g) = score(1)
-                         w.mnuWinGo(False, s, False)
-                     End Sub)
-            Next
+            PlayEloEvent(w)
             OnUI(Sub() w.labFBullet.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w.labFBullet, {EventArgs.Empty}))
             Assert.True(OnUI(Function() Fargo.Visible))
             Dim info As String = OnUI(Function() Fargo.txtInfo.Text)
@@ -447,6 +452,44 @@ Public Class EloFargoTests
                      Fargo.Hide()
                  End Sub)
             If File.Exists(csv) Then File.Delete(csv)
+        End Try
+    End Sub
+
+    ' FargoRate's Submit waits for a yearly subscription (the sign-in refuses): for a finished, closed event and for a
+    ' simulation alike the checklist keeps the subscription item gray with its reason and Submit off, so nothing goes
+    ' online; Review offers the subscription page. The window only hides when closed: the bullet opens it again.
+    <Fact>
+    Public Sub FargoSubmitWaitsForASubscription()
+        Dim w As Pool = Program.Window()
+        Dim was As Object() = OnUI(Function() New Object() {FarGOenabled, HowManyRecordInDatabase, MinPlayerForSubmission, EloRateON})
+        Dim dbLength As Long = DrawEloEvent(w)
+        Try
+            OnUI(Sub()
+                     FarGOenabled = True : Tour.TDefinition(3) = 4100 : Tour.TRecordGame = True : EloRateON = False : MinPlayerForSubmission = 3
+                 End Sub)
+            PlayEloEvent(w)
+            ' The winner confirmed and the event closed.
+            OnUI(Sub()
+                     Tour.Tstatus = 2 : Tour.Tclose = True
+                 End Sub)
+            For Each sim As Boolean In {False, True}
+                OnUI(Sub()
+                         IsTourSim = sim
+                         w.labFBullet.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w.labFBullet, {EventArgs.Empty})
+                     End Sub)
+                Assert.Contains("A valid " & PubWebName & " subscription Is required.", OnUI(Function() Fargo.txtInfo.Text))
+                Assert.Same(Fargo.lblCheckGray.Image, OnUI(Function() Fargo.lblAScheck.Image))
+                Assert.False(OnUI(Function() Fargo.lblSubmit.Enabled))
+                If Not sim Then Assert.Contains("requires a valid annual subscription", MemTourTests.Run(Sub() Fargo.lblReview.GetType().GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Fargo.lblReview, {New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)}), "No")(0))
+                CloseIt(Fargo)
+            Next
+            Assert.Equal(0, OnUI(Function() Tour.TDefinition(1)))
+            Assert.False(File.Exists(Path.Combine(If(Environment.GetEnvironmentVariable("WELDERA_ONLINE_STATE"), "/var/lib/weldera-online"), "ftp/public_html/fargorate/2612151400777_Submitted.csv")))
+        Finally
+            UndoEloEvent(w, dbLength)
+            OnUI(Sub()
+                     FarGOenabled = was(0) : HowManyRecordInDatabase = was(1) : MinPlayerForSubmission = was(2) : EloRateON = was(3)
+                 End Sub)
         End Try
     End Sub
 
