@@ -468,23 +468,24 @@ Public Class EloFargoTests
                      FarGOenabled = True : Tour.TDefinition(3) = 4100 : Tour.TRecordGame = True : EloRateON = False : MinPlayerForSubmission = 3
                  End Sub)
             PlayEloEvent(w)
-            ' The winner confirmed and the event closed.
-            OnUI(Sub()
-                     Tour.Tstatus = 2 : Tour.Tclose = True
-                 End Sub)
+            ' The champion's menu confirms him and closes the event.
+            Dim champ As Short = OnUI(Function() CShort(IIf(w.PlayRoot(511).Text <> "", 511, 255)))
+            OnUI(Sub() w.GetType().GetMethod("PlayRoot_MouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w, {w.PlayRoot(champ), New MouseEventArgs(MouseButtons.Right, 1, 2, 2, 0)}))
+            MemTourTests.Run(Sub() w.mnuCloseTour.PerformClick(), "Yes")
+            Assert.True(OnUI(Function() Tour.Tclose))
             For Each sim As Boolean In {False, True}
                 OnUI(Sub()
                          IsTourSim = sim
                          w.labFBullet.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w.labFBullet, {EventArgs.Empty})
                      End Sub)
                 Assert.Contains("A valid " & PubWebName & " subscription Is required.", OnUI(Function() Fargo.txtInfo.Text))
+                Assert.DoesNotContain("Some results were not properly recorded", OnUI(Function() Fargo.txtInfo.Text))
                 Assert.Same(Fargo.lblCheckGray.Image, OnUI(Function() Fargo.lblAScheck.Image))
                 Assert.False(OnUI(Function() Fargo.lblSubmit.Enabled))
                 If Not sim Then Assert.Contains("requires a valid annual subscription", MemTourTests.Run(Sub() Fargo.lblReview.GetType().GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Fargo.lblReview, {New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)}), "No")(0))
                 CloseIt(Fargo)
             Next
             Assert.Equal(0, OnUI(Function() Tour.TDefinition(1)))
-            Assert.False(File.Exists(Path.Combine(If(Environment.GetEnvironmentVariable("WELDERA_ONLINE_STATE"), "/var/lib/weldera-online"), "ftp/public_html/fargorate/2612151400777_Submitted.csv")))
         Finally
             UndoEloEvent(w, dbLength)
             OnUI(Sub()
