@@ -1024,15 +1024,17 @@ L0:     ErrorNotice(Err.Number, "DoCallNEW")
     End Function
 
     ' The stacks are saved with the event in TourRR (the .rrb), in its spare strings of round 0 (rounds start at 1):
-    ' "issued,left,out" by Tour line. Restore reads them back; a blank (older file, no event) is no chips.
+    ' "issued,left,out" by Tour line, then who last left table x (ChipLeftTable). Restore reads them back; a blank
+    ' (older file, no event) is no chips.
     Public Sub ChipKeep(ByVal Restore As Boolean)
         Dim x As Short, s() As String
         For x = 1 To 128
             If Restore Then
-                s = Split(TourRR.TPointsSysSPAREstringValue(0, x) & ",,", ",")
+                s = Split(TourRR.TPointsSysSPAREstringValue(0, x) & ",,,", ",")
                 ChipIssued(x) = Val(s(0)) : ChipLeft(x) = Val(s(1)) : ChipOutOrder(x) = Val(s(2))
+                If x <= 64 Then ChipLeftTable(x) = s(3)
             ElseIf ChipSession() Then
-                TourRR.TPointsSysSPAREstringValue(0, x) = ChipIssued(x) & "," & ChipLeft(x) & "," & ChipOutOrder(x)
+                TourRR.TPointsSysSPAREstringValue(0, x) = ChipIssued(x) & "," & ChipLeft(x) & "," & ChipOutOrder(x) & "," & If(x <= 64, ChipLeftTable(x), "")
             End If
         Next
     End Sub
@@ -1366,6 +1368,18 @@ L0:     ErrorNotice(Err.Number, "CHIPthrough")
         Next
         ChipUpdate("", 0)
         ChipChampion()
+    End Sub
+
+    ' A CHIP session just opened (round 1 is on screen): the seats saved with the event (Tour.GridIDNick/GridPos) and
+    ' the waiting line (slots 257 on, waiting) come back.
+    Private Sub ChipReseat()
+        Dim s As Short
+        ChipLine.Clear()
+        For s = 1 To 511
+            If s <= PassUboundWheel + 1 Then PlayRoot(s).Text = Trim(Tour.GridIDNick(s)) : SetRootPos(s, Tour.GridPos(s))
+            If s > 256 And Tour.GridPos(s) = GridPosOf(SchemeCol(3)) Then ChipLine.Add(Trim(Tour.GridIDNick(s)))
+        Next
+        ChipSeat()
     End Sub
 
     ' Turns the hidden waiting list off (True) or on: the names of the waiting players show again or are hidden.

@@ -79,7 +79,7 @@ L0:
     ' at the top, even slots step -2 and 2 goes to 1; slot PassUboundWheel + 1 stays (the bye when the count is odd).
     Public Sub GoRoundRobin(ByVal TheRound As Short)
         On Error GoTo L0
-        Dim s As Short, k As Short, r As Short, n As Short
+        Dim s As Short, k As Short, r As Short, n As Short, Opened As Boolean
         If Trim(TourRR.GridIDNick(1, 1)) = "" Then
             Dim Names As New List(Of String)
             For k = 1 To 128
@@ -113,13 +113,15 @@ L0:
             RoundInPlay = -1
         End If
         WheelSize()
-        If RoundInPlay = 0 Then LiveRound()
+        Opened = RoundInPlay = 0
+        If Opened Then LiveRound()
         If RoundInPlay < 0 Then RoundInPlay = 0
         If TheRound < 1 Then TheRound = IIf(RoundInPlay > 0, RoundInPlay, 1)
         If RoundInPlay > 0 And RoundInPlay <> TheRound Then KeepRound()
         RoundInPlay = TheRound
         GoRound = TheRound
         LoadRound(TheRound)
+        If Opened And ChipSession() Then ChipReseat()
         RoundLoading = True
         cmbRound.Items.Clear()
         For r = 1 To RobinRound * TourRR.TPointsSysCurrentSPIN
@@ -162,13 +164,13 @@ L0:
     End Sub
 
     ' A round robin just opened: the slots saved with the tournament (Tour.GridIDNick) are the round that was on
-    ' screen; that round takes them and their results.
+    ' screen; that round takes them and their results. A CHIP session plays round 1 with seats of its own (ChipReseat).
     Private Sub LiveRound()
         Dim r As Short, s As Short, g As Short, Same As Boolean
         For r = 1 To RobinRound * TourRR.TPointsSysCurrentSPIN
             Same = True
             For s = 1 To PassUboundWheel + 1
-                If Trim(Tour.GridIDNick(s)) <> Trim(TourRR.GridIDNick(r, s)) Then Same = False : Exit For
+                If Trim(Tour.GridIDNick(s)) <> Trim(TourRR.GridIDNick(r, s)) And Not ChipSession() Then Same = False : Exit For
             Next s
             If Same Then
                 RoundInPlay = r

@@ -296,12 +296,13 @@ Public Class BracketTests
             If games = 1 Then
                 Assert.Equal("1 of 2 Chip(s) left", Chips(Txt(257)))
                 Assert.Equal(SchemeCol(3), OnUI(Function() w.PlayRoot(1).BackColor))
-            ElseIf games = 2 Then
-                ' Saved with each match; closed and opened again, the stacks come back.
-                Dim Before As String() = {"C1", "C2", "C3", "C4"}.Select(Function(c) Chips(c)).ToArray()
+                ' Saved with each match; closed and opened again, the stacks, the seats and the waiting line come back
+                ' (the loser waiting alone does not go back to the table he left while the other one plays).
+                Dim Seen As Func(Of String()) = Function() {"C1", "C2", "C3", "C4"}.Select(Function(c) Chips(c)).Concat({1S, 2S, 3S, 4S, 257S}.Select(Function(s) Txt(s))).ToArray()
+                Dim Before As String() = Seen()
                 OnUI(Sub() w.ResetOperatingVariable())
                 Assert.True(OnUI(Function() w.OpenTour(Path.Combine(Path.GetTempPath(), "ChipTest.tmn"))))
-                Assert.Equal(Before, {"C1", "C2", "C3", "C4"}.Select(Function(c) Chips(c)).ToArray())
+                Assert.Equal(Before, Seen())
             End If
         Loop
         ' 3 players lose both chips: 6 losses.
