@@ -23,6 +23,7 @@ Partial Public Class Pool
     Private Sub Pool_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo L0
         TodayNum = makeNum(Format(Now, "ddMMyy"), False)
+        TodayDateShort = Format(Now, "ddMMyy")
         Me.WindowState = FormWindowState.Maximized
 
         lblHID0.Text = Trim(MyHall.Hall)
