@@ -390,4 +390,31 @@ Public Class SmallScreensTests
         Shut(f)
         Tour.Torganisation = before
     End Sub
+    ' Tool > Upload Tournament makes the event's pages (bracket, results, roster) and sends them; the
+    ' host refuses an event until the organization is published, which needs membership.
+    <Fact>
+    Public Sub UploadMakesTheEventPagesAndTheHostAsksForTheOrganizationFirst()
+        Dim w As Pool = Program.Window()
+        OnUI(Sub()
+                 w.NewTour()
+                 Tour.Tname = "UpCup" : Tour.TourName = "UpCup" : Tour.Tsingle = 1 : Tour.TGameType = 1
+                 Tour.TourFullPath = Path.Combine(Path.GetTempPath(), "UpCup.tmn")
+                 For k As Short = 1 To 8
+                     Tour.TPlayName(k) = "P" & k : Tour.TPlayFullName(k) = "Player " & k : Tour.Tsex(k) = 1
+                 Next
+             End Sub)
+        Assert.Empty(MemTourTests.Run(Sub() w.mnuUpload.PerformClick()))
+        Dim up = OnUI(Function() Application.OpenForms.OfType(Of frmUpload)().First())
+        Assert.StartsWith("You must first upload your Organization Information", CStr(up.Invoke(Function() up.lblLog.Text)))
+        Assert.Equal("UpCup", myNameValueCollection("Tour"))
+        Assert.Equal("Format: 9 Ball / Single elimination", myNameValueCollection("Format"))
+        Assert.Equal(String.Concat(Enumerable.Range(1, 8).Select(Function(k) ("P" & k).PadRight(12) & "F")), myNameValueCollection("Bracket"))
+        Assert.Contains("TOURNAMENT NOT STARTED YET", myNameValueCollection("Matches"))
+        Assert.StartsWith("  8<TABLE", myNameValueCollection("Roster"))
+        ' The first upload failed: the event keeps its ID marked as not uploaded.
+        Assert.EndsWith("_NU", Tour.Tid)
+        MemTourTests.Run(Sub() MemTourTests.Click(up.labclose))
+        Assert.True(Until(Function() up.IsDisposed), "the upload window stays")
+        OnUI(Sub() w.ResetOperatingVariable())
+    End Sub
 End Class
