@@ -23,6 +23,8 @@ Public Module Program
                 Thread.Sleep(100)
                 mainWindow = Shown().OfType(Of Pool)().FirstOrDefault()
             Loop
+            ' Pool_Load pumps messages (its dialogs, DoEvents): work is handed to the window once it has loaded.
+            If mainWindow IsNot Nothing Then Settle(mainWindow)
         End If
         If mainError IsNot Nothing Then Throw New Exception("Main failed", mainError)
         If mainWindow Is Nothing Then Throw New Exception("The main window did not open")

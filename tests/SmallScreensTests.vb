@@ -390,6 +390,7 @@ Public Class SmallScreensTests
         Shut(f)
         Tour.Torganisation = before
     End Sub
+
     ' Tool > Upload Tournament makes the event's pages (bracket, results, roster) and sends them; the
     ' host refuses an event until the organization is published, which needs membership.
     <Fact>
@@ -410,6 +411,7 @@ Public Class SmallScreensTests
         Assert.Equal("Format: 9 Ball / Single elimination", myNameValueCollection("Format"))
         Assert.Equal(String.Concat(Enumerable.Range(1, 8).Select(Function(k) ("P" & k).PadRight(12) & "F")), myNameValueCollection("Bracket"))
         Assert.Contains("TOURNAMENT NOT STARTED YET", myNameValueCollection("Matches"))
+        Assert.StartsWith(Format(Now, "dd/yyyy"), Mid(myNameValueCollection("Udate"), InStr(myNameValueCollection("Udate"), " ") + 1))
         Assert.StartsWith("  8<TABLE", myNameValueCollection("Roster"))
         ' The first upload failed: the event keeps its ID marked as not uploaded.
         Assert.EndsWith("_NU", Tour.Tid)
