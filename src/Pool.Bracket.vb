@@ -666,7 +666,10 @@ L0:     ErrorNotice(Err.Number, "UpTime")
             .CardDat.Race = CardData.Race : .CardDat.Line1 = LineOf(a1) : .CardDat.Line2 = LineOf(a2)
             .CardDat.FileID1 = Tour.TPlayNameMainID(.CardDat.Line1) : .CardDat.FileID2 = Tour.TPlayNameMainID(.CardDat.Line2)
             .CardDat.Skill1 = CardData.Skill1 : .CardDat.Skill2 = CardData.Skill2
+            .CardDat.Spot1 = CardData.Spot1 : .CardDat.Spot2 = CardData.Spot2 : .CardDat.TxtHandicap = CardData.TxtHandicap
             .lblCA1.Text = a1 : .lblCA2.Text = a2
+            ' The full names; the tags hold the aliases the window's texting and frmRace's CloseOpenDispatch look for.
+            .lblCP1.Text = CardData.Fname1 : .lblCP1.Tag = a1 : .lblCP2.Text = CardData.Fname2 : .lblCP2.Tag = a2
             .lblMatchNumber.Text = "#" & GameID(CardData.MenuSelectX)
             .lblRaceTo.Text = IIf(CardData.Race > 0, "Race to " & CardData.Race, "")
         End With

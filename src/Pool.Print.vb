@@ -38,6 +38,10 @@ Partial Public Class Pool
             If PreviewOnly Then
                 PrintPreviewDialog1.Document = PrintDocument1
                 PrintPreviewDialog1.TopMost = True
+                ' Mono's preview has a ToolBar whose Print button prints nothing: the document goes to the printer here.
+                For Each bar As ToolBar In PrintPreviewDialog1.Controls.OfType(Of ToolBar)()
+                    RemoveHandler bar.ButtonClick, AddressOf PreviewPrint : AddHandler bar.ButtonClick, AddressOf PreviewPrint
+                Next
                 PrintPreviewDialog1.ShowDialog()
             Else
                 PrintDialog1.Document = PrintDocument1
@@ -51,6 +55,14 @@ Partial Public Class Pool
         Finally
             RemoveHandler PrintDocument1.PrintPage, Handler
         End Try
+    End Sub
+
+    ' The preview's Print button under Mono; Mono's preview leaves its own controller on the document, so the
+    ' pages go to the printer through a standard one.
+    Private Sub PreviewPrint(ByVal sender As Object, ByVal e As ToolBarButtonClickEventArgs)
+        If CType(sender, ToolBar).Buttons.IndexOf(e.Button) <> 0 Then Exit Sub
+        PrintDocument1.PrintController = New StandardPrintController
+        PrintDocument1.Print()
     End Sub
 
     ' Tournament lines at the head of every report.

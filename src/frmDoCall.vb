@@ -56,6 +56,22 @@ Public Class frmDoCall
 
     End Sub
 
+    ''' <summary>
+    ''' Opened from the Tool menu, the board calls the match in hand (CardData), the one its score card prints.
+    ''' </summary>
+    Private Sub frmDoCall_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        If Not Visible Then Exit Sub
+        With CardData
+            CardDat.Race = .Race : CardDat.Alias1 = .Alias1 : CardDat.Alias2 = .Alias2 : CardDat.Fname1 = .Fname1 : CardDat.Fname2 = .Fname2
+            CardDat.MatchComment = .MatchComment : CardDat.PassSpot = .PassSpot : CardDat.Spot1 = .Spot1 : CardDat.Spot2 = .Spot2
+            CardDat.TxtHandicap = .TxtHandicap : CardDat.Skill1 = .Skill1 : CardDat.Skill2 = .Skill2 : CardDat.Slate = .Slate
+            CardDat.Sex1 = .Sex1 : CardDat.Sex2 = .Sex2 : CardDat.Line1 = .Line1 : CardDat.Line2 = .Line2 : CardDat.FileID1 = .FileID1 : CardDat.FileID2 = .FileID2
+        End With
+        lblCA1.Text = CardDat.Alias1 : lblCA2.Text = CardDat.Alias2
+        lblCP1.Text = CardDat.Fname1 : lblCP2.Text = CardDat.Fname2
+        lblRaceTo.Text = IIf(CardDat.Race > 0, "Race to " & CardDat.Race, "")
+    End Sub
+
     Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.Click
         ' Close door
 
@@ -95,8 +111,8 @@ Public Class frmDoCall
 
 
         ' Occupied boards drop TopMost so the print preview can come to the front. Free boards are
-        ' left alone.
-        For n As Integer = 1 To 4
+        ' left alone; there are none before the first call window (FDC is made then).
+        For n As Integer = 1 To Math.Min(4, UBound(FDC))
             If Not FDC(n).IsFree Then FDC(n).TopMost = False
         Next
 
@@ -107,7 +123,7 @@ Public Class frmDoCall
         PreviewOnly = False
 
         ' Only boards still occupied get TopMost back.
-        For n As Integer = 1 To 4
+        For n As Integer = 1 To Math.Min(4, UBound(FDC))
             If Not FDC(n).IsFree Then FDC(n).TopMost = True
         Next
 

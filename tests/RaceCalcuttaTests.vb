@@ -271,7 +271,9 @@ Public Class RaceCalcuttaTests
         Assert.Equal(4S, t.TPassTable)
     End Sub
 
-    ' A call window shows the match it calls; its own close label frees it and its place on the screen.
+    ' A call window shows the match it calls; its own close label frees it and its place on the screen. Its rack
+    ' dragged to table 1 puts the match there and ends the call (Mono's drag loop can't be driven under Xvfb: the
+    ' table gets the events of the drop, with what the rack's drag carries).
     <Fact>
     Public Sub CallWindowShowsTheMatchAndCloses()
         Draw8()
@@ -294,7 +296,56 @@ Public Class RaceCalcuttaTests
                          Assert.NotEqual(1S, SCgang(GangX, c, r))
                      Next
                  Next
+                 CardData.Fname1 = "Player One"
+                 w.DoCallNEW(w.PlayRoot(s).Text, w.PlayRoot(s + 1).Text, -1, w.HornTime, 0, False, False)
+                 Assert.Equal("Player One", g.lblCP1.Text)
+                 Dim ev As New DragEventArgs(New DataObject(DataFormats.Text, "RACK:" & g.CardDat.MenuSelectX), 0, 0, 0, DragDropEffects.Move, DragDropEffects.None)
+                 For Each h As String In {"OnDragEnter", "OnDragDrop"}
+                     GetType(Control).GetMethod(h, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w.TabNum(1), {ev})
+                 Next
+                 Assert.Equal(DragDropEffects.Move, ev.Effect)
+                 Assert.True(Tour.TableOn(1))
+                 Assert.Equal(w.PlayRoot(s + 1).Text, w.lblP2(1).Text)
+                 Assert.True(g.IsFree And Not g.Visible And Not w.labCHorn.Visible)
              End Sub)
+    End Sub
+
+    ' "Get ready to roll !" (Tool menu) calls the match in hand on its board and prints that match's score card on
+    ' the default printer (the CUPS PDF printer, from the preview); its close label hides it.
+    <Fact>
+    Public Sub BoardCallsTheMatchAndPrintsItsCard()
+        Dim w As Pool = Program.Window()
+        Dim home As String = File.ReadAllLines("/etc/passwd").Select(Function(l) l.Split(":"c)).First(Function(l) l(0) = Environment.UserName)(5)
+        Dim made() As String = {}, before As Date = Now.AddSeconds(-1)
+        OnUI(Sub()
+                 CardData.Alias1 = "Ann" : CardData.Alias2 = "Bob" : CardData.Fname2 = "Bob Smith" : CardData.Race = 7
+             End Sub)
+        Dim f As Form = Opens(Sub() w.mnuDoCall.PerformClick())
+        Assert.Equal("Ann Bob Bob Smith Race to 7", f.Invoke(Function() String.Join(" ", {"lblCA1", "lblCA2", "lblCP2", "lblRaceTo"}.Select(Function(x) Find(f, x).Text))))
+        OnUI(Sub() CardData.Alias1 = "Cy")
+        ' (Mono may first show its status window while it draws the page.)
+        Window().BeginInvoke(Sub() Clicks(Find(f, "lblPrint")))
+        Dim pv As Form = Nothing
+        WaitFor(Function()
+                    pv = OnUI(Function() Application.OpenForms.OfType(Of PrintPreviewDialog)().FirstOrDefault(Function(x) x.Visible))
+                    Return pv IsNot Nothing
+                End Function)
+        Assert.NotNull(pv)
+        Assert.Equal("Ann", OnUI(Function() CardData.Alias1))
+        ' The preview's Print button.
+        pv.Invoke(Sub()
+                      Dim bar As ToolBar = pv.Controls.OfType(Of ToolBar)().First()
+                      GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bar, {New ToolBarButtonClickEventArgs(bar.Buttons(0))})
+                  End Sub)
+        WaitFor(Function()
+                    made = If(Directory.Exists(Path.Combine(home, "PDF")), Directory.GetFiles(Path.Combine(home, "PDF"), "*.pdf").Where(Function(x) File.GetLastWriteTime(x) > before).ToArray(), {})
+                    Return made.Length > 0
+                End Function, 60)
+        CloseIt(pv)
+        Assert.NotEmpty(made)
+        If made.Length = 1 Then File.Delete(made(0))
+        OnUI(Sub() Clicks(Find(f, "Label1")))
+        Assert.False(OnUI(Function() f.Visible))
     End Sub
 
     <Fact>
