@@ -679,21 +679,25 @@ L0:     ErrorNotice(Err.Number, "UpTime")
         SaveTour(False, False, False)
     End Sub
 
+    ' The call windows (FDC), all free, and the screen cells they may take (SCgang); from Pool_Load, as frmRace and
+    ' the call-window loops read them before any call.
+    Private Sub GangInit()
+        Dim i As Short, c As Short, r As Short
+        ReDim FDC(MaxCallWindow)
+        For i = 1 To MaxCallWindow
+            FDC(i) = New frmGang : FDC(i).IsFree = True
+        Next
+        For c = 1 To 20
+            For r = 1 To 20
+                SCgang(GangX, c, r) = IIf(c * 251 < Lwidth And r * 166 < Lheight, -1, 0)
+            Next
+        Next
+    End Sub
+
     ' Calls both players to a table in a call window (FDC); the window's rack goes to a table.
     Public Sub DoCallNEW(ByVal a1 As String, ByVal a2 As String, ByVal TheTable As Short, ByVal Horn As Short, ByVal n As Short, ByVal b6 As Boolean, ByVal b7 As Boolean)
         On Error GoTo L0
-        Dim i As Short, c As Short, r As Short
-        If FDC.Length = 0 Then
-            ReDim FDC(MaxCallWindow)
-            For i = 1 To MaxCallWindow
-                FDC(i) = New frmGang : FDC(i).IsFree = True
-            Next
-            For c = 1 To 20
-                For r = 1 To 20
-                    SCgang(GangX, c, r) = IIf(c * 251 < Lwidth And r * 166 < Lheight, -1, 0)
-                Next
-            Next
-        End If
+        Dim i As Short
         For i = 1 To MaxCallWindow
             If FDC(i).IsFree Then Exit For
             If Trim(FDC(i).CardDat.Alias1) = Trim(a1) And Trim(FDC(i).CardDat.Alias2) = Trim(a2) Then FDC(i).BringToFront() : Exit Sub

@@ -49,6 +49,7 @@ Partial Public Class Pool
         CurrentBackGround = Setting.BackCol
         SetTableName()
         BracketJoin()
+        GangInit()
         TimerAutoScroll.Interval = IIf(Newset.ShortVar(5) > 0, Newset.ShortVar(5) * 1000, 5000)
         Timer21.Enabled = True
 

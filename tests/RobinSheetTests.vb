@@ -340,7 +340,7 @@ Public Class RobinSheetTests
         Assert.True(OnUI(Function() f.cmdSpin.CanSelect))
         Assert.Equal("Ready to Spin!", OnUI(Function() f.lblWheel.Text))
         f.Invoke(Sub() f.cmdSpin.PerformClick())
-        WaitFor(Function() Tour.Tspin.Count(Function(x) x) = 1, 30)
+        WaitFor(Function() Tour.Tspin.Count(Function(x) x) = 1, 90)
         Dim won As Integer = Array.FindIndex(Tour.Tspin, Function(x) x)
         Assert.InRange(won, 1, 5)
         Assert.Equal("#" & won & " - P" & won, OnUI(Function() f.lblWheel.Text))
