@@ -1324,6 +1324,7 @@ L0:     ErrorNotice(Err.Number, "CHIPthrough")
 
     ' Eliminated players leave their seats; open seats take the first in line (not the one who last left that
     ' table, unless no other table is playing); a table's players play, a lone player waits; the line is laid out below.
+    ' The late sign-up ("Select Player...", imaPay) is open while the session is in progress.
     Private Sub ChipSeat()
         Dim t As Short, k As Short, x As Short, Busy As Boolean = False, Who As String
         For t = 1 To PassUboundWheel Step 2
@@ -1376,6 +1377,7 @@ L0:     ErrorNotice(Err.Number, "CHIPthrough")
         Next
         ChipUpdate("", 0)
         ChipChampion()
+        lblGuyLate.Visible = Tour.Tstatus = 1 : imaPay.Visible = lblGuyLate.Visible
     End Sub
 
     ' A CHIP session just opened (round 1 is on screen): the seats saved with the event (Tour.GridIDNick/GridPos) and

@@ -529,12 +529,25 @@ L0:     ErrorNotice(Err.Number, "MakeNumExp")
         SQLbase.ShowDialog()
     End Sub
 
-    ' "Select Player..." (top-left of the bracket while a bye is open): the player database for a late entry,
-    ' whose Late Entry button stages the loaded player here; the X drops the staged one.
+    ' "Select Player..." (top-left of the bracket while a bye is open, or while a CHIP session is in progress): the
+    ' player database for a late entry, whose Late Entry button stages the loaded player here; the X drops the staged one.
+    ' A CHIP late entry, once confirmed ("Signing up player..."), is signed up at once: he takes the next Tour line with
+    ' his chips, goes to the back of the waiting line and takes an open seat.
     Private Sub lblGuyLate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblGuyLate.Click
         PickLate = True
         SQLbase.cmdLate.Visible = True
         SQLbase.ShowDialog()
+        If Not ChipSession() Or Val(lblGuyLate.Tag) = 0 Then Exit Sub
+        EnterLateRegistration = Val(lblGuyLate.Tag)
+        SQLbase.RegisterMe()
+        EnterLateRegistration = 0
+        Dim L As Short = LineOf(lblGuyLate.Text)
+        If L > 0 Then LoadPlayList(L, False) : ChipLine.Add(Trim(lblGuyLate.Text)) : ChipSeat()
+        labMiddleRobInfo.Text = KeepLabMid : labMiddleRobInfo.ForeColor = Color.White
+        Cursor = Cursors.Default
+        TimerTemp_Tick(Nothing, Nothing)
+        lblKillLate_Click(Nothing, Nothing)
+        SaveTour(False, False, False)
     End Sub
 
     Private Sub lblKillLate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblKillLate.Click

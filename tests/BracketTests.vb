@@ -355,6 +355,37 @@ Public Class BracketTests
         OnUI(Sub() w.ResetOperatingVariable())
     End Sub
 
+    ' A late sign-up while the CHIP session is in progress: "Select Player..." opens the player database, Late Entry and
+    ' its confirmation sign the player up at once; he has his chips and waits at the back of the line.
+    <Fact>
+    Public Sub ChipLateSignUpJoinsTheLine()
+        Dim w As Pool = Program.Window(), id As Integer
+        DrawChip(4, 2)
+        OnUI(Sub()
+                 Tour.TMen = True : Tour.Twomen = True
+                 w.SaveTour(False, False, False)
+                 Dim r As PlInfo = Nothing
+                 FileOpen(41, GamePath & DataPath & "player.ipp", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, Len(r))
+                 id = CInt(LOF(41) \ Len(r)) + 1
+                 r.NickName = "C5" : r.FullName = "Chip Five" : r.Male = True : r.Handicap = 3 : r.AddInfo = "" : r.Last25match = "" : r.Street = ""
+                 FilePut(41, r, id)
+                 FileClose(41)
+             End Sub)
+        Assert.True(OnUI(Function() w.lblGuyLate.Visible And w.imaPay.Visible))
+        Assert.Same(SQLbase, Opens(Sub() MemTourTests.Click(w.lblGuyLate)))
+        Settle(SQLbase)
+        MemTourTests.Run(Sub()
+                             SQLbase.lblIDgrid.Text = CStr(id)
+                             SQLbase.GetIt(0)
+                         End Sub)
+        Assert.Contains(MemTourTests.Run(Sub() SQLbase.cmdLate.PerformClick(), "Yes", "Yes", "Yes"), Function(x) x.Contains("C5 is verified"))
+        WaitFor(Function() Txt(257) = "C5")
+        Assert.Equal("2 of 2 Chip(s) left", Chips("C5"))
+        Assert.Equal(SchemeCol(3), OnUI(Function() w.PlayRoot(257).BackColor))
+        Assert.True(OnUI(Function() w.lblGuyLate.Text = "Select Player..." And Not w.lblWAIT.Visible))
+        OnUI(Sub() w.ResetOperatingVariable())
+    End Sub
+
     ' Modified double elimination (Pro Finals, cut at 249): losers before the cut drop to the losers' side, from
     ' the cut on they are out; the cut round's winners meet the losers' side survivors in the landing round, whose
     ' winners play the final at 253, the champion is at 255.
