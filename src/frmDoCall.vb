@@ -111,8 +111,8 @@ Public Class frmDoCall
 
 
         ' Occupied boards drop TopMost so the print preview can come to the front. Free boards are
-        ' left alone; there are none before the first call window (FDC is made then).
-        For n As Integer = 1 To Math.Min(4, UBound(FDC))
+        ' left alone.
+        For n As Integer = 1 To 4
             If Not FDC(n).IsFree Then FDC(n).TopMost = False
         Next
 
@@ -123,7 +123,7 @@ Public Class frmDoCall
         PreviewOnly = False
 
         ' Only boards still occupied get TopMost back.
-        For n As Integer = 1 To Math.Min(4, UBound(FDC))
+        For n As Integer = 1 To 4
             If Not FDC(n).IsFree Then FDC(n).TopMost = True
         Next
 
