@@ -47,6 +47,7 @@ Partial Public Class Pool
                 PrintDialog1.Document = PrintDocument1
                 If PrintDialog1.ShowDialog() = DialogResult.OK Then
                     If UseNewPrinterNameSetting Then PrintDocument1.PrinterSettings.PrinterName = PrintDialog1.PrinterSettings.PrinterName
+                    PrintDocument1.PrintController = New StandardPrintController
                     PrintDocument1.Print()
                 End If
             End If
@@ -57,8 +58,8 @@ Partial Public Class Pool
         End Try
     End Sub
 
-    ' The preview's Print button under Mono; Mono's preview leaves its own controller on the document, so the
-    ' pages go to the printer through a standard one.
+    ' The preview's Print button under Mono. Mono's preview leaves its own controller on the document, so the pages
+    ' go to the printer through a standard one, here and after the print dialog.
     Private Sub PreviewPrint(ByVal sender As Object, ByVal e As ToolBarButtonClickEventArgs)
         If CType(sender, ToolBar).Buttons.IndexOf(e.Button) <> 0 Then Exit Sub
         PrintDocument1.PrintController = New StandardPrintController
