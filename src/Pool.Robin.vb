@@ -122,6 +122,7 @@ L0:
         GoRound = TheRound
         LoadRound(TheRound)
         If Opened And ChipSession() Then ChipReseat()
+        If Tour.TRaceArr(3, 1) = 0 Then lblGuyLate.Visible = RobinLateOpen() : imaPay.Visible = lblGuyLate.Visible
         RoundLoading = True
         cmbRound.Items.Clear()
         For r = 1 To RobinRound * TourRR.TPointsSysCurrentSPIN
@@ -144,6 +145,65 @@ L0:
     End Sub
 
     Private RoundLoading As Boolean = False
+
+    ' Late entry in a round robin in progress stays open until a line-up of Round #2 or later is confirmed
+    ' (frmLGscore.FreezeTeam: IsFrozen 888, 899, 999).
+    Private Function RobinLateOpen() As Boolean
+        Dim r As Short, g As Short
+        If Tour.Tstatus <> 1 Or RCard.IsFrozen Is Nothing Then Return Tour.Tstatus = 1
+        For r = 2 To UBound(RCard.IsFrozen, 1)
+            For g = 1 To UBound(RCard.IsFrozen, 2)
+                If RCard.IsFrozen(r, g) >= 888 Then Return False
+            Next g
+        Next r
+        Return True
+    End Function
+
+    ' The staged late entry, confirmed: RegisterMe writes him to the next Tour line and he takes the next slot of the
+    ' drawn order (the bye's when the count is odd). The rounds without a result are built again from it the way
+    ' GoRoundRobin builds them; the played ones keep theirs, and where the wheel gives him the same slot there he
+    ' gets his match (or his bye) too.
+    Private Sub RobinLate()
+        Dim L As String = lblGuyLate.Text, r As Short, s As Short, n As Short = 1, r0 As Short, T() As String
+        RC = MsgBox("Enter " & L & " in this Round-Robin?  The rounds not yet played take him/her in.  Remember to collect Entry fee!", MsgBoxStyle.YesNo, GameName)
+        If RC <> MsgBoxResult.Yes Then Exit Sub
+        EnterLateRegistration = Val(lblGuyLate.Tag)
+        SQLbase.RegisterMe()
+        EnterLateRegistration = 0
+        If LineOf(L) = 0 Then Exit Sub
+        r0 = LastRobinRoundWithSomeCompleted() + 1
+        Do While Trim(TourRR.GridIDNick(1, n)) <> ""
+            n = n + 1
+        Loop
+        TourRR.GridIDNick(1, n) = L
+        WheelSize()
+        Dim W(PassUboundWheel + 1) As String, Nx(PassUboundWheel + 1) As String
+        For s = 1 To PassUboundWheel + 1
+            W(s) = TourRR.GridIDNick(1, s)
+        Next s
+        For r = 1 To RobinRound * TourRR.TPointsSysCurrentSPIN
+            If r >= r0 Then
+                For s = 1 To PassUboundWheel + 1
+                    TourRR.GridIDNick(r, s) = W(s)
+                Next s
+                TourRR.GridPos(r, 1) = 0
+            ElseIf W(n) = L Then
+                TourRR.GridIDNick(r, n) = L
+                s = n - 1 + (n Mod 2)
+                TourRR.GridPos(r, s) = IIf(Trim(TourRR.GridIDNick(r, s)) <> "" And Trim(TourRR.GridIDNick(r, s + 1)) <> "", 4, 2)
+                TourRR.GridPos(r, s + 1) = TourRR.GridPos(r, s)
+            End If
+            If TourRR.RoundRace(r) = 0 Then TourRR.RoundRace(r) = Tour.TDefaultRace : TourRR.TPassTable(r) = Tour.TPassTable : TourRR.TPassTune1(r) = Tour.TPassTune1 : TourRR.TPassMinRace1(r) = Tour.TPassMinRace1 : TourRR.TRoundSkillinUse(r) = Tour.TcalcRando
+            For s = 1 To PassUboundWheel + 1
+                Nx(WheelNext(s)) = W(s)
+            Next s
+            T = W : W = Nx : Nx = T
+        Next r
+        LoadPlayList(LineOf(L), False)
+        GoRoundRobin(RoundInPlay)
+        lblKillLate_Click(Nothing, Nothing)
+        SaveTour(False, False, False)
+    End Sub
 
     ' Slot of the next round for the player in wheel slot s.
     Private Function WheelNext(ByVal s As Short) As Short

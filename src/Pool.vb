@@ -533,8 +533,10 @@ L0:     ErrorNotice(Err.Number, "MakeNumExp")
     ' "Select Player..." (top-left of the bracket while a bye is open, or while a CHIP session is in progress): the
     ' player database for a late entry, whose Late Entry button stages the loaded player here; the X drops the staged one.
     ' A CHIP late entry, once confirmed ("Signing up player..."), is signed up at once: he takes the next Tour line with
-    ' his chips, goes to the back of the waiting line and takes an open seat.
+    ' his chips, goes to the back of the waiting line and takes an open seat. In a round robin a click on the staged
+    ' player's cue ball confirms his entry (RobinLate).
     Private Sub lblGuyLate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblGuyLate.Click
+        If Tour.Tsingle = 5 And Tour.TRaceArr(3, 1) = 0 And Val(lblGuyLate.Tag) > 0 Then RobinLate() : Exit Sub
         PickLate = True
         SQLbase.cmdLate.Visible = True
         SQLbase.ShowDialog()
@@ -561,7 +563,7 @@ L0:     ErrorNotice(Err.Number, "MakeNumExp")
     ' The staged alias is dragged onto an open bye; once confirmed, RegisterMe writes him to the next Tour line
     ' (EnterLateRegistration) and he takes the bye's place, whose later bye results are undone and redone.
     Private Sub lblGuyLate_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lblGuyLate.MouseDown
-        If Val(lblGuyLate.Tag) > 0 Then lblGuyLate.DoDragDrop(lblGuyLate.Text, DragDropEffects.Move)
+        If Val(lblGuyLate.Tag) > 0 And Tour.Tsingle <> 5 Then lblGuyLate.DoDragDrop(lblGuyLate.Text, DragDropEffects.Move)
     End Sub
 
     Private Sub Late_DragEnter(ByVal sender As Object, ByVal e As DragEventArgs)

@@ -152,4 +152,44 @@ Public Class RobinTests
         OnUI(Sub() w.ResetOperatingVariable())
     End Sub
 
+    ' Late entry into a round robin of 4 with a result in round 1: the database's Late Entry stages the player, a
+    ' click on his name confirms him; round 1 keeps its result and he sits it out, the rounds to come (now 5) take
+    ' him in and every pair still meets once.
+    <Fact>
+    Public Sub LateEntryJoinsTheRoundsToCome()
+        Dim w As Pool = Window(), id As Integer
+        DrawRR(4)
+        OnUI(Sub()
+                 Tour.TMen = True : Tour.Twomen = True
+                 w.mnuWinGo(False, 1, False)
+                 w.SaveTour(False, False, False)
+                 Dim r As PlInfo = Nothing
+                 FileOpen(41, GamePath & DataPath & "player.ipp", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, Len(r))
+                 id = CInt(LOF(41) \ Len(r)) + 1
+                 r.NickName = "R5" : r.FullName = "Robin Five" : r.Male = True : r.Handicap = 3 : r.AddInfo = "" : r.Last25match = "" : r.Street = ""
+                 FilePut(41, r, id)
+                 FileClose(41)
+             End Sub)
+        Assert.True(OnUI(Function() w.lblGuyLate.Visible And w.imaPay.Visible))
+        Assert.Same(SQLbase, Opens(Sub() MemTourTests.Click(w.lblGuyLate)))
+        Settle(SQLbase)
+        MemTourTests.Run(Sub()
+                             SQLbase.lblIDgrid.Text = CStr(id)
+                             SQLbase.GetIt(0)
+                         End Sub)
+        Assert.Contains(MemTourTests.Run(Sub() SQLbase.cmdLate.PerformClick(), "Yes", "Yes"), Function(x) x.Contains("Click on the cue ball"))
+        WaitFor(Function() Not OnUI(Function() SQLbase.Visible))
+        Assert.Contains(MemTourTests.Run(Sub() MemTourTests.Click(w.lblGuyLate), "Yes"), Function(x) x.Contains("Enter R5"))
+        Assert.Equal("R5", Trim(Tour.TPlayName(5)))
+        Assert.Equal(5, OnUI(Function() w.cmbRound.Items.Count))
+        Assert.Equal(SchemeCol(4), OnUI(Function() w.PlayRoot(1).BackColor))
+        Assert.Equal("Select Player...", OnUI(Function() w.lblGuyLate.Text))
+        OnUI(Sub() w.cmbRound.SelectedIndex = 1)
+        Assert.Contains(Pairs(), Function(s) OnUI(Function() w.PlayRoot(s).Text = "R5" Or w.PlayRoot(s + 1).Text = "R5"))
+        Dim Met = OnUI(Function() Enumerable.Range(1, 5).SelectMany(Function(r) Enumerable.Range(0, 3).Select(Function(k) {Trim(TourRR.GridIDNick(r, 2 * k + 1)), Trim(TourRR.GridIDNick(r, 2 * k + 2))})).Where(Function(p) p(0) <> "" And p(1) <> "").Select(Function(p) String.Join("-", p.OrderBy(Function(x) x))).ToList())
+        Assert.Equal(10, Met.Distinct().Count())
+        Assert.Equal(10, Met.Count)
+        OnUI(Sub() w.ResetOperatingVariable())
+    End Sub
+
 End Class
