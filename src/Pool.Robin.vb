@@ -199,6 +199,7 @@ L0:
             Next s
             T = W : W = Nx : Nx = T
         Next r
+        If RCard.HomeTeamAlias IsNot Nothing Then RcardNames(r0)
         LoadPlayList(LineOf(L), False)
         GoRoundRobin(RoundInPlay)
         lblKillLate_Click(Nothing, Nothing)
@@ -365,11 +366,16 @@ L0:
     End Sub
 
     Public Sub InitializeRcard()
-        ' Empty score cards, each match of each round with its home and visitor (odd rounds: first slot at home).
-        Dim r As Short, s As Short, g As Short, h As Short
+        ' Empty score cards, each match of each round with its home and visitor.
         RCard = New RobinCard
         RCard.initialize()
-        For r = 1 To RobinRound * TourRR.TPointsSysCurrentSPIN
+        RcardNames(1)
+    End Sub
+
+    ' Home and visitor of each match of the rounds from r0 on (odd rounds: first slot at home).
+    Private Sub RcardNames(ByVal r0 As Short)
+        Dim r As Short, s As Short, g As Short, h As Short
+        For r = r0 To RobinRound * TourRR.TPointsSysCurrentSPIN
             For s = 1 To PassUboundWheel Step 2
                 g = GameID(s)
                 h = IIf(r Mod 2 <> 0, s, s + 1)
