@@ -138,25 +138,10 @@ ErrHand:
         Return CStr(Tour.Tskill(i))
     End Function
 
-    ' Played games of the bracket: winner, loser and the score ("" when no score was entered).
+    ' Played games of the bracket: winner, loser, the score ("" when no score was entered) and the game.
     Private Function PlayedGames() As List(Of String())
-        Dim L As New List(Of String()), t As Short, p As Short, w As String, g As Short
-        If Tour.Tsingle = 5 Then Return L
-        For Each t In GameTops()
-            p = Partner(t)
-            If Not (Filled(t) And Filled(p)) Or IsBye(t) Or IsBye(p) Then Continue For
-            If Not GameDone(t) Then Continue For
-            If t = 255 Then
-                w = IIf(Filled(511), PlayRoot(511).Text, PlayRoot(509).Text)
-            ElseIf t = 256 Then
-                w = PlayRoot(511).Text
-            Else
-                w = PlayRoot(WinNext(t, False)).Text
-            End If
-            g = GameID(t)
-            L.Add(New String() {Trim(w), Trim(IIf(Trim(w) = Trim(PlayRoot(t).Text), PlayRoot(p).Text, PlayRoot(t).Text)), IIf(Tour.TWinScore(g) > 0, Tour.TWinScore(g) & "-" & Tour.TLoseScore(g), ""), CStr(g)})
-        Next
-        Return L
+        If Tour.Tsingle = 5 Then Return New List(Of String())
+        Return PlayedMatches().Select(Function(m) New String() {m(0), m(1), IIf(m(2) > 0, m(2) & "-" & m(3), ""), CStr(m(4))}).ToList()
     End Function
 
     ' Games with both players and no result yet, with the time/table label of the bracket.

@@ -855,7 +855,7 @@ L0:
         For Each t In GameTops()
             If Filled(t) And Filled(Partner(t)) And Not IsBye(t) And Not IsBye(Partner(t)) AndAlso GameDone(t) Then
                 If t = 255 Then
-                    W = IIf(Filled(256), PlayRoot(509).Text, PlayRoot(255).Text)
+                    W = IIf(Filled(256), PlayRoot(509).Text, PlayRoot(511).Text)
                 ElseIf t = 256 Then
                     W = PlayRoot(511).Text
                 Else

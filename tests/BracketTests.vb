@@ -48,14 +48,6 @@ Public Class BracketTests
                  End Sub)
     End Sub
 
-    Private Shared Function AllControls(c As Control) As List(Of Control)
-        Dim L As New List(Of Control)
-        For Each x As Control In c.Controls
-            L.Add(x) : L.AddRange(AllControls(x))
-        Next
-        Return L
-    End Function
-
     ' The input box the program opened (a window with a text box).
     Private Shared Function Asking() As Form
         Dim f As Form = Nothing
@@ -359,26 +351,14 @@ Public Class BracketTests
     ' its confirmation sign the player up at once; he has his chips and waits at the back of the line.
     <Fact>
     Public Sub ChipLateSignUpJoinsTheLine()
-        Dim w As Pool = Program.Window(), id As Integer
+        Dim w As Pool = Program.Window()
         DrawChip(4, 2)
         OnUI(Sub()
                  Tour.TMen = True : Tour.Twomen = True
                  w.SaveTour(False, False, False)
-                 Dim r As PlInfo = Nothing
-                 FileOpen(41, GamePath & DataPath & "player.ipp", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, Len(r))
-                 id = CInt(LOF(41) \ Len(r)) + 1
-                 r.NickName = "C5" : r.FullName = "Chip Five" : r.Male = True : r.Handicap = 3 : r.AddInfo = "" : r.Last25match = "" : r.Street = ""
-                 FilePut(41, r, id)
-                 FileClose(41)
              End Sub)
         Assert.True(OnUI(Function() w.lblGuyLate.Visible And w.imaPay.Visible))
-        Assert.Same(SQLbase, Opens(Sub() MemTourTests.Click(w.lblGuyLate)))
-        Settle(SQLbase)
-        MemTourTests.Run(Sub()
-                             SQLbase.lblIDgrid.Text = CStr(id)
-                             SQLbase.GetIt(0)
-                         End Sub)
-        Assert.Contains(MemTourTests.Run(Sub() SQLbase.cmdLate.PerformClick(), "Yes", "Yes", "Yes"), Function(x) x.Contains("C5 is verified"))
+        Assert.Contains(StageLate(w, "C5", "Chip Five", "Yes", "Yes", "Yes"), Function(x) x.Contains("C5 is verified"))
         WaitFor(Function() Txt(257) = "C5")
         Assert.Equal("2 of 2 Chip(s) left", Chips("C5"))
         Assert.Equal(SchemeCol(3), OnUI(Function() w.PlayRoot(257).BackColor))

@@ -5,7 +5,7 @@ Public Class EloFargoTests
     Implements IDisposable
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        CloseLeftovers()
+        CloseShown()
     End Sub
 
     ' The Elo log line AppendElo's header describes: 25 fields, winner and loser aliases at 3 and 10, their
@@ -33,17 +33,6 @@ Public Class EloFargoTests
         Thread.Sleep(300)
         Return said
     End Function
-
-    ' Closes what a failed step left open, so the next test starts from the main window.
-    Private Shared Sub CloseLeftovers()
-        For Each f As Form In OnUI(Function() Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso Not TypeOf x Is Pool).Reverse().ToList())
-            Try
-                f.BeginInvoke(Sub() f.Close())
-                Thread.Sleep(300)
-            Catch
-            End Try
-        Next
-    End Sub
 
     Private Shared Sub Press(f As Form, name As String)
         Dim b As Button = f.Invoke(Function() Ctl(Of Button)(f, name))

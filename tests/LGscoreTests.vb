@@ -4,12 +4,7 @@ Public Class LGscoreTests
     Implements IDisposable
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In OnUI(Function() Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso Not TypeOf x Is Pool).Reverse().ToList())
-            Try
-                f.Invoke(Sub() f.Close())
-            Catch
-            End Try
-        Next
+        CloseShown()
         OnUI(Sub()
                  If FDC.Length > 1 AndAlso Not FDC(1).IsFree Then Window().GangClose(1, False)
                  TourRR.TScoringSystem = 0

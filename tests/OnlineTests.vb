@@ -12,12 +12,7 @@ Public Class OnlineTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In OnUI(Function() Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso Not TypeOf x Is Pool).Reverse().ToList())
-            Try
-                f.Invoke(Sub() f.Close())
-            Catch
-            End Try
-        Next
+        CloseShown()
     End Sub
 
     ' A page or list that the web service serves for www.<publishing host>.
@@ -60,38 +55,6 @@ Public Class OnlineTests
         Return said
     End Function
 
-    ' Starts work on the UI thread and answers each message box it raises with the first button, until a window
-    ' of type T shows (T is Form: until work is done). Returns the texts of the boxes.
-    Private Shared Function Answering(Of T As Form)(work As Action, Optional seconds As Integer = 30, Optional answer As String = "") As List(Of String)
-        Dim said As New List(Of String), done As Boolean = False
-        Dim before As List(Of Form) = OnUI(Function() Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToList())
-        Window().BeginInvoke(Sub()
-                                 Try
-                                     work()
-                                 Finally
-                                     done = True
-                                 End Try
-                             End Sub)
-        Dim limit As Date = Now.AddSeconds(seconds)
-        Do While Now < limit
-            Thread.Sleep(150)
-            Dim shown As List(Of Form) = OnUI(Function() Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible And Not before.Contains(x)).ToList())
-            If If(GetType(T) Is GetType(Form), done, shown.OfType(Of T)().Any()) Then Exit Do
-            Dim b As Form = shown.FirstOrDefault(Function(x) x.GetType().Name = "MessageBoxForm")
-            If b Is Nothing Then Continue Do
-            said.Add(CStr(b.Invoke(Function() b.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(b))))
-            b.Invoke(Sub()
-                         Dim bs As List(Of Button) = b.Controls.OfType(Of Button)().ToList()
-                         Dim pick As Button = If(bs.FirstOrDefault(Function(x) x.Text.Replace("&", "") = answer), bs.First())
-                         pick.PerformClick()
-                     End Sub)
-        Loop
-        For Each line As String In said
-            Console.WriteLine("BOX: " & line.Replace(vbCrLf, " "))
-        Next
-        Return said
-    End Function
-
     <Fact>
     Public Sub StartLoadsParametersAndFindsNoUpdate()
         Window()
@@ -130,7 +93,7 @@ Public Class OnlineTests
         Newset.ShortVar(20) = 0
         Try
             OnUI(Sub() ELO_OPEN_AND_ELOLOGALL())
-            Assert.Contains("Do you want to proceed with this backup?", String.Join("", Answering(Of Form)(Sub() Window().mnuBackupElo.PerformClick(), 60, "Yes")))
+            Assert.Contains("Do you want to proceed with this backup?", String.Join("", MemTourTests.Run(Sub() Window().mnuBackupElo.PerformClick(), "Yes", "Yes", "Yes")))
             Assert.True(File.Exists(zip), zip)
             Assert.Equal(TodayNum, CInt(Newset.ShortVar(20)))
         Finally
@@ -151,7 +114,7 @@ Public Class OnlineTests
                      GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.picStar, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 210, 10, 0)})
                      f.txtReview.Text = "Runs our Monday league" : f.txtHall.Text = "Cue Club Online" : f.chkAuth.Checked = True
                  End Sub)
-        Dim said As List(Of String) = Answering(Of Form)(Sub() Click(f.lblSubmit), 60, "Yes")
+        Dim said As List(Of String) = MemTourTests.Run(Sub() Click(f.lblSubmit), "Yes", "Yes", "Yes")
         Assert.Contains("Thank you for taking the time to review Seldato.", said.Last())
         Dim last As String = Served("reviews").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Last()
         Assert.StartsWith("Seldato Review" & vbTab, last)
@@ -162,7 +125,7 @@ Public Class OnlineTests
     <Fact>
     Public Sub MemberCheckConnectionReachesTheDatabase()
         Dim f As frmMember = Shows(Of frmMember)(Sub() Window().mnuMember.PerformClick())
-        Dim said As List(Of String) = Answering(Of Form)(Sub() f.Button1.PerformClick())
+        Dim said As List(Of String) = MemTourTests.Run(Sub() f.Button1.PerformClick())
         Assert.Empty(said)
         Assert.Equal("Succeed", CStr(f.Invoke(Function() f.labSO.Text)))
         CloseIt(f)

@@ -122,14 +122,6 @@ Public Class PrintTests
         End Try
     End Sub
 
-    Private Shared Function AllControls(c As Control) As List(Of Control)
-        Dim l As New List(Of Control)
-        For Each x As Control In c.Controls
-            l.Add(x) : l.AddRange(AllControls(x))
-        Next
-        Return l
-    End Function
-
     ' The schedule lists the games ready to play (not the one played, nor byes); the ranking puts the loser of
     ' a played game above the players still in play; the break report lists the tickets bought; the Calcutta
     ' report each player's owner, wager and payout.

@@ -108,6 +108,47 @@ Public Module Program
         w.PrepTour(n, True, False)
     End Sub
 
+    ' Every control inside c, at any depth.
+    Public Function AllControls(c As Control) As List(Of Control)
+        Dim L As New List(Of Control)
+        For Each x As Control In c.Controls
+            L.Add(x) : L.AddRange(AllControls(x))
+        Next
+        Return L
+    End Function
+
+    ' Closes the windows still shown over the main window, the last opened first.
+    Public Sub CloseShown()
+        For Each f As Form In OnUI(Function() Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso Not TypeOf x Is Pool).Reverse().ToList())
+            Try
+                f.BeginInvoke(Sub() f.Close())
+                Thread.Sleep(300)
+            Catch
+            End Try
+        Next
+    End Sub
+
+    ' A new player record (alias a) picked for a late entry: "Select Player..." opens the player database, the record
+    ' is loaded and Late Entry pressed, its message boxes answered. Returns what they said.
+    Public Function StageLate(w As Pool, a As String, full As String, ParamArray answers() As String) As List(Of String)
+        Dim id As Integer
+        OnUI(Sub()
+                 Dim r As PlInfo = Nothing
+                 FileOpen(41, GamePath & DataPath & "player.ipp", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, Len(r))
+                 id = CInt(LOF(41) \ Len(r)) + 1
+                 r.NickName = a : r.FullName = full : r.Male = True : r.Handicap = 3 : r.AddInfo = "" : r.Last25match = "" : r.Street = ""
+                 FilePut(41, r, id)
+                 FileClose(41)
+             End Sub)
+        Assert.Same(SQLbase, Opens(Sub() MemTourTests.Click(w.lblGuyLate)))
+        Settle(SQLbase)
+        MemTourTests.Run(Sub()
+                             SQLbase.lblIDgrid.Text = CStr(id)
+                             SQLbase.GetIt(0)
+                         End Sub)
+        Return MemTourTests.Run(Sub() SQLbase.cmdLate.PerformClick(), answers)
+    End Function
+
     ' Mono's ShowDialog leaves each dialog owned by the window that was active, and a dialog that is never disposed
     ' is finalized when the process ends, after its owner's fonts: that fails the run. So the dialogs still held
     ' (My.Forms, open windows) are disposed, and the dropped ones finalized, while everything is alive.

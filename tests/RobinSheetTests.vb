@@ -5,13 +5,7 @@ Public Class RobinSheetTests
     Implements IDisposable
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In OnUI(Function() Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso Not TypeOf x Is Pool).Reverse().ToList())
-            Try
-                f.BeginInvoke(Sub() f.Close())
-                Thread.Sleep(300)
-            Catch
-            End Try
-        Next
+        CloseShown()
         OnUI(Sub()
                  IsTourSim = False
                  Window().ResetOperatingVariable()

@@ -157,27 +157,15 @@ Public Class RobinTests
     ' him in and every pair still meets once.
     <Fact>
     Public Sub LateEntryJoinsTheRoundsToCome()
-        Dim w As Pool = Window(), id As Integer
+        Dim w As Pool = Window()
         DrawRR(4)
         OnUI(Sub()
                  Tour.TMen = True : Tour.Twomen = True
                  w.mnuWinGo(False, 1, False)
                  w.SaveTour(False, False, False)
-                 Dim r As PlInfo = Nothing
-                 FileOpen(41, GamePath & DataPath & "player.ipp", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, Len(r))
-                 id = CInt(LOF(41) \ Len(r)) + 1
-                 r.NickName = "R5" : r.FullName = "Robin Five" : r.Male = True : r.Handicap = 3 : r.AddInfo = "" : r.Last25match = "" : r.Street = ""
-                 FilePut(41, r, id)
-                 FileClose(41)
              End Sub)
         Assert.True(OnUI(Function() w.lblGuyLate.Visible And w.imaPay.Visible))
-        Assert.Same(SQLbase, Opens(Sub() MemTourTests.Click(w.lblGuyLate)))
-        Settle(SQLbase)
-        MemTourTests.Run(Sub()
-                             SQLbase.lblIDgrid.Text = CStr(id)
-                             SQLbase.GetIt(0)
-                         End Sub)
-        Assert.Contains(MemTourTests.Run(Sub() SQLbase.cmdLate.PerformClick(), "Yes", "Yes"), Function(x) x.Contains("Click on the cue ball"))
+        Assert.Contains(StageLate(w, "R5", "Robin Five", "Yes", "Yes"), Function(x) x.Contains("Click on the cue ball"))
         WaitFor(Function() Not OnUI(Function() SQLbase.Visible))
         Assert.Contains(MemTourTests.Run(Sub() MemTourTests.Click(w.lblGuyLate), "Yes"), Function(x) x.Contains("Enter R5"))
         Assert.Equal("R5", Trim(Tour.TPlayName(5)))

@@ -102,10 +102,6 @@ Public Class StatsPrintTests
         Loop
     End Sub
 
-    Private Shared Function Flat(ByVal c As Control) As IEnumerable(Of Control)
-        Return {c}.Concat(c.Controls.Cast(Of Control).SelectMany(Function(x) Flat(x)))
-    End Function
-
     ' Answers the message box that is up with the button of that caption; returns its text (Mono's
     ' message box keeps it in a private field).
     Private Shared Function Answer(ByVal Caption As String) As String
@@ -113,7 +109,7 @@ Public Class StatsPrintTests
         ' The newest one, should an earlier box still be up.
         Dim f As Form = OnUI(Function() Application.OpenForms.Cast(Of Form)().Last(Function(x) x.Visible AndAlso x.GetType().Name.Contains("MessageBox")))
         Dim Text As String = f.Invoke(Function() String.Join(" ", f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))))
-        Dim b As Button = f.Invoke(Function() Flat(f).OfType(Of Button).First(Function(x) x.Text.Replace("&", "") = Caption))
+        Dim b As Button = f.Invoke(Function() AllControls(f).OfType(Of Button).First(Function(x) x.Text.Replace("&", "") = Caption))
         b.Invoke(Sub() b.PerformClick())
         Thread.Sleep(300)
         Return Text
@@ -291,8 +287,8 @@ Public Class StatsPrintTests
             Dim Ask As Form = Opens(Sub() window.mnuHistory.PerformClick(), 30)
             Assert.NotNull(Ask)
             Ask.Invoke(Sub()
-                           Flat(Ask).OfType(Of TextBox).First().Text = "PL01"
-                           Flat(Ask).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+                           AllControls(Ask).OfType(Of TextBox).First().Text = "PL01"
+                           AllControls(Ask).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
                        End Sub)
             Dim h As frmHistory = WaitFor(Function(x) TypeOf x Is frmHistory, 30)
             Assert.NotNull(h)
@@ -357,7 +353,7 @@ Public Class StatsPrintTests
             ' Mono's print dialog (OK, Cancel, Help) on the default printer.
             Dim d As Form = WaitFor(Function(x) x.GetType().Name = "DialogForm")
             Assert.NotNull(d)
-            Dim Ok As Button = OnUI(Function() Flat(d).OfType(Of Button).First(Function(b) b.Text = "OK"))
+            Dim Ok As Button = OnUI(Function() AllControls(d).OfType(Of Button).First(Function(b) b.Text = "OK"))
             Ok.Invoke(Sub() Ok.PerformClick())
             WaitUntil(Function() Directory.Exists(Out) AndAlso Directory.GetFiles(Out, "*.pdf").Any(Function(x) File.GetLastWriteTime(x) > Before), 60)
             Dim Made As String = If(Directory.Exists(Out), Directory.GetFiles(Out, "*.pdf").Where(Function(x) File.GetLastWriteTime(x) > Before).OrderBy(Function(x) File.GetLastWriteTime(x)).LastOrDefault(), Nothing)
