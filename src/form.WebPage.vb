@@ -83,11 +83,11 @@ Public Class frmWeb
         Dim BC As Short = 0
         Dim RT(512, 7) As String
         For i = 1 To 512
-            If Pool.PlayRoot(i).Enabled Then
+            If Pool.PlayRoot(i).Visible Then
                 BC += 1
                 RT(BC, 1) = Trim(Str(i))
                 RT(BC, 2) = Trim(Str(Pool.PlayRoot(i).Left))
-                ' OST keeps the left edge of the first enabled root. Short schedule labels are
+                ' OST keeps the left edge of the first shown root. Short schedule labels are
                 ' placed there.
                 If OST = 0 Then OST = CShort(RT(BC, 2))
 
@@ -97,9 +97,9 @@ Public Class frmWeb
                 RT(BC, 5) = Trim(CStr(Pool.PlayRoot(i).Height))
 
 
-                ' -10 marks RWW as not yet measured. It is measured once, from the first enabled
+                ' -10 marks RWW as not yet measured. It is measured once, from the first shown
                 ' root: (root height - text height) / 2. A height of 20 with text 12 high gives 4.
-                ' With no enabled root, -10 is exported.
+                ' With no shown root, -10 is exported.
                 If RWW = -10 Then
                     RNW = GR.MeasureString("Nickname", RootFont)
                     RWW = CShort((CDbl(RT(BC, 5)) - RNW.Height) / 2)
@@ -454,7 +454,7 @@ ErrHandler:
         Dim BC As Short = 0
         Dim RT(512, 7) As String
         For i = 1 To 512
-            If Pool.PlayRoot(i).Enabled Then
+            If Pool.PlayRoot(i).Visible Then
                 BC += 1
                 RT(BC, 1) = Trim(Str(i))
                 RT(BC, 2) = Trim(Str(Pool.PlayRoot(i).Left + K))
