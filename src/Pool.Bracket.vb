@@ -274,7 +274,7 @@ Partial Public Class Pool
                 If Y(s) > MaxY Then MaxY = Y(s)
             Next
         Next
-        If SlotShown(257) Or SlotShown(509) Then
+        If SlotShown(LoseStart(2 * (w0 - 1) + 1)) Then
             r0 = 2 * (w0 - 1) + 1
             For r = r0 To 13
                 For s = LoseStart(r) To If(r = 13, 509, LoseStart(r + 1) - 1)

@@ -385,6 +385,8 @@ Public Class BracketTests
                  Assert.Equal(502S, w.WinNextBreak(250, False))
                  Assert.Equal(254S, w.WinNextBreak(503, False))
                  Assert.False(w.PlayRoot(505).Visible Or w.PlayRoot(511).Visible)
+                 ' The losers' side is laid out under the winners' side.
+                 Assert.True(w.PlayRoot(481).Visible And w.PlayRoot(481).Top > w.PlayRoot(240).Top)
              End Sub)
         Dim games As Integer = 0
         Do While Not OnUI(Function() w.imaTroph.Visible) And games < 40
