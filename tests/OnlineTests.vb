@@ -1,7 +1,7 @@
 ' Issue [online]: the program's online jobs against the servers that .ci/online.sh starts on this machine for its
 ' publishing host (the name the program keeps in media\publishingurl.txt): FTPS and MariaDB that take any login,
 ' and the web service behind nginx's TLS. The sign-in service refuses everyone, so the jobs that ask for a member
-' are tested up to the refusal.
+' are tested up to the refusal, or begin behind it from the state a member's start leaves, put back after.
 <Collection("program")>
 Public Class OnlineTests
     Implements IDisposable
@@ -22,9 +22,11 @@ Public Class OnlineTests
         End Using
     End Function
 
-    ' The folder that stands for the site's tree on the FTP server.
+    ' The servers' state folder, and in it the folder that stands for the site's tree on the FTP server.
+    Private Shared ReadOnly State As String = If(Environment.GetEnvironmentVariable("WELDERA_ONLINE_STATE"), "/var/lib/weldera-online")
+
     Private Shared Function Site(path As String) As String
-        Return IO.Path.Combine(If(Environment.GetEnvironmentVariable("WELDERA_ONLINE_STATE"), "/var/lib/weldera-online"), "ftp/public_html", path)
+        Return IO.Path.Combine(State, "ftp/public_html", path)
     End Function
 
     Private Shared Sub Click(c As Control)
@@ -129,6 +131,87 @@ Public Class OnlineTests
         Assert.Empty(said)
         Assert.Equal("Succeed", CStr(f.Invoke(Function() f.labSO.Text)))
         CloseIt(f)
+    End Sub
+
+    ' Tool > Upload Tournament of a drawn double elimination: its bracket is built from the stored layout, each player
+    ' at his slot's place on the main window (80 lower, under the page's bands), and posted. The host takes events
+    ' once the organization is published, which asks for a member: the test begins behind that check.
+    <Fact>
+    Public Sub UploadOfADrawnDoubleEliminationPostsItsBracketWithThePlayers()
+        Dim w As Pool = Window()
+        Dim hallFile As String = Path.Combine(State, "web/hall", MAINVERSION & Trim(Str(SOFTIDV3)) & ".form")
+        Dim hadHall As Boolean = File.Exists(hallFile)
+        Dim logged As Boolean = UserFileLogged, valid As Boolean = SetStringVal, user As String = SessionUser
+        Try
+            UserFileLogged = True : SetStringVal = True : SessionUser = "member"
+            Dim h As frmHall = Shows(Of frmHall)(Sub() w.mnuOrgInfo.PerformClick())
+            h.Invoke(Sub()
+                         h.txtInfo(0).Text = "Cue Club" : h.txtInfo(1).Text = "12 Main St" : h.txtInfo(2).Text = "Ottawa"
+                         h.txtInfo(5).Text = "613" : h.txtInfo(6).Text = "555-1234"
+                         h.cmbCountry.SelectedItem = "Canada" : h.cmbProvince.SelectedItem = "Ontario"
+                     End Sub)
+            Assert.Empty(MemTourTests.Run(Sub() Click(h.lblPublish)))
+            For Each done As frmUpload In OnUI(Function() Application.OpenForms.OfType(Of frmUpload)().ToList())
+                MemTourTests.Run(Sub() MemTourTests.Click(done.labclose))
+            Next
+            CloseIt(h)
+            OnUI(Sub()
+                     w.NewTour()
+                     Tour.Tname = "DblUp" : Tour.TourName = "DblUp" : Tour.Tsingle = 2 : Tour.TGameType = 1
+                     Tour.TourFullPath = Path.Combine(Path.GetTempPath(), "DblUp.tmn")
+                     For k As Short = 1 To 6
+                         Tour.TPlayName(k) = "P" & k : Tour.TPlayNameMainID(k) = k : Tour.TPlayFullName(k) = "Player " & k : Tour.Tsex(k) = 1
+                     Next
+                     Seat(w, 6, True)
+                     w.AssignBye(False)
+                 End Sub)
+            ' Each player's slot in the winners' rounds on screen, as the row the page must hold.
+            Dim spots As List(Of String) = OnUI(Function() w.PlayRoot.Skip(225).Take(31).Where(Function(r) r.Visible AndAlso r.Text Like "P#").Select(Function(r) Mid(r.Name, 10) & "," & r.Left & "," & (r.Top + 80) & "," & r.Width & "," & r.Height & ",\d,Player " & Mid(r.Text, 2) & "<br>").ToList())
+            Assert.Equal(14, spots.Count)
+            Assert.Empty(MemTourTests.Run(Sub() w.mnuUpload.PerformClick()))
+            Dim up = OnUI(Function() Application.OpenForms.OfType(Of frmUpload)().First())
+            Assert.Equal("Upload Successful", CStr(up.Invoke(Function() up.lblLog.Text)))
+            Dim page As String = Served("tour/" & Trim(Tour.Tid))
+            For Each spot As String In spots
+                Assert.Matches(spot, page)
+            Next
+            MemTourTests.Run(Sub() MemTourTests.Click(up.labclose))
+        Finally
+            UserFileLogged = logged : SetStringVal = valid : SessionUser = user
+            If Not hadHall AndAlso File.Exists(hallFile) Then File.Delete(hallFile)
+            OnUI(Sub() w.ResetOperatingVariable())
+        End Try
+    End Sub
+
+    ' Every layout SetBluePrint can pick (by format, bracket size, cut-off and round-robin size, else its fallback)
+    ' holds a bracket text.
+    <Fact>
+    Public Sub SetBluePrintFindsALayoutForEveryFormatAndSize()
+        Window()
+        Dim pick = GetType(frmUpload).GetMethod("SetBluePrint", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim picked = GetType(frmUpload).GetField("BluePrintText", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim empty As New List(Of String)
+        OnUI(Sub()
+                 Dim up As frmUpload = WeldeRa.My.MyProject.Forms.frmUpload
+                 Dim ts As Short = Tour.Tsingle, size As Short = Bk, d6 As Short = Tour.TDefinition(6), d7 As Short = Tour.TDefinition(7), wheel As Integer = PassUboundWheel
+                 Try
+                     For Each Tour.Tsingle In {1S, 2S, 3S, 4S, 5S}
+                         For Each Bk In {16S, 32S, 64S, 128S}
+                             For cut As Integer = 1 To 8
+                                 Tour.TDefinition(6) = (cut + 1) \ 2 : Tour.TDefinition(7) = cut Mod 2
+                                 For PassUboundWheel = 1 To 63 Step 2
+                                     pick.Invoke(up, Nothing)
+                                     Dim box As TextBox = picked.GetValue(up)
+                                     If Not box.Text.StartsWith("CSVX,SETTINGS,,,," & vbCrLf) Then empty.Add(box.Name)
+                                 Next
+                             Next
+                         Next
+                     Next
+                 Finally
+                     Tour.Tsingle = ts : Bk = size : Tour.TDefinition(6) = d6 : Tour.TDefinition(7) = d7 : PassUboundWheel = wheel
+                 End Try
+             End Sub)
+        Assert.Empty(empty.Distinct())
     End Sub
 
 End Class
