@@ -40,6 +40,9 @@ Partial Public Class Pool
         lblTourID.Text = MakeDate(TodayNum, True, False, False)
 
         LoadMyLogo()
+        ' The bracket's colours from the saved scheme, as the settings screen applies them.
+        SetScheme(Setting.GameStyle)
+        For b As Integer = 0 To 6 : SchemeCol(b) = ColHolder(b) : Next
 
         mnuBil.Checked = True
         SportAcro = "Bil"

@@ -132,6 +132,41 @@ Public Class SettingsTests
         Assert.Empty(Drain(Sub() f.Close()))
     End Sub
 
+    ' Issue [colours-restart]: a start on saved settings paints the bracket in the saved scheme, and a saved event
+    ' opens with its slot states, counted in the title.
+    <Fact>
+    Public Sub TheSavedSchemeColoursTheBracketAfterARestart()
+        Dim w As Pool = Program.Window()
+        Dim kept As Drawing.Color() = CType(SchemeCol.Clone(), Drawing.Color())
+        Try
+            OnUI(Sub()
+                     Setting.GameStyle = 3 : SaveSettings()
+                     ' As at a restart: the settings read the way Main reads them, then the main window's start.
+                     Array.Clear(SchemeCol, 0, SchemeCol.Length) : GetSettings()
+                     GetType(Form).GetMethod("OnLoad", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w, {EventArgs.Empty})
+                 End Sub)
+            Assert.Equal(Drawing.Color.FromArgb(97, 194, 242), SchemeCol(2))
+            Dim s As Short = OnUI(Function()
+                                      Tour = New TourDetail : Tour.Initialize()
+                                      Tour.Tname = "Scheme Cup" : Tour.TourName = "Scheme Cup" : Tour.Tsingle = 2
+                                      Tour.TourFullPath = GamePath & DataPath & "Scheme Cup.tmn"
+                                      For K As Short = 1 To 4 : Tour.TPlayName(K) = "P" & K : Tour.Tsex(K) = 1 : Next
+                                      Seat(w, 4) : w.AssignBye(False)
+                                      Assert.True(w.SaveTour())
+                                      Assert.True(w.OpenTour(GamePath & DataPath & "Scheme Cup.tmn"))
+                                      w.UpdateStatus(False, False, False)
+                                      Return CShort(Enumerable.Range(225, 30).First(Function(x) w.PlayRoot(x).BackColor = SchemeCol(2)))
+                                  End Function)
+            Assert.Equal(4S, Tour.GridPos(s))
+            Assert.Contains("[2 in progress", OnUI(Function() w.Text))
+        Finally
+            OnUI(Sub()
+                     w.ResetOperatingVariable() : w.Present()
+                 End Sub)
+            Array.Copy(kept, SchemeCol, kept.Length)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DefaultPayoutTableIsEditedAndSaved()
         Dim f As frmSettings = OpenSettings()
