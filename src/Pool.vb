@@ -480,7 +480,8 @@ L0:     ErrorNotice(Err.Number, "Validation")
         Dim rk As Microsoft.Win32.RegistryKey
         If Trim(NewID) = "" Then
             Randomize()
-            NewID = CStr(CInt(Int(Rnd() * 8999999) + 1000000))
+            ' An 8-digit ID#, so the count less the credits keeps the 8 digits that Scramble works on.
+            NewID = CStr(CInt(Int(Rnd() * (90000000 - NumCredit)) + 10000000 + NumCredit))
         End If
         hidenum = Trim(NewID)
         BackHideNum = Scramble((Val(hidenum) - NumCredit).ToString().PadLeft(8, " "c), True)

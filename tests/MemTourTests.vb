@@ -124,6 +124,36 @@ Public Class MemTourTests
         Assert.Contains("do not dispose of any Tournament Demo-Credit", said.Last())
         Assert.Equal(0, Tour.Tstatus)
     End Sub
+    ' Issue [credits]: behind the licence check, as a valid 5-credit code leaves it (Pool.MakeNumExp), the
+    ' credits read 5 and one draw uses one. The registry and the licence state are put back after.
+    <Fact>
+    Public Sub ADrawUsesOneOfFiveDemoCredits()
+        Dim w As Pool = Window()
+        Dim keys As New Dictionary(Of String, String) From {{"Software\" & OLEKey, "SoftCode"}, {"Software\" & Module1.e, "Bitmap"}}
+        Dim kept As Dictionary(Of String, Object) = keys.ToDictionary(Function(k) k.Key, Function(k) Microsoft.Win32.Registry.CurrentUser.CreateSubKey(k.Key).GetValue(k.Value))
+        Dim s As frmMemTour = Setup("Credit Cup", 4)
+        Define(s)
+        Type(s.txtFee, "20")
+        Try
+            OnUI(Sub() w.MakeNumExp(5, ""))
+            Assert.Empty(Run(Sub() w.Validation()))
+            Assert.Equal("Credit: 5", OnUI(Function() w.mnuTour.Text))
+            Dim said As List(Of String) = Run(Sub() Click(s.cmdAssign), "Yes", "Yes", "Yes", "Yes")
+            Assert.DoesNotContain(said, Function(x) x.StartsWith("ERROR"))
+            Assert.Contains("Current credit(s): 5", said.Last())
+            Assert.Equal("Credit: 4", OnUI(Function() w.mnuTour.Text))
+        Finally
+            For Each k In keys
+                Using rk As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(k.Key)
+                    If kept(k.Key) Is Nothing Then rk.DeleteValue(k.Value, False) Else rk.SetValue(k.Value, kept(k.Key))
+                End Using
+            Next
+            OnUI(Sub()
+                     w.Validation() : LogFromFile()
+                 End Sub)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub FeesPurseAndPayoutTable()
         Dim s As frmMemTour = Setup("Fee Cup", 16)
