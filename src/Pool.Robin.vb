@@ -104,7 +104,7 @@ L0:
                 Next s
             Next r
             For r = 1 To RobinRound * TourRR.TPointsSysCurrentSPIN
-                If TourRR.RoundRace(r) = 0 Then TourRR.RoundRace(r) = Tour.TDefaultRace
+                If TourRR.RoundRace(r) = 0 Then TourRR.RoundRace(r) = RRdefaultRace
                 TourRR.TPassTable(r) = Tour.TPassTable
                 TourRR.TPassTune1(r) = Tour.TPassTune1
                 TourRR.TPassMinRace1(r) = Tour.TPassMinRace1
@@ -193,7 +193,7 @@ L0:
                 TourRR.GridPos(r, s) = IIf(Trim(TourRR.GridIDNick(r, s)) <> "" And Trim(TourRR.GridIDNick(r, s + 1)) <> "", 4, 2)
                 TourRR.GridPos(r, s + 1) = TourRR.GridPos(r, s)
             End If
-            If TourRR.RoundRace(r) = 0 Then TourRR.RoundRace(r) = Tour.TDefaultRace : TourRR.TPassTable(r) = Tour.TPassTable : TourRR.TPassTune1(r) = Tour.TPassTune1 : TourRR.TPassMinRace1(r) = Tour.TPassMinRace1 : TourRR.TRoundSkillinUse(r) = Tour.TcalcRando
+            If TourRR.RoundRace(r) = 0 Then TourRR.RoundRace(r) = RRdefaultRace : TourRR.TPassTable(r) = Tour.TPassTable : TourRR.TPassTune1(r) = Tour.TPassTune1 : TourRR.TPassMinRace1(r) = Tour.TPassMinRace1 : TourRR.TRoundSkillinUse(r) = Tour.TcalcRando
             For s = 1 To PassUboundWheel + 1
                 Nx(WheelNext(s)) = W(s)
             Next s

@@ -245,7 +245,7 @@ Public Class BracketTests
                  PassUboundWheel = 0 : RobinRound = 0
                  Tour.Tname = "ChipTest" : Tour.TourName = "ChipTest"
                  Tour.TourFullPath = Path.Combine(Path.GetTempPath(), "ChipTest.tmn")
-                 Tour.Tsingle = 5 : Tour.TDefaultRace = 5 : Tour.Flow = flow : Tour.TcalcRando = 1
+                 Tour.Tsingle = 5 : Tour.Flow = flow : Tour.TcalcRando = 1
                  Tour.TRaceArr(3, 1) = 1 : Tour.TRaceArr(3, 2) = chips : Tour.TRaceArr(3, 3) = byTable : Tour.TRaceArr(3, 16) = 0
                  For K = 1 To n
                      Tour.TPlayName(K) = "C" & K : Tour.TPlayNameMainID(K) = K : Tour.TPlayFullName(K) = "Chip " & K : Tour.Tsex(K) = 1 : Tour.Tskill(K) = K

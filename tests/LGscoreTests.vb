@@ -27,7 +27,7 @@ Public Class LGscoreTests
                  For Each f As String In {"", ".rrc", ".rrb"}
                      If File.Exists(Tour.TourFullPath & f) Then File.Delete(Tour.TourFullPath & f)
                  Next
-                 Tour.Tsingle = 5 : Tour.TDefaultRace = 5 : Tour.TGameType = 3 : Tour.TMen = True : Tour.Tamateur = True
+                 Tour.Tsingle = 5 : Tour.TGameType = 3 : Tour.TMen = True : Tour.Tamateur = True
                  Tour.TentryFee = 20
                  Dim r As PlInfo = Nothing
                  FileOpen(41, GamePath & DataPath & "player.ipp", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, Len(r))

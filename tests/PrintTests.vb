@@ -358,7 +358,7 @@ Public Class PrintTests
                            PassUboundWheel = 0 : RobinRound = 0
                            Tour.Tname = "ChipPrint" : Tour.TourName = "ChipPrint"
                            Tour.TourFullPath = Path.Combine(Path.GetTempPath(), "ChipPrint.tmn")
-                           Tour.Tsingle = 5 : Tour.TDefaultRace = 5 : Tour.TcalcRando = 1
+                           Tour.Tsingle = 5 : Tour.TcalcRando = 1
                            Tour.TRaceArr(3, 1) = 1 : Tour.TRaceArr(3, 2) = 2 : Tour.TRaceArr(3, 3) = 1
                            For K = 1 To 4
                                Tour.TPlayName(K) = "C" & K : Tour.TPlayNameMainID(K) = K : Tour.TPlayFullName(K) = "Chip " & K : Tour.Tsex(K) = 1 : Tour.Tskill(K) = K

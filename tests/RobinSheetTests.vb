@@ -43,7 +43,7 @@ Public Class RobinSheetTests
                  Tour.Tname = "Sheet League" : Tour.TourName = "Sheet League"
                  Tour.TourFullPath = Path.Combine(Folder(), "Sheet League.tmn")
                  IO.File.Delete(Tour.TourFullPath & ".rrc")
-                 Tour.Tsingle = 5 : Tour.TDefaultRace = 5 : Tour.TGameType = GType._8Ball
+                 Tour.Tsingle = 5 : Tour.TGameType = GType._8Ball
                  For K = 1 To 6
                      Tour.TPlayName(K) = "R" & K : Tour.TPlayNameMainID(K) = K : Tour.TPlayFullName(K) = "Robin " & K
                      Tour.Tsex(K) = 1 : Tour.Tskill(K) = IIf(K Mod 2 = 0, 50, 30)
@@ -104,7 +104,7 @@ Public Class RobinSheetTests
         DrawRR()
         Dim f As RRsheet = OpenSheet()
         Assert.True(OnUI(Function() f.chkChoice0.Checked AndAlso Not f.panOption1.Visible))
-        Assert.StartsWith("No Handicap / Race to: 5", Column(f, 3)(0))
+        Assert.StartsWith("No Handicap / Race to: 7", Column(f, 3)(0))
         ' A round robin never set here starts on the 17 points with the help's defaults.
         Assert.Equal({"True", "4", "10", "2", "5"}, OnUI(Function() New String() {CStr(f.RB17.Checked), f.txtMinCAVG.Text, f.txtNewAVG.Text, CStr(f.NUrPm.Value), CStr(f.NUDgpr.Value)}))
 
@@ -165,13 +165,13 @@ Public Class RobinSheetTests
         DrawRR()
         Dim f As RRsheet = OpenSheet()
         Assert.Equal({"1", "2", "3", "4", "5"}, Column(f, 0))
+        Assert.Empty(MemTourTests.Run(Sub() ClickCell(f.DG1, 2, 0)))
         OnUI(Sub()
-                 ClickCell(f.DG1, 2, 0)
                  Assert.True(f.ND1.Visible AndAlso f.panCell.Visible)
-                 f.ND1.Value = 7
+                 f.ND1.Value = 9
              End Sub)
-        Assert.Equal(7S, TourRR.RoundRace(1))
-        Assert.StartsWith("No Handicap / Race to: 7", Column(f, 3)(0))
+        Assert.Equal(9S, TourRR.RoundRace(1))
+        Assert.StartsWith("No Handicap / Race to: 9", Column(f, 3)(0))
 
         OnUI(Sub()
                  ClickCell(f.DG1, 8, 0)
@@ -189,7 +189,7 @@ Public Class RobinSheetTests
         Assert.Equal(3S, RoundInPlay)
         Assert.Equal(2, OnUI(Function() Window().cmbRound.SelectedIndex))
         CloseSheet(f)
-        Assert.Equal(7S, TourRR.RoundRace(1))
+        Assert.Equal(9S, TourRR.RoundRace(1))
     End Sub
 
     ' A header click on the roster opens the sort; skill ascending, then name descending.

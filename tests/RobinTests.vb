@@ -51,7 +51,7 @@ Public Class RobinTests
                  PassUboundWheel = 0 : RobinRound = 0
                  Tour.Tname = "RobinTest" : Tour.TourName = "RobinTest"
                  Tour.TourFullPath = Path.Combine(Path.GetTempPath(), "RobinTest.tmn")
-                 Tour.Tsingle = 5 : Tour.TDefaultRace = 5
+                 Tour.Tsingle = 5
                  For K = 1 To n
                      Tour.TPlayName(K) = "R" & K : Tour.TPlayNameMainID(K) = K : Tour.TPlayFullName(K) = "Robin " & K : Tour.Tsex(K) = 1
                  Next
@@ -76,13 +76,15 @@ Public Class RobinTests
                     End Function)
     End Function
 
-    ' Round robin of 6: 5 rounds of 3 matches; each result is recorded from the bracket, the rounds change through
-    ' the round selector, every pair meets once and the rounds read as complete.
+    ' Round robin of 6: 5 rounds of 3 matches, each a race to the round robin's default 7; each result is recorded
+    ' from the bracket, the rounds change through the round selector, every pair meets once and the rounds read as
+    ' complete.
     <Fact>
     Public Sub RoundRobinOfSixIsPlayedRoundByRound()
         Dim w As Pool = Window()
         DrawRR(6)
         Assert.Equal(5, OnUI(Function() w.cmbRound.Items.Count))
+        Assert.Equal({7S, 7S, 7S, 7S, 7S}, TourRR.RoundRace.Skip(1).Take(5).ToArray())
         Assert.True(OnUI(Function() w.cmbRound.Visible And w.labRaceHead.Text.StartsWith("Round #1")))
         Dim Met As New HashSet(Of String)
         For r As Short = 1 To 5
