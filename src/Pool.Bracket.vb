@@ -562,6 +562,7 @@ L0:     ErrorNotice(Err.Number, "Bracket")
             End If
         End If
         UpTime()
+        If Not ChipSession() Then UpdateRRCutoff(False)
         UpdateTableTime(0, False)
         SaveTour(False, False, False)
         Exit Sub

@@ -77,8 +77,8 @@ Public Class RobinTests
     End Function
 
     ' Round robin of 6: 5 rounds of 3 matches, each a race to the round robin's default 7; each result is recorded
-    ' from the bracket, the rounds change through the round selector, every pair meets once and the rounds read as
-    ' complete.
+    ' from the bracket and counted on the round's line, the rounds change through the round selector, every pair
+    ' meets once and the rounds read as complete.
     <Fact>
     Public Sub RoundRobinOfSixIsPlayedRoundByRound()
         Dim w As Pool = Window()
@@ -98,6 +98,7 @@ Public Class RobinTests
                 Assert.Equal(SchemeCol(2), OnUI(Function() w.PlayRoot(s).BackColor))
                 OnUI(Sub() w.mnuWinGo(False, s, False))
                 Assert.Equal(SchemeCol(4), OnUI(Function() w.PlayRoot(s).BackColor))
+                Assert.Equal("Round #" & r & " of 5: " & (L.IndexOf(s) + 1) & " of 3 match(es) completed", OnUI(Function() w.labMiddleRobInfo.Text))
             Next
             Assert.Equal(2S, OnUI(Function() w.RTroundStatus(rr, False)))
         Next
