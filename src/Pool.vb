@@ -40,6 +40,9 @@ Partial Public Class Pool
         lblTourID.Text = MakeDate(TodayNum, True, False, False)
 
         LoadMyLogo()
+        ' The bracket's colours from the saved scheme, as the settings screen applies them.
+        SetScheme(Setting.GameStyle)
+        For b As Integer = 0 To 6 : SchemeCol(b) = ColHolder(b) : Next
 
         mnuBil.Checked = True
         SportAcro = "Bil"
@@ -477,7 +480,8 @@ L0:     ErrorNotice(Err.Number, "Validation")
         Dim rk As Microsoft.Win32.RegistryKey
         If Trim(NewID) = "" Then
             Randomize()
-            NewID = CStr(CInt(Int(Rnd() * 8999999) + 1000000))
+            ' An 8-digit ID#, so the count less the credits keeps the 8 digits that Scramble works on.
+            NewID = CStr(CInt(Int(Rnd() * (90000000 - NumCredit)) + 10000000 + NumCredit))
         End If
         hidenum = Trim(NewID)
         BackHideNum = Scramble((Val(hidenum) - NumCredit).ToString().PadLeft(8, " "c), True)
