@@ -467,7 +467,7 @@ L0:     ErrorNotice(Err.Number, "Bracket")
     Private Sub Arrive(ByVal Slot As Short)
         Dim p As Short = Partner(Slot), t As Short = TopOf(Slot)
         If Slot = 511 Or (Slot = 255 And (Tour.Tsingle < 2 Or Tour.Tsingle = 4)) Then
-            SetRoot(Slot, 0)
+            SetRoot(Slot, 4)
             imaTroph.SetBounds(PlayRoot(Slot).Left + labWidth + 4, PlayRoot(Slot).Top - 12, 40, 40)
             imaTroph.Visible = True
             LbLTemp(Trim(PlayRoot(Slot).Text) & " wins " & Trim(Tour.Tname))
@@ -500,7 +500,8 @@ L0:     ErrorNotice(Err.Number, "Bracket")
         Loop
     End Sub
 
-    ' Winner of Slot moves on, the loser drops to the losers side (double formats) or is out.
+    ' Winner of Slot moves on, the loser drops to the losers side (double formats) or is out. A bye of the bracket's
+    ' rounds before the first one shown is no game played: the player's slot there is not marked finished.
     Private Sub Advance(ByVal Slot As Short, ByVal ByBye As Boolean)
         Dim p As Short = Partner(Slot), t As Short = TopOf(Slot), d As Short, ld As Short = 0
         Dim Winner As String = PlayRoot(Slot).Text, Loser As String = PlayRoot(p).Text
@@ -521,7 +522,7 @@ L0:     ErrorNotice(Err.Number, "Bracket")
             End If
         End If
         PlayRoot(d).Text = IIf(ByeWin, ByeName, Winner)
-        If Not IsBye(Slot) Then SetRoot(Slot, 4)
+        If Not IsBye(Slot) And (Tour.Tsingle = 5 Or t >= FirstRootVisible) Then SetRoot(Slot, 4)
         If Not IsBye(p) Then SetRoot(p, 4)
         Arrive(d)
         If ld > 0 Then
@@ -770,7 +771,8 @@ L0:     ErrorNotice(Err.Number, "DoCallNEW")
             RC = MsgBox("The Buy-Back of " & IIf(BBpending(s), PlayRoot(s).Text, PlayRoot(Partner(s)).Text) & " is not answered yet.  Use ""Buy-Back Options..."" first.", MsgBoxStyle.OkOnly, GameName)
             Exit Sub
         End If
-        ' With "Confirm Winner" the winner is confirmed and the games won and lost are kept (TWinScore/TLoseScore).
+        ' With "Confirm Winner" the winner is confirmed and the games won and lost are kept (TWinScore/TLoseScore): the
+        ' event records games won (TRecordGame, read by the history and frmFargo).
         If Setting.Confirm Then
             RC = MsgBox("Record " & Trim(PlayRoot(s).Text) & " as the winner against " & Trim(PlayRoot(Partner(s)).Text) & "?", MsgBoxStyle.YesNo, GameName)
             If RC <> MsgBoxResult.Yes Then Exit Sub
@@ -778,6 +780,7 @@ L0:     ErrorNotice(Err.Number, "DoCallNEW")
             If InStr(Score, "-") > 1 Then
                 Tour.TWinScore(GameID(TopOf(s))) = Val(Mid(Score, 1, InStr(Score, "-") - 1))
                 Tour.TLoseScore(GameID(TopOf(s))) = Val(Mid(Score, InStr(Score, "-") + 1))
+                Tour.TRecordGame = True
             End If
         End If
         mnuWinGo(True, s, False)
@@ -797,11 +800,12 @@ L0:     ErrorNotice(Err.Number, "DoCallNEW")
     End Sub
 
     ' The winner is confirmed and the tournament closed: the points compiler and the FargoRate submission take
-    ' closed tournaments only.
+    ' closed tournaments only; the points and the history read the winner's slot as finished (GridPos 6).
     Private Sub mnuCloseTour_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuCloseTour.Click
         RC = MsgBox("Confirm " & Trim(PlayRoot(SelectedFromMenu).Text) & " as the winner and close " & Trim(Tour.Tname) & "?  The payouts can no longer be modified.", MsgBoxStyle.YesNo, GameName)
         If RC <> MsgBoxResult.Yes Then Exit Sub
         Tour.Tclose = True
+        SetRoot(SelectedFromMenu, 4)
         SaveTour(False, False, False)
     End Sub
 

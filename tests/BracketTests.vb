@@ -6,7 +6,7 @@ Imports System.Drawing
 Public Class BracketTests
 
     ' A tournament of n players drawn the way frmMemTour.AssignGo draws it (after its prompts).
-    Private Shared Sub Draw(n As Short, Optional tsingle As Short = 2, Optional flow As Double = 0)
+    Friend Shared Sub Draw(n As Short, Optional tsingle As Short = 2, Optional flow As Double = 0)
         Dim w As Pool = Program.Window()
         OnUI(Sub()
                  Dim K As Short
@@ -16,7 +16,7 @@ Public Class BracketTests
                  Tour.TourFullPath = Path.Combine(Path.GetTempPath(), "BrackTest.tmn")
                  Tour.Tsingle = tsingle : Tour.Flow = flow
                  For K = 1 To n
-                     Tour.TPlayName(K) = "P" & K : Tour.TPlayNameMainID(K) = K : Tour.TPlayFullName(K) = "Player " & K
+                     Tour.TPlayName(K) = "P" & K : Tour.TPlayNameMainID(K) = K : Tour.TPlayFullName(K) = "Player " & K : Tour.Tsex(K) = 1
                  Next
                  Seat(w, n, True)
                  w.AssignBye(False)
@@ -24,7 +24,7 @@ Public Class BracketTests
     End Sub
 
     ' Slots of the games ready to play (both players there, no result).
-    Private Shared Function Ready() As List(Of Short)
+    Friend Shared Function Ready() As List(Of Short)
         Dim w As Pool = Program.Window()
         Return OnUI(Function()
                         Dim L As New List(Of Short)
@@ -40,7 +40,7 @@ Public Class BracketTests
     End Function
 
     ' Clicks the button of a message box or dialog whose text starts with caption.
-    Private Shared Sub Click(f As Form, caption As String)
+    Friend Shared Sub Click(f As Form, caption As String)
         Assert.NotNull(f)
         f.Invoke(Sub()
                      Dim b As Button = AllControls(f).OfType(Of Button)().First(Function(x) x.Text.StartsWith(caption))
@@ -61,11 +61,22 @@ Public Class BracketTests
     End Function
 
     ' Right-clicks a bracket slot and picks an item of its menu.
-    Private Shared Function FromMenu(s As Short, item As Func(Of Pool, ToolStripMenuItem)) As Form
+    Friend Shared Function FromMenu(s As Short, item As Func(Of Pool, ToolStripMenuItem)) As Form
         Dim w As Pool = Program.Window()
         OnUI(Sub() w.GetType().GetMethod("PlayRoot_MouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w, {w.PlayRoot(s), New MouseEventArgs(MouseButtons.Right, 1, 2, 2, 0)}))
         Return Opens(Sub() item(w).PerformClick())
     End Function
+
+    ' Records the game of slot s, won by its player, through the bracket menu: Record Result, Yes, and the score.
+    Friend Shared Sub Record(s As Short, score As String)
+        Click(FromMenu(s, Function(p) p.mnuRecord), "Yes")
+        Dim ask As Form = Asking()
+        ask.Invoke(Sub()
+                       AllControls(ask).OfType(Of TextBox)().First().Text = score
+                       AllControls(ask).OfType(Of Button)().First(Function(x) x.Text.Contains("OK")).PerformClick()
+                   End Sub)
+        WaitFor(Function() OnUI(Function() Program.Window().PlayRoot(s).BackColor <> SchemeCol(2)))
+    End Sub
 
     <Fact>
     Public Sub DoubleElimination16RunsToAChampion()
@@ -74,13 +85,7 @@ Public Class BracketTests
         Assert.Equal(8, Ready().Count)
         Assert.True(OnUI(Function() w.PlayRoot(225).Visible And w.PlayRoot(481).Visible And w.PlayRoot(511).Visible And Not w.PlayRoot(1).Visible))
         ' The first game through the bracket menu: Record Result, Yes, and its score 7-5.
-        Click(FromMenu(225, Function(p) p.mnuRecord), "Yes")
-        Dim ask As Form = Asking()
-        ask.Invoke(Sub()
-                       AllControls(ask).OfType(Of TextBox)().First().Text = "7-5"
-                       AllControls(ask).OfType(Of Button)().First(Function(x) x.Text.Contains("OK")).PerformClick()
-                   End Sub)
-        WaitFor(Function() Txt(241) <> "")
+        Record(225, "7-5")
         Assert.Equal(7, OnUI(Function() Tour.TWinScore(113)))
         Assert.Equal(5, OnUI(Function() Tour.TLoseScore(113)))
         Assert.Equal("7-5", OnUI(Function() w.PlayTime(225).Text))
@@ -99,6 +104,8 @@ Public Class BracketTests
         Assert.NotEqual("", Txt(256))
         Assert.Equal(Txt(510), Txt(511))
         Assert.True(OnUI(Function() w.imaTroph.Visible))
+        ' The champion's slot is saved finished, as the points and the history read it.
+        Assert.Equal(6S, OnUI(Function() Tour.GridPos(511)))
         Assert.Empty(Ready())
         ' The event is completed; confirming the winner from his menu closes it.
         Assert.Equal(2S, OnUI(Function() Tour.Tstatus))

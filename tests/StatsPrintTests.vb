@@ -123,6 +123,22 @@ Public Class StatsPrintTests
         Return Rows(p.GridPlay).ToDictionary(Function(r) Trim(Mid(r, 1, 12)), Function(r) CInt(Val(Mid(r, 39, 5))))
     End Function
 
+    ' Tool > Player's History for an alias (the program asks for it): the lines it lists once compiled.
+    Private Shared Function History(ByVal window As Pool, ByVal TheAlias As String, ByVal Tournaments As Integer) As List(Of String)
+        Dim Ask As Form = Opens(Sub() window.mnuHistory.PerformClick(), 30)
+        Assert.NotNull(Ask)
+        Ask.Invoke(Sub()
+                       AllControls(Ask).OfType(Of TextBox).First().Text = TheAlias
+                       AllControls(Ask).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+                   End Sub)
+        Dim h As frmHistory = WaitFor(Function(x) TypeOf x Is frmHistory, 30)
+        Assert.NotNull(h)
+        WaitUntil(Function() OnUI(Function() h.labPart.Text.EndsWith(CStr(Tournaments))))
+        Dim Lines = Rows(h.Grid4)
+        CloseIt(h)
+        Return Lines
+    End Function
+
     <Fact>
     Public Sub PointsCompileByFinishingPlaceOverClosedTournaments()
         Dim window As Pool = Program.Window()
@@ -283,18 +299,7 @@ Public Class StatsPrintTests
         Data()
         Dim SavedFolder As String = UseStatsFolder()
         Try
-            ' Tool > Player's History asks for the alias.
-            Dim Ask As Form = Opens(Sub() window.mnuHistory.PerformClick(), 30)
-            Assert.NotNull(Ask)
-            Ask.Invoke(Sub()
-                           AllControls(Ask).OfType(Of TextBox).First().Text = "PL01"
-                           AllControls(Ask).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
-                       End Sub)
-            Dim h As frmHistory = WaitFor(Function(x) TypeOf x Is frmHistory, 30)
-            Assert.NotNull(h)
-            WaitUntil(Function() OnUI(Function() h.labPart.Text.EndsWith("2")))
-            Dim Lines = Rows(h.Grid4)
-            CloseIt(h)
+            Dim Lines = History(window, "PL01", 2)
             Assert.Contains(Lines, Function(r) r.Contains("Tournament: ALPHA") AndAlso r.Contains("Rank: WINNER"))
             Assert.Contains(Lines, Function(r) r.Contains("Tournament: BETA") AndAlso r.Contains("Rank: 3-4"))
             ' Alpha: four wins; Beta: two wins, then the loss to PL05.
@@ -302,6 +307,54 @@ Public Class StatsPrintTests
             Assert.Equal(1, Lines.Where(Function(r) r.Contains("PL05         defeated") AndAlso r.Contains("PL01")).Count())
         Finally
             MyHall.HVersion = SavedFolder
+        End Try
+    End Sub
+
+    ' Issue [final-places]: a single elimination of 6 played to its champion through the bracket's Record Result and
+    ' closed from his menu. The points detail and the history rank him the winner with the points compiled; the
+    ' history gives his recorded scores and his one bye (those of the rounds before the first one shown are no games).
+    <Fact>
+    Public Sub TheChampionRanksFirstInPointsAndHistory()
+        Dim window As Pool = Program.Window()
+        Dim Folder As String = GamePath & DataPath & "ChampTest\"
+        Dim SavedFolder As String = MyHall.HVersion
+        Directory.CreateDirectory(Folder)
+        BracketTests.Draw(6, 1)
+        OnUI(Sub() Tour.TourFullPath = Folder & "BrackTest.tmn")
+        Do While OnUI(Function() window.PlayRoot(255).Text) = ""
+            BracketTests.Record(BracketTests.Ready()(0), "7-3")
+        Loop
+        Dim Champ As String = OnUI(Function() window.PlayRoot(255).Text)
+        BracketTests.Click(BracketTests.FromMenu(255, Function(w) w.mnuCloseTour), "Yes")
+        WaitUntil(Function() OnUI(Function() Tour.Tclose))
+        ' His player record, which the history opens with.
+        OnUI(Sub()
+                 Dim Player As New PlInfo
+                 Player.NickName = Champ : Player.FullName = "Full " & Champ : Player.Male = True : Player.Last25match = StrDup(1250, " ")
+                 Dim N As Integer = FreeFile()
+                 FileOpen(N, GamePath & DataPath & "player.ipp", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, Len(Player))
+                 FilePut(N, Player, LOF(N) \ Len(Player) + 1)
+                 FileClose(N)
+             End Sub)
+        MyHall.HVersion = Folder
+        Dim p As frmPoints = Nothing
+        Try
+            p = Opens(Sub() window.mnuPoints.PerformClick(), 30)
+            WaitUntil(Function() Rows(p.GridTour).Count = 1 AndAlso OnUI(Function() p.GridPlay.Visible))
+            Dim Pts = Points(p)
+            p.Invoke(Sub() p.GridPlay.SelectedIndex = Rows(p.GridPlay).FindIndex(Function(r) Trim(Mid(r, 1, 12)) = Champ))
+            Click(p.GridPlay)
+            Assert.Contains(Rows(p.GridPlaySGL), Function(r) r.StartsWith("BRACKTEST") AndAlso r.Contains("WINNER"))
+            Assert.Equal("Total Points: " & Pts(Champ), OnUI(Function() p.labPoint.Text))
+            CloseIt(p)
+            Dim Lines = History(window, Champ, 1)
+            Assert.Contains(Lines, Function(r) r.Contains("Tournament: BRACKTEST") AndAlso r.Contains("Rank: WINNER"))
+            Assert.Equal(3, Lines.Where(Function(r) r.Contains(Champ.PadRight(12) & " defeated") AndAlso r.Contains("7 to 3")).Count())
+            Assert.Equal(1, Lines.Where(Function(r) r.Contains(" " & ByeName & " ")).Count())
+        Finally
+            If p IsNot Nothing Then CloseIt(p)
+            MyHall.HVersion = SavedFolder
+            OnUI(Sub() window.ResetOperatingVariable())
         End Try
     End Sub
 
