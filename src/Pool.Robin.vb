@@ -497,10 +497,12 @@ L0:
     End Function
 
     Public Sub RTgameTOprogress(ByVal Slot As Short, ByVal b2 As Boolean, ByVal b3 As Boolean)
-        ' The result of the match at Slot is withdrawn: both players are back in play and the winner's move is undone.
+        ' The result of the match at Slot is withdrawn: both players are back in play and the winner's move is undone
+        ' (a first final won on the losers' side: its second set, 256 and 510, is cleared).
         On Error GoTo L0
         Dim t As Short = TopOf(Slot), p As Short = Partner(TopOf(Slot)), d As Short, ld As Short = 0
         If t = 255 Or t = 256 Then d = 511 Else d = WinNext(t, False)
+        If t = 255 And Filled(256) Then d = 256 : ld = 510
         If Tour.Tsingle <> 5 Then
             If Tour.Tsingle >= 2 And Tour.Tsingle <= 4 And t < 255 Then ld = IIf(Tour.Tsingle = 4, LoseNextBreak(p, False, False), Losenext(p, False, False, False, False))
             If (Filled(d) And d <> 511 AndAlso GameDone(TopOf(d))) Or (ld > 0 AndAlso Filled(ld) AndAlso GameDone(TopOf(ld))) Then

@@ -172,6 +172,26 @@ Public Class BracketTests
         Assert.Equal(Txt(509), Txt(511))
     End Sub
 
+    ' The first final won on the losers' side opens the second set; the first final's result withdrawn from its menu
+    ' (Return to In-Progress), the second set is cleared and the first final is recorded again.
+    <Fact>
+    Public Sub AFirstFinalWithItsSecondSetIsWithdrawn()
+        Draw(6)
+        Dim w As Pool = Program.Window()
+        Do Until Ready().Contains(255)
+            Dim L As List(Of Short) = Ready()
+            OnUI(Sub() w.mnuWinGo(False, L(0), False))
+        Loop
+        OnUI(Sub() w.mnuWinGo(False, 509, False))
+        Assert.Equal(Txt(509), Txt(510))
+        Click(FromMenu(255, Function(p) p.mnuToProgress), "Yes")
+        WaitFor(Function() Txt(256) = "")
+        Assert.Equal("", Txt(256) & Txt(510) & Txt(511))
+        Assert.Equal({255S}, Ready())
+        OnUI(Sub() w.mnuWinGo(False, 255, False))
+        Assert.Equal(Txt(255), Txt(511))
+    End Sub
+
     <Fact>
     Public Sub SwitchPlayerFromTheBracketMenu()
         Draw(16)
