@@ -1233,6 +1233,7 @@ L0:     ErrorNotice(Err.Number, "CHIPassignment")
                 imaTroph.Visible = True
                 ' The session closes when one player is left standing.
                 Tour.Tstatus = 2 : Tour.Tclose = True
+                UpdateTourName()
                 Exit For
             End If
         Next
@@ -1345,8 +1346,8 @@ L0:     ErrorNotice(Err.Number, "CHIPthrough")
         For t = 1 To PassUboundWheel + 1
             If Filled(t) AndAlso ChipOutOrder(LineOf(PlayRoot(t).Text)) > 0 Then PlayRoot(t).Text = ""
         Next
-        ' Nobody in line: the players waiting alone at other tables than the first come to it.
-        k = IIf(ChipLine.Count = 0, 0, -1)
+        ' Nobody in line, or no table playing: the players waiting alone at other tables than the first come to it.
+        k = IIf(ChipLine.Count = 0 Or Not Busy, 0, -1)
         For t = 1 To PassUboundWheel Step 2
             If k >= 0 And Filled(t) And Not Filled(t + 1) Then
                 If k > 0 Then ChipLine.Insert(0, Trim(PlayRoot(t).Text)) : PlayRoot(t).Text = "" Else k = t

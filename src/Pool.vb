@@ -387,6 +387,8 @@ L0:     ThePic.Image = labWhite.Image
                 If PlayRoot(A).BackColor = SchemeCol(4) Then Done += 1
             End If
         Next
+        ' A CHIP session's games done are its committed matches (its log, Tour's match arrays from 257 on).
+        If ChipSession() Then Done = Tour.TWinScore.Skip(257).Count(Function(x) x <> 0)
         Me.Text = TitleText() & "   [" & InProg \ 2 & " in progress, " & Waiting & " waiting, " & Done & " done]"
     End Sub
 

@@ -333,6 +333,28 @@ Public Class BracketTests
         OnUI(Sub() w.ResetOperatingVariable())
     End Sub
 
+    ' CHIP session of 5 on three tables: the loser of a game does not sit down again at the table he left while another
+    ' player waits alone at a table; the session won, it reads closed and counts its games done.
+    <Fact>
+    Public Sub ChipSessionEndsClosedWithItsGamesDone()
+        Dim w As Pool = Program.Window()
+        DrawChip(5, 2)
+        Dim games As Integer = 0
+        Do While Not OnUI(Function() w.imaTroph.Visible) And games < 20
+            Dim L As List(Of Short) = Ready()
+            Assert.NotEmpty(L)
+            Dim Loser As String = Txt(L(0) + 1)
+            OnUI(Sub() w.mnuWinGo(False, L(0), False))
+            games += 1
+            If Txt(L(0) + 1) = Loser Then Assert.DoesNotContain({1S, 3S, 5S}, Function(s) Txt(s) <> "" And Txt(s + 1) = "")
+        Loop
+        Assert.Equal(8, games)
+        Assert.True(OnUI(Function() Tour.Tstatus = 2 And Tour.Tclose))
+        Assert.Equal("ChipTest", OnUI(Function() w.lblTourID.Text))
+        Assert.EndsWith("[0 in progress, 0 waiting, 8 done]", OnUI(Function() w.Text))
+        OnUI(Sub() w.ResetOperatingVariable())
+    End Sub
+
     ' Chips go by the distribution of section 11: the skill table (Skill-A 1 and 2: 8, 3: 7, 4: 6 by default), a late
     ' entry gets his share at once; out of chips with a buy-back in play, the buy-back offers 50% of the chips issued.
     <Fact>
