@@ -482,7 +482,8 @@ L0:     ErrorNotice(Err.Number, "Bracket")
         End If
     End Sub
 
-    ' Byes and blocked (declined buy-back) players lose their games without play.
+    ' Byes and blocked (declined buy-back) players lose their games without play; a player whose buy-back is not
+    ' answered waits (frmBuyBack blocks him there when he declines).
     Private Sub AutoAdvance()
         Dim Again As Boolean = True, t As Short, p As Short
         If ChipSession() Then Exit Sub
@@ -490,7 +491,7 @@ L0:     ErrorNotice(Err.Number, "Bracket")
             Again = False
             For Each t In GameTops()
                 p = Partner(t)
-                If Filled(t) And Filled(p) And Not GameDone(t) Then
+                If Filled(t) And Filled(p) And Not GameDone(t) And Not BBpending(t) And Not BBpending(p) Then
                     If IsBye(t) Or IsBye(p) Then
                         Advance(IIf(IsBye(t) And Not IsBye(p), p, t), True)
                         Again = True
@@ -856,7 +857,8 @@ L0:     ErrorNotice(Err.Number, "DoCallNEW")
         SaveTour(False, False, False)
     End Sub
 
-    ' Buy-back bought by the player of Slot; (0, True) recounts the pot from the players who bought.
+    ' Buy-back bought by the player of Slot, who plays on (past byes: UpTime); (0, True) recounts the pot from the
+    ' players who bought.
     Public Sub RecordBuyBackPayment(ByVal Slot As Short, ByVal All As Boolean)
         Dim x As Short, n As Short = 0
         If Not All Then
@@ -870,7 +872,7 @@ L0:     ErrorNotice(Err.Number, "DoCallNEW")
         lblBBP.Text = "BB " & DolSign & Format(TTLbuyB, "0")
         lblBBP.Visible = TTLbuyB > 0 Or Tour.Flow >= MinBuyBack
         ToolTip1.SetToolTip(lblBBP, n & " Buy-Back(s) paid")
-        If Not All Then SaveTour(False, False, False)
+        If Not All Then UpTime() : SaveTour(False, False, False)
     End Sub
 
     ' The opponent of a player who declines the buy-back wins the game.

@@ -236,6 +236,23 @@ Public Class BracketTests
         Assert.Equal(-2, OnUI(Function() Tour.TWinScore(w.GameID(481))))
     End Sub
 
+    ' 6 players: the losers of the second round meet byes on the losers' side. The loser waits there for his answer:
+    ' declined, he is blocked and the byes go on; accepted, he goes on past the byes and pays the pot.
+    <Fact>
+    Public Sub BuyBackAnsweredAgainstByes()
+        Draw(6, 2, 20)
+        Dim w As Pool = Program.Window()
+        Dim bb As Form = Opens(Sub() w.mnuWinGo(True, 241, False))
+        Assert.Equal("frmBuyBack", bb.GetType().Name)
+        MemTourTests.Run(Sub() CType(bb.Controls.Find("ButDec", True)(0), Button).PerformClick(), "OK", "OK")
+        Assert.Equal(SchemeCol(6), OnUI(Function() w.PlayRoot(490).BackColor))
+        Assert.Equal(ByeName, Txt(501))
+        bb = Opens(Sub() w.mnuWinGo(True, 245, False))
+        MemTourTests.Run(Sub() CType(bb.Controls.Find("butBB", True)(0), Button).PerformClick(), "OK")
+        Assert.Equal("P6", Txt(503))
+        Assert.Equal(20, TTLbuyB)
+    End Sub
+
     <Fact>
     Public Sub DispatchToATableAndClearIt()
         Draw(16)
