@@ -467,7 +467,7 @@ L0:     ErrorNotice(Err.Number, "Bracket")
     Private Sub Arrive(ByVal Slot As Short)
         Dim p As Short = Partner(Slot), t As Short = TopOf(Slot)
         If Slot = 511 Or (Slot = 255 And (Tour.Tsingle < 2 Or Tour.Tsingle = 4)) Then
-            SetRoot(Slot, 0)
+            SetRoot(Slot, 4)
             imaTroph.SetBounds(PlayRoot(Slot).Left + labWidth + 4, PlayRoot(Slot).Top - 12, 40, 40)
             imaTroph.Visible = True
             LbLTemp(Trim(PlayRoot(Slot).Text) & " wins " & Trim(Tour.Tname))
@@ -482,7 +482,8 @@ L0:     ErrorNotice(Err.Number, "Bracket")
         End If
     End Sub
 
-    ' Byes and blocked (declined buy-back) players lose their games without play.
+    ' Byes and blocked (declined buy-back) players lose their games without play; a player whose buy-back is not
+    ' answered waits (frmBuyBack blocks him there when he declines).
     Private Sub AutoAdvance()
         Dim Again As Boolean = True, t As Short, p As Short
         If ChipSession() Then Exit Sub
@@ -490,7 +491,7 @@ L0:     ErrorNotice(Err.Number, "Bracket")
             Again = False
             For Each t In GameTops()
                 p = Partner(t)
-                If Filled(t) And Filled(p) And Not GameDone(t) Then
+                If Filled(t) And Filled(p) And Not GameDone(t) And Not BBpending(t) And Not BBpending(p) Then
                     If IsBye(t) Or IsBye(p) Then
                         Advance(IIf(IsBye(t) And Not IsBye(p), p, t), True)
                         Again = True
@@ -500,7 +501,8 @@ L0:     ErrorNotice(Err.Number, "Bracket")
         Loop
     End Sub
 
-    ' Winner of Slot moves on, the loser drops to the losers side (double formats) or is out.
+    ' Winner of Slot moves on, the loser drops to the losers side (double formats) or is out. A bye of the bracket's
+    ' rounds before the first one shown is no game played: the player's slot there is not marked finished.
     Private Sub Advance(ByVal Slot As Short, ByVal ByBye As Boolean)
         Dim p As Short = Partner(Slot), t As Short = TopOf(Slot), d As Short, ld As Short = 0
         Dim Winner As String = PlayRoot(Slot).Text, Loser As String = PlayRoot(p).Text
@@ -521,7 +523,7 @@ L0:     ErrorNotice(Err.Number, "Bracket")
             End If
         End If
         PlayRoot(d).Text = IIf(ByeWin, ByeName, Winner)
-        If Not IsBye(Slot) Then SetRoot(Slot, 4)
+        If Not IsBye(Slot) And (Tour.Tsingle = 5 Or t >= FirstRootVisible) Then SetRoot(Slot, 4)
         If Not IsBye(p) Then SetRoot(p, 4)
         Arrive(d)
         If ld > 0 Then
@@ -771,7 +773,8 @@ L0:     ErrorNotice(Err.Number, "DoCallNEW")
             RC = MsgBox("The Buy-Back of " & IIf(BBpending(s), PlayRoot(s).Text, PlayRoot(Partner(s)).Text) & " is not answered yet.  Use ""Buy-Back Options..."" first.", MsgBoxStyle.OkOnly, GameName)
             Exit Sub
         End If
-        ' With "Confirm Winner" the winner is confirmed and the games won and lost are kept (TWinScore/TLoseScore).
+        ' With "Confirm Winner" the winner is confirmed and the games won and lost are kept (TWinScore/TLoseScore): the
+        ' event records games won (TRecordGame, read by the history and frmFargo).
         If Setting.Confirm Then
             RC = MsgBox("Record " & Trim(PlayRoot(s).Text) & " as the winner against " & Trim(PlayRoot(Partner(s)).Text) & "?", MsgBoxStyle.YesNo, GameName)
             If RC <> MsgBoxResult.Yes Then Exit Sub
@@ -779,6 +782,7 @@ L0:     ErrorNotice(Err.Number, "DoCallNEW")
             If InStr(Score, "-") > 1 Then
                 Tour.TWinScore(GameID(TopOf(s))) = Val(Mid(Score, 1, InStr(Score, "-") - 1))
                 Tour.TLoseScore(GameID(TopOf(s))) = Val(Mid(Score, InStr(Score, "-") + 1))
+                Tour.TRecordGame = True
             End If
         End If
         mnuWinGo(True, s, False)
@@ -798,11 +802,12 @@ L0:     ErrorNotice(Err.Number, "DoCallNEW")
     End Sub
 
     ' The winner is confirmed and the tournament closed: the points compiler and the FargoRate submission take
-    ' closed tournaments only.
+    ' closed tournaments only; the points and the history read the winner's slot as finished (GridPos 6).
     Private Sub mnuCloseTour_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuCloseTour.Click
         RC = MsgBox("Confirm " & Trim(PlayRoot(SelectedFromMenu).Text) & " as the winner and close " & Trim(Tour.Tname) & "?  The payouts can no longer be modified.", MsgBoxStyle.YesNo, GameName)
         If RC <> MsgBoxResult.Yes Then Exit Sub
         Tour.Tclose = True
+        SetRoot(SelectedFromMenu, 4)
         SaveTour(False, False, False)
     End Sub
 
@@ -853,7 +858,8 @@ L0:     ErrorNotice(Err.Number, "DoCallNEW")
         SaveTour(False, False, False)
     End Sub
 
-    ' Buy-back bought by the player of Slot; (0, True) recounts the pot from the players who bought.
+    ' Buy-back bought by the player of Slot, who plays on (past byes: UpTime); (0, True) recounts the pot from the
+    ' players who bought.
     Public Sub RecordBuyBackPayment(ByVal Slot As Short, ByVal All As Boolean)
         Dim x As Short, n As Short = 0
         If Not All Then
@@ -867,7 +873,7 @@ L0:     ErrorNotice(Err.Number, "DoCallNEW")
         lblBBP.Text = "BB " & DolSign & Format(TTLbuyB, "0")
         lblBBP.Visible = TTLbuyB > 0 Or Tour.Flow >= MinBuyBack
         ToolTip1.SetToolTip(lblBBP, n & " Buy-Back(s) paid")
-        If Not All Then SaveTour(False, False, False)
+        If Not All Then UpTime() : SaveTour(False, False, False)
     End Sub
 
     ' The opponent of a player who declines the buy-back wins the game.
@@ -1230,6 +1236,7 @@ L0:     ErrorNotice(Err.Number, "CHIPassignment")
                 imaTroph.Visible = True
                 ' The session closes when one player is left standing.
                 Tour.Tstatus = 2 : Tour.Tclose = True
+                UpdateTourName()
                 Exit For
             End If
         Next
@@ -1342,8 +1349,8 @@ L0:     ErrorNotice(Err.Number, "CHIPthrough")
         For t = 1 To PassUboundWheel + 1
             If Filled(t) AndAlso ChipOutOrder(LineOf(PlayRoot(t).Text)) > 0 Then PlayRoot(t).Text = ""
         Next
-        ' Nobody in line: the players waiting alone at other tables than the first come to it.
-        k = IIf(ChipLine.Count = 0, 0, -1)
+        ' Nobody in line, or no table playing: the players waiting alone at other tables than the first come to it.
+        k = IIf(ChipLine.Count = 0 Or Not Busy, 0, -1)
         For t = 1 To PassUboundWheel Step 2
             If k >= 0 And Filled(t) And Not Filled(t + 1) Then
                 If k > 0 Then ChipLine.Insert(0, Trim(PlayRoot(t).Text)) : PlayRoot(t).Text = "" Else k = t

@@ -6,7 +6,7 @@ Imports System.Drawing
 Public Class BracketTests
 
     ' A tournament of n players drawn the way frmMemTour.AssignGo draws it (after its prompts).
-    Private Shared Sub Draw(n As Short, Optional tsingle As Short = 2, Optional flow As Double = 0)
+    Friend Shared Sub Draw(n As Short, Optional tsingle As Short = 2, Optional flow As Double = 0)
         Dim w As Pool = Program.Window()
         OnUI(Sub()
                  Dim K As Short
@@ -16,7 +16,7 @@ Public Class BracketTests
                  Tour.TourFullPath = Path.Combine(Path.GetTempPath(), "BrackTest.tmn")
                  Tour.Tsingle = tsingle : Tour.Flow = flow
                  For K = 1 To n
-                     Tour.TPlayName(K) = "P" & K : Tour.TPlayNameMainID(K) = K : Tour.TPlayFullName(K) = "Player " & K
+                     Tour.TPlayName(K) = "P" & K : Tour.TPlayNameMainID(K) = K : Tour.TPlayFullName(K) = "Player " & K : Tour.Tsex(K) = 1
                  Next
                  Seat(w, n, True)
                  w.AssignBye(False)
@@ -24,7 +24,7 @@ Public Class BracketTests
     End Sub
 
     ' Slots of the games ready to play (both players there, no result).
-    Private Shared Function Ready() As List(Of Short)
+    Friend Shared Function Ready() As List(Of Short)
         Dim w As Pool = Program.Window()
         Return OnUI(Function()
                         Dim L As New List(Of Short)
@@ -40,7 +40,7 @@ Public Class BracketTests
     End Function
 
     ' Clicks the button of a message box or dialog whose text starts with caption.
-    Private Shared Sub Click(f As Form, caption As String)
+    Friend Shared Sub Click(f As Form, caption As String)
         Assert.NotNull(f)
         f.Invoke(Sub()
                      Dim b As Button = AllControls(f).OfType(Of Button)().First(Function(x) x.Text.StartsWith(caption))
@@ -61,11 +61,22 @@ Public Class BracketTests
     End Function
 
     ' Right-clicks a bracket slot and picks an item of its menu.
-    Private Shared Function FromMenu(s As Short, item As Func(Of Pool, ToolStripMenuItem)) As Form
+    Friend Shared Function FromMenu(s As Short, item As Func(Of Pool, ToolStripMenuItem)) As Form
         Dim w As Pool = Program.Window()
         OnUI(Sub() w.GetType().GetMethod("PlayRoot_MouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w, {w.PlayRoot(s), New MouseEventArgs(MouseButtons.Right, 1, 2, 2, 0)}))
         Return Opens(Sub() item(w).PerformClick())
     End Function
+
+    ' Records the game of slot s, won by its player, through the bracket menu: Record Result, Yes, and the score.
+    Friend Shared Sub Record(s As Short, score As String)
+        Click(FromMenu(s, Function(p) p.mnuRecord), "Yes")
+        Dim ask As Form = Asking()
+        ask.Invoke(Sub()
+                       AllControls(ask).OfType(Of TextBox)().First().Text = score
+                       AllControls(ask).OfType(Of Button)().First(Function(x) x.Text.Contains("OK")).PerformClick()
+                   End Sub)
+        WaitFor(Function() OnUI(Function() Program.Window().PlayRoot(s).BackColor <> SchemeCol(2)))
+    End Sub
 
     <Fact>
     Public Sub DoubleElimination16RunsToAChampion()
@@ -74,13 +85,7 @@ Public Class BracketTests
         Assert.Equal(8, Ready().Count)
         Assert.True(OnUI(Function() w.PlayRoot(225).Visible And w.PlayRoot(481).Visible And w.PlayRoot(511).Visible And Not w.PlayRoot(1).Visible))
         ' The first game through the bracket menu: Record Result, Yes, and its score 7-5.
-        Click(FromMenu(225, Function(p) p.mnuRecord), "Yes")
-        Dim ask As Form = Asking()
-        ask.Invoke(Sub()
-                       AllControls(ask).OfType(Of TextBox)().First().Text = "7-5"
-                       AllControls(ask).OfType(Of Button)().First(Function(x) x.Text.Contains("OK")).PerformClick()
-                   End Sub)
-        WaitFor(Function() Txt(241) <> "")
+        Record(225, "7-5")
         Assert.Equal(7, OnUI(Function() Tour.TWinScore(113)))
         Assert.Equal(5, OnUI(Function() Tour.TLoseScore(113)))
         Assert.Equal("7-5", OnUI(Function() w.PlayTime(225).Text))
@@ -99,6 +104,8 @@ Public Class BracketTests
         Assert.NotEqual("", Txt(256))
         Assert.Equal(Txt(510), Txt(511))
         Assert.True(OnUI(Function() w.imaTroph.Visible))
+        ' The champion's slot is saved finished, as the points and the history read it.
+        Assert.Equal(6S, OnUI(Function() Tour.GridPos(511)))
         Assert.Empty(Ready())
         ' The event is completed; confirming the winner from his menu closes it.
         Assert.Equal(2S, OnUI(Function() Tour.Tstatus))
@@ -165,6 +172,26 @@ Public Class BracketTests
         Assert.Equal(Txt(509), Txt(511))
     End Sub
 
+    ' The first final won on the losers' side opens the second set; the first final's result withdrawn from its menu
+    ' (Return to In-Progress), the second set is cleared and the first final is recorded again.
+    <Fact>
+    Public Sub AFirstFinalWithItsSecondSetIsWithdrawn()
+        Draw(6)
+        Dim w As Pool = Program.Window()
+        Do Until Ready().Contains(255)
+            Dim L As List(Of Short) = Ready()
+            OnUI(Sub() w.mnuWinGo(False, L(0), False))
+        Loop
+        OnUI(Sub() w.mnuWinGo(False, 509, False))
+        Assert.Equal(Txt(509), Txt(510))
+        Click(FromMenu(255, Function(p) p.mnuToProgress), "Yes")
+        WaitFor(Function() Txt(256) = "")
+        Assert.Equal("", Txt(256) & Txt(510) & Txt(511))
+        Assert.Equal({255S}, Ready())
+        OnUI(Sub() w.mnuWinGo(False, 255, False))
+        Assert.Equal(Txt(255), Txt(511))
+    End Sub
+
     <Fact>
     Public Sub SwitchPlayerFromTheBracketMenu()
         Draw(16)
@@ -207,6 +234,23 @@ Public Class BracketTests
         Assert.Equal(SchemeCol(6), OnUI(Function() w.PlayRoot(482).BackColor))
         Assert.Equal(loser, Txt(489))
         Assert.Equal(-2, OnUI(Function() Tour.TWinScore(w.GameID(481))))
+    End Sub
+
+    ' 6 players: the losers of the second round meet byes on the losers' side. The loser waits there for his answer:
+    ' declined, he is blocked and the byes go on; accepted, he goes on past the byes and pays the pot.
+    <Fact>
+    Public Sub BuyBackAnsweredAgainstByes()
+        Draw(6, 2, 20)
+        Dim w As Pool = Program.Window()
+        Dim bb As Form = Opens(Sub() w.mnuWinGo(True, 241, False))
+        Assert.Equal("frmBuyBack", bb.GetType().Name)
+        MemTourTests.Run(Sub() CType(bb.Controls.Find("ButDec", True)(0), Button).PerformClick(), "OK", "OK")
+        Assert.Equal(SchemeCol(6), OnUI(Function() w.PlayRoot(490).BackColor))
+        Assert.Equal(ByeName, Txt(501))
+        bb = Opens(Sub() w.mnuWinGo(True, 245, False))
+        MemTourTests.Run(Sub() CType(bb.Controls.Find("butBB", True)(0), Button).PerformClick(), "OK")
+        Assert.Equal("P6", Txt(503))
+        Assert.Equal(20, TTLbuyB)
     End Sub
 
     <Fact>
@@ -303,6 +347,28 @@ Public Class BracketTests
         Assert.Equal(6, games)
         Assert.Equal(3, {"C1", "C2", "C3", "C4"}.Count(Function(c) Chips(c) = "ELIMINATED"))
         Assert.True(OnUI(Function() w.imaTroph.Visible))
+        OnUI(Sub() w.ResetOperatingVariable())
+    End Sub
+
+    ' CHIP session of 5 on three tables: the loser of a game does not sit down again at the table he left while another
+    ' player waits alone at a table; the session won, it reads closed and counts its games done.
+    <Fact>
+    Public Sub ChipSessionEndsClosedWithItsGamesDone()
+        Dim w As Pool = Program.Window()
+        DrawChip(5, 2)
+        Dim games As Integer = 0
+        Do While Not OnUI(Function() w.imaTroph.Visible) And games < 20
+            Dim L As List(Of Short) = Ready()
+            Assert.NotEmpty(L)
+            Dim Loser As String = Txt(L(0) + 1)
+            OnUI(Sub() w.mnuWinGo(False, L(0), False))
+            games += 1
+            If Txt(L(0) + 1) = Loser Then Assert.DoesNotContain({1S, 3S, 5S}, Function(s) Txt(s) <> "" And Txt(s + 1) = "")
+        Loop
+        Assert.Equal(8, games)
+        Assert.True(OnUI(Function() Tour.Tstatus = 2 And Tour.Tclose))
+        Assert.Equal("ChipTest", OnUI(Function() w.lblTourID.Text))
+        Assert.EndsWith("[0 in progress, 0 waiting, 8 done]", OnUI(Function() w.Text))
         OnUI(Sub() w.ResetOperatingVariable())
     End Sub
 
