@@ -82,6 +82,26 @@ Partial Public Class Pool
         mnuSwithPlayer.Enabled = Trim(PlayRoot(i).Text) <> "" And PlayRoot(i).Text <> ByeName
         mnuComment.Enabled = PlayRoot(i).Text <> ""
         mnuCloseTour.Enabled = Tour.Tstatus = 2 And Not Tour.Tclose And (i = 511 Or (i = 255 And Not Filled(511)))
+        ' A ready bracket match clicked is the match in hand; a left click calls it to a table (its call window).
+        If Ready And Tour.Tsingle <> 5 Then
+            MatchInHand(TopOf(i))
+            If e.Button = MouseButtons.Left And TableOf(TopOf(i)) = 0 Then DoCallNEW(CardData.Alias1, CardData.Alias2, -1, HornTime, 0, False, False)
+        End If
+    End Sub
+
+    ' The game of Top in CardData, as its call window, the Get-ready board and its score card read it. A game with no
+    ' race yet (column 43 of its start) on a custom race table takes the table's text for the two skills (the grid
+    ' frmRace keeps in Tour.TCustHand); frmRace's UpdateSpot makes the race and the weaker player's spot from it.
+    Private Sub MatchInHand(ByVal Top As Short)
+        Dim L1 As Short = LineOf(PlayRoot(Top).Text), L2 As Short = LineOf(PlayRoot(Partner(Top)).Text), g As Short = GameID(Top)
+        ClearCardData()
+        CardData.MatchNumber = g
+        CardData.Alias1 = Tour.TPlayName(L1) : CardData.Fname1 = Tour.TPlayFullName(L1) : CardData.Skill1 = Tour.Tskill(L1) : CardData.Sex1 = Tour.Tsex(L1) : CardData.Line1 = L1 : CardData.FileID1 = Tour.TPlayNameMainID(L1)
+        CardData.Alias2 = Tour.TPlayName(L2) : CardData.Fname2 = Tour.TPlayFullName(L2) : CardData.Skill2 = Tour.Tskill(L2) : CardData.Sex2 = Tour.Tsex(L2) : CardData.Line2 = L2 : CardData.FileID2 = Tour.TPlayNameMainID(L2)
+        If Tour.TPassTable >= 5 And Tour.TPassTable <= 7 And Trim(Replace(Mid(Tour.MachStartAt(g), 43, 12), "RACE NOT SET", "")) = "" And Math.Min(CardData.Skill1, CardData.Skill2) >= 1 And Math.Max(CardData.Skill1, CardData.Skill2) <= 10 Then
+            Tour.MachStartAt(g) = Mid(Tour.MachStartAt(g), 1, 42).PadRight(42, " "c) & Trim(Tour.TCustHand(CardData.Skill1, CardData.Skill2)).PadRight(12, " "c)
+        End If
+        frmTable.UpdateSpot()
     End Sub
 
     Public Function Partner(ByVal Slot As Short) As Short

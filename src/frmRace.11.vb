@@ -487,7 +487,7 @@ Whoa:
         Resume Next
     End Function
 
-    Private Sub UpdateSpot()
+    Public Sub UpdateSpot()
         On Error GoTo Whoa
 
         TrueStrSplit = Split(Trim(Mid(Tour.MachStartAt(CardData.MatchNumber), 44 - 1)), ",")
