@@ -736,8 +736,10 @@ L0:     ErrorNotice(Err.Number, "UpTime")
             .lblCA1.Text = a1 : .lblCA2.Text = a2
             ' The full names; the tags hold the aliases the window's texting and frmRace's CloseOpenDispatch look for.
             .lblCP1.Text = CardData.Fname1 : .lblCP1.Tag = a1 : .lblCP2.Text = CardData.Fname2 : .lblCP2.Tag = a2
-            .lblMatchNumber.Text = "#" & GameID(CardData.MenuSelectX)
+            ' The match number shows in the free corner left of the second full name, off the first one.
+            .lblMatchNumber.Text = "#" & GameID(CardData.MenuSelectX) : .lblMatchNumber.Location = New Point(.lblCA2.Left, .lblCP2.Top) : .lblMatchNumber.Visible = True
             .lblRaceTo.Text = IIf(CardData.Race > 0, "Race to " & CardData.Race, "")
+            .lblSpot1.Text = IIf(CardData.Spot1 > 0, "Spot: " & CardData.Spot1, "") : .lblSpot2.Text = IIf(CardData.Spot2 > 0, "Spot: " & CardData.Spot2, "")
         End With
         CallSlot(i) = CardData.MenuSelectX
         ImaHorn(i).Image = lblImaHorn.Image

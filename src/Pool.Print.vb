@@ -512,7 +512,7 @@ ErrHand:
         If PrintingBlankSS Then
             e.Graphics.DrawString("Match #: ______    " & CapIt(GameApparatus) & ": ______    Race to: ______", FontA10, Brushes.Black, r.Left, y)
         Else
-            e.Graphics.DrawString("Match #: " & IIf(CardData.MatchNumber > 0, CardData.MatchNumber, GameID(CardData.MenuSelectX)) & "    " & CapIt(GameApparatus) & ": " & Trim(CardData.TableSize) & "    Race to: " & CardData.Race & IIf(Trim(CardData.TxtHandicap) <> "", "    " & Trim(CardData.TxtHandicap), ""), FontA10, Brushes.Black, r.Left, y)
+            e.Graphics.DrawString("Match #: " & GameID(CardData.MenuSelectX) & "    " & CapIt(GameApparatus) & ": " & Trim(CardData.TableSize) & "    Race to: " & IIf(CardData.Race > 0, CardData.Race, "") & IIf(Trim(CardData.TxtHandicap) <> "", "    " & Trim(CardData.TxtHandicap), ""), FontA10, Brushes.Black, r.Left, y)
         End If
         ' Team cards (Thandicap 1 to 3) carry a row for each team member; the singles card one row a side.
         Select Case Tour.Thandicap

@@ -70,6 +70,7 @@ Public Class frmDoCall
         lblCA1.Text = CardDat.Alias1 : lblCA2.Text = CardDat.Alias2
         lblCP1.Text = CardDat.Fname1 : lblCP2.Text = CardDat.Fname2
         lblRaceTo.Text = IIf(CardDat.Race > 0, "Race to " & CardDat.Race, "")
+        lblSpot1.Text = IIf(CardDat.Spot1 > 0, "Spot: " & CardDat.Spot1, "") : lblSpot2.Text = IIf(CardDat.Spot2 > 0, "Spot: " & CardDat.Spot2, "")
     End Sub
 
     Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.Click
