@@ -420,4 +420,103 @@ Public Class RaceCalcuttaTests
             OnUI(Sub() HowManyRecordInDatabase = was)
         End Try
     End Sub
+
+    ' The four of SetupWith4 in a single elimination on Custom Race Table 1 with Skill-A, chosen on the tables
+    ' window, then drawn. Returns the first slots of the ready games.
+    Private Shared Function DrawnOnCustomTable() As List(Of Short)
+        SetupWith4()
+        Dim w As Pool = Program.Window()
+        Dim f As Form = Opens(Sub()
+                                  PassTable = Tour.TPassTable
+                                  frmTable.SetTable(False)
+                              End Sub)
+        f.Invoke(Sub()
+                     CType(Find(f, "cmbRace"), ComboBox).SelectedIndex = 5
+                     CType(Find(f, "btnSelect"), Button).PerformClick()
+                 End Sub)
+        Return OnUI(Function()
+                        Seat(w, 4)
+                        w.AssignBye(False)
+                        Return Enumerable.Range(1, 253).Where(Function(x) x Mod 2 = 1 AndAlso w.PlayRoot(x).Visible AndAlso w.PlayRoot(x).BackColor = SchemeCol(2)).Select(Function(x) CShort(x)).ToList()
+                    End Function)
+    End Function
+
+    ' A click of that button on a bracket slot; the call window then open for that match, if any.
+    Private Shared Function ClickSlot(s As Short, b As MouseButtons) As frmGang
+        Return OnUI(Function()
+                        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Program.Window().PlayRoot(s), {New MouseEventArgs(b, 1, 2, 2, 0)})
+                        Return FDC.Skip(1).FirstOrDefault(Function(x) Not x.IsFree AndAlso x.CardDat.MenuSelectX = s)
+                    End Function)
+    End Function
+
+    ' A click on a ready match calls it: its call window shows both full names, the race and the match number; the
+    ' Get-ready board shows that match, and the score card printed from the call window is of that match.
+    <Fact>
+    Public Sub ReadyMatchIsCalledWithItsCard()
+        Dim s As Short = DrawnOnCustomTable()(0)
+        Dim w As Pool = Program.Window()
+        Dim g As frmGang = ClickSlot(s, MouseButtons.Left)
+        Assert.NotNull(g)
+        Dim a() As String = OnUI(Function() {w.PlayRoot(s).Text, w.PlayRoot(s + 1).Text, g.lblRaceTo.Text, g.lblSpot1.Text & g.lblSpot2.Text})
+        OnUI(Sub()
+                 Assert.Equal(a(0) & " Smith", g.lblCP1.Text)
+                 Assert.Equal(a(1) & " Smith", g.lblCP2.Text)
+                 Assert.Equal("Race to " & CardData.Race, g.lblRaceTo.Text)
+                 Assert.True(CardData.Race > 0)
+                 Assert.Equal("Spot: " & (CardData.Spot1 + CardData.Spot2), g.lblSpot1.Text & g.lblSpot2.Text)
+                 Assert.True(g.lblMatchNumber.Visible)
+                 Assert.Equal("#" & w.GameID(s), g.lblMatchNumber.Text)
+             End Sub)
+        Dim f As Form = Opens(Sub() w.mnuDoCall.PerformClick())
+        Assert.Equal(String.Join(" ", a(0), a(1), a(0) & " Smith", a(1) & " Smith", a(2), a(3)), f.Invoke(Function() String.Join(" ", {"lblCA1", "lblCA2", "lblCP1", "lblCP2", "lblRaceTo"}.Select(Function(x) Find(f, x).Text)) & " " & Find(f, "lblSpot1").Text & Find(f, "lblSpot2").Text))
+        OnUI(Sub() Clicks(Find(f, "Label1")))
+        Window().BeginInvoke(Sub() Clicks(Find(g, "lblPrint")))
+        Dim pv As Form = Nothing
+        WaitFor(Function()
+                    pv = OnUI(Function() Application.OpenForms.OfType(Of PrintPreviewDialog)().FirstOrDefault(Function(x) x.Visible))
+                    Return pv IsNot Nothing
+                End Function)
+        Assert.NotNull(pv)
+        Assert.Equal({a(0), a(1), a(0) & " Smith", a(1) & " Smith", a(2)}, OnUI(Function() {CardData.Alias1, CardData.Alias2, CardData.Fname1, CardData.Fname2, "Race to " & CardData.Race}))
+        CloseIt(pv)
+        OnUI(Sub() g.CloseMe())
+    End Sub
+
+    ' A ready match takes its race from the event's race table for the two players' skills: the table's text is kept
+    ' as the match's race (column 43 of its start) and makes the race, with the difference as the weaker one's spot.
+    <Fact>
+    Public Sub RaceTakenFromCustomTableForTwoSkills()
+        Dim s As Short = DrawnOnCustomTable()(0)
+        Dim w As Pool = Program.Window()
+        Assert.Null(ClickSlot(s, MouseButtons.Right))
+        OnUI(Sub()
+                 Dim k1 As Short = Tour.Tskill(Array.IndexOf(Tour.TPlayName, w.PlayRoot(s).Text))
+                 Dim k2 As Short = Tour.Tskill(Array.IndexOf(Tour.TPlayName, w.PlayRoot(s + 1).Text))
+                 Dim cell As String = Tour.TCustHand(k1, k2)
+                 Assert.Equal(cell, Trim(Mid(Tour.MachStartAt(w.GameID(s)), 43, 12)))
+                 Dim r() As Short = cell.Split("/"c).Select(Function(x) CShort(x)).ToArray()
+                 Assert.Equal(Math.Max(r(0), r(1)), CardData.Race)
+                 Dim d As Short = Math.Abs(r(0) - r(1))
+                 Assert.Equal({If(k1 < k2, d, 0S), If(k2 < k1, d, 0S)}, {CardData.Spot1, CardData.Spot2})
+                 Assert.NotEqual(k1, k2)
+             End Sub)
+    End Sub
+
+    ' An unrated player (no skill) has no race in the table: none is kept for his match, and its call shows no race,
+    ' not the one of the match called before.
+    <Fact>
+    Public Sub MatchWithoutRaceIsCalledWithoutOne()
+        Dim ready As List(Of Short) = DrawnOnCustomTable()
+        Dim w As Pool = Program.Window()
+        OnUI(Sub() Tour.Tskill(Array.IndexOf(Tour.TPlayName, w.PlayRoot(ready(1)).Text)) = 0)
+        Dim g1 As frmGang = ClickSlot(ready(0), MouseButtons.Left)
+        Dim g2 As frmGang = ClickSlot(ready(1), MouseButtons.Left)
+        OnUI(Sub()
+                 Assert.StartsWith("Race to ", g1.lblRaceTo.Text)
+                 Assert.Equal("", g2.lblRaceTo.Text)
+                 Assert.Equal(0, g2.CardDat.Spot1 + g2.CardDat.Spot2)
+                 Assert.Equal("", Trim(Mid(Tour.MachStartAt(w.GameID(ready(1))), 43, 12)))
+                 g1.CloseMe() : g2.CloseMe()
+             End Sub)
+    End Sub
 End Class
