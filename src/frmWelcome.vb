@@ -512,6 +512,7 @@ Err_Handler:
 		Timer2.Enabled = False
 		Application.DoEvents()
 		WantOut = False
+		Me.Enabled = True ' Mono passes over a Close on a disabled form
 		Me.Close()
 	End Sub
 	Private Sub ButCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ButCancel.Click

@@ -77,7 +77,11 @@ Public Class OnlineTests
         WaitFor(Function() CStr(f.Invoke(Function() f.lblLog.Text)) = "Error validating user")
         Assert.Equal("Error validating user", CStr(f.Invoke(Function() f.lblLog.Text)))
         Assert.False(UserFileLogged)
-        CloseIt(f)
+        ' Close then leaves the window ("Returning to ...") and the main window is usable again.
+        f.Invoke(Sub() f.butClose.PerformClick())
+        WaitFor(Function() f.IsDisposed OrElse Not f.Visible)
+        Assert.True(f.IsDisposed OrElse Not f.Visible, "the welcome window stays")
+        Assert.True(OnUI(Function() Window().Enabled))
     End Sub
 
     <Fact>
