@@ -515,6 +515,7 @@ L0:     ErrorNotice(Err.Number, "MakeNumExp")
     End Sub
 
     Private Sub mnuRRSettings_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRRSettings.Click
+        If Tour.Tsingle <> 5 Or Not (TourON() Or TourSim()) Then RC = MsgBox("No open Round-Robin.", MsgBoxStyle.OkOnly, GameName) : Exit Sub
         RRsheet.Show()
     End Sub
 

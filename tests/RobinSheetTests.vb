@@ -98,6 +98,14 @@ Public Class RobinSheetTests
         Return OnUI(Function() f.DG1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells(col).Value)).ToArray())
     End Function
 
+    ' With no round robin open the menu refuses, as the Round-Robin Hard Copy item does.
+    <Fact>
+    Public Sub TheSheetIsRefusedWithNoRoundRobinOpen()
+        OnUI(Sub() Window().ResetOperatingVariable())
+        Assert.Equal({"No open Round-Robin."}, MemTourTests.Run(Sub() Window().mnuRRSettings.PerformClick()))
+        Assert.False(RRSheetIsUp)
+    End Sub
+
     ' Standard tables, then the 8-Ball 10-point and 17-point systems with the values each sets; closing keeps them.
     <Fact>
     Public Sub ScoringIsChosenOnTheSheetAndKeptOnClose()

@@ -25,7 +25,7 @@ Public Class StartupTests
              End Sub)
         Dim screens As New Dictionary(Of String, String) From {
             {"mnuTourSetup", "frmMemTour"}, {"mnuOpenTour", "DialogForm"}, {"mnuPrefer", "frmSettings"}, {"mnuOrgInfo", "frmHall"},
-            {"mnuRRSettings", "RRsheet"}, {"mnuDataDir", "MessageBoxForm"}, {"mnuPlayerDB", "SQLdata"}, {"mnuFindPlayer", "frmFindPlayer"},
+            {"mnuRRSettings", "MessageBoxForm"}, {"mnuDataDir", "MessageBoxForm"}, {"mnuPlayerDB", "SQLdata"}, {"mnuFindPlayer", "frmFindPlayer"},
             {"mnuAttend", "frmAttend"}, {"mnuPrint", "frmPrint"}, {"HardCopyReportToolStripMenuItem", "MessageBoxForm"},
             {"mnuWebPub", "frmIFrame"}, {"mnuUpload", "MessageBoxForm"}, {"mnuAdvert", "NewBanner"}, {"mnuTDblog", "frmTDblog"},
             {"mnuPoints", "frmPoints"}, {"mnuHistory", "Form"}, {"mnuCompiler", "compiler"}, {"mnuImport", "FrmInData"},
