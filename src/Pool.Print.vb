@@ -599,7 +599,7 @@ ErrHand:
         TextReport("Roster (" & RosterCount() & IIf(Tour.Tteam, " Teams)", " Players)"), Body, True)
     End Sub
 
-    ' Results of the games played: to the printer, or as ResultList for the upload (count first).
+    ' Results of the games played: to the printer, as the page Results.html (HTML), or as ResultList for the upload (count first).
     Public Sub PrintResults(ByVal ForUpload As Boolean)
         Dim Body As String = "", Rows As String = "", L As List(Of String())
         If Tour.Tsingle = 5 Then
@@ -612,7 +612,7 @@ ErrHand:
                     Next
                 End If
             Next
-            If Not ForUpload Then
+            If Not ForUpload And Not BuildHTML Then
                 TextReport("Results", Body, True)
                 Exit Sub
             End If
@@ -625,6 +625,8 @@ ErrHand:
         Next
         If ForUpload Then
             ResultList = Trim(Str(L.Count)).PadLeft(3, " ") & HTMLTable(HTMLRow("<B>Match</B>", "<B>Winner</B>", "<B>Loser</B>", "<B>Score</B>"), Rows)
+        ElseIf BuildHTML Then
+            WriteHTML("Results.html", "Results", HTMLTable(HTMLRow("<B>Match</B>", "<B>Winner</B>", "<B>Loser</B>", "<B>Score</B>"), Rows))
         Else
             TextReport("Results", Body, True)
         End If

@@ -242,6 +242,27 @@ Public Class PrintTests
         End Try
     End Sub
 
+    ' "HTML" of Results and Scores writes the recorded matches into Results.html and closes the window.
+    <Fact>
+    Public Sub ResultsHTML()
+        Draw(16)
+        Dim w As Pool = Window()
+        OnUI(Sub()
+                 Tour.Tstatus = 1
+                 Tour.TWinScore(w.GameID(225)) = 7 : Tour.TLoseScore(w.GameID(225)) = 5
+                 w.mnuWinGo(False, 225, False)
+             End Sub)
+        Dim file As String = GamePath & HTMLPath & "Results.html"
+        If IO.File.Exists(file) Then IO.File.Delete(file)
+        Dim pw As Started = PrintWindow(), f As frmPrint = pw.Shown
+        Choose(f, Function(x) x.RBprt8)
+        f.BeginInvoke(Sub() f.butHTML.PerformClick())
+        WaitFor(Function() pw.Ended)
+        Assert.True(IO.File.Exists(file), "no " & file)
+        Dim cell As String = "</FONT></TD><TD nowrap><font size='2'>"
+        Assert.Contains(OnUI(Function() w.PlayRoot(225).Text) & cell & OnUI(Function() w.PlayRoot(226).Text) & cell & "7-5<", IO.File.ReadAllText(file))
+    End Sub
+
     ' "HTML" writes the roster, the contact roster and the attendance log into the HTML folder and closes the window.
     <Fact>
     Public Sub RosterContactAndAttendanceHTML()
