@@ -662,6 +662,8 @@ L0:     ErrorNotice(Err.Number, "MakeNumExp")
 
     Private Sub mnuBackupElo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuBackupElo.Click
         ELOlog3yearsCut(True, True)
+        ' The backup's path (ForBackup) leaves its wait window to the caller.
+        frmWait.Dispose()
     End Sub
 
     Private Sub mnuRetrieveElo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRetrieveElo.Click

@@ -100,6 +100,8 @@ Public Class OnlineTests
             Assert.Contains("Do you want to proceed with this backup?", String.Join("", MemTourTests.Run(Sub() Window().mnuBackupElo.PerformClick(), "Yes", "Yes", "Yes")))
             Assert.True(File.Exists(zip), zip)
             Assert.Equal(TodayNum, CInt(Newset.ShortVar(20)))
+            ' The wait window that told of the backup has closed.
+            Assert.False(OnUI(Function() Application.OpenForms.OfType(Of frmWait)().Any(Function(x) x.Visible)))
         Finally
             Newset.ShortVar(20) = lastBackup : OnUI(Sub() SaveNewSet())
             If Not had Then
