@@ -229,6 +229,7 @@ CatchIt:
     Private Sub AdBanner1UP(ByVal BannerIndex As Short, ByVal Ban12 As Short)
         Dim ms As System.IO.MemoryStream
         Dim Bmp As System.Drawing.Bitmap
+        Dim FS As System.IO.FileStream
         Dim byteImage() As Byte
         Dim sBase64 As String
         On Error GoTo CatchIt
@@ -237,7 +238,8 @@ CatchIt:
         ' slots without ERROR.
         If Setting.Banner(BannerIndex) = "" Or InStr(Setting.Banner(BannerIndex), "ERROR") Then ImBanner1 = "" : ImBanner2 = "" : Exit Sub
         ms = New System.IO.MemoryStream
-        Bmp = New System.Drawing.Bitmap(Setting.Banner(BannerIndex))
+        FS = New System.IO.FileStream(Setting.Banner(BannerIndex), IO.FileMode.Open, IO.FileAccess.Read)
+        Bmp = New System.Drawing.Bitmap(System.Drawing.Image.FromStream(FS)) : FS.Close()
         ' Whatever format was loaded is re-encoded as JPEG before the Base64 conversion.
         Bmp.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
         ImageData = ms.Length + 1

@@ -32,7 +32,8 @@ Partial Public Class frmUpload
                     ' Any failure while loading or encoding jumps to SkipPic, and that photo is
                     ' left out.
                     On Error GoTo SkipPic
-                    Bit = New System.Drawing.Bitmap(GamePath & PicPath & Trim(Pool.first8(I)) & ".jpg")
+                    Dim Fs As New FileStream(GamePath & PicPath & Trim(Pool.first8(I)) & ".jpg", FileMode.Open, FileAccess.Read)
+                    Bit = New System.Drawing.Bitmap(Image.FromStream(Fs)) : Fs.Close()
                     Bit.Save(Strimstring, System.Drawing.Imaging.ImageFormat.Jpeg)
                     Dim strmBytes2(CInt(Strimstring.Length)) As Byte
                     Strimstring.Position = 0
@@ -315,7 +316,8 @@ SkipPic4:
                         ' If the first-place player has no photo file, a default image chosen by
                         ' Tsex is used. Tsex values 1 to 3 map to list images 40 to 42.
                         If File.Exists(GamePath & PicPath & Trim(Pool.first8(1)) & ".jpg") Then
-                            Bit = New System.Drawing.Bitmap(GamePath & PicPath & Trim(Pool.first8(1)) & ".jpg")
+                            Dim Fs As New FileStream(GamePath & PicPath & Trim(Pool.first8(1)) & ".jpg", FileMode.Open, FileAccess.Read)
+                            Bit = New System.Drawing.Bitmap(Image.FromStream(Fs)) : Fs.Close()
                         Else
                             Select Case Tour.Tsex(Pool.first8Line(1))
                                 Case 1
