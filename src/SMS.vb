@@ -182,6 +182,8 @@ Public Class SMS
 		Texting = ""
 		
 		LoadingSMS = False
+		' Opened with no player named (Texting menu), it texts the opted-in players of the database.
+		If lblSMS.Text = "Bulk Texting" Then panFlyer.Visible = True : TextList()
 		' This runs after LoadingSMS is False. Checking the saved option fires RTX_CheckedChanged,
 		' which fills TB2. A disabled option 11 is forgotten instead of restored.
 		If TextOptionThisSession > 0 Then
@@ -409,6 +411,10 @@ ErrorHandler:
             wisc = "0"
         End If
 
+        ' A bulk text (its recipient list shown) goes to each checked "Alias *Cell" of the list, one post each.
+        Dim Body As String = TB2.Text
+        For Each Recipient As String In If(panFlyer.Visible, lstText.CheckedItems.Cast(Of String)().ToArray(), {" *" & SMScellOnly})
+        SMScellOnly = Mid(Recipient, InStrRev(Recipient, " *") + 2) : TB2.Text = Body
         ' The collection is shared, so it is cleared first to keep fields from an earlier post
         ' from going along with this one.
         myNameValueCollection.Clear()
@@ -513,6 +519,7 @@ ErrorHandler:
             End Select
             sGet.Dispose()
         End Using
+        Next
 
         ' Moves focus off TB2, which now holds the status text instead of the message.
         panGuard.Focus()
