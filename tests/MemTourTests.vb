@@ -239,4 +239,34 @@ Public Class MemTourTests
         Assert.Equal(0S, Tour.TRandoBreak)
         OnUI(Sub() w.PanBreak.Visible = False)
     End Sub
+
+    ' Tool > Upload Tournament of an event in setup: the host shows its format, time and roster.
+    <Fact>
+    Public Sub AnEventInSetupIsPublished()
+        AsMember(Sub() OnlineTests.Published(Sub()
+                                                 Define(Setup("Web Cup", 8))
+                                                 Assert.Empty(Run(Sub() Window().mnuUpload.PerformClick()))
+                                                 Dim up As frmUpload = OnUI(Function() Application.OpenForms.OfType(Of frmUpload)().First())
+                                                 Assert.Equal("Upload Successful", CStr(up.Invoke(Function() up.lblLog.Text)))
+                                                 Run(Sub() Click(up.labclose))
+                                             End Sub))
+        Dim page As String = OnlineTests.Served("tour/" & Trim(Tour.Tid))
+        Assert.Contains("<th>Format</th><td>Format: 9 Ball / Double elimination<", page)
+        Assert.Contains("Start time: 07:15 PM<", page)
+        Assert.Contains("<th>Bracket</th><td>" & String.Concat(Enumerable.Range(1, 8).Select(Function(k) ("P" & k).PadRight(12) & "F")) & "<", page)
+    End Sub
+
+    ' A member's round robin is drawn from the setup screen (Create Round-Robin), with no demo credit.
+    <Fact>
+    Public Sub AMembersRoundRobinIsDrawn()
+        AsMember(Sub()
+                     Dim s As frmMemTour = Setup("Member League", 6)
+                     Define(s)
+                     Run(Sub() s.OptSD4.Checked = True)
+                     Type(s.txtFee, "20")
+                     Assert.Contains("Format: 9 Ball / Round-Robin", Run(Sub() Click(s.cmdAssign), "Yes", "Yes", "Yes", "Yes").Last())
+                     Assert.Equal({1S, 5S}, {Tour.Tstatus, Tour.Tsingle})
+                     Assert.NotEqual("", Trim(TourRR.GridIDNick(1, 1)))
+                 End Sub)
+    End Sub
 End Class

@@ -1,7 +1,7 @@
 ' Issue [online]: the program's online jobs against the servers that .ci/online.sh starts on this machine for its
 ' publishing host (the name the program keeps in media\publishingurl.txt): FTPS and MariaDB that take any login,
-' and the web service behind nginx's TLS. The sign-in service refuses everyone, so the jobs that ask for a member
-' are tested up to the refusal.
+' and the web service behind nginx's TLS. The sign-in service refuses everyone: the jobs that ask for a member
+' begin from the state a member's start leaves (AsMember), those that don't ask for one run up to the refusal.
 <Collection("program")>
 Public Class OnlineTests
     Implements IDisposable
@@ -16,14 +16,14 @@ Public Class OnlineTests
     End Sub
 
     ' A page or list that the web service serves for www.<publishing host>.
-    Private Shared Function Served(path As String) As String
+    Friend Shared Function Served(path As String) As String
         Using c As New Net.WebClient()
             Return c.DownloadString("https://www." & PubWebName & "/" & path)
         End Using
     End Function
 
     ' The folder that stands for the site's tree on the FTP server.
-    Private Shared Function Site(path As String) As String
+    Friend Shared Function Site(path As String) As String
         Return IO.Path.Combine(If(Environment.GetEnvironmentVariable("WELDERA_ONLINE_STATE"), "/var/lib/weldera-online"), "ftp/public_html", path)
     End Function
 
@@ -135,6 +135,121 @@ Public Class OnlineTests
         Assert.Empty(said)
         Assert.Equal("Succeed", CStr(f.Invoke(Function() f.labSO.Text)))
         CloseIt(f)
+    End Sub
+
+    ' Runs work with the organization filled in Setup > Organization Info and published (the host keeps it under
+    ' the member's UserID); the organization on file is put back after.
+    Friend Shared Sub Published(work As Action)
+        Dim kept() As Byte = File.ReadAllBytes(GamePath & DataPath & "LocHall.hal")
+        Try
+            Dim hall As frmHall = Shows(Of frmHall)(Sub() Window().mnuOrgInfo.PerformClick())
+            hall.Invoke(Sub()
+                            hall.txtInfo(0).Text = "Cue Club" : hall.txtInfo(1).Text = "1 Main St" : hall.txtInfo(2).Text = "Ottawa"
+                            hall.txtInfo(5).Text = "613" : hall.txtInfo(6).Text = "555-1234" : hall.txtInfo(8).Text = "td@cueclub.example"
+                            hall.cmbCountry.SelectedItem = "Canada" : hall.cmbProvince.SelectedItem = "Ontario"
+                        End Sub)
+            Assert.Empty(MemTourTests.Run(Sub() MemTourTests.Click(hall.lblPublish)))
+            Dim up As frmUpload = OnUI(Function() Application.OpenForms.OfType(Of frmUpload)().First())
+            Assert.Equal("Upload Successful", CStr(up.Invoke(Function() up.lblLog.Text)))
+            MemTourTests.Run(Sub() MemTourTests.Click(up.labclose))
+            CloseIt(hall)
+            work()
+        Finally
+            File.WriteAllBytes(GamePath & DataPath & "LocHall.hal", kept)
+            OnUI(Sub()
+                     GetHall()
+                     GetCurr()
+                 End Sub)
+        End Try
+    End Sub
+
+    ' A player of the database who opted in to texts with his cell (as its form saves him); NoLongerOptedIn deletes him.
+    Friend Shared Function OptedIn(nick As String, cell As String, country As String) As Integer
+        Return OnUI(Function()
+                        Dim r As PlInfo = Nothing
+                        FileOpen(41, GamePath & DataPath & "player.ipp", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, Len(r))
+                        Dim id As Integer = CInt(LOF(41) \ Len(r)) + 1
+                        r.NickName = nick : r.FullName = "Texted " & nick : r.Male = True : r.Handicap = 3 : r.AddInfo = "" : r.Last25match = "" : r.Street = ""
+                        r.Hnumber = cell : r.Country = country : r.TourAdvise = True
+                        FilePut(41, r, id)
+                        FileClose(41)
+                        ReOpenFiles(True)
+                        Return id
+                    End Function)
+    End Function
+
+    ' Closes the tip a first text shows (a "Did you know"), as its user does.
+    Friend Shared Sub CloseTip()
+        For Each tip As Form In OnUI(Function() Application.OpenForms.OfType(Of DidYou)().Where(Function(x) x.Visible).Cast(Of Form)().ToList())
+            CloseIt(tip)
+        Next
+    End Sub
+
+    ' Deletes the players OptedIn made, as the player database deletes one.
+    Friend Shared Sub NoLongerOptedIn(ParamArray ids() As Integer)
+        OnUI(Sub()
+                 Dim r As PlInfo = Nothing
+                 FileOpen(41, GamePath & DataPath & "player.ipp", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, Len(r))
+                 For Each id As Integer In ids
+                     FileGet(41, r, id) : r.Used = True : FilePut(41, r, id)
+                 Next
+                 FileClose(41)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OrganizationInfoIsPublished()
+        AsMember(Sub() Published(Sub() Assert.True(MyHall.UserLink = MemberUser)))
+        Dim page As String = Served("hall/D" & MemberID)
+        For Each field As String In {"<th>Username</th><td>" & MemberUser, "<th>Hall</th><td>Cue Club", "<th>Street</th><td>1 Main St", "<th>City</th><td>Ottawa", "<th>State</th><td>Ontario", "<th>Country</th><td>Canada", "<th>Phone</th><td>613-555-1234", "<th>Email</th><td>td@cueclub.example"}
+            Assert.Contains(field, page)
+        Next
+    End Sub
+
+    ' Tool > Advertising: a 234 x 60 JPEG loaded in slot 1, selected for the online space and uploaded.
+    <Fact>
+    Public Sub BannerIsUploaded()
+        Dim ad As String = Path.Combine(Path.GetTempPath(), "BAN52.jpg")
+        Using b As New Drawing.Bitmap(234, 60)
+            b.Save(ad, Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        AsMember(Sub() Published(Sub()
+                                     Dim nb As NewBanner = Shows(Of NewBanner)(Sub() Window().mnuAdvert.PerformClick())
+                                     Dim load1 As Button = nb.Invoke(Function() nb.Controls.OfType(Of Button)().First(Function(b) b.Text = "Load" AndAlso CStr(b.Tag) = "1"))
+                                     SmallScreensTests.PickFile(nb.OpenFileDialog1, Opens(Sub() nb.Invoke(Sub() load1.PerformClick())), ad)
+                                     WaitFor(Function() Trim(Setting.Banner(1)).EndsWith("ING_BAN52.jpg"))
+                                     Dim cloud As Label = CType(GetType(NewBanner).GetField("ImaUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(nb), Label())(1)
+                                     MemTourTests.Run(Sub() MemTourTests.Click(cloud))
+                                     Dim said As List(Of String) = MemTourTests.Run(Sub() MemTourTests.Click(nb.lblBannerUp), "OK")
+                                     Assert.Contains("Selected banner #1 ready for upload.", said.Single())
+                                     MemTourTests.Run(Sub() MemTourTests.Click(OnUI(Function() Application.OpenForms.OfType(Of frmUpload)().First()).labclose))
+                                     CloseIt(nb)
+                                 End Sub))
+        Assert.Contains("<th>Spare1</th><td>/9j/", Served("banner/D" & MemberID))
+    End Sub
+
+    ' Tool > Texting (bulk): the opted-in players with a cell are listed, and the text goes to each of them.
+    <Fact>
+    Public Sub BulkTextGoesToEachOptedInPlayer()
+        AsMember(Sub() Published(Sub()
+                                     Dim ids() As Integer = {OptedIn("BulkA", "613-555-0101", "Canada"), OptedIn("BulkB", "775 555 0202", "United States")}
+                                     Try
+                                         Dim f As SMS = Shows(Of SMS)(Sub() Window().mnuSMS.PerformClick())
+                                         Settle(f)
+                                         Assert.Equal({"BulkA        *16135550101", "BulkB        *17755550202"}, f.Invoke(Function() f.lstText.CheckedItems.Cast(Of String)().Where(Function(x) x.StartsWith("Bulk")).ToArray()))
+                                         f.Invoke(Sub() f.TB2.Text = "League night moved to Friday")
+                                         MemTourTests.Run(Sub() MemTourTests.Click(f.labSend))
+                                         Assert.Equal("Message out for delivery", CStr(f.Invoke(Function() f.TB2.Text)))
+                                         Dim sent As String = Served("sms/sent")
+                                         For Each cell As String In {"16135550101", "17755550202"}
+                                             Assert.Contains("smstw" & vbTab & MemberID & vbTab & cell & vbTab & "(From " & PubWebName & " / Cue Club)\nLeague night moved to Friday (No-Reply) Text STOP To unsubscribe", sent)
+                                         Next
+                                         CloseTip()
+                                         CloseIt(f)
+                                     Finally
+                                         NoLongerOptedIn(ids)
+                                     End Try
+                                 End Sub))
     End Sub
 
 End Class

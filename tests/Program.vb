@@ -108,6 +108,28 @@ Public Module Program
         w.PrepTour(n, True, False)
     End Sub
 
+    ' The member a member's job runs as: a user name and an 8-digit ID# of its own for each run, as the runs on
+    ' this machine share the publishing host.
+    Public ReadOnly MemberUser As String = "Member" & (Process.GetCurrentProcess().Id Mod 100000)
+    Public ReadOnly MemberID As Integer = 20000000 + Process.GetCurrentProcess().Id Mod 10000000
+
+    ' Runs work behind the membership check, from the state LogFromFile leaves for an active membership (the
+    ' member's user name with it) on an install with its ID# (the state a valid credit code leaves,
+    ' Pool.MakeNumExp), and puts the state back after.
+    Public Sub AsMember(work As Action)
+        Dim was() As Object = OnUI(Function() New Object() {UserFileLogged, SetStringVal, SessionUser, SOFTIDV3, DataSheet})
+        OnUI(Sub()
+                 UserFileLogged = True : SetStringVal = True : SessionUser = MemberUser : SOFTIDV3 = MemberID : DataSheet = True
+             End Sub)
+        Try
+            work()
+        Finally
+            OnUI(Sub()
+                     UserFileLogged = CBool(was(0)) : SetStringVal = CBool(was(1)) : SessionUser = CStr(was(2)) : SOFTIDV3 = CInt(was(3)) : DataSheet = CBool(was(4))
+                 End Sub)
+        End Try
+    End Sub
+
     ' Every control inside c, at any depth.
     Public Function AllControls(c As Control) As List(Of Control)
         Dim L As New List(Of Control)

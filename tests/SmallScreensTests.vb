@@ -182,7 +182,7 @@ Public Class SmallScreensTests
     End Sub
 
     ' Picks a file in the open-file dialog that dialogForm shows for dialog.
-    Private Shared Sub PickFile(dialog As System.Windows.Forms.FileDialog, dialogForm As Form, file As String)
+    Friend Shared Sub PickFile(dialog As System.Windows.Forms.FileDialog, dialogForm As Form, file As String)
         Dim flags = BindingFlags.Instance Or BindingFlags.NonPublic
         Dim box = CType(GetType(System.Windows.Forms.FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), Control)
         Dim ok = CType(GetType(System.Windows.Forms.FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button)

@@ -132,6 +132,8 @@ Public Class SqlDataTests
         Run(Sub() SQLbase.btnNew.PerformClick())
         Run(Sub()
                 SQLbase.txtName.Text = "Nia Ross" : SQLbase.txtNickName.Text = "NiaR" : SQLbase.radFemale.Checked = True
+                ' No country (the last record loaded may have left one): the state is typed.
+                SQLbase.cmbCountry.SelectedIndex = 0
                 For i As Integer = 0 To fields.Length - 1
                     fields(i).Text = values(i)
                 Next
@@ -389,5 +391,80 @@ Public Class SqlDataTests
         Assert.Contains(said, Function(x) x.Contains("unlocked"))
         Assert.Equal("FREE", Trim(Records()(id).DataBaseID))
         CloseDb()
+    End Sub
+
+    ' The texting button of a loaded record sends a text to that player's cell.
+    <Fact>
+    Public Sub ATextGoesToOnePlayer()
+        AsMember(Sub() OnlineTests.Published(Sub()
+                                                 Dim id As Integer = OnlineTests.OptedIn("TexOne", "(775) 555-0303", "United States")
+                                                 Try
+                                                     OpenDb()
+                                                     Load(id)
+                                                     Dim f As SMS = CType(Opens(Sub() Click(SQLbase.labCarrier)), SMS)
+                                                     Settle(f)
+                                                     Assert.Equal("Texting TexOne" & vbNewLine & "17755550303", CStr(f.Invoke(Function() f.lblSMS.Text)))
+                                                     f.Invoke(Sub() f.TB2.Text = "Your table is ready")
+                                                     Run(Sub() Click(f.labSend))
+                                                     Assert.Equal("Message out for delivery", CStr(f.Invoke(Function() f.TB2.Text)))
+                                                     Assert.Contains("smstw" & vbTab & MemberID & vbTab & "17755550303" & vbTab & "(From " & PubWebName & " / Cue Club)\nYour table is ready (No-Reply)", OnlineTests.Served("sms/sent"))
+                                                     OnlineTests.CloseTip()
+                                                     CloseIt(f)
+                                                     CloseDb()
+                                                 Finally
+                                                     OnlineTests.NoLongerOptedIn(id)
+                                                 End Try
+                                             End Sub))
+    End Sub
+
+    ' Backup Database sends player.ipp to the host; Retrieve brings it back, with a player deleted since.
+    <Fact>
+    Public Sub ThePlayerDatabaseIsBackedUpAndRetrieved()
+        ' (Refused while a tournament is open.)
+        OnUI(Sub() Program.Window().ResetOperatingVariable())
+        AsMember(Sub()
+                     OpenDb()
+                     Add("Ray Kept", "RayK", False)
+                     Dim id As Integer = IdOf("RayK")
+                     Assert.Equal({"Your Player Database was backed up online."}, Run(Sub() Click(SQLbase.labSkillRank)))
+                     Assert.True(File.Exists(OnlineTests.Site("budatabase/BU_" & MemberUser.PadRight(12) & MemberID & ".zip")))
+                     Load(id)
+                     Run(Sub() Click(SQLbase.lblDelete), "Yes")
+                     Assert.True(Records()(id).Used)
+                     Dim said As List(Of String) = Run(Sub() Click(SQLbase.labRetrieve), "OK", "OK")
+                     Assert.Contains("successfully downloaded", said.Last())
+                     Assert.False(Records()(id).Used)
+                     CloseDb()
+                     File.Delete(OnlineTests.Site("budatabase/BU_" & MemberUser.PadRight(12) & MemberID & ".zip"))
+                 End Sub)
+    End Sub
+
+    ' With the Shared WEB Database option on, the database creates the Master-Copy on the host, claims it (its file
+    ' takes this ID#) and releases it (back to the free ID 00000000).
+    <Fact>
+    Public Sub TheMasterCopyIsClaimedAndReleased()
+        Dim copy As Func(Of String, String) = Function(holder) OnlineTests.Site("userdatabase/" & MemberUser.PadRight(12) & holder & ".zip")
+        Dim flags() As Boolean = CType(Setting.LearnFlag.Clone(), Boolean())
+        Setting.LearnFlag(30) = True
+        Try
+            AsMember(Sub()
+                         OpenDb()
+                         Assert.Equal("MASTER", OnUI(Function() CStr(SQLbase.labGetDatabase.Tag)))
+                         Run(Sub() Click(SQLbase.labGetDatabase), "OK")
+                         Assert.True(File.Exists(copy("00000000")))
+                         Assert.Contains("now on hold under your ID#", Run(Sub() Click(SQLbase.labGetDatabase), "Yes", "OK", "OK").Last())
+                         Assert.True(File.Exists(copy(CStr(MemberID))) And Not File.Exists(copy("00000000")))
+                         Assert.Equal("RELEASE", OnUI(Function() CStr(SQLbase.labGetDatabase.Tag)))
+                         Run(Sub() Click(SQLbase.labGetDatabase))
+                         Assert.True(File.Exists(copy("00000000")) And Not File.Exists(copy(CStr(MemberID))))
+                         CloseDb()
+                     End Sub)
+        Finally
+            OnUI(Sub()
+                     Setting.LearnFlag = flags
+                     SaveSettings(False)
+                 End Sub)
+            File.Delete(copy("00000000"))
+        End Try
     End Sub
 End Class
