@@ -521,6 +521,7 @@ L0:     ErrorNotice(Err.Number, "MakeNumExp")
     End Sub
 
     Private Sub mnuRRSettings_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRRSettings.Click
+        If Tour.Tsingle <> 5 Or Not (TourON() Or TourSim()) Then RC = MsgBox("No open Round-Robin.", MsgBoxStyle.OkOnly, GameName) : Exit Sub
         RRsheet.Show()
     End Sub
 
@@ -667,6 +668,8 @@ L0:     ErrorNotice(Err.Number, "MakeNumExp")
 
     Private Sub mnuBackupElo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuBackupElo.Click
         ELOlog3yearsCut(True, True)
+        ' The backup's path (ForBackup) leaves its wait window to the caller.
+        frmWait.Dispose()
     End Sub
 
     Private Sub mnuRetrieveElo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRetrieveElo.Click
