@@ -544,14 +544,14 @@ bypass:
                     End If
                 Next bx
                 ' GameComment keeps its first 125 characters, then a 5-wide Fargo field and a
-                ' 5-wide rating field. Example: Fargo "512" and sp "1500 " give "512  1500 ". If
-                ' the comment is shorter than 125 characters, Mid returns it whole and both fields
-                ' start earlier.
-                Tour.GameComment(tot + 1) = Mid(Tour.GameComment(tot + 1), 1, 125) & Trim(Str(Val(lblFargoBase.Text))).PadRight(5, " ") & sp
+                ' 5-wide rating field. Example: Fargo "512" and sp "1500 " give "512  1500 ". A
+                ' shorter comment (a new entry's is empty) is padded to 125 first, so the fields
+                ' stand at 126 and 131.
+                Tour.GameComment(tot + 1) = LSet(Tour.GameComment(tot + 1), 125) & Trim(Str(Val(lblFargoBase.Text))).PadRight(5, " ") & sp
             Else
-                ' Outside CHIP/Open, the first 130 characters are kept and only the 5-wide rating
-                ' field is appended.
-                Tour.GameComment(tot + 1) = Mid(Tour.GameComment(tot + 1), 1, 130) & Trim(labELO.Text).PadRight(5, " ")
+                ' Outside CHIP/Open, the first 130 characters are kept (padded) and only the 5-wide
+                ' rating field is appended, at 131.
+                Tour.GameComment(tot + 1) = LSet(Tour.GameComment(tot + 1), 130) & Trim(labELO.Text).PadRight(5, " ")
             End If
             Select Case IIf(Tour.Tsingle = 5 And TourRR.TScoringSystem = 1, 3, Tour.TcalcRando)
                 Case 1

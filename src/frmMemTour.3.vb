@@ -720,7 +720,7 @@ Partial Public Class frmMemTour
                     ElseIf Tour.TcalcRando = 1 Then
                         Tour.Tskill(K) = PlayM.Handicap
                     End If
-                    Tour.GameComment(K) = Mid(Tour.GameComment(K), 1, 130) & Trim(NewRate).PadRight(5, " "c)
+                    Tour.GameComment(K) = LSet(Tour.GameComment(K), 130) & Trim(NewRate).PadRight(5, " "c)
                 End If
             Next K
 

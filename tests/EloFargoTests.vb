@@ -279,6 +279,62 @@ Public Class EloFargoTests
         End Try
     End Sub
 
+    ' New players of Skill-A 5, 4 and 3 registered from the player database into an Elo-rated event start at their
+    ' skill's Elo: the first game, eloNewA (410) beating eloNewB (230) 7-5, goes to the log at it, and their ratings
+    ' move on from it.
+    <Fact>
+    Public Sub NewPlayersFirstGameStartsFromTheirSkillsElo()
+        Dim w As Pool = Program.Window()
+        Dim log As String = GamePath & EloLogPath & SessionUser & "_EloLog" & IngX
+        Dim db As String = GamePath & DataPath & "player.ipp"
+        Dim dbLength As Long = New FileInfo(db).Length, was As Integer = HowManyRecordInDatabase
+        If File.Exists(log) Then File.Move(log, log & ".was")
+        Try
+            Dim first As Integer = OnUI(Function()
+                                            w.NewTour()
+                                            Tour.Tname = "Elo New" : Tour.TourName = "Elo New" : Tour.TourFullPath = Path.Combine(Path.GetTempPath(), "EloNew.tmn")
+                                            Tour.Tsingle = 1 : Tour.TGameType = 2 : Tour.TMen = True : Tour.Twomen = True
+                                            Assert.True(w.SaveTour(False, False, False))
+                                            FileOpen(20, db, OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, Len(PlayM))
+                                            Dim n As Integer = CInt(LOF(20) \ Len(PlayM))
+                                            For k As Integer = 0 To 2
+                                                Dim p As New PlInfo
+                                                p.NickName = {"eloNewA", "eloNewC", "eloNewB"}(k) : p.FullName = p.NickName & " Player" : p.Male = True : p.Handicap = {5, 4, 3}(k) : p.AddInfo = "" : p.Last25match = "" : p.Street = ""
+                                                FilePut(20, p, n + k + 1)
+                                            Next
+                                            FileClose(20)
+                                            HowManyRecordInDatabase = n + 3
+                                            Return n + 1
+                                        End Function)
+            SqlDataTests.OpenDb()
+            For id As Integer = first To first + 2
+                SqlDataTests.Load(id)
+                MemTourTests.Run(Sub() SQLbase.cmdRegister.PerformClick())
+            Next
+            SqlDataTests.CloseDb()
+            OnUI(Sub()
+                     Seat(w, 3, True)
+                     w.AssignBye(False)
+                     EloRateON = True
+                 End Sub)
+            Dim s As Short = AlsSlot(w, "eloNewA")
+            OnUI(Sub()
+                     Dim g As Short = w.GameID(IIf(s Mod 2 = 0, s - 1, s))
+                     Tour.TWinScore(g) = 7 : Tour.TLoseScore(g) = 5
+                     w.mnuWinGo(False, s, False)
+                 End Sub)
+            Dim t() As String = Split(File.ReadAllLines(log)(1), ",")
+            Assert.Equal({"eloNewA", "410", "eloNewB", "230"}, {t(3), t(4), t(10), t(11)})
+            Assert.Equal({404, 236}, OnUI(Function() New Integer() {Val(Mid(Tour.GameComment(1), 131, 5)), Val(Mid(Tour.GameComment(3), 131, 5))}))
+        Finally
+            If File.Exists(log) Then File.Delete(log)
+            If File.Exists(log & ".was") Then File.Move(log & ".was", log)
+            UndoEloEvent(w, dbLength)
+            OnUI(Sub() HowManyRecordInDatabase = was)
+            File.Delete(Path.Combine(Path.GetTempPath(), "EloNew.tmn"))
+        End Try
+    End Sub
+
     ' An event drawn the way frmMemTour.AssignGo draws it: eloBob (Elo 400), eloAl (500) and eloJoe (480), each with a
     ' record of the player database, single elimination; eloAl and eloJoe meet first. Returns the database's length.
     Private Shared Function DrawEloEvent(w As Pool) As Long
@@ -322,11 +378,11 @@ Public Class EloFargoTests
         Return dbLength
     End Function
 
-    ' The slot of eloAl in the game ready to play.
-    Private Shared Function AlsSlot(w As Pool) As Short
+    ' The slot of eloAl (or of a) in the game ready to play.
+    Private Shared Function AlsSlot(w As Pool, Optional a As String = "eloAl") As Short
         Dim s As Short = OnUI(Function() Enumerable.Range(1, 510).Select(Function(x) CShort(x)).First(Function(x) w.PlayRoot(x).Visible AndAlso w.PlayRoot(x).BackColor = SchemeCol(2) AndAlso x Mod 2 = 1 AndAlso w.PlayRoot(x + 1).BackColor = SchemeCol(2)))
-        If OnUI(Function() w.PlayRoot(s).Text) <> "eloAl" Then s += 1S
-        Assert.Equal("eloAl", OnUI(Function() w.PlayRoot(s).Text))
+        If OnUI(Function() w.PlayRoot(s).Text) <> a Then s += 1S
+        Assert.Equal(a, OnUI(Function() w.PlayRoot(s).Text))
         Return s
     End Function
 

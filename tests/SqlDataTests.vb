@@ -13,7 +13,7 @@ Public Class SqlDataTests
         GetType(Control).GetMethod(If(twice, "OnDoubleClick", "OnClick"), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
     End Sub
 
-    Private Shared Function OpenDb() As Form
+    Friend Shared Function OpenDb() As Form
         If OnUI(Function() SQLbase.Visible) Then Return SQLbase
         Dim f As Form = Opens(Sub() Program.Window().mnuPlayerDB.PerformClick())
         Assert.Same(SQLbase, f)
@@ -21,7 +21,7 @@ Public Class SqlDataTests
         Return f
     End Function
 
-    Private Shared Sub CloseDb()
+    Friend Shared Sub CloseDb()
         Run(Sub() SQLbase.Close(), "Yes")
     End Sub
 
@@ -73,7 +73,7 @@ Public Class SqlDataTests
         Return test()
     End Function
 
-    Private Shared Sub Load(id As Integer)
+    Friend Shared Sub Load(id As Integer)
         Run(Sub()
                 SQLbase.lblIDgrid.Text = CStr(id)
                 SQLbase.GetIt(0)
