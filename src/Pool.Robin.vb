@@ -470,7 +470,7 @@ L0:
             Exit Sub
         End If
         If System.IO.File.Exists(LogFile) Then System.IO.File.Copy(LogFile, GamePath & EloLogPath & Format(Now, "yyyyMMddHHmmss") & "_" & SessionUser & "_EloLog" & IngX, True)
-        unzip(GamePath & EloLogPath & FN, GamePath & EloLogPath, True)
+        unzip(GamePath & EloLogPath & FN, LogFile, True)
         Kill(GamePath & EloLogPath & FN)
         ELO_OPEN_AND_ELOLOGALL()
         If b Then RC = MsgBox("Your ELO log was retrieved from the backup.", MsgBoxStyle.OkOnly, GameName)

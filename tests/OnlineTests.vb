@@ -80,8 +80,9 @@ Public Class OnlineTests
         CloseIt(f)
     End Sub
 
+    ' The log backed up to the host; once deleted here, Retrieve ELO Backup brings it back.
     <Fact>
-    Public Sub EloLogBackedUpOnline()
+    Public Sub EloLogBackedUpAndRetrievedOnline()
         Window()
         Dim zip As String = Site("budataelo/ELO_" & Trim(SessionUser).PadRight(12, " "c) & Trim(Str(SOFTIDV3)) & ".zip")
         If File.Exists(zip) Then File.Delete(zip)
@@ -96,6 +97,10 @@ Public Class OnlineTests
             Assert.Contains("Do you want to proceed with this backup?", String.Join("", MemTourTests.Run(Sub() Window().mnuBackupElo.PerformClick(), "Yes", "Yes", "Yes")))
             Assert.True(File.Exists(zip), zip)
             Assert.Equal(TodayNum, CInt(Newset.ShortVar(20)))
+            Dim kept As String = File.ReadAllText(log)
+            File.Delete(log)
+            Assert.Contains("Your ELO log was retrieved from the backup.", String.Join(" ", MemTourTests.Run(Sub() Window().mnuRetrieveElo.PerformClick())))
+            Assert.Equal(kept, File.ReadAllText(log))
         Finally
             Newset.ShortVar(20) = lastBackup : OnUI(Sub() SaveNewSet())
             If Not had Then
