@@ -185,6 +185,17 @@ jump1:      f.Close()
         FennerenCalcS(3, 1) = 0 : FennerenCalcS(3, 2) = 0 : FennerenCalcS(3, 3) = 25 : FennerenCalcS(3, 4) = 20 : FennerenCalcS(3, 5) = 19 : FennerenCalcS(3, 6) = 17 : FennerenCalcS(3, 7) = 16 : FennerenCalcS(3, 8) = 15
         FennerenCalcS(4, 1) = 0 : FennerenCalcS(4, 2) = 0 : FennerenCalcS(4, 3) = 0 : FennerenCalcS(4, 4) = 5 : FennerenCalcS(4, 5) = 3 : FennerenCalcS(4, 6) = 3 : FennerenCalcS(4, 7) = 4 : FennerenCalcS(4, 8) = 4.5
         FennerenCalcS(5, 1) = 0 : FennerenCalcS(5, 2) = 0 : FennerenCalcS(5, 3) = 0 : FennerenCalcS(5, 4) = 0 : FennerenCalcS(5, 5) = 2 : FennerenCalcS(5, 6) = 3 : FennerenCalcS(5, 7) = 3 : FennerenCalcS(5, 8) = 4
+        ' A hall with no Calcutta table of its own yet (the first run) takes these as its default, which new
+        ' tournaments start from.
+        If MyHall.HCalcTableS(1, 2) = 0 Then
+            For a As Short = 1 To 7
+                For b As Short = 1 To 8
+                    MyHall.HCalcTableD(a, b) = FennerenCalcD(a, b)
+                    If a <= 5 Then MyHall.HCalcTableS(a, b) = FennerenCalcS(a, b)
+                Next
+            Next
+            SaveHall()
+        End If
     End Sub
     Private Sub LoadDefPoint()
         ' HDP has 14 entries and HSP 8; both fall from 6 and end in a run of 1s.

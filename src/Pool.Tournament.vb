@@ -11,7 +11,8 @@ Partial Public Class Pool
         Return IsTourSim
     End Function
 
-    ' A blank tournament named "Untitled" with the hall's defaults (Tourney Setup with none open); SaveTour names it.
+    ' A blank tournament named "Untitled" with the hall's defaults, its payout and Calcutta tables too (Tourney Setup
+    ' with none open); SaveTour names it.
     Public Sub NewTour()
         Dim i As Short
         ResetOperatingVariable()
@@ -33,6 +34,8 @@ Partial Public Class Pool
             Tour.Trules(i) = Trim(Setting.Hrules(i))
         Next i
         For i = 1 To 16 : For k As Integer = 1 To 8 : Tour.DblTable(i, k) = MyHall.PayOut(i, k) : Next : Next
+        For i = 1 To 7 : For k As Integer = 1 To 8 : Tour.TCalcTableD(i, k) = MyHall.HCalcTableD(i, k) : Next : Next
+        For i = 1 To 5 : For k As Integer = 1 To 8 : Tour.TCalcTableS(i, k) = MyHall.HCalcTableS(i, k) : Next : Next
         Present()
     End Sub
 

@@ -191,39 +191,45 @@ Public Class RaceCalcuttaTests
              End Sub)
     End Sub
 
-    ' Four competitors auctioned; the purse is the allotted share of the wagers, paid by the hall's payout
-    ' table, the first prize taking the rounding; a wager without amount is refused.
-    <Fact>
-    Public Sub CalcuttaAuctionAndPayouts()
-        SetupWith4()
-        ' As the setup screen's manager label opens it (frmMemTour.labManager_Click: save, then the dialog).
+    ' The Calcutta manager of the event, opened as the setup screen's manager label opens it
+    ' (frmMemTour.labManager_Click: save, then the dialog); said gets what its message boxes say, answered OK.
+    Private Shared Function Manager(Optional ByRef said As String = "") As Form
         Opens(Sub() CType(Activator.CreateInstance(GetType(Pool).Assembly.GetType("WeldeRa.frmCalcutta")), Form).ShowDialog())
-        ' A new event has no payout table yet: the manager says so (once per look at the prizes).
         Do
             Dim b As Form = Shown("MessageBoxForm")
             If b Is Nothing Then Exit Do
-            Assert.Contains("payout table", Answer(b, "OK"))
+            said &= Answer(b, "OK")
         Loop
-        Dim f As Form = Shown("frmCalcutta")
-        Assert.NotNull(f)
-        ' The payout table: the program's default, then done.
-        f.Invoke(Sub() CType(Find(f, "Command5"), Button).PerformClick())
-        Answer(Opens(Sub() CType(Find(f, "Command2"), Button).PerformClick()), "Yes")
+        Return Shown("frmCalcutta")
+    End Function
+
+    ' Competitor k of the manager's list bought by buyer for amount; the buyer's city too.
+    Private Shared Sub Bid(f As Form, k As Integer, buyer As String, amount As String, Optional city As String = "")
         f.Invoke(Sub()
-                     CType(Find(f, "Command5"), Button).PerformClick()
-                     Find(f, "txtRetain").Text = "80"
+                     Dim lst As ListBox = Find(f, "lstPLR")
+                     lst.SelectedIndex = k
+                     Clicks(lst)
+                     Find(f, "_txtWager_0").Text = buyer
+                     Find(f, "_txtWager_2").Text = city
+                     Find(f, "_txtWager_4").Text = amount
+                     CType(Find(f, "Command6"), Button).PerformClick()
                  End Sub)
+    End Sub
+
+    ' Four competitors auctioned in a new event of a first run, with no table loaded by hand: the purse is the
+    ' allotted share of the wagers, paid by the hall's payout table (the program's default), the first prize
+    ' taking the rounding; a wager without amount is refused.
+    <Fact>
+    Public Sub CalcuttaAuctionAndPayouts()
+        SetupWith4()
+        Dim said As String = ""
+        Dim f As Form = Manager(said)
+        Assert.DoesNotContain("payout table", said)
+        f.Invoke(Sub() Find(f, "txtRetain").Text = "80")
         Dim lst As ListBox = Find(f, "lstPLR")
         Dim bids() As String = {"100", "60", "40", "35"}
         For i As Integer = 0 To 3
-            Dim k As Integer = i
-            f.Invoke(Sub()
-                         lst.SelectedIndex = k
-                         Clicks(lst)
-                         Find(f, "_txtWager_0").Text = "Buyer " & k
-                         Find(f, "_txtWager_4").Text = bids(k)
-                         CType(Find(f, "Command6"), Button).PerformClick()
-                     End Sub)
+            Bid(f, i, "Buyer " & i, bids(i))
         Next
         Assert.Equal(235.0, OnUI(Function() Tour.TCalcAmount(1) + Tour.TCalcAmount(2) + Tour.TCalcAmount(3) + Tour.TCalcAmount(4)))
         Assert.Equal("Buyer 2", OnUI(Function() Trim(Tour.TCalcOwner(3))))
