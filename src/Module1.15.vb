@@ -375,7 +375,8 @@ Partial Module Module1
 		GetSettings() : If Setting.Exist <> 999 Then LoadDefaultSettings() : SaveSettings()
 		GetHall() : GetNewSet() : If Newset.LoadFlag <> 99 Then InitNewSet() : SaveNewSet()
 		LoadNAPAtable()
-		If Not MyHall.HcpOK Then LoadDefaultHcpTable() : ResetPayout() : LoadDefPoint() : SaveHall()
+		If Not MyHall.HcpOK Then LoadDefaultHcpTable() : ResetPayout() : LoadDefPoint() : MyHall.HdatePosted = "Calcutta" : SaveHall()
+		MyAuction = Trim(MyHall.HdatePosted)
 		GetSponsorSet() : If SponsorSet.LoadFlag <> 99 Then InitSponsorSet() : SaveSponsorSet()
 
 21310:	Tour.Initialize()

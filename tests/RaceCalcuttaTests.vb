@@ -216,15 +216,16 @@ Public Class RaceCalcuttaTests
                  End Sub)
     End Sub
 
-    ' Four competitors auctioned in a new event of a first run, with no table loaded by hand: the purse is the
-    ' allotted share of the wagers, paid by the hall's payout table (the program's default), the first prize
-    ' taking the rounding; a wager without amount is refused.
+    ' Four competitors auctioned in a new event of a first run, with no table loaded by hand, in the manager whose
+    ' title names the auction: the purse is the allotted share of the wagers, paid by the hall's payout table (the
+    ' program's default), the first prize taking the rounding; a wager without amount is refused.
     <Fact>
     Public Sub CalcuttaAuctionAndPayouts()
         SetupWith4()
         Dim said As String = ""
         Dim f As Form = Manager(said)
         Assert.DoesNotContain("payout table", said)
+        Assert.DoesNotContain("/  Manager", f.Invoke(Function() f.Text))
         f.Invoke(Sub() Find(f, "txtRetain").Text = "80")
         Dim lst As ListBox = Find(f, "lstPLR")
         Dim bids() As String = {"100", "60", "40", "35"}
