@@ -481,10 +481,12 @@ ErrHand:
     End Sub
 
     Public Sub PrintCalcDet()
-        Dim i As Short, Body As String = ""
+        Dim i As Short, Body As String = "", City As String
         For i = 1 To RosterCount()
+            ' The city is the first 25 characters of TWagerCity, padded with Chr(0) by the manager.
+            City = Trim(Replace(Mid(Tour.TWagerCity(i), 1, 25), vbNullChar, ""))
             Body &= ShownName(i) & vbCrLf & "   Owner: " & Trim(Tour.TCalcOwner(i)) & "  Wager: " & DolSign & Format(Tour.TCalcAmount(i), "0.00") & "  Paid: " & IIf(Tour.TWagerPaid(i), "Yes", "No") & "  Payout: " & DolSign & Format(Tour.TCalcPayout(i), "0.00") & vbCrLf
-            If Trim(Tour.TWagerContact(i) & Tour.TWagerAddress(i) & Tour.TWagerCity(i)) <> "" Then Body &= "   " & Trim(Tour.TWagerContact(i)) & " " & Trim(Tour.TWagerAddress(i)) & " " & Trim(Tour.TWagerCity(i)) & vbCrLf
+            If Trim(Tour.TWagerContact(i) & Tour.TWagerAddress(i)) & City <> "" Then Body &= "   " & Trim(Tour.TWagerContact(i)) & " " & Trim(Tour.TWagerAddress(i)) & " " & City & vbCrLf
             If Trim(Tour.TWagerID(i) & Tour.TWagerNote(i)) <> "" Then Body &= "   ID: " & Trim(Tour.TWagerID(i)) & " " & Trim(Mid(Tour.TWagerNote(i), 1, 34)) & vbCrLf
         Next
         TextReport(MyAuction & " Full Report", Body, True)

@@ -24,7 +24,7 @@ Public Class PrintTests
     End Sub
 
     ' Work started on the UI thread that opens a modal window; Ended tells when the work has returned.
-    Private Class Started
+    Friend Class Started
         Public Ended As Boolean
         Public Shown As Form
         Public Sub New(work As Action)
@@ -36,7 +36,7 @@ Public Class PrintTests
     End Class
 
     ' The Hard Copy Reports window from the Tool menu, or through start (a caller of SetItems).
-    Private Shared Function PrintWindow(Optional start As Action = Nothing) As Started
+    Friend Shared Function PrintWindow(Optional start As Action = Nothing) As Started
         Dim w As Pool = Window()
         Dim f As New Started(If(start, Sub() w.mnuPrint.PerformClick()))
         Assert.IsType(Of frmPrint)(f.Shown)
@@ -44,7 +44,7 @@ Public Class PrintTests
     End Function
 
     ' Closes a modal window and waits until the work that opened it has returned.
-    Private Shared Sub Done(f As Started)
+    Friend Shared Sub Done(f As Started)
         If f.Shown.Visible Then CloseIt(f.Shown)
         WaitFor(Function() f.Ended)
     End Sub
@@ -53,12 +53,14 @@ Public Class PrintTests
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
-    ' Runs a preview and returns the pages drawn; look(page) is asked on every page, while it is drawn.
-    Private Shared Function Preview(start As Action, Optional look As Action = Nothing) As Integer
+    ' Runs a preview and returns the pages drawn; look(page) is asked on every page, while it is drawn. A preview
+    ' that would not end is stopped after 20 pages.
+    Friend Shared Function Preview(start As Action, Optional look As Action = Nothing) As Integer
         Dim w As Pool = Window()
         Dim pages As Integer = 0
         Dim h As PrintPageEventHandler = Sub(s, e)
                                              pages += 1
+                                             e.Cancel = pages > 20
                                              If look IsNot Nothing Then look()
                                          End Sub
         OnUI(Sub() AddHandler w.PrintDocument1.PrintPage, h)

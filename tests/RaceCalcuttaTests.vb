@@ -251,6 +251,29 @@ Public Class RaceCalcuttaTests
         Assert.Equal(80.0, OnUI(Function() Tour.Tallotment))
     End Sub
 
+    ' Three bids with the buyer's city; the manager's Detailed Report previews the Calcutta report: its pages end,
+    ' and show each bid with its city.
+    <Fact>
+    Public Sub CalcuttaReportShowsTheBids()
+        SetupWith4()
+        Dim f As Form = Manager()
+        f.Invoke(Sub() Find(f, "txtRetain").Text = "80")
+        For k As Integer = 0 To 2
+            Bid(f, k, "Buyer " & k, CStr(50 + k), "Town " & k)
+        Next
+        Dim pw = PrintTests.PrintWindow(Sub() CType(Find(f, "cmdCalcutta"), Button).PerformClick())
+        Try
+            Assert.Equal(1, PrintTests.Preview(Sub() CType(pw.Shown, frmPrint).btnPreview.PerformClick()))
+            Dim report As String = OnUI(Function() StrToPrintBU)
+            For k As Integer = 0 To 2
+                Assert.Contains("Owner: Buyer " & k & "  Wager: " & DolSign & (50 + k) & ".00", report)
+                Assert.Contains(" Town " & k & vbCrLf, report)
+            Next
+        Finally
+            PrintTests.Done(pw)
+        End Try
+    End Sub
+
     ' The event's handicap chosen on the tables window is the event's, saved with it.
     <Fact>
     Public Sub HandicapSelectedForTheEvent()
