@@ -311,6 +311,10 @@ Public Class EloFargoTests
                 SqlDataTests.Load(id)
                 MemTourTests.Run(Sub() SQLbase.cmdRegister.PerformClick())
             Next
+            ' (The tip that a registration shows is closed first, as the user does.)
+            For Each tip As DidYou In OnUI(Function() Application.OpenForms.OfType(Of DidYou)().Where(Function(x) x.Visible).ToList())
+                CloseIt(tip)
+            Next
             SqlDataTests.CloseDb()
             OnUI(Sub()
                      Seat(w, 3, True)
