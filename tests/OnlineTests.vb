@@ -84,8 +84,9 @@ Public Class OnlineTests
         Assert.True(OnUI(Function() Window().Enabled))
     End Sub
 
+    ' The log backed up to the host; once deleted here, Retrieve ELO Backup brings it back.
     <Fact>
-    Public Sub EloLogBackedUpOnline()
+    Public Sub EloLogBackedUpAndRetrievedOnline()
         Window()
         Dim zip As String = Site("budataelo/ELO_" & Trim(SessionUser).PadRight(12, " "c) & Trim(Str(SOFTIDV3)) & ".zip")
         If File.Exists(zip) Then File.Delete(zip)
@@ -102,6 +103,10 @@ Public Class OnlineTests
             Assert.Equal(TodayNum, CInt(Newset.ShortVar(20)))
             ' The wait window that told of the backup has closed.
             Assert.False(OnUI(Function() Application.OpenForms.OfType(Of frmWait)().Any(Function(x) x.Visible)))
+            Dim kept As String = File.ReadAllText(log)
+            File.Delete(log)
+            Assert.Contains("Your ELO log was retrieved from the backup.", String.Join(" ", MemTourTests.Run(Sub() Window().mnuRetrieveElo.PerformClick())))
+            Assert.Equal(kept, File.ReadAllText(log))
         Finally
             Newset.ShortVar(20) = lastBackup : OnUI(Sub() SaveNewSet())
             If Not had Then
