@@ -218,9 +218,8 @@ Public Class PrintTests
         End Try
     End Sub
 
-    ' Results and roster go to the printer as text pages.
-    <Fact>
-    Public Sub ResultsAndRosterPrint()
+    ' A drawn bracket of 16 whose first match (slot 225) is won 7-5.
+    Private Shared Function DrawnWithAResult() As Pool
         Draw(16)
         Dim w As Pool = Window()
         OnUI(Sub()
@@ -228,6 +227,13 @@ Public Class PrintTests
                  Tour.TWinScore(w.GameID(225)) = 7 : Tour.TLoseScore(w.GameID(225)) = 5
                  w.mnuWinGo(False, 225, False)
              End Sub)
+        Return w
+    End Function
+
+    ' Results and roster go to the printer as text pages.
+    <Fact>
+    Public Sub ResultsAndRosterPrint()
+        Dim w As Pool = DrawnWithAResult()
         Dim pw As Started = PrintWindow(), f As frmPrint = pw.Shown
         Try
             Choose(f, Function(x) x.RBprt8)
@@ -247,13 +253,7 @@ Public Class PrintTests
     ' "HTML" of Results and Scores writes the recorded matches into Results.html and closes the window.
     <Fact>
     Public Sub ResultsHTML()
-        Draw(16)
-        Dim w As Pool = Window()
-        OnUI(Sub()
-                 Tour.Tstatus = 1
-                 Tour.TWinScore(w.GameID(225)) = 7 : Tour.TLoseScore(w.GameID(225)) = 5
-                 w.mnuWinGo(False, 225, False)
-             End Sub)
+        Dim w As Pool = DrawnWithAResult()
         Dim file As String = GamePath & HTMLPath & "Results.html"
         If IO.File.Exists(file) Then IO.File.Delete(file)
         Dim pw As Started = PrintWindow(), f As frmPrint = pw.Shown

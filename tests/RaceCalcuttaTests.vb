@@ -282,14 +282,7 @@ Public Class RaceCalcuttaTests
                                       Program.Window().ScoreANDrace()
                                       Return Program.Window().labRaceHead.Text
                                   End Function)
-        Dim f As Form = Opens(Sub()
-                                  PassTable = Tour.TPassTable
-                                  frmTable.SetTable(False)
-                              End Sub)
-        f.Invoke(Sub()
-                     CType(Find(f, "cmbRace"), ComboBox).SelectedIndex = 4
-                     CType(Find(f, "btnSelect"), Button).PerformClick()
-                 End Sub)
+        Dim f As Form = SelectTable(4)
         Assert.False(f.Invoke(Function() f.Visible))
         Assert.Equal(4S, OnUI(Function() Tour.TPassTable))
         Assert.Equal(OnUI(Function() HandiInfo(0, False)), OnUI(Function() Program.Window().labRaceHead.Text))
@@ -451,19 +444,25 @@ Public Class RaceCalcuttaTests
         End Try
     End Sub
 
-    ' The four of SetupWith4 in a single elimination on Custom Race Table 1 with Skill-A, chosen on the tables
-    ' window, then drawn. Returns the first slots of the ready games.
-    Private Shared Function DrawnOnCustomTable() As List(Of Short)
-        SetupWith4()
-        Dim w As Pool = Program.Window()
+    ' The tables window's choice i (its cmbRace), selected for the event. Returns the window.
+    Private Shared Function SelectTable(i As Integer) As Form
         Dim f As Form = Opens(Sub()
                                   PassTable = Tour.TPassTable
                                   frmTable.SetTable(False)
                               End Sub)
         f.Invoke(Sub()
-                     CType(Find(f, "cmbRace"), ComboBox).SelectedIndex = 5
+                     CType(Find(f, "cmbRace"), ComboBox).SelectedIndex = i
                      CType(Find(f, "btnSelect"), Button).PerformClick()
                  End Sub)
+        Return f
+    End Function
+
+    ' The four of SetupWith4 in a single elimination on Custom Race Table 1 with Skill-A, chosen on the tables
+    ' window, then drawn. Returns the first slots of the ready games.
+    Private Shared Function DrawnOnCustomTable() As List(Of Short)
+        SetupWith4()
+        Dim w As Pool = Program.Window()
+        SelectTable(5)
         Return OnUI(Function()
                         Seat(w, 4)
                         w.AssignBye(False)
