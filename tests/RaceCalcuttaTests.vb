@@ -347,13 +347,7 @@ Public Class RaceCalcuttaTests
         Assert.Equal("Ann Bob Bob Smith Race to 7", f.Invoke(Function() String.Join(" ", {"lblCA1", "lblCA2", "lblCP2", "lblRaceTo"}.Select(Function(x) Find(f, x).Text))))
         OnUI(Sub() CardData.Alias1 = "Cy")
         ' (Mono may first show its status window while it draws the page.)
-        Window().BeginInvoke(Sub() Clicks(Find(f, "lblPrint")))
-        Dim pv As Form = Nothing
-        WaitFor(Function()
-                    pv = OnUI(Function() Application.OpenForms.OfType(Of PrintPreviewDialog)().FirstOrDefault(Function(x) x.Visible))
-                    Return pv IsNot Nothing
-                End Function)
-        Assert.NotNull(pv)
+        Dim pv As Form = PreviewOf(Sub() Clicks(Find(f, "lblPrint")))
         Assert.Equal("Ann", OnUI(Function() CardData.Alias1))
         ' The preview's Print button.
         pv.Invoke(Sub()
@@ -444,6 +438,18 @@ Public Class RaceCalcuttaTests
         End Try
     End Sub
 
+    ' The print preview that work, run on the UI thread, opens.
+    Private Shared Function PreviewOf(work As Action) As Form
+        Window().BeginInvoke(work)
+        Dim pv As Form = Nothing
+        WaitFor(Function()
+                    pv = OnUI(Function() Application.OpenForms.OfType(Of PrintPreviewDialog)().FirstOrDefault(Function(x) x.Visible))
+                    Return pv IsNot Nothing
+                End Function)
+        Assert.NotNull(pv)
+        Return pv
+    End Function
+
     ' The tables window's choice i (its cmbRace), selected for the event. Returns the window.
     Private Shared Function SelectTable(i As Integer) As Form
         Dim f As Form = Opens(Sub()
@@ -499,13 +505,7 @@ Public Class RaceCalcuttaTests
         Dim f As Form = Opens(Sub() w.mnuDoCall.PerformClick())
         Assert.Equal(String.Join(" ", a(0), a(1), a(0) & " Smith", a(1) & " Smith", a(2), a(3)), f.Invoke(Function() String.Join(" ", {"lblCA1", "lblCA2", "lblCP1", "lblCP2", "lblRaceTo"}.Select(Function(x) Find(f, x).Text)) & " " & Find(f, "lblSpot1").Text & Find(f, "lblSpot2").Text))
         OnUI(Sub() Clicks(Find(f, "Label1")))
-        Window().BeginInvoke(Sub() Clicks(Find(g, "lblPrint")))
-        Dim pv As Form = Nothing
-        WaitFor(Function()
-                    pv = OnUI(Function() Application.OpenForms.OfType(Of PrintPreviewDialog)().FirstOrDefault(Function(x) x.Visible))
-                    Return pv IsNot Nothing
-                End Function)
-        Assert.NotNull(pv)
+        Dim pv As Form = PreviewOf(Sub() Clicks(Find(g, "lblPrint")))
         Assert.Equal({a(0), a(1), a(0) & " Smith", a(1) & " Smith", a(2)}, OnUI(Function() {CardData.Alias1, CardData.Alias2, CardData.Fname1, CardData.Fname2, "Race to " & CardData.Race}))
         CloseIt(pv)
         OnUI(Sub() g.CloseMe())
