@@ -139,9 +139,9 @@ Public Module Program
         Return L
     End Function
 
-    ' Closes the windows still shown over the main window, the last opened first.
-    Public Sub CloseShown()
-        For Each f As Form In OnUI(Function() Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso Not TypeOf x Is Pool).Reverse().ToList())
+    ' Closes the windows still shown over the main window, the last opened first, but those of the types kept.
+    Public Sub CloseShown(ParamArray kept() As Type)
+        For Each f As Form In OnUI(Function() Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso Not TypeOf x Is Pool AndAlso Not kept.Contains(x.GetType())).Reverse().ToList())
             Try
                 f.BeginInvoke(Sub() f.Close())
                 Thread.Sleep(300)

@@ -5,13 +5,7 @@ Public Class RaceCalcuttaTests
 
     ' Closes what a test left open (message boxes, dialogs) so the next one finds the main window free.
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In OnUI(Function() Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso Not TypeOf x Is Pool AndAlso Not TypeOf x Is frmGang AndAlso Not TypeOf x Is frmMemTour).Reverse().ToList())
-            Try
-                f.BeginInvoke(Sub() f.Close())
-                Thread.Sleep(300)
-            Catch
-            End Try
-        Next
+        CloseShown(GetType(frmGang), GetType(frmMemTour))
         ' No tournament stays in memory: the next test starts from the program's empty state.
         OnUI(Sub()
                  If frmtour IsNot Nothing AndAlso Not frmtour.IsDisposed Then frmtour.Dispose()

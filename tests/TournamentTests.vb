@@ -5,13 +5,7 @@ Public Class TournamentTests
     Implements IDisposable
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In OnUI(Function() Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso Not TypeOf x Is Pool AndAlso Not TypeOf x Is frmMemTour).Reverse().ToList())
-            Try
-                f.BeginInvoke(Sub() f.Close())
-                Thread.Sleep(300)
-            Catch
-            End Try
-        Next
+        CloseShown(GetType(frmMemTour))
         ' Leaves no tournament in memory and no setup window behind.
         OnUI(Sub()
                  If frmtour IsNot Nothing AndAlso Not frmtour.IsDisposed Then frmtour.Dispose()
