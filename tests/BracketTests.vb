@@ -222,7 +222,7 @@ Public Class BracketTests
         Assert.Equal("frmBuyBack", bb.GetType().Name)
         Dim ok As Form = Opens(Sub() CType(bb.Controls.Find("butBB", True)(0), Button).PerformClick())
         Click(ok, "OK")
-        Thread.Sleep(500)
+        Answered(ok)
         Assert.Equal(20, TTLbuyB)
         Assert.True(OnUI(Function() Tour.TbyEmail(Array.IndexOf(Tour.TPlayName, loser))))
         ' The loser of 227 waits at 482 and declines: blocked, and the paid player wins the game without play.

@@ -30,7 +30,7 @@ Public Class EloFargoTests
         Dim said As String = String.Join(" ", box.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(box))))
         Dim b As Button = box.Invoke(Function() box.Controls.OfType(Of Button)().First(Function(x) x.Text.Replace("&", "") = text))
         box.Invoke(Sub() b.PerformClick())
-        Thread.Sleep(300)
+        Answered(box)
         Return said
     End Function
 
@@ -579,6 +579,8 @@ Public Class EloFargoTests
         Dim w As Pool = Program.Window()
         Dim made As Boolean = Not Directory.Exists("/Users")
         Dim bob As String = "/Users/smsadmin/OneDrive/Evledor/SMS/bob/"
+        ' What an interrupted run left there goes first.
+        If Directory.Exists("/Users/smsadmin/OneDrive/Evledor/SMS") Then Directory.Delete("/Users/smsadmin/OneDrive/Evledor/SMS", True)
         Directory.CreateDirectory(bob)
         Directory.CreateDirectory("/Users/smsadmin/OneDrive/Evledor/SMS/dump")
         File.WriteAllLines(bob & "bob_SMS.txt", {"Date, Event, SMS, PER", (TodayNum - 40) & ",Spring Open,20,0.05", (TodayNum - 10) & ",Summer Open,30,0.05", (TodayNum - 5) & ",PAYMENT RCVD,1.00,"})

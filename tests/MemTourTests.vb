@@ -34,10 +34,12 @@ Public Class MemTourTests
                 box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible And Not before.Contains(x) And (x.GetType().Name = "MessageBoxForm" Or TypeOf x Is MyMsgbox))
             Catch ex As InvalidOperationException
             End Try
-            If box Is Nothing Then Continue Do
+            ' A box is answered once it has shown, and the next is looked for once it has gone.
+            If box Is Nothing OrElse Not Loaded(box) Then Continue Do
             If TypeOf box Is MyMsgbox Then
                 said.Add("ERROR: " & MsgRecord)
                 box.Invoke(Sub() box.Close())
+                WaitFor(Function() box.IsDisposed OrElse Not box.Visible)
                 Continue Do
             End If
             said.Add(CStr(box.Invoke(Function() box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))))
@@ -48,6 +50,7 @@ Public Class MemTourTests
                            Dim pick As Button = If(bs.FirstOrDefault(Function(x) x.Text.Replace("&", "") = want), bs.First())
                            pick.PerformClick()
                        End Sub)
+            WaitFor(Function() box.IsDisposed OrElse Not box.Visible)
         Loop
         For Each t As String In said
             Console.WriteLine("BOX: " & t.Replace(vbCrLf, " "))

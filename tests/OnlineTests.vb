@@ -52,6 +52,7 @@ Public Class OnlineTests
         Assert.NotNull(b)
         Dim said As String = CStr(b.Invoke(Function() b.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(b)))
         b.Invoke(Sub() b.Controls.OfType(Of Button)().First().PerformClick())
+        Answered(b)
         Return said
     End Function
 
@@ -78,7 +79,7 @@ Public Class OnlineTests
         Assert.Equal("Error validating user", CStr(f.Invoke(Function() f.lblLog.Text)))
         Assert.False(UserFileLogged)
         ' Close then leaves the window ("Returning to ...") and the main window is usable again.
-        f.Invoke(Sub() f.butClose.PerformClick())
+        f.BeginInvoke(Sub() f.butClose.PerformClick())
         WaitFor(Function() f.IsDisposed OrElse Not f.Visible)
         Assert.True(f.IsDisposed OrElse Not f.Visible, "the welcome window stays")
         Assert.True(OnUI(Function() Window().Enabled))

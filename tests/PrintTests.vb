@@ -96,13 +96,12 @@ Public Class PrintTests
         End Try
     End Sub
 
-    ' "Printer..." prints the bracket of 16 (landscape letter) on the default printer, the CUPS PDF printer
-    ' that .ci/run sets up, which writes the PDF into ~/PDF of the user.
+    ' "Printer..." prints the bracket of 16 (landscape letter) on the default printer, the run's CUPS PDF printer
+    ' that .ci/run sets up.
     <Fact>
     Public Sub BracketOf16PrintsToThePrinter()
         Draw(16)
-        Dim home As String = File.ReadAllLines("/etc/passwd").Select(Function(l) l.Split(":"c)).First(Function(l) l(0) = Environment.UserName)(5)
-        Dim out As String = Path.Combine(home, "PDF"), before As Date = Now.AddSeconds(-1)
+        Dim before As Date = Now.AddSeconds(-1)
         Dim pw As Started = PrintWindow(), f As frmPrint = pw.Shown
         Try
             Dim d As New Started(Sub() f.btnPrint.PerformClick())
@@ -110,15 +109,9 @@ Public Class PrintTests
             Dim ok As Button = OnUI(Function() AllControls(d.Shown).OfType(Of Button)().First(Function(b) b.Text = "OK"))
             ok.Invoke(Sub() ok.PerformClick())
             WaitFor(Function() d.Ended, 30)
-            Dim made() As String = {}
-            WaitFor(Function()
-                        made = If(Directory.Exists(out), Directory.GetFiles(out, "*.pdf").Where(Function(x) File.GetLastWriteTime(x) > before).ToArray(), {})
-                        Return made.Length > 0
-                    End Function, 60)
-            ' (Other runs on this machine may print at the same time: each new file is a PDF; ours goes when alone.)
-            Assert.NotEmpty(made)
-            Assert.All(made, Sub(x) Assert.StartsWith("%PDF", File.ReadAllText(x)))
-            If made.Length = 1 Then File.Delete(made(0))
+            Dim made() As String = Printed(before)
+            Assert.Single(made)
+            Assert.StartsWith("%PDF", File.ReadAllText(made(0)))
         Finally
             Done(pw)
         End Try

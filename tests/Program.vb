@@ -49,7 +49,11 @@ Public Module Program
         Do While Now < limit
             Thread.Sleep(100)
             Dim f As Form = Shown().FirstOrDefault(Function(x) Not before.Contains(x))
-            If f IsNot Nothing Then Return f
+            If f IsNot Nothing Then
+                ' It is handed on once it has loaded, or once a box that its loading opened stands over it.
+                WaitFor(Function() f.IsDisposed OrElse Loaded(f) OrElse Shown().Any(Function(x) x IsNot f AndAlso Not before.Contains(x)), 20)
+                Return f
+            End If
         Loop
         Return Nothing
     End Function
@@ -77,18 +81,41 @@ Public Module Program
     End Sub
 
     ' Waits up to seconds for done to hold.
-    Public Sub WaitFor(done As Func(Of Boolean), Optional seconds As Integer = 10)
+    Public Sub WaitFor(done As Func(Of Boolean), Optional seconds As Integer = 30)
         Dim limit As Date = Now.AddSeconds(seconds)
         Do Until done() OrElse Now > limit
             Thread.Sleep(100)
         Loop
     End Sub
 
+    ' Waits until a box that was answered has gone and the UI thread takes messages again: what followed the
+    ' answer has run, or has opened its next window.
+    Public Sub Answered(box As Form)
+        WaitFor(Function() box.IsDisposed OrElse Not box.Visible)
+        OnUI(Sub()
+             End Sub)
+    End Sub
+
     ' Waits until a window that Opens returned has finished loading (Mono marks it when Shown is raised).
     Public Sub Settle(f As Form)
-        Dim shown = GetType(Form).GetField("shown_raised", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        WaitFor(Function() f.IsDisposed OrElse CBool(shown.GetValue(f)), 20)
+        WaitFor(Function() f.IsDisposed OrElse Loaded(f), 20)
     End Sub
+
+    Public Function Loaded(f As Form) As Boolean
+        Return CBool(GetType(Form).GetField("shown_raised", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
+    End Function
+
+    ' The PDFs that the test run's printer wrote since the given time, each once it is whole; waits up to a minute
+    ' for one. (.ci/run gives each run a CUPS PDF queue of its own, the default printer of its tests through LPDEST,
+    ' which writes into PDF under the run's HOME: a test finds there only what this run printed.)
+    Public Function Printed(since As Date) As String()
+        Dim out As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), made() As String = {}
+        WaitFor(Function()
+                    made = If(Directory.Exists(out), Directory.GetFiles(out, "*.pdf").Where(Function(x) File.GetLastWriteTime(x) > since).ToArray(), {})
+                    Return made.Length > 0 AndAlso made.All(Function(x) File.ReadAllText(x).TrimEnd().EndsWith("%%EOF"))
+                End Function, 60)
+        Return made
+    End Function
 
     ' Closes the main window: Main returns. True when it did.
     ' Seats Tour's first n players on the bracket and byes on the other seats, the way the draw does (UI thread).
@@ -183,12 +210,22 @@ Public Module Program
                      If Not f.IsDisposed Then f.Dispose()
                  Next
                  GC.Collect() : GC.WaitForPendingFinalizers()
-                 mainWindow.Close()
              End Sub)
-        Dim ended As Boolean = mainThread.Join(30000)
+        ' A box that the close brings up is closed as the user closes it, and named.
+        mainWindow.BeginInvoke(Sub() mainWindow.Close())
+        Dim limit As Date = Now.AddSeconds(60)
+        Do Until mainThread.Join(1000) OrElse Now > limit
+            For Each f As Form In Shown().Where(Function(x) x IsNot mainWindow)
+                closingBoxes.Add(f.Text & ": " & String.Join(" ", AllControls(f).Select(Function(c) c.Text)))
+                CloseIt(f)
+            Next
+        Loop
+        Dim ended As Boolean = Not mainThread.IsAlive
         If ended Then mainWindow.Dispose() : GC.Collect() : GC.WaitForPendingFinalizers()
         Return ended
     End Function
+
+    Public ReadOnly closingBoxes As New List(Of String)
 
     Private Function Shown() As List(Of Form)
         Do
@@ -202,7 +239,7 @@ End Module
 
 ' Every test class joins this collection: the program starts once, and when the run is over its main window
 ' closes and Main returns.
-<CollectionDefinition("program")>
+<CollectionDefinition("program"), Watched>
 Public Class ProgramCollection
     Implements ICollectionFixture(Of ProgramRun)
 End Class
@@ -212,5 +249,30 @@ Public Class ProgramRun
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not Program.Ends() Then Throw New Exception("Main did not return after the main window closed")
+        If closingBoxes.Any() Then Throw New Exception("Closing the main window showed " & String.Join(" | ", closingBoxes))
+    End Sub
+End Class
+
+' Every test of the run is watched: one still running after five minutes (behind a modal box, in a synchronous
+' Invoke) has the windows over the main window closed, as the user closes them, until it returns; it then fails.
+Public Class WatchedAttribute
+    Inherits Sdk.BeforeAfterTestAttribute
+    Private watch As Threading.Timer, stopped As List(Of String)
+
+    Public Overrides Sub Before(test As Reflection.MethodInfo)
+        stopped = New List(Of String)
+        watch = New Threading.Timer(Sub()
+                              SyncLock stopped
+                                  stopped.AddRange(Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible AndAlso Not TypeOf f Is Pool).Select(Function(f) f.Text & ": " & String.Join(" ", AllControls(f).Select(Function(c) c.Text))).ToList())
+                              End SyncLock
+                              CloseShown()
+                          End Sub, Nothing, 300000, 15000)
+    End Sub
+
+    Public Overrides Sub After(test As Reflection.MethodInfo)
+        watch.Dispose()
+        SyncLock stopped
+            If stopped.Any() Then Throw New TimeoutException(test.Name & " ran past five minutes behind " & String.Join(" | ", stopped.Distinct()))
+        End SyncLock
     End Sub
 End Class

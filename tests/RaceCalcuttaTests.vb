@@ -98,7 +98,7 @@ Public Class RaceCalcuttaTests
         Assert.Equal("4/6", OnUI(Function() MyHall.CustHand1(5, 2)))   ' the mirror cell too
         Dim box As Form = Opens(Sub() Clicks(Find(f, "lblHandiHtml")))   ' HTML of the table, after its notice
         CloseIt(box)
-        Thread.Sleep(500)
+        Answered(box)
         Dim html As String = File.ReadAllText(OnUI(Function() GamePath & HTMLPath & "handi.html"))
         Assert.Contains("Custom Race Table 1", html)
         Assert.Contains("4/6", html)
@@ -152,7 +152,7 @@ Public Class RaceCalcuttaTests
         Assert.NotNull(box)
         Dim said As String = String.Join(" ", box.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(box))))
         box.Invoke(Sub() box.Controls.OfType(Of Button)().First(Function(x) x.Text.Replace("&", "") = button).PerformClick())
-        Thread.Sleep(300)
+        Answered(box)
         Return said
     End Function
 
@@ -328,12 +328,11 @@ Public Class RaceCalcuttaTests
     End Sub
 
     ' "Get ready to roll !" (Tool menu) calls the match in hand on its board and prints that match's score card on
-    ' the default printer (the CUPS PDF printer, from the preview); its close label hides it.
+    ' the default printer (the run's CUPS PDF printer, from the preview); its close label hides it.
     <Fact>
     Public Sub BoardCallsTheMatchAndPrintsItsCard()
         Dim w As Pool = Program.Window()
-        Dim home As String = File.ReadAllLines("/etc/passwd").Select(Function(l) l.Split(":"c)).First(Function(l) l(0) = Environment.UserName)(5)
-        Dim made() As String = {}, before As Date = Now.AddSeconds(-1)
+        Dim before As Date = Now.AddSeconds(-1)
         OnUI(Sub()
                  CardData.Alias1 = "Ann" : CardData.Alias2 = "Bob" : CardData.Fname2 = "Bob Smith" : CardData.Race = 7
              End Sub)
@@ -348,13 +347,9 @@ Public Class RaceCalcuttaTests
                       Dim bar As ToolBar = pv.Controls.OfType(Of ToolBar)().First()
                       GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bar, {New ToolBarButtonClickEventArgs(bar.Buttons(0))})
                   End Sub)
-        WaitFor(Function()
-                    made = If(Directory.Exists(Path.Combine(home, "PDF")), Directory.GetFiles(Path.Combine(home, "PDF"), "*.pdf").Where(Function(x) File.GetLastWriteTime(x) > before).ToArray(), {})
-                    Return made.Length > 0
-                End Function, 60)
+        Dim made() As String = Printed(before)
         CloseIt(pv)
-        Assert.NotEmpty(made)
-        If made.Length = 1 Then File.Delete(made(0))
+        Assert.Single(made)
         OnUI(Sub() Clicks(Find(f, "Label1")))
         Assert.False(OnUI(Function() f.Visible))
     End Sub

@@ -90,7 +90,7 @@ Public Class RobinSheetTests
         Assert.NotNull(box)
         Dim said As String = String.Join(" ", box.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(box))))
         box.BeginInvoke(Sub() box.Controls.OfType(Of Button)().First(Function(x) x.Text.Replace("&", "") = text).PerformClick())
-        Thread.Sleep(300)
+        Answered(box)
         Return said
     End Function
 

@@ -111,7 +111,7 @@ Public Class StatsPrintTests
         Dim Text As String = f.Invoke(Function() String.Join(" ", f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))))
         Dim b As Button = f.Invoke(Function() AllControls(f).OfType(Of Button).First(Function(x) x.Text.Replace("&", "") = Caption))
         b.Invoke(Sub() b.PerformClick())
-        Thread.Sleep(300)
+        Answered(f)
         Return Text
     End Function
 
@@ -388,13 +388,11 @@ Public Class StatsPrintTests
     End Sub
 
     ' Hard Copy Reports > Printer...: the roster of the open tournament goes through the print dialog to
-    ' the default printer (.ci/run makes it the CUPS PDF printer, which writes into ~/PDF of the user).
+    ' the default printer (.ci/run makes it the run's CUPS PDF printer).
     <Fact>
     Public Sub RosterPrintsThroughThePrintDialogToThePrinter()
         Dim window As Pool = Program.Window()
         Data()
-        Dim Home As String = File.ReadAllLines("/etc/passwd").Select(Function(l) l.Split(":"c)).First(Function(l) l(0) = Environment.UserName)(5)
-        Dim Out As String = Path.Combine(Home, "PDF")
         Dim Before As Date = Now.AddSeconds(-1)
         Dim f As frmPrint = Nothing
         Try
@@ -408,11 +406,9 @@ Public Class StatsPrintTests
             Assert.NotNull(d)
             Dim Ok As Button = OnUI(Function() AllControls(d).OfType(Of Button).First(Function(b) b.Text = "OK"))
             Ok.Invoke(Sub() Ok.PerformClick())
-            WaitUntil(Function() Directory.Exists(Out) AndAlso Directory.GetFiles(Out, "*.pdf").Any(Function(x) File.GetLastWriteTime(x) > Before), 60)
-            Dim Made As String = If(Directory.Exists(Out), Directory.GetFiles(Out, "*.pdf").Where(Function(x) File.GetLastWriteTime(x) > Before).OrderBy(Function(x) File.GetLastWriteTime(x)).LastOrDefault(), Nothing)
-            Assert.NotNull(Made)
-            Assert.Equal("%PDF", File.ReadAllText(Made).Substring(0, 4))
-            File.Delete(Made)
+            Dim Made() As String = Printed(Before)
+            Assert.Single(Made)
+            Assert.StartsWith("%PDF", File.ReadAllText(Made(0)))
         Finally
             If f IsNot Nothing Then CloseIt(f)
             OnUI(Sub() window.ResetOperatingVariable())

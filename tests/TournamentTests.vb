@@ -26,7 +26,7 @@ Public Class TournamentTests
                        If typed IsNot Nothing Then box.Controls.OfType(Of TextBox)().First().Text = typed
                        box.Controls.OfType(Of Button)().First(Function(x) x.Text.Replace("&", "") = text).PerformClick()
                    End Sub)
-        Thread.Sleep(300)
+        Answered(box)
         Return said
     End Function
 
