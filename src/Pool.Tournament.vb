@@ -29,6 +29,7 @@ Partial Public Class Pool
         Tour.TBreakPOT = MyHall.HBreakPoolPot
         Tour.Flow = MyHall.FlowDefault
         Tour.TDefaultRace = MyHall.DefaultRace
+        Tour.TProCutOut = Setting.ProCut
         Tour.Tweb = "Break & Run"
         For i = 1 To 5
             Tour.Trules(i) = Trim(Setting.Hrules(i))

@@ -100,6 +100,12 @@ Partial Public Class frmMemTour
 			cmbTeam.Items.Add(Format(J, "00"))
 		Next J
 		
+		' The Pro levels as in the settings: index k holds level k + 1, and index 10 "NONE".
+		For J = 1 To 10
+			cmbTlevel.Items.Add(WRating(J))
+		Next J
+		cmbTlevel.Items.Add("NONE")
+		
 		panInfo.Left = 413
 		panInfo.Top = 138
 		LoadCmbTime()

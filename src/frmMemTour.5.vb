@@ -309,6 +309,12 @@ ErrorHandler:
 		cmbTlevel.Focus()
     End Sub
 
+	Private Sub cmbTlevel_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbTlevel.SelectedIndexChanged
+		If SkipCode Or LoadingTour Then Exit Sub
+		Tour.TProCutOut = cmbTlevel.SelectedIndex + 1
+		cmbTlevel.Visible = False
+	End Sub
+
 	Private Sub Label9_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Label9.Click, picLock.Click, picUnlock.Click
 
 		If chkLock.Checked Then

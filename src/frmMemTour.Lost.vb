@@ -913,6 +913,7 @@ EditErr:
         If Tour.BreakPool = 2 Then OptBreak1.Checked = True
         cmbHouseCut.SelectedIndex = Tour.TRaceArr(3, 15)
         labHouseCut.Text = HouseCutPer(Tour.TRaceArr(3, 15))
+        cmbTlevel.SelectedIndex = Tour.TProCutOut - 1
         lblBC.Text = Tour.TRandoBreak
         txtFee.Text = IIf(Tour.TentryFee < 0, "", Format(Tour.TentryFee, "###0.00"))
         txtGreen.Text = Format(Tour.TgreenFee, "###0.00")

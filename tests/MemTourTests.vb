@@ -286,6 +286,30 @@ Public Class MemTourTests
         Assert.Contains("<th>Bracket</th><td>" & String.Concat(Enumerable.Range(1, 8).Select(Function(k) ("P" & k).PadRight(12) & "F")) & "<", page)
     End Sub
 
+    ' Issue [pro-level]: an Amateur-only event asks of a player at or over its Pro level, the hall's (8) for a new
+    ' event, else the one picked in Pro level; one under it is charged no Pro fee.
+    <Fact>
+    Public Sub OnlyPlayersAtTheProLevelAreAskedAsPro()
+        Dim s As frmMemTour = Setup("Amateur Cup", 0)
+        Run(Sub() s.chkWho3.Checked = True)
+        SqlDataTests.OpenDb()
+        Dim register = Function(nick As String, skill As Short) As List(Of String)
+                           SqlDataTests.Add(nick & " Lee", nick, False, skill:=skill)
+                           SqlDataTests.Load(SqlDataTests.IdOf(nick))
+                           Return Run(Sub() SQLbase.cmdRegister.PerformClick(), "No")
+                       End Function
+        Assert.Empty(register("Amy3", 3))
+        Assert.False(Tour.IsSQLplayer(1))
+        Assert.Contains("Nia9 is categorized as ""Pro""", register("Nia9", 9).Single())
+        Run(Sub() Click(s.Label21))
+        Assert.Equal(7, OnUI(Function() s.cmbTlevel.SelectedIndex))
+        Run(Sub() s.cmbTlevel.SelectedIndex = 4)
+        Assert.Equal(5S, Tour.TProCutOut)
+        Assert.False(OnUI(Function() s.cmbTlevel.Visible))
+        Assert.Contains("Sal6 is categorized as ""Pro""", register("Sal6", 6).Single())
+        SqlDataTests.CloseDb()
+    End Sub
+
     ' A member's round robin is drawn from the setup screen (Create Round-Robin), with no demo credit.
     <Fact>
     Public Sub AMembersRoundRobinIsDrawn()

@@ -26,7 +26,7 @@ Public Class SqlDataTests
     End Sub
 
     ' New Entry, the fields, then Insert; returns the boxes shown.
-    Private Shared Function Add(name As String, nick As String, female As Boolean, Optional team As Boolean = False) As List(Of String)
+    Friend Shared Function Add(name As String, nick As String, female As Boolean, Optional team As Boolean = False, Optional skill As Short = 0) As List(Of String)
         Run(Sub() SQLbase.btnNew.PerformClick())
         Run(Sub()
                 SQLbase.txtName.Text = name
@@ -40,6 +40,7 @@ Public Class SqlDataTests
                     SQLbase.radMale.Checked = True
                 End If
                 SQLbase.txtEmail.Text = LCase(nick) & "@hall.test"
+                If skill > 0 Then SQLbase.cmbSkill.SelectedIndex = skill
             End Sub)
         Return Run(Sub() SQLbase.btnUpdate.PerformClick(), "Yes")
     End Function
@@ -63,7 +64,7 @@ Public Class SqlDataTests
         Return all
     End Function
 
-    Private Shared Function IdOf(nick As String) As Integer
+    Friend Shared Function IdOf(nick As String) As Integer
         Dim all As List(Of PlInfo) = Records()
         Return all.FindLastIndex(Function(p) p.NickName IsNot Nothing AndAlso Not p.Used AndAlso Trim(p.NickName) = nick)
     End Function
