@@ -81,10 +81,11 @@ Partial Public Class Pool
     End Sub
 
     ' Page of a text report: hall and "powered by" above, the logo, the tournament and the title, then as much
-    ' of StringToPrint as the page holds; the rest goes on the next page.
+    ' of StringToPrint as the page holds; the rest goes on the next page. The lines above it are not clipped to
+    ' their boxes: on the printer Mono draws text larger than the page's units that the boxes' clip keeps.
     Private Sub TextPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
         On Error GoTo ErrHand
-        Dim ff As New StringFormat, r As Rectangle = e.MarginBounds
+        Dim ff As New StringFormat(StringFormatFlags.NoClip), r As Rectangle = e.MarginBounds
         Dim drawRect As RectangleF, s As String, Fitted As Integer, Lines As Integer
         Dim aFont As Font = IIf(ReportLarge And Setting.MiscBool(10), Courier10, Courier8)
         If StrToPrintBU = "" Then StrToPrintBU = StringToPrint
@@ -99,6 +100,7 @@ Partial Public Class Pool
         ff.Alignment = StringAlignment.Center
         e.Graphics.DrawString(ReportHead() & vbCrLf & ReportTitle, FontA10B, Brushes.Black, New RectangleF(r.Left, r.Top + 85, r.Width, 70), ff)
         ff.Alignment = StringAlignment.Near
+        ff.FormatFlags = 0
         ff.Trimming = StringTrimming.Word
         drawRect = New RectangleF(r.Left, r.Top + 160, r.Width, r.Height - 160)
         e.Graphics.MeasureString(StringToPrint, aFont, New SizeF(r.Width, r.Height - 160 - aFont.GetHeight(e.Graphics)), ff, Fitted, Lines)

@@ -518,6 +518,8 @@ L0:     ErrorNotice(Err.Number, "MakeNumExp")
 
     Private Sub mnuOrgInfo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuOrgInfo.Click
         frmHall.ShowDialog()
+        ' Its Load fills the country and state lists: the next opening starts from a new window.
+        frmHall.Dispose()
     End Sub
 
     Private Sub mnuRRSettings_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRRSettings.Click

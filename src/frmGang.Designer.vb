@@ -484,7 +484,7 @@ Partial Class frmGang
     Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
     Me.BackColor = System.Drawing.Color.White
     Me.BackgroundImage = CType(resources.GetObject("$this.BackgroundImage"), System.Drawing.Image)
-    Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+    Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
     Me.ClientSize = New System.Drawing.Size(248, 166)
     Me.ControlBox = False
     Me.Controls.Add(Me.labID)

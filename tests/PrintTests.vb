@@ -124,6 +124,52 @@ Public Class PrintTests
         End Try
     End Sub
 
+    ' Prints through the print dialog that start opens, on the default printer (the CUPS PDF printer, whose folder
+    ' ~/PDF of the user every run on the machine shares), and returns the text of this print's own PDF, the new one
+    ' that holds mark; that PDF is deleted after.
+    Friend Shared Function Printed(start As Action, mark As String) As String
+        Dim home As String = File.ReadAllLines("/etc/passwd").Select(Function(l) l.Split(":"c)).First(Function(l) l(0) = Environment.UserName)(5)
+        Dim out As String = Path.Combine(home, "PDF"), before As Date = Now.AddSeconds(-1), text As String = ""
+        Dim d As New Started(start)
+        Assert.Equal("DialogForm", d.Shown.GetType().Name)
+        Dim ok As Button = OnUI(Function() AllControls(d.Shown).OfType(Of Button)().First(Function(b) b.Text = "OK"))
+        ok.Invoke(Sub() ok.PerformClick())
+        WaitFor(Function() d.Ended, 30)
+        WaitFor(Function()
+                    For Each pdf As String In If(Directory.Exists(out), Directory.GetFiles(out, "*.pdf"), New String() {}).Where(Function(x) File.GetLastWriteTime(x) > before)
+                        Using p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-q """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                            text = p.StandardOutput.ReadToEnd()
+                        End Using
+                        If text.Contains(mark) Then File.Delete(pdf) : Return True
+                    Next
+                    text = ""
+                    Return False
+                End Function, 60)
+        Return text
+    End Function
+
+    ' The Calcutta wager list on the printer: its PDF, known by the event's own name, shows the whole head, the
+    ' date of the draw with it, and the list's title.
+    <Fact>
+    Public Sub WagerListPrintsTheWholeHeadAndTitle()
+        Draw(4)
+        Dim name As String = "Wagers " & Guid.NewGuid().ToString("N").Substring(0, 8)
+        OnUI(Sub()
+                 Tour.Tname = name : Tour.EventDate = TodayNum : Tour.TDrawTime = "07:00 PM"
+                 Tour.TCalcOwner(2) = "Ann Owner" : Tour.TCalcAmount(2) = 40
+             End Sub)
+        Dim pw As Started = PrintWindow(), f As frmPrint = pw.Shown
+        Try
+            Choose(f, Function(x) x.rbPRT10)
+            Dim text As String = Printed(Sub() f.btnPrint.PerformClick(), name)
+            Assert.Contains(name, text)
+            Assert.Contains(OnUI(Function() ReturnDrawDate()) & " @ 07:00 PM", text)
+            Assert.Contains(OnUI(Function() MyAuction) & " Wagers", text)
+        Finally
+            Done(pw)
+        End Try
+    End Sub
+
     ' The schedule lists the games ready to play (not the one played, nor byes); the ranking puts the loser of
     ' a played game above the players still in play; the break report lists the tickets bought; the Calcutta
     ' report each player's owner, wager and payout.

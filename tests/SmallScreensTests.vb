@@ -12,7 +12,10 @@ Public Class SmallScreensTests
     Private Shared Function FromMenu(name As String) As Form
         Dim w As Pool = Program.Window()
         Dim item = CType(GetType(Pool).GetProperty(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(w), ToolStripMenuItem)
-        Return Opens(Sub() item.PerformClick())
+        Dim f As Form = Opens(Sub() item.PerformClick())
+        ' What the window's Load fills in is read or changed only once it has loaded.
+        If f IsNot Nothing Then Settle(f)
+        Return f
     End Function
 
     ' Runs a private handler of a form (a key or click the user gives) without waiting; returns the window it opens.
@@ -236,6 +239,22 @@ Public Class SmallScreensTests
         Assert.Equal("Canada", Trim(MyHall.Hcountry))
         Assert.Equal("Ontario", Trim(MyHall.HState))
         Assert.True(File.Exists(Trim(MyHall.HHallLogo)))
+    End Sub
+
+    ' Organization Info opened again and again lists each country and each state once.
+    <Fact>
+    Public Sub OrganizationInfoListsEachCountryAndStateOnce()
+        For i As Integer = 1 To 3
+            Dim hall = CType(FromMenu("mnuOrgInfo"), frmHall)
+            Try
+                For Each c As ComboBox In {hall.cmbCountry, hall.cmbState}
+                    Dim items As List(Of String) = hall.Invoke(Function() c.Items.Cast(Of String)().ToList())
+                    Assert.Equal(items.Count, items.Distinct().Count())
+                Next
+            Finally
+                Shut(hall)
+            End Try
+        Next
     End Sub
 
     <Fact>
