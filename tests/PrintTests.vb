@@ -97,51 +97,35 @@ Public Class PrintTests
     End Sub
 
     ' "Printer..." prints the bracket of 16 (landscape letter) on the default printer, the run's CUPS PDF printer
-    ' that .ci/run sets up.
+    ' that .ci/run sets up: its players stand in the PDF.
     <Fact>
     Public Sub BracketOf16PrintsToThePrinter()
         Draw(16)
-        Dim before As Date = Now.AddSeconds(-1)
         Dim pw As Started = PrintWindow(), f As frmPrint = pw.Shown
         Try
-            Dim d As New Started(Sub() f.btnPrint.PerformClick())
-            Assert.Equal("DialogForm", d.Shown.GetType().Name)
-            Dim ok As Button = OnUI(Function() AllControls(d.Shown).OfType(Of Button)().First(Function(b) b.Text = "OK"))
-            ok.Invoke(Sub() ok.PerformClick())
-            WaitFor(Function() d.Ended, 30)
-            Dim made() As String = Printed(before)
-            Assert.Single(made)
-            Assert.StartsWith("%PDF", File.ReadAllText(made(0)))
+            Assert.Contains("P16", Printed(Sub() f.btnPrint.PerformClick()))
         Finally
             Done(pw)
         End Try
     End Sub
 
-    ' Prints through the print dialog that start opens, on the default printer (the CUPS PDF printer, whose folder
-    ' ~/PDF of the user every run on the machine shares), and returns the text of this print's own PDF, the new one
-    ' that holds mark; that PDF is deleted after.
-    Friend Shared Function Printed(start As Action, mark As String) As String
-        Dim home As String = File.ReadAllLines("/etc/passwd").Select(Function(l) l.Split(":"c)).First(Function(l) l(0) = Environment.UserName)(5)
-        Dim out As String = Path.Combine(home, "PDF"), before As Date = Now.AddSeconds(-1), text As String = ""
+    ' Prints through the print dialog that start opens, on the default printer, and returns the text of the one
+    ' PDF that this print made.
+    Friend Shared Function Printed(start As Action) As String
+        Dim before As Date = Now.AddSeconds(-1)
         Dim d As New Started(start)
         Assert.Equal("DialogForm", d.Shown.GetType().Name)
         Dim ok As Button = OnUI(Function() AllControls(d.Shown).OfType(Of Button)().First(Function(b) b.Text = "OK"))
         ok.Invoke(Sub() ok.PerformClick())
         WaitFor(Function() d.Ended, 30)
-        WaitFor(Function()
-                    For Each pdf As String In If(Directory.Exists(out), Directory.GetFiles(out, "*.pdf"), New String() {}).Where(Function(x) File.GetLastWriteTime(x) > before)
-                        Using p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-q """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                            text = p.StandardOutput.ReadToEnd()
-                        End Using
-                        If text.Contains(mark) Then File.Delete(pdf) : Return True
-                    Next
-                    text = ""
-                    Return False
-                End Function, 60)
-        Return text
+        Dim made() As String = Program.Printed(before)
+        Assert.Single(made)
+        Using p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-q """ & made(0) & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Return p.StandardOutput.ReadToEnd()
+        End Using
     End Function
 
-    ' The Calcutta wager list on the printer: its PDF, known by the event's own name, shows the whole head, the
+    ' The Calcutta wager list on the printer: its PDF shows the whole head, the
     ' date of the draw with it, and the list's title.
     <Fact>
     Public Sub WagerListPrintsTheWholeHeadAndTitle()
@@ -154,7 +138,7 @@ Public Class PrintTests
         Dim pw As Started = PrintWindow(), f As frmPrint = pw.Shown
         Try
             Choose(f, Function(x) x.rbPRT10)
-            Dim text As String = Printed(Sub() f.btnPrint.PerformClick(), name)
+            Dim text As String = Printed(Sub() f.btnPrint.PerformClick())
             Assert.Contains(name, text)
             Assert.Contains(OnUI(Function() ReturnDrawDate()) & " @ 07:00 PM", text)
             Assert.Contains(OnUI(Function() MyAuction) & " Wagers", text)

@@ -43,8 +43,14 @@ Public Module Program
     ' Starts work on the UI thread without waiting (it may open a modal window) and returns the first window
     ' that shows which was not there before, or Nothing.
     Public Function Opens(work As Action, Optional seconds As Integer = 20) As Form
-        Dim before As List(Of Form) = Shown()
-        Window().BeginInvoke(work)
+        Dim before As List(Of Form) = Shown(), ended As Boolean = False
+        Window().BeginInvoke(Sub()
+                                 Try
+                                     work()
+                                 Finally
+                                     ended = True
+                                 End Try
+                             End Sub)
         Dim limit As Date = Now.AddSeconds(seconds)
         Do While Now < limit
             Thread.Sleep(100)
@@ -52,6 +58,9 @@ Public Module Program
             If f IsNot Nothing Then
                 ' It is handed on once it has loaded, or once a box that its loading opened stands over it.
                 WaitFor(Function() f.IsDisposed OrElse Loaded(f) OrElse Shown().Any(Function(x) x IsNot f AndAlso Not before.Contains(x)), 20)
+                SyncLock openedBy
+                    openedBy(f) = Function() ended OrElse Shown().Any(Function(x) x IsNot f AndAlso Not before.Contains(x))
+                End SyncLock
                 Return f
             End If
         Loop
@@ -88,13 +97,22 @@ Public Module Program
         Loop
     End Sub
 
-    ' Waits until a box that was answered has gone and the UI thread takes messages again: what followed the
-    ' answer has run, or has opened its next window.
+    ' Waits until a box that was answered has gone and what followed the answer has run, or has opened its next
+    ' window.
     Public Sub Answered(box As Form)
         WaitFor(Function() box.IsDisposed OrElse Not box.Visible)
+        Dim returned As Func(Of Boolean) = Nothing
+        SyncLock openedBy
+            If openedBy.TryGetValue(box, returned) Then openedBy.Remove(box)
+        End SyncLock
+        ' A box that Opens handed on: the work that opened it has returned, or has opened another window.
+        If returned IsNot Nothing Then WaitFor(returned)
         OnUI(Sub()
              End Sub)
     End Sub
+
+    ' For each window that Opens handed on: whether the work that opened it has returned or opened another window.
+    Private ReadOnly openedBy As New Dictionary(Of Form, Func(Of Boolean))
 
     ' Waits until a window that Opens returned has finished loading (Mono marks it when Shown is raised).
     Public Sub Settle(f As Form)
