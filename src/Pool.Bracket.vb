@@ -830,6 +830,7 @@ L0:     ErrorNotice(Err.Number, "DoCallNEW")
         If RC <> MsgBoxResult.Yes Then Exit Sub
         Tour.Tclose = True
         SetRoot(SelectedFromMenu, 4)
+        UpdateTourName()
         SaveTour(False, False, False)
     End Sub
 
@@ -1417,8 +1418,8 @@ L0:     ErrorNotice(Err.Number, "CHIPthrough")
         lblGuyLate.Visible = Tour.Tstatus = 1 : imaPay.Visible = lblGuyLate.Visible
     End Sub
 
-    ' A CHIP session just opened (round 1 is on screen): the seats saved with the event (Tour.GridIDNick/GridPos) and
-    ' the waiting line (slots 257 on, waiting) come back.
+    ' A CHIP session just opened (round 1 is laid out): the seats saved with the event (Tour.GridIDNick/GridPos), the
+    ' waiting line (slots 257 on, waiting), the eliminated, the winner and the legend ("Battle", as the draw) come back.
     Private Sub ChipReseat()
         Dim s As Short
         ChipLine.Clear()
@@ -1427,6 +1428,7 @@ L0:     ErrorNotice(Err.Number, "CHIPthrough")
             If s > 256 And Tour.GridPos(s) = GridPosOf(SchemeCol(3)) Then ChipLine.Add(Trim(Tour.GridIDNick(s)))
         Next
         ChipSeat()
+        SkipCode = True : OptBW.Checked = True : SkipCode = False : BattleUpdate()
     End Sub
 
     ' Turns the hidden waiting list off (True) or on: the names of the waiting players show again or are hidden.

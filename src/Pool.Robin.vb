@@ -121,7 +121,6 @@ L0:
         RoundInPlay = TheRound
         GoRound = TheRound
         LoadRound(TheRound)
-        If Opened And ChipSession() Then ChipReseat()
         If Tour.TRaceArr(3, 1) = 0 Then lblGuyLate.Visible = RobinLateOpen() : imaPay.Visible = lblGuyLate.Visible
         RoundLoading = True
         cmbRound.Items.Clear()
@@ -136,6 +135,7 @@ L0:
         labMiddleRobInfo.Visible = True
         labRaceHead.Text = "Round #" & CStr(RoundInPlay) & " / " & HandiInfo(RoundInPlay, False)
         SessionInfo(TourRR.NeedSessions(RoundInPlay))
+        If Opened And ChipSession() Then ChipReseat()
         UpdateTableTime(RoundInPlay, False)
         Exit Sub
 L0:

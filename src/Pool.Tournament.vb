@@ -110,6 +110,7 @@ L0:
             Bracket(True, False)
         End If
         UpTime()
+        RecordBuyBackPayment(0, True)
         mnuPreDraw.Enabled = True
         If (Tour.Tsingle = 2 Or Tour.Tsingle = 3) And Tour.TknockOut = 0 Then chkKO.Visible = True Else chkKO.Visible = False
     End Sub

@@ -422,7 +422,7 @@ L0:     ThePic.Image = labWhite.Image
 
     Public Sub UpdateTourName()
         If Trim(Tour.Tname) <> "" Then lblTourID.Text = Trim(Tour.Tname)
-        Me.Text = TitleText()
+        If Tour.Tstatus > 0 And (TourON() Or TourSim()) Then UpdateStatus(False, False, False) Else Me.Text = TitleText()
     End Sub
 
     Private Function TitleText() As String

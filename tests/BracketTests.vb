@@ -112,6 +112,7 @@ Public Class BracketTests
         Click(FromMenu(511, Function(p) p.mnuCloseTour), "Yes")
         WaitFor(Function() OnUI(Function() Tour.Tclose))
         Assert.True(OnUI(Function() Tour.Tclose))
+        Assert.Equal("BrackTest", OnUI(Function() w.lblTourID.Text))
     End Sub
 
     <Fact>
@@ -234,6 +235,12 @@ Public Class BracketTests
         Assert.Equal(SchemeCol(6), OnUI(Function() w.PlayRoot(482).BackColor))
         Assert.Equal(loser, Txt(489))
         Assert.Equal(-2, OnUI(Function() Tour.TWinScore(w.GameID(481))))
+        ' Opened again where a new start leaves no pot shown, the pot of the one paid buy-back shows.
+        OnUI(Sub()
+                 w.ResetOperatingVariable() : w.lblBBP.Visible = False : TTLbuyB = 0
+             End Sub)
+        Assert.True(OnUI(Function() w.OpenTour(Path.Combine(Path.GetTempPath(), "BrackTest.tmn"))))
+        Assert.True(OnUI(Function() w.lblBBP.Visible And w.lblBBP.Text = "BB " & DolSign & "20"))
     End Sub
 
     ' 6 players: the losers of the second round meet byes on the losers' side. The loser waits there for his answer:
@@ -369,6 +376,14 @@ Public Class BracketTests
         Assert.True(OnUI(Function() Tour.Tstatus = 2 And Tour.Tclose))
         Assert.Equal("ChipTest", OnUI(Function() w.lblTourID.Text))
         Assert.EndsWith("[0 in progress, 0 waiting, 8 done]", OnUI(Function() w.Text))
+        ' Opened again (no session before it shows no legend), it shows its winner, the eliminated, the legend and the trophy.
+        Dim Shown As Func(Of String) = Function() OnUI(Function() String.Join(",", Enumerable.Range(1, 300).Where(Function(s) w.PlayRoot(s).Visible).Select(Function(s) s & w.PlayRoot(s).Text)) & w.lblCommitCHIP.Visible & w.imaTroph.Visible)
+        Dim Before As String = Shown()
+        OnUI(Sub()
+                 w.ResetOperatingVariable() : w.BattleUpdate()
+             End Sub)
+        Assert.True(OnUI(Function() w.OpenTour(Path.Combine(Path.GetTempPath(), "ChipTest.tmn"))))
+        Assert.Equal(Before, Shown())
         OnUI(Sub() w.ResetOperatingVariable())
     End Sub
 

@@ -199,6 +199,8 @@ Public Class TournamentTests
         Assert.False(OnUI(Function() w.panFlyer.Visible))
         Assert.Equal("P2", Trim(ReadBack(file).GridIDNick(226)))
         Assert.Equal(1, ReadBack(file).Tstatus)
+        Dim Title As String = OnUI(Function() w.Text)
+        Assert.Contains(" done]", Title)
 
         OnUI(Sub() w.ResetOperatingVariable())
         Assert.Equal("", OnUI(Function() w.PlayRoot(226).Text))
@@ -209,5 +211,6 @@ Public Class TournamentTests
         Assert.Equal(OnUI(Function() w.PlayRoot(230).BackColor), SchemeCol(6))
         Assert.True(OnUI(Function() w.mnuPreDraw.Enabled))
         Assert.Contains("In Progress", OnUI(Function() w.lblTourID.Text))
+        Assert.Equal(Title, OnUI(Function() w.Text))
     End Sub
 End Class
