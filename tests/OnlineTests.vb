@@ -41,7 +41,7 @@ Public Class OnlineTests
                 End Function, 20)
         If f Is Nothing Then
             Dim open As String = OnUI(Function() String.Join(" | ", Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).Select(Function(x) x.GetType().Name & ":" & x.Text & ":" & CStr(x.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(x)))))
-            Assert.True(False, GetType(T).Name & " did not show; showing: " & open)
+            Assert.True(False, GetType(T).Name & " did not show; showing: " & open & " " & MsgRecord)
         End If
         Return f
     End Function
@@ -82,6 +82,7 @@ Public Class OnlineTests
         f.BeginInvoke(Sub() f.butClose.PerformClick())
         WaitFor(Function() f.IsDisposed OrElse Not f.Visible)
         Assert.True(f.IsDisposed OrElse Not f.Visible, "the welcome window stays")
+        WaitFor(Function() OnUI(Function() Window().Enabled))
         Assert.True(OnUI(Function() Window().Enabled))
     End Sub
 

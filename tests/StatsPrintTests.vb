@@ -388,27 +388,18 @@ Public Class StatsPrintTests
     End Sub
 
     ' Hard Copy Reports > Printer...: the roster of the open tournament goes through the print dialog to
-    ' the default printer (.ci/run makes it the run's CUPS PDF printer).
+    ' the default printer (.ci/run makes it the run's CUPS PDF printer), its players on the page.
     <Fact>
     Public Sub RosterPrintsThroughThePrintDialogToThePrinter()
         Dim window As Pool = Program.Window()
         Data()
-        Dim Before As Date = Now.AddSeconds(-1)
         Dim f As frmPrint = Nothing
         Try
             Assert.True(OnUI(Function() window.OpenTour(StatsFolder & "Gamma.tmn")))
             f = Opens(Sub() window.mnuPrint.PerformClick(), 30)
             Assert.IsType(Of frmPrint)(f)
             f.Invoke(Sub() f.RBprt6.Checked = True)
-            ClickOpens(f.btnPrint)
-            ' Mono's print dialog (OK, Cancel, Help) on the default printer.
-            Dim d As Form = WaitFor(Function(x) x.GetType().Name = "DialogForm")
-            Assert.NotNull(d)
-            Dim Ok As Button = OnUI(Function() AllControls(d).OfType(Of Button).First(Function(b) b.Text = "OK"))
-            Ok.Invoke(Sub() Ok.PerformClick())
-            Dim Made() As String = Printed(Before)
-            Assert.Single(Made)
-            Assert.StartsWith("%PDF", File.ReadAllText(Made(0)))
+            Assert.Contains("PL13", PrintTests.Printed(Sub() f.btnPrint.PerformClick()))
         Finally
             If f IsNot Nothing Then CloseIt(f)
             OnUI(Sub() window.ResetOperatingVariable())
