@@ -471,7 +471,8 @@ ErrorHandler:
                     ' The value is a fixed marker shown in the size label, not the real file size.
                     ' Any nonzero value keeps the delete option visible.
                     t = 2000
-                    picPLay.Image.Save(PicFile, System.Drawing.Imaging.ImageFormat.Jpeg)
+                    Dim Fs As New FileStream(PicFile, FileMode.Create)
+                    picPLay.Image.Save(Fs, System.Drawing.Imaging.ImageFormat.Jpeg) : Fs.Close()
                     CropBitmap.Image = picPLay.Image
                 End If
                 chkDelete.Checked = False

@@ -120,7 +120,8 @@ Public Class frmReview
             RF = ImgPath
             ' Saves the resized preview, not the original file, and replaces any earlier file with
             ' the same name.
-            picPreview.Image.Save(RF, System.Drawing.Imaging.ImageFormat.Jpeg)
+            Dim Fs As New FileStream(RF, FileMode.Create)
+            picPreview.Image.Save(Fs, System.Drawing.Imaging.ImageFormat.Jpeg) : Fs.Close()
             If FluentUp Then
                 If Not FTPSupload(RF, ServerRoot & "/budtestim/", "", Nothing) Then
                     GoodSubmit = False

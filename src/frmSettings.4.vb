@@ -169,7 +169,8 @@ ErrHandler:
                     RErr = 9
                 Else
                 End If
-                BackImage.Save(GamePath & MediaPath & "backtemp.jpeg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                Dim Fs As New FileStream(GamePath & MediaPath & "backtemp.jpeg", FileMode.Create)
+                BackImage.Save(Fs, System.Drawing.Imaging.ImageFormat.Jpeg) : Fs.Close()
                 BackImage.Dispose()
                 NewImage.Dispose()
                 ' Each call builds its own bitmap, so the preview and Pool.picBack14 never share

@@ -154,6 +154,35 @@ Public Class SqlDataTests
         CloseDb()
     End Sub
 
+    ' A member's Get Picture (its file dialog given a JPEG) and Update keep the photo under the alias in Data\Pictures:
+    ' the record shows it when loaded again, and Delete Picture with Update removes it.
+    <Fact>
+    Public Sub APlayersPhotoIsSavedShownAgainAndDeleted()
+        Dim source As String = Path.Combine(Path.GetTempPath(), "PicP-source.jpg")
+        Using b As New Drawing.Bitmap(200, 260)
+            b.Save(source, Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        AsMember(Sub()
+                     Dim photo As String = GamePath & PicPath & "PicP.jpg"
+                     File.Delete(photo)
+                     OpenDb()
+                     Add("Pia Park", "PicP", True)
+                     SmallScreensTests.PickFile(SQLbase.OpenFileDialog1, Opens(Sub() SQLbase.btnGetPic.PerformClick()), source)
+                     Assert.True(Until(Function() OnUI(Function() SQLbase.lblPicSize.Text = "2000")))
+                     Run(Sub() SQLbase.btnUpdate.PerformClick())
+                     Assert.True(File.Exists(photo))
+                     Dim saved As Drawing.Size = OnUI(Function() SQLbase.picPLay.Image.Size)
+                     Run(Sub() SQLbase.butClear.PerformClick(), "Yes")
+                     Load(IdOf("PicP"))
+                     Assert.Equal(saved, OnUI(Function() SQLbase.picPLay.Image.Size))
+                     Assert.True(OnUI(Function() SQLbase.chkDelete.Visible))
+                     Run(Sub() SQLbase.chkDelete.Checked = True)
+                     Run(Sub() SQLbase.btnUpdate.PerformClick())
+                     Assert.False(File.Exists(photo))
+                     CloseDb()
+                 End Sub)
+    End Sub
+
     <Fact>
     Public Sub EmptyAliasIsRefused()
         OpenDb()
