@@ -82,9 +82,11 @@ Partial Public Class Pool
         mnuSwithPlayer.Enabled = Trim(PlayRoot(i).Text) <> "" And PlayRoot(i).Text <> ByeName
         mnuComment.Enabled = PlayRoot(i).Text <> ""
         mnuCloseTour.Enabled = Tour.Tstatus = 2 And Not Tour.Tclose And (i = 511 Or (i = 255 And Not Filled(511)))
-        ' A ready bracket match clicked is the match in hand; a left click calls it to a table (its call window).
-        If Ready And Tour.Tsingle <> 5 Then
+        ' A ready match clicked is the match in hand; a left click calls it to a table (its call window). A round
+        ' robin's match with no race of its own plays its round's race.
+        If Ready Then
             MatchInHand(TopOf(i))
+            If Tour.Tsingle = 5 And CardData.Race < 1 Then CardData.Race = TourRR.RoundRace(RoundInPlay)
             If e.Button = MouseButtons.Left And TableOf(TopOf(i)) = 0 Then DoCallNEW(CardData.Alias1, CardData.Alias2, -1, HornTime, 0, False, False)
         End If
     End Sub

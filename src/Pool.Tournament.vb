@@ -67,6 +67,8 @@ Partial Public Class Pool
             FileGet(1, TourRR, -1)
             FileClose(1)
             ChipKeep(True)
+            ' A points-scored round robin's score cards (.rrc) come back with it, for its matches' cards.
+            If TourRR.TScoringSystem = 1 And File.Exists(TheFile & ".rrc") Then OPenCard()
         End If
         If Tour.Tstatus > 0 Then LoadBracket()
         UpdateELOicon()

@@ -75,19 +75,16 @@ Public Class LGscoreTests
         Return OnUI(Function() Application.OpenForms.OfType(Of frmLGscore)().FirstOrDefault())
     End Function
 
-    ' The score card of the first match, from its call window's print label.
-    Private Shared Function Card() As frmLGscore
-        Dim w As Pool = Window()
-        OnUI(Sub()
-                 ' The match of slots 1 and 2, as its match card leaves it (roster lines of both players).
-                 CardData.MenuSelectX = 1
-                 CardData.Alias1 = w.PlayRoot(1).Text : CardData.Alias2 = w.PlayRoot(2).Text
-                 CardData.Line1 = Val(Mid(CardData.Alias1, 2)) : CardData.Line2 = Val(Mid(CardData.Alias2, 2))
-                 w.DoCallNEW(w.PlayRoot(1).Text, w.PlayRoot(2).Text, -1, w.HornTime, 0, False, False)
-             End Sub)
-        Dim g As frmGang = OnUI(Function() FDC(1))
-        Dim f As Form = Opens(Sub() MemTourTests.Click(g.Controls.Find("lblPrint", True)(0)))
+    ' The score card of the round's match of slot s, as the user opens it: a click on the slot calls the match (or
+    ' brings its call window up again) and the window's card label opens the card; it is read once it has loaded
+    ' (its grid built and the window moved on screen).
+    Private Shared Function Card(Optional s As Short = 1) As frmLGscore
+        Dim g As frmGang = RaceCalcuttaTests.ClickSlot(s, MouseButtons.Left)
+        Assert.NotNull(g)
+        Dim f As Form = Opens(Sub() MemTourTests.Click(g.lblPrint))
         Assert.IsType(Of frmLGscore)(f)
+        WaitFor(Function() OnUI(Function() f.Visible And f.Top >= 0), 60)
+        Assert.True(OnUI(Function() f.Visible And f.Top >= 0))
         Return f
     End Function
 
@@ -95,10 +92,11 @@ Public Class LGscoreTests
         Return GetType(frmLGscore).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
     End Function
 
-    ' Clicks the points cell of the first home player's first game and types keys into it, then Enter.
-    Private Shared Function Score(f As frmLGscore, keys As String) As List(Of String)
+    ' Clicks the points cell of a player's game of a round (the first home player's first game unless told) and types
+    ' keys into it, then Enter.
+    Private Shared Function Score(f As frmLGscore, keys As String, Optional round As Short = 1, Optional seat As Short = 1, Optional visitor As Boolean = False) As List(Of String)
         Return MemTourTests.Run(Sub()
-                                    Dim c As Short = CType(Field(f, "ColPoints"), Short())(1), r As Short = CType(Field(f, "RowH"), Short())(1)
+                                    Dim c As Short = CType(Field(f, "ColPoints"), Short())(round), r As Short = CType(Field(f, If(visitor, "RowV", "RowH")), Short())(seat)
                                     Dim rc As Drawing.Rectangle = f.DGH.GetCellDisplayRectangle(c, r, False)
                                     GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.DGH, New Object() {New MouseEventArgs(MouseButtons.Left, 1, rc.X + rc.Width \ 2, rc.Y + rc.Height \ 2, 0)})
                                     f.txtLocation.Text = ""
@@ -115,11 +113,46 @@ Public Class LGscoreTests
         Return OnUI(Function() CStr(f.DGH(CType(Field(f, "ColPoints"), Short())(1), CType(Field(f, "RowH"), Short())(1)).Value))
     End Function
 
+    ' Issue [robin-call]: a click on a ready match calls it: its call window shows both players, the round's race and
+    ' the match number; its card opens on that pair and the points entered post the result, which the round's line
+    ' counts. Opened again from its file with no cards in memory (as after a restart), the next match's card opens
+    ' for editing the same way.
+    <Fact>
+    Public Sub AReadyMatchIsCalledAndItsCardPostsTheResult()
+        DrawRR(4)
+        Dim w As Pool = Window()
+        Dim a() As String = OnUI(Function() {w.PlayRoot(3).Text, w.PlayRoot(4).Text})
+        Dim g As frmGang = RaceCalcuttaTests.ClickSlot(3, MouseButtons.Left)
+        Assert.NotNull(g)
+        Assert.Equal({a(0), a(1), "League " & Mid(a(0), 2), "League " & Mid(a(1), 2), "Race to " & TourRR.RoundRace(1), "#2"},
+                     OnUI(Function() {g.lblCA1.Text, g.lblCA2.Text, g.lblCP1.Text, g.lblCP2.Text, g.lblRaceTo.Text, g.lblMatchNumber.Text}))
+        Dim f As frmLGscore = Card(3)
+        Assert.Equal({a(0), a(1)}, {CardData.Alias1, CardData.Alias2})
+        ' The home player wins every game 10 to 7 (17 points a game).
+        For r As Short = 1 To TourRR.TRRMatchPerRnd(1)
+            For p As Short = 1 To TourRR.TRRSGLGamesPerRound(1)
+                Score(f, "10", r, p)
+                Score(f, "7", r, p, True)
+            Next
+        Next
+        WaitFor(Function() OnUI(Function() w.PlayRoot(130).Text) = a(0))
+        Assert.Equal(a(0), OnUI(Function() w.PlayRoot(130).Text))
+        Assert.Equal("Round #1 of 3: 1 of 2 match(es) completed", OnUI(Function() w.labMiddleRobInfo.Text))
+        MemTourTests.Run(Sub() f.Close())
+        OnUI(Sub()
+                 RCard = Nothing
+                 Assert.True(w.OpenTour(Tour.TourFullPath))
+             End Sub)
+        Assert.Equal("Round #1 of 3: 1 of 2 match(es) completed", OnUI(Function() w.labMiddleRobInfo.Text))
+        f = Card(1)
+        Assert.True(CBool(OnUI(Function() Field(f, "EditAllowed"))))
+        MemTourTests.Run(Sub() f.Close())
+    End Sub
+
     <Fact>
     Public Sub ScoreALineupCommentAndRecord()
         DrawRR(4)
         Dim f As frmLGscore = Card()
-        WaitFor(Function() OnUI(Function() f.Visible And f.Top >= 0))
         Assert.True(CBool(OnUI(Function() Field(f, "EditAllowed"))))
         MemTourTests.Run(Sub() f.chkRosterConfirmed.Checked = True)
         Assert.Equal("LINEUP CONFIRMED", OnUI(Function() f.chkRosterConfirmed.Text))
@@ -142,7 +175,6 @@ Public Class LGscoreTests
     Public Sub FeesPaidAndSportsmanship()
         DrawRR(4, True)
         Dim f As frmLGscore = Card()
-        WaitFor(Function() OnUI(Function() f.Visible And f.Top >= 0))
         Assert.True(OnUI(Function() f.chkHomePaid.Visible And f.labSS1.Visible))
         Dim line As Short = CardData.Line1, match As Short = CShort(OnUI(Function() Field(f, "RoundMatchNUmber")))
         ' The home team pays its entry fee at the table.
@@ -160,9 +192,7 @@ Public Class LGscoreTests
         Assert.False(RCard.HasPaid(1, match, 2))
         Assert.Equal(8S, RCard.HVsportsRating(1, match, 1))
         ' The card opened again shows what was recorded.
-        Dim g As frmGang = OnUI(Function() FDC(1))
-        f = Opens(Sub() MemTourTests.Click(g.Controls.Find("lblPrint", True)(0)))
-        WaitFor(Function() OnUI(Function() f.Visible And f.Top >= 0))
+        f = Card()
         Assert.True(OnUI(Function() f.chkHomePaid.Checked And Not f.chkVisiPaid.Checked))
         Assert.Equal("8", OnUI(Function() f.labSS1.Text))
         Assert.Equal("______", OnUI(Function() f.LabSS2.Text))
@@ -176,13 +206,13 @@ Public Class LGscoreTests
     Public Sub TeamLineUp()
         DrawRR(4, False, 3)
         Dim f As frmLGscore = Card()
-        WaitFor(Function() OnUI(Function() f.Visible And f.Top >= 0))
         Dim home As Integer = Tour.TPlayNameMainID(CardData.Line1)
         Assert.True(OnUI(Function() f.labTeam.Visible))
         Assert.StartsWith("M" & CardData.Line1 & "-1 ", OnUI(Function() CStr(f.DGH(CType(Field(f, "ColHVTeam"), Short), CType(Field(f, "RowH"), Short())(1)).Value)))
         ' The line-up of both teams; the home team's first member moves down one slot.
         Dim u As Form = Opens(Sub() MemTourTests.Click(f.labTeam))
         Assert.IsType(Of frmLineUp)(u)
+        Settle(u)
         Dim l As frmLineUp = u
         Assert.Equal({"1. M" & CardData.Line1 & "-1 / Member " & CardData.Line1 & "-1", "2. M" & CardData.Line1 & "-2 / Member " & CardData.Line1 & "-2", "3. M" & CardData.Line1 & "-3 / Member " & CardData.Line1 & "-3"},
                      OnUI(Function() l.lstTeam1.Items.Cast(Of Object)().Select(Function(x) CStr(x)).ToArray()))
@@ -197,12 +227,14 @@ Public Class LGscoreTests
         FileGet(41, r, home)
         FileClose(41)
         Assert.Equal({home + 2, home + 1, home + 3}, {CInt(r.TL1), CInt(r.TL2), CInt(r.TL3)})
-        WaitFor(Function() OnUI(Function() CStr(f.DGH(CType(Field(f, "ColHVTeam"), Short), CType(Field(f, "RowH"), Short())(1)).Value)).StartsWith("M" & CardData.Line1 & "-2 "))
+        ' The card builds its grid again (hidden while it is rebuilt).
+        WaitFor(Function() OnUI(Function() f.DGH.Visible AndAlso CStr(f.DGH(CType(Field(f, "ColHVTeam"), Short), CType(Field(f, "RowH"), Short())(1)).Value).StartsWith("M" & CardData.Line1 & "-2 ")))
         Assert.StartsWith("M" & CardData.Line1 & "-2 ", OnUI(Function() CStr(f.DGH(CType(Field(f, "ColHVTeam"), Short), CType(Field(f, "RowH"), Short())(1)).Value)))
         ' A confirmed line-up is shown but no longer moved.
         MemTourTests.Run(Sub() f.chkRosterConfirmed.Checked = True)
         u = Opens(Sub() MemTourTests.Click(f.labTeam))
-        Assert.False(OnUI(Function() l.butUp.Enabled Or l.butDown.Enabled))
+        Settle(u)
+        Assert.False(OnUI(Function() CType(u, frmLineUp).butUp.Enabled Or CType(u, frmLineUp).butDown.Enabled))
         CloseIt(u)
         MemTourTests.Run(Sub() f.Close())
     End Sub
@@ -212,15 +244,12 @@ Public Class LGscoreTests
         DrawRR(4)
         ' The regular edition's card shows no logo and its blank panel says nothing.
         Dim f As frmLGscore = Card()
-        WaitFor(Function() OnUI(Function() f.Visible And f.Top >= 0))
         Assert.Empty(MemTourTests.Run(Sub() MemTourTests.Click(f.panAssociation)))
         MemTourTests.Run(Sub() f.Close())
         ' The CCS edition's card carries its logo, which names the edition.
         Setting.MiscBool(18) = True
         Try
-            Dim g As frmGang = OnUI(Function() FDC(1))
-            f = Opens(Sub() MemTourTests.Click(g.Controls.Find("lblPrint", True)(0)))
-            WaitFor(Function() OnUI(Function() f.Visible And f.Top >= 0))
+            f = Card()
             Assert.Same(OnUI(Function() f.labCCS.Image), OnUI(Function() f.panAssociation.BackgroundImage))
             Assert.Equal({"CCS Member Limited Edition"}, MemTourTests.Run(Sub() MemTourTests.Click(f.panAssociation)))
             MemTourTests.Run(Sub() f.Close())

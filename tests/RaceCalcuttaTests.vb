@@ -471,7 +471,7 @@ Public Class RaceCalcuttaTests
     End Function
 
     ' A click of that button on a bracket slot; the call window then open for that match, if any.
-    Private Shared Function ClickSlot(s As Short, b As MouseButtons) As frmGang
+    Friend Shared Function ClickSlot(s As Short, b As MouseButtons) As frmGang
         Return OnUI(Function()
                         GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Program.Window().PlayRoot(s), {New MouseEventArgs(b, 1, 2, 2, 0)})
                         Return FDC.Skip(1).FirstOrDefault(Function(x) Not x.IsFree AndAlso x.CardDat.MenuSelectX = s)
