@@ -185,6 +185,7 @@ Public Class LGscoreTests
         MemTourTests.Run(Sub() MemTourTests.Click(f.labSS1))
         Assert.True(OnUI(Function() f.CBSS1.Visible))
         MemTourTests.Run(Sub() f.CBSS1.SelectedIndex = 8)
+        WaitFor(Function() OnUI(Function() f.labSS1.Text) = "8")
         Assert.Equal("8", OnUI(Function() f.labSS1.Text))
         Assert.False(OnUI(Function() f.CBSS1.Visible))
         MemTourTests.Run(Sub() f.Close())
@@ -193,6 +194,7 @@ Public Class LGscoreTests
         Assert.Equal(8S, RCard.HVsportsRating(1, match, 1))
         ' The card opened again shows what was recorded.
         f = Card()
+        WaitFor(Function() OnUI(Function() f.labSS1.Text) = "8")
         Assert.True(OnUI(Function() f.chkHomePaid.Checked And Not f.chkVisiPaid.Checked))
         Assert.Equal("8", OnUI(Function() f.labSS1.Text))
         Assert.Equal("______", OnUI(Function() f.LabSS2.Text))
