@@ -526,6 +526,7 @@ Partial Class frmGang
     Me.Name = "frmGang"
     Me.Opacity = 0
     Me.RightToLeft = System.Windows.Forms.RightToLeft.No
+    Me.ShowInTaskbar = False
     Me.TopMost = True
     CType(Me.picPlay2, System.ComponentModel.ISupportInitialize).EndInit()
     CType(Me.picPlay1, System.ComponentModel.ISupportInitialize).EndInit()
