@@ -382,6 +382,11 @@ L0:
         imaPay.Visible = False
         chkKO.Visible = False
         mnuPreDraw.Enabled = False
+        ' Its buy-back pot and its call windows go too (a call of the same players would bring up the old window).
+        RecordBuyBackPayment(0, True)
+        For i As Short = 1 To FDC.Length - 1
+            If Not FDC(i).IsFree Then FDC(i).CloseMe()
+        Next
     End Sub
 
     ' Tournament ID used in file names and links, without the "_NU" (not uploaded) mark.

@@ -18,8 +18,11 @@ Public Class BracketTests
                  For K = 1 To n
                      Tour.TPlayName(K) = "P" & K : Tour.TPlayNameMainID(K) = K : Tour.TPlayFullName(K) = "Player " & K : Tour.Tsex(K) = 1
                  Next
+                 ' Its pre-draw copy first, for Setup > Return Tourney to Pre-draw Status.
+                 w.SaveTour(False, False, False) : FileCopy(Tour.TourFullPath, GamePath & BackupPath & "BU" & Trim(Tour.Tname) & ".tmn")
                  Seat(w, n, True)
                  w.AssignBye(False)
+                 w.mnuPreDraw.Enabled = True
              End Sub)
     End Sub
 
@@ -258,6 +261,24 @@ Public Class BracketTests
         MemTourTests.Run(Sub() CType(bb.Controls.Find("butBB", True)(0), Button).PerformClick(), "OK")
         Assert.Equal("P6", Txt(503))
         Assert.Equal(20, TTLbuyB)
+    End Sub
+
+    ' Setup > Return Tourney to Pre-draw Status leaves nothing of the old draw on screen: its buy-back pot reads 0 and
+    ' its call windows are closed (a call of the same players on the new draw would only bring up the old one).
+    <Fact>
+    Public Sub PreDrawDropsTheOldPotAndCalls()
+        Draw(16, 2, 20)
+        Dim w As Pool = Program.Window()
+        OnUI(Sub() w.mnuWinGo(False, 226, False))
+        Dim bb As Form = FromMenu(481, Function(p) p.mnuBuyBack)
+        MemTourTests.Run(Sub() CType(bb.Controls.Find("butBB", True)(0), Button).PerformClick(), "OK")
+        Dim g As frmGang = RaceCalcuttaTests.ClickSlot(227, MouseButtons.Left)
+        Assert.True(TTLbuyB = 20 And OnUI(Function() g.Visible))
+        MemTourTests.Run(Sub() w.mnuPreDraw.PerformClick(), "Yes")
+        Assert.Equal(0S, Tour.Tstatus)
+        Assert.Equal("BB " & DolSign & "0", OnUI(Function() w.lblBBP.Text))
+        Assert.Equal(0, TTLbuyB)
+        Assert.True(OnUI(Function() FDC.Skip(1).All(Function(x) x.IsFree And Not x.Visible)))
     End Sub
 
     <Fact>
