@@ -494,6 +494,7 @@ L0:     ErrorNotice(Err.Number, "Bracket")
             imaTroph.Visible = True
             LbLTemp(Trim(PlayRoot(Slot).Text) & " wins " & Trim(Tour.Tname))
             Tour.Tstatus = 2
+            PayCalcutta()
             Exit Sub
         End If
         If PlayRoot(Slot).Text = ByeName Then SetRoot(Slot, 6) : Exit Sub
@@ -1260,11 +1261,31 @@ L0:     ErrorNotice(Err.Number, "CHIPassignment")
                 If Not imaTroph.Visible Then LbLTemp(Trim(Tour.TPlayName(L)) & " wins " & Trim(Tour.Tname))
                 imaTroph.Visible = True
                 ' The session closes when one player is left standing.
+                If Tour.Tstatus <> 2 Then PayCalcutta()
                 Tour.Tstatus = 2 : Tour.Tclose = True
                 UpdateTourName()
                 Exit For
             End If
         Next
+    End Sub
+
+    ' The champion is known: with a Calcutta, each player's prize won is the Calcutta manager's prize of his final
+    ' place (Ranking's band; in a CHIP session the champion, then the last out first).
+    Private Sub PayCalcutta()
+        Dim Place(128) As Short, x As Short
+        If Tour.Calcutta <> 1 Then Exit Sub
+        If ChipSession() Then
+            For x = 1 To 128
+                If ChipIssued(x) > 0 Then Place(x) = IIf(ChipOutOrder(x) = 0, 1, ChipIssued.Count(Function(k) k > 0) + 1 - ChipOutOrder(x))
+            Next
+        Else
+            For Each p As String() In Ranking()
+                Place(CShort(p(3))) = IIf(p(1) = "WINNER", 1, Val(p(1)))
+            Next
+        End If
+        Dim C As New frmCalcutta
+        C.PayPlaces(Place)
+        C.Dispose()
     End Sub
 
     ' Before the next match is recorded, a player still out of chips who left the buy-back undecided has said NO.

@@ -268,6 +268,39 @@ Public Class RaceCalcuttaTests
         End Try
     End Sub
 
+    ' Four of five competitors auctioned at 80 % (the summary pays 191.00 and 65.00), the event drawn and played to
+    ' its champion: each player's prize won is the summary's prize of his place, 0 out of the prizes, saved with it.
+    <Fact>
+    Public Sub ChampionPaysTheCalcuttaOwners()
+        SetupWith4()
+        Dim w As Pool = Program.Window()
+        OnUI(Sub()
+                 Tour.Tsex(5) = 1 : Tour.TPlayName(5) = "Eve" : Tour.TPlayFullName(5) = "Eve Smith" : Tour.TPlayNameMainID(5) = 5
+             End Sub)
+        Dim f As Form = Manager()
+        f.Invoke(Sub() Find(f, "txtRetain").Text = "80")
+        Dim bids() As String = {"80", "120", "55", "65"}
+        For k As Integer = 0 To 3
+            Bid(f, k, "Owner " & k, bids(k))
+        Next
+        Assert.Equal({"191.00", "65.00"}, f.Invoke(Function() New String() {Find(f, "_txtDcent_0").Text, Find(f, "_txtDcent_1").Text}))
+        CloseIt(f)
+        OnUI(Sub() Seat(w, 5))
+        Do While OnUI(Function() Tour.Tstatus) <> 2 And BracketTests.Ready().Count > 0
+            OnUI(Sub() w.mnuWinGo(False, BracketTests.Ready()(0), False))
+        Loop
+        Dim line As Func(Of Short, Integer) = Function(s) OnUI(Function() Enumerable.Range(1, 5).First(Function(i) Trim(Tour.TPlayName(i)) = Trim(w.PlayRoot(s).Text)))
+        Dim champ As Integer = line(255), second As Integer = line(IIf(line(253) = champ, 254, 253))
+        Dim out As Integer = Enumerable.Range(1, 4).First(Function(i) i <> champ And i <> second)
+        Dim t As TourDetail
+        FileOpen(77, OnUI(Function() Trim(Tour.TourFullPath)), OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
+        FileGet(77, t, -1)
+        FileClose(77)
+        For Each p As Double() In {OnUI(Function() Tour.TCalcPayout), t.TCalcPayout}
+            Assert.Equal({191.0, 65.0, 0.0}, {p(champ), p(second), p(out)})
+        Next
+    End Sub
+
     ' The event's handicap chosen on the tables window is the event's, saved with it.
     <Fact>
     Public Sub HandicapSelectedForTheEvent()
