@@ -164,11 +164,12 @@ ErrHand:
         If Tour.Tsingle >= 1 And Tour.Tsingle <= 4 Then LoadTourRank(1, Tour.Tsingle, Bk)
         For i = 1 To RosterCount()
             Last = 0
+            ' Modified: the landing round (above 256) is played before the winners' rounds from FirstRootPast493 to 255.
             For s = 1 To 511
-                If Trim(PlayRoot(s).Text) = Trim(Tour.TPlayName(i)) And PlayRoot(s).Visible Then Last = s
+                If Trim(PlayRoot(s).Text) = Trim(Tour.TPlayName(i)) And PlayRoot(s).Visible And Not (Tour.Tsingle = 4 And Last >= FirstRootPast493 And Last <= 255 And s > 255) Then Last = s
             Next
             If Last = 0 Then Continue For
-            If Last = 511 Or (Last = 255 And Tour.Tsingle = 1 And Filled(255)) Then
+            If Last = 511 Or (Last = 255 And (Tour.Tsingle = 1 Or Tour.Tsingle = 4) And Filled(255)) Then
                 Band = "WINNER" : Order = 0
             ElseIf GameDone(TopOf(Last)) Then
                 Band = WhoIs(Last, 0, False, False, False)

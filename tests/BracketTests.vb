@@ -470,7 +470,7 @@ Public Class BracketTests
 
     ' Modified double elimination (Pro Finals, cut at 249): losers before the cut drop to the losers' side, from
     ' the cut on they are out; the cut round's winners meet the losers' side survivors in the landing round, whose
-    ' winners play the final at 253, the champion is at 255.
+    ' winners play the final at 253, the champion is at 255; the final places rank him first, the runner-up second.
     <Fact>
     Public Sub ModifiedDoubleElimination16()
         Dim w As Pool = Program.Window()
@@ -501,5 +501,8 @@ Public Class BracketTests
         Assert.Equal(27, games)
         Assert.NotEqual("", Txt(255))
         Assert.Equal("", Txt(505) & Txt(511))
+        OnUI(Sub() w.GetRankString(True, False, False))
+        Assert.Equal({Txt(255), Txt(IIf(Txt(253) = Txt(255), 254, 253))}, OnUI(Function() New String() {w.first8(1), w.first8(2)}))
+        Assert.Contains("WINNER", OnUI(Function() RankList))
     End Sub
 End Class
