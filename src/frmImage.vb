@@ -244,6 +244,7 @@ Public Class frmImage
         imaPic.Visible = False
         Application.DoEvents()
 
+        imaPic.Size = imaPic.Image.Size
         PicIma.Width = imaPic.Width
         PicIma.Height = imaPic.Height
 
@@ -307,7 +308,7 @@ Public Class frmImage
         Me.Text = MeText() & " / Crop-Zoom"
         Me.Icon = Pool.Icon
 
-        imaPic.Image = SQLbase.CropBitmap.Image
+        imaPic.Image = New Bitmap(SQLbase.CropBitmap.Image)
         SetImaPic()
 
     End Sub

@@ -184,6 +184,30 @@ Public Class SqlDataTests
                  End Sub)
     End Sub
 
+    ' Crop Selection on a member's 400 × 300 JPEG opens the Crop-Zoom window with the whole picture in its inner
+    ' panel and its PREVIEW, DONE and CANCEL panel inside the window.
+    <Fact>
+    Public Sub TheCropWindowHoldsTheWholePictureAndItsButtons()
+        Dim source As String = Path.Combine(Path.GetTempPath(), "PicC-source.jpg")
+        Using b As New Drawing.Bitmap(400, 300)
+            b.Save(source, Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        AsMember(Sub()
+                     OpenDb()
+                     Add("Cy Crop", "PicC", False)
+                     SmallScreensTests.PickFile(SQLbase.OpenFileDialog1, Opens(Sub() SQLbase.btnGetPic.PerformClick()), source)
+                     Assert.True(Until(Function() OnUI(Function() SQLbase.btnCrop.Enabled)))
+                     Dim crop As frmImage = CType(Opens(Sub() SQLbase.btnCrop.PerformClick()), frmImage)
+                     Settle(crop)
+                     Dim inner As Drawing.Size = OnUI(Function() crop.PicIma.Size)
+                     Dim inside As Boolean = OnUI(Function() crop.ClientRectangle.Contains(crop.picPanPre.Bounds))
+                     Run(Sub() Click(crop.lblCancel))
+                     CloseDb()
+                     Assert.Equal(New Drawing.Size(400, 300), inner)
+                     Assert.True(inside)
+                 End Sub)
+    End Sub
+
     <Fact>
     Public Sub EmptyAliasIsRefused()
         OpenDb()
