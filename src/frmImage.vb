@@ -272,11 +272,15 @@ Public Class frmImage
             ' 800 viewport gives a Maximum of 400, and the view starts centred at 200.
             HScroll1.Maximum = PicIma.Width - PicMain.Width
             HScroll1.Value = HScroll1.Maximum \ 2
+            ' A scroll bar here stops at Maximum - LargeChange + 1 (VB6's stopped at Maximum), and the view's
+            ' border takes 2 of its pixels: the range grows by both, so the far edge can be scrolled to.
+            HScroll1.Maximum += HScroll1.LargeChange - 1 + PicMain.Width - PicMain.ClientSize.Width
         End If
         If VScroll1.Enabled Then
             VScroll1.Minimum = 0
             VScroll1.Maximum = PicIma.Height - PicMain.Height
             VScroll1.Value = VScroll1.Maximum \ 2
+            VScroll1.Maximum += VScroll1.LargeChange - 1 + PicMain.Height - PicMain.ClientSize.Height
         End If
         imaPic.Visible = True
         Application.DoEvents()
