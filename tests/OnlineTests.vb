@@ -281,10 +281,7 @@ Public Class OnlineTests
     ' Tool > Advertising: a 234 x 60 JPEG loaded in slot 1, selected for the online space and uploaded.
     <Fact>
     Public Sub BannerIsUploaded()
-        Dim ad As String = Path.Combine(Path.GetTempPath(), "BAN52.jpg")
-        Using b As New Drawing.Bitmap(234, 60)
-            b.Save(ad, Drawing.Imaging.ImageFormat.Jpeg)
-        End Using
+        Dim ad As String = SqlDataTests.Jpeg("BAN52.jpg", 234, 60)
         AsMember(Sub() Published(Sub()
                                      Dim nb As NewBanner = Shows(Of NewBanner)(Sub() Window().mnuAdvert.PerformClick())
                                      Dim load1 As Button = nb.Invoke(Function() nb.Controls.OfType(Of Button)().First(Function(b) b.Text = "Load" AndAlso CStr(b.Tag) = "1"))

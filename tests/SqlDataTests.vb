@@ -25,6 +25,15 @@ Public Class SqlDataTests
         Run(Sub() SQLbase.Close(), "Yes")
     End Sub
 
+    ' A blank JPEG of that size in the temporary folder, for a file dialog to pick.
+    Friend Shared Function Jpeg(name As String, width As Integer, height As Integer) As String
+        Dim file As String = Path.Combine(Path.GetTempPath(), name)
+        Using b As New Drawing.Bitmap(width, height)
+            b.Save(file, Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        Return file
+    End Function
+
     ' New Entry, the fields, then Insert; returns the boxes shown.
     Friend Shared Function Add(name As String, nick As String, female As Boolean, Optional team As Boolean = False, Optional skill As Short = 0) As List(Of String)
         Run(Sub() SQLbase.btnNew.PerformClick())
@@ -159,10 +168,7 @@ Public Class SqlDataTests
     ' the record shows it when loaded again, and Delete Picture with Update removes it.
     <Fact>
     Public Sub APlayersPhotoIsSavedShownAgainAndDeleted()
-        Dim source As String = Path.Combine(Path.GetTempPath(), "PicP-source.jpg")
-        Using b As New Drawing.Bitmap(200, 260)
-            b.Save(source, Drawing.Imaging.ImageFormat.Jpeg)
-        End Using
+        Dim source As String = Jpeg("PicP-source.jpg", 200, 260)
         AsMember(Sub()
                      Dim photo As String = GamePath & PicPath & "PicP.jpg"
                      File.Delete(photo)
@@ -188,10 +194,7 @@ Public Class SqlDataTests
     ' panel and its PREVIEW, DONE and CANCEL panel inside the window.
     <Fact>
     Public Sub TheCropWindowHoldsTheWholePictureAndItsButtons()
-        Dim source As String = Path.Combine(Path.GetTempPath(), "PicC-source.jpg")
-        Using b As New Drawing.Bitmap(400, 300)
-            b.Save(source, Drawing.Imaging.ImageFormat.Jpeg)
-        End Using
+        Dim source As String = Jpeg("PicC-source.jpg", 400, 300)
         AsMember(Sub()
                      OpenDb()
                      Add("Cy Crop", "PicC", False)
