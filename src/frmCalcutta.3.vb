@@ -607,17 +607,13 @@ ErrHandler:
     End Sub
 
     ''' <summary>
-    ''' The event's champion is known: each player's "Prize won" (TCalcPayout) is the summary's prize of his final
-    ''' place (Place, 1 for the champion; txtDcent cells 0 to 7 hold the 1st to the 8th place), 0 past the prizes.
+    ''' The event's champion is known: the manager loads as when it opens, and each player's "Prize won" (TCalcPayout)
+    ''' is its summary's prize of his final place (Place, 1 for the champion; txtDcent cells 0 to 7 hold the 1st to
+    ''' the 8th place), 0 past the prizes.
     ''' </summary>
     Friend Sub PayPlaces(ByVal Place() As Short)
         Dim I As Short
-        CountReg = SignUpCount()
-        txtRetain.Text = Format(System.Math.Round(Tour.Tallotment, 1), "##0.0")
-        For I = 1 To CountReg
-            lstPLR.Items.Add(MakeLst(I))
-        Next I
-        ShowPrize()
+        frmCalcutta_Load(Me, New System.EventArgs())
         For I = 1 To 128
             Tour.TCalcPayout(I) = 0
             If Place(I) >= 1 And Place(I) <= 8 Then Tour.TCalcPayout(I) = Pool.FixC(txtDcent(Place(I) - 1).Text)

@@ -292,10 +292,7 @@ Public Class RaceCalcuttaTests
         Dim line As Func(Of Short, Integer) = Function(s) OnUI(Function() Enumerable.Range(1, 5).First(Function(i) Trim(Tour.TPlayName(i)) = Trim(w.PlayRoot(s).Text)))
         Dim champ As Integer = line(255), second As Integer = line(IIf(line(253) = champ, 254, 253))
         Dim out As Integer = Enumerable.Range(1, 4).First(Function(i) i <> champ And i <> second)
-        Dim t As TourDetail
-        FileOpen(77, OnUI(Function() Trim(Tour.TourFullPath)), OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
-        FileGet(77, t, -1)
-        FileClose(77)
+        Dim t As TourDetail = TournamentTests.ReadBack(OnUI(Function() Trim(Tour.TourFullPath)))
         For Each p As Double() In {OnUI(Function() Tour.TCalcPayout), t.TCalcPayout}
             Assert.Equal({191.0, 65.0, 0.0}, {p(champ), p(second), p(out)})
         Next
@@ -314,10 +311,7 @@ Public Class RaceCalcuttaTests
         Assert.Equal(4S, OnUI(Function() Tour.TPassTable))
         Assert.Equal(OnUI(Function() HandiInfo(0, False)), OnUI(Function() Program.Window().labRaceHead.Text))
         Assert.NotEqual(head, OnUI(Function() Program.Window().labRaceHead.Text))
-        Dim t As TourDetail
-        FileOpen(77, OnUI(Function() Trim(Tour.TourFullPath)), OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
-        FileGet(77, t, -1)
-        FileClose(77)
+        Dim t As TourDetail = TournamentTests.ReadBack(OnUI(Function() Trim(Tour.TourFullPath)))
         Assert.Equal(4S, t.TPassTable)
     End Sub
 
@@ -447,10 +441,7 @@ Public Class RaceCalcuttaTests
             CloseIt(f)
             Dim L As Short = OnUI(Function() CShort(Array.IndexOf(Tour.TPlayName, "P1")))
             Assert.Equal("650", OnUI(Function() Mid(Tour.GameComment(L), 126, 3)))
-            Dim t As TourDetail
-            FileOpen(77, OnUI(Function() Trim(Tour.TourFullPath)), OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
-            FileGet(77, t, -1)
-            FileClose(77)
+            Dim t As TourDetail = TournamentTests.ReadBack(OnUI(Function() Trim(Tour.TourFullPath)))
             Assert.Equal("650", Mid(t.GameComment(L), 126, 3))
         Finally
             Using fs As New FileStream(db, FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite)

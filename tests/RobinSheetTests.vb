@@ -346,10 +346,7 @@ Public Class RobinSheetTests
         Dim won As Integer = Array.FindIndex(Tour.Tspin, Function(x) x)
         Assert.InRange(won, 1, 5)
         Assert.Equal("#" & won & " - P" & won, OnUI(Function() f.lblWheel.Text))
-        Dim t As TourDetail
-        FileOpen(77, Tour.TourFullPath, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
-        FileGet(77, t, -1)
-        FileClose(77)
+        Dim t As TourDetail = TournamentTests.ReadBack(Tour.TourFullPath)
         Assert.Equal(won, Array.FindIndex(t.Tspin, Function(x) x))
         CloseIt(f)
         WaitFor(Function() OnUI(Function() f.IsDisposed))

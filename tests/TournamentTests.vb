@@ -55,7 +55,7 @@ Public Class TournamentTests
              End Sub)
     End Sub
 
-    Private Shared Function ReadBack(file As String) As TourDetail
+    Friend Shared Function ReadBack(file As String) As TourDetail
         Dim t As TourDetail
         FileOpen(77, file, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
         FileGet(77, t, -1)
