@@ -373,8 +373,9 @@ ErrorHandler:
             Dim dver As Double
             Dim dble As Double
 
-            ' The ratios use the crop box's size, but the new bitmap is sized from the loaded
-            ' image's own pixel size.
+            ' The crop box is given the loaded image's own size (under Mono a hidden AutoSize box keeps
+            ' its own), so the ratios and the new bitmap both follow the image's pixel size.
+            CropBitmap.Size = CropBitmap.Image.Size
             dhor = picPLay.Width / CropBitmap.Width
             dver = picPLay.Height / CropBitmap.Height
             ' Only when both ratios exceed 1 does the picture get enlarged through ZoomMe.

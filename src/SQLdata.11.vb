@@ -363,7 +363,11 @@ L3:
         If CropBitmap.Image Is Nothing Then
             RC = MsgBox("You must first load a picture.", vbOKOnly, GameName)
         Else
+            ' Mono's ShowDialog disables this form before frmImage_Load reads Update (it reads False there): an
+            ' Update that was on is given back once the window is closed (a crop only turns it on).
+            Dim UpdateWas As Boolean = btnUpdate.Enabled
             frmImage.ShowDialog()
+            If UpdateWas Then btnUpdate.Enabled = True
         End If
     End Sub 'btnCROP 
 

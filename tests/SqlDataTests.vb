@@ -211,6 +211,33 @@ Public Class SqlDataTests
                  End Sub)
     End Sub
 
+    ' A member's 400 × 300 JPEG without a crop is scaled into the photo box by its own size (as wide as the box, 4:3),
+    ' and after Crop Selection and CANCEL, Update saves it at that size.
+    <Fact>
+    Public Sub APhotoWithoutACropFitsTheBoxAndIsSavedSo()
+        Dim source As String = Jpeg("PicF-source.jpg", 400, 300)
+        AsMember(Sub()
+                     Dim photo As String = GamePath & PicPath & "PicF.jpg"
+                     File.Delete(photo)
+                     OpenDb()
+                     Add("Fay Fit", "PicF", True)
+                     SmallScreensTests.PickFile(SQLbase.OpenFileDialog1, Opens(Sub() SQLbase.btnGetPic.PerformClick()), source)
+                     Assert.True(Until(Function() OnUI(Function() SQLbase.lblPicSize.Text = "2000")))
+                     Dim fit As Drawing.Size = OnUI(Function() New Drawing.Size(SQLbase.picPLay.Width, CInt(SQLbase.picPLay.Width * 3 / 4)))
+                     Dim shown As Drawing.Size = OnUI(Function() SQLbase.picPLay.Image.Size)
+                     Dim crop As frmImage = CType(Opens(Sub() SQLbase.btnCrop.PerformClick()), frmImage)
+                     Settle(crop)
+                     Run(Sub() Click(crop.lblCancel))
+                     Run(Sub() SQLbase.btnUpdate.PerformClick())
+                     CloseDb()
+                     Assert.Equal(fit, shown)
+                     Assert.True(File.Exists(photo))
+                     Using read As FileStream = File.OpenRead(photo), saved As New Drawing.Bitmap(read)
+                         Assert.Equal(fit, saved.Size)
+                     End Using
+                 End Sub)
+    End Sub
+
     <Fact>
     Public Sub EmptyAliasIsRefused()
         OpenDb()
