@@ -731,6 +731,7 @@ L0:     ErrorNotice(Err.Number, "UpTime")
         If i > MaxCallWindow Then Exit Sub
         With FDC(i)
             .MyIndex = i
+            .labID.Text = "#" & i
             .IsFree = False
             .CardDat.MenuSelectX = CardData.MenuSelectX
             .CardDat.Alias1 = a1 : .CardDat.Alias2 = a2

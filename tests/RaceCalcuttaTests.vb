@@ -545,7 +545,7 @@ Public Class RaceCalcuttaTests
     End Sub
 
     ' An unrated player (no skill) has no race in the table: none is kept for his match, and its call shows no race,
-    ' not the one of the match called before.
+    ' not the one of the match called before. Each of the two call windows shows its own dispatch ID.
     <Fact>
     Public Sub MatchWithoutRaceIsCalledWithoutOne()
         Dim ready As List(Of Short) = DrawnOnCustomTable()
@@ -556,6 +556,7 @@ Public Class RaceCalcuttaTests
         OnUI(Sub()
                  Assert.StartsWith("Race to ", g1.lblRaceTo.Text)
                  Assert.Equal("", g2.lblRaceTo.Text)
+                 Assert.Equal({"#" & g1.MyIndex, "#" & g2.MyIndex}, {g1.labID.Text, g2.labID.Text})
                  Assert.Equal(0, g2.CardDat.Spot1 + g2.CardDat.Spot2)
                  Assert.Equal("", Trim(Mid(Tour.MachStartAt(w.GameID(ready(1))), 43, 12)))
                  g1.CloseMe() : g2.CloseMe()
