@@ -5,8 +5,9 @@ Partial Public Class frmMemTour
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Refreshes the fee totals, the prize purse and the payout table. The stored percentage goes
-    ''' back into txtPPrize, so a refused entry there is undone by this call.
+    ''' Refreshes the roster rows and their totals row (UpList2), the fee totals, the prize purse
+    ''' and the payout table. The stored percentage goes back into txtPPrize, so a refused entry
+    ''' there is undone by this call.
     ''' </summary>
     Public Sub TourStat()
         On Error GoTo TourStatErr
@@ -16,6 +17,7 @@ Partial Public Class frmMemTour
         Dim Xtra As Double
 
         SetLblRegist()
+        UpList2(True)
 
         ' The "Total-Fee" counts the entry fee and the up-charges of every registration; the
         ' green fee is left out (see Label23_Click).

@@ -313,6 +313,24 @@ Public Class MemTourTests
         SqlDataTests.CloseDb()
     End Sub
 
+    ' Issue [due-total]: players registered from the Player Database are owed in the totals row at once, so the
+    ' draw asks about the unpaid entries.
+    <Fact>
+    Public Sub PlayersRegisteredFromTheDatabaseAreDue()
+        Dim s As frmMemTour = Setup("Due Cup", 0)
+        Define(s)
+        Type(s.txtFee, "20")
+        SqlDataTests.OpenDb()
+        For Each nick In {"DueA", "DueB", "DueC"}
+            SqlDataTests.Add(nick & " Lee", nick, False, skill:=3)
+            SqlDataTests.Load(SqlDataTests.IdOf(nick))
+            Run(Sub() SQLbase.cmdRegister.PerformClick(), "No")
+        Next
+        Assert.Equal("60.00", OnUI(Function() s.lblBD.Text))
+        SqlDataTests.CloseDb()
+        Assert.Contains(Run(Sub() Click(s.cmdAssign), "Yes", "No"), Function(x) x.Contains("have not yet fully paid"))
+    End Sub
+
     ' A member's round robin is drawn from the setup screen (Create Round-Robin), with no demo credit.
     <Fact>
     Public Sub AMembersRoundRobinIsDrawn()
