@@ -164,11 +164,12 @@ Public Class SqlDataTests
         CloseDb()
     End Sub
 
-    ' A member's Get Picture (its file dialog given a JPEG) and Update keep the photo under the alias in Data\Pictures:
-    ' the record shows it when loaded again, and Delete Picture with Update removes it.
+    ' A member's Get Picture (its file dialog given a 400 × 300 JPEG) scales the photo into the box by its own size (as
+    ' wide as the box, 4:3); after Crop Selection and CANCEL, Update keeps it so under the alias in Data\Pictures: the
+    ' record shows it when loaded again, and Delete Picture with Update removes it.
     <Fact>
     Public Sub APlayersPhotoIsSavedShownAgainAndDeleted()
-        Dim source As String = Jpeg("PicP-source.jpg", 200, 260)
+        Dim source As String = Jpeg("PicP-source.jpg", 400, 300)
         AsMember(Sub()
                      Dim photo As String = GamePath & PicPath & "PicP.jpg"
                      File.Delete(photo)
@@ -176,12 +177,19 @@ Public Class SqlDataTests
                      Add("Pia Park", "PicP", True)
                      SmallScreensTests.PickFile(SQLbase.OpenFileDialog1, Opens(Sub() SQLbase.btnGetPic.PerformClick()), source)
                      Assert.True(Until(Function() OnUI(Function() SQLbase.lblPicSize.Text = "2000")))
+                     Dim fit As Drawing.Size = OnUI(Function() New Drawing.Size(SQLbase.picPLay.Width, CInt(SQLbase.picPLay.Width * 3 / 4)))
+                     Assert.Equal(fit, OnUI(Function() SQLbase.picPLay.Image.Size))
+                     Dim crop As frmImage = CType(Opens(Sub() SQLbase.btnCrop.PerformClick()), frmImage)
+                     Settle(crop)
+                     Run(Sub() Click(crop.lblCancel))
                      Run(Sub() SQLbase.btnUpdate.PerformClick())
                      Assert.True(File.Exists(photo))
-                     Dim saved As Drawing.Size = OnUI(Function() SQLbase.picPLay.Image.Size)
+                     Using read As FileStream = File.OpenRead(photo), saved As New Drawing.Bitmap(read)
+                         Assert.Equal(fit, saved.Size)
+                     End Using
                      Run(Sub() SQLbase.butClear.PerformClick(), "Yes")
                      Load(IdOf("PicP"))
-                     Assert.Equal(saved, OnUI(Function() SQLbase.picPLay.Image.Size))
+                     Assert.Equal(fit, OnUI(Function() SQLbase.picPLay.Image.Size))
                      Assert.True(OnUI(Function() SQLbase.chkDelete.Visible))
                      Run(Sub() SQLbase.chkDelete.Checked = True)
                      Run(Sub() SQLbase.btnUpdate.PerformClick())
@@ -208,33 +216,6 @@ Public Class SqlDataTests
                      CloseDb()
                      Assert.Equal(New Drawing.Size(400, 300), inner)
                      Assert.True(inside)
-                 End Sub)
-    End Sub
-
-    ' A member's 400 × 300 JPEG without a crop is scaled into the photo box by its own size (as wide as the box, 4:3),
-    ' and after Crop Selection and CANCEL, Update saves it at that size.
-    <Fact>
-    Public Sub APhotoWithoutACropFitsTheBoxAndIsSavedSo()
-        Dim source As String = Jpeg("PicF-source.jpg", 400, 300)
-        AsMember(Sub()
-                     Dim photo As String = GamePath & PicPath & "PicF.jpg"
-                     File.Delete(photo)
-                     OpenDb()
-                     Add("Fay Fit", "PicF", True)
-                     SmallScreensTests.PickFile(SQLbase.OpenFileDialog1, Opens(Sub() SQLbase.btnGetPic.PerformClick()), source)
-                     Assert.True(Until(Function() OnUI(Function() SQLbase.lblPicSize.Text = "2000")))
-                     Dim fit As Drawing.Size = OnUI(Function() New Drawing.Size(SQLbase.picPLay.Width, CInt(SQLbase.picPLay.Width * 3 / 4)))
-                     Dim shown As Drawing.Size = OnUI(Function() SQLbase.picPLay.Image.Size)
-                     Dim crop As frmImage = CType(Opens(Sub() SQLbase.btnCrop.PerformClick()), frmImage)
-                     Settle(crop)
-                     Run(Sub() Click(crop.lblCancel))
-                     Run(Sub() SQLbase.btnUpdate.PerformClick())
-                     CloseDb()
-                     Assert.Equal(fit, shown)
-                     Assert.True(File.Exists(photo))
-                     Using read As FileStream = File.OpenRead(photo), saved As New Drawing.Bitmap(read)
-                         Assert.Equal(fit, saved.Size)
-                     End Using
                  End Sub)
     End Sub
 
