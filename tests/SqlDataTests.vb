@@ -165,8 +165,9 @@ Public Class SqlDataTests
     End Sub
 
     ' A member's Get Picture (its file dialog given a 400 × 300 JPEG) scales the photo into the box by its own size (as
-    ' wide as the box, 4:3); after Crop Selection and CANCEL, Update keeps it so under the alias in Data\Pictures: the
-    ' record shows it when loaded again, and Delete Picture with Update removes it.
+    ' wide as the box, 4:3); Crop Selection opens the Crop-Zoom window with the whole picture in its inner panel and its
+    ' PREVIEW, DONE and CANCEL panel inside the window; after CANCEL, Update keeps the photo so under the alias in
+    ' Data\Pictures: the record shows it when loaded again, and Delete Picture with Update removes it.
     <Fact>
     Public Sub APlayersPhotoIsSavedShownAgainAndDeleted()
         Dim source As String = Jpeg("PicP-source.jpg", 400, 300)
@@ -181,7 +182,11 @@ Public Class SqlDataTests
                      Assert.Equal(fit, OnUI(Function() SQLbase.picPLay.Image.Size))
                      Dim crop As frmImage = CType(Opens(Sub() SQLbase.btnCrop.PerformClick()), frmImage)
                      Settle(crop)
+                     Dim inner As Drawing.Size = OnUI(Function() crop.PicIma.Size)
+                     Dim inside As Boolean = OnUI(Function() crop.ClientRectangle.Contains(crop.picPanPre.Bounds))
                      Run(Sub() Click(crop.lblCancel))
+                     Assert.Equal(New Drawing.Size(400, 300), inner)
+                     Assert.True(inside)
                      Run(Sub() SQLbase.btnUpdate.PerformClick())
                      Assert.True(File.Exists(photo))
                      Using read As FileStream = File.OpenRead(photo), saved As New Drawing.Bitmap(read)
@@ -195,27 +200,6 @@ Public Class SqlDataTests
                      Run(Sub() SQLbase.btnUpdate.PerformClick())
                      Assert.False(File.Exists(photo))
                      CloseDb()
-                 End Sub)
-    End Sub
-
-    ' Crop Selection on a member's 400 × 300 JPEG opens the Crop-Zoom window with the whole picture in its inner
-    ' panel and its PREVIEW, DONE and CANCEL panel inside the window.
-    <Fact>
-    Public Sub TheCropWindowHoldsTheWholePictureAndItsButtons()
-        Dim source As String = Jpeg("PicC-source.jpg", 400, 300)
-        AsMember(Sub()
-                     OpenDb()
-                     Add("Cy Crop", "PicC", False)
-                     SmallScreensTests.PickFile(SQLbase.OpenFileDialog1, Opens(Sub() SQLbase.btnGetPic.PerformClick()), source)
-                     Assert.True(Until(Function() OnUI(Function() SQLbase.btnCrop.Enabled)))
-                     Dim crop As frmImage = CType(Opens(Sub() SQLbase.btnCrop.PerformClick()), frmImage)
-                     Settle(crop)
-                     Dim inner As Drawing.Size = OnUI(Function() crop.PicIma.Size)
-                     Dim inside As Boolean = OnUI(Function() crop.ClientRectangle.Contains(crop.picPanPre.Bounds))
-                     Run(Sub() Click(crop.lblCancel))
-                     CloseDb()
-                     Assert.Equal(New Drawing.Size(400, 300), inner)
-                     Assert.True(inside)
                  End Sub)
     End Sub
 
