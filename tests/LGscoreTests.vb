@@ -78,11 +78,16 @@ Public Class LGscoreTests
     ' The score card of the round's match of slot s, as the user opens it: a click on the slot calls the match (or
     ' brings its call window up again) and the window's card label opens the card; it is read once it has loaded
     ' (its grid built and the window moved on screen).
+    ' A closed card is disposed just after its dialog ends (DisposeLater); until then the window's label would show that
+    ' same card again, so the next card is opened once the last one is gone, as a user's click comes later.
+    Private Shared LastCard As Form
     Private Shared Function Card(Optional s As Short = 1) As frmLGscore
+        If LastCard IsNot Nothing Then WaitFor(Function() OnUI(Function() LastCard.IsDisposed))
         Dim g As frmGang = RaceCalcuttaTests.ClickSlot(s, MouseButtons.Left)
         Assert.NotNull(g)
         Dim f As Form = Opens(Sub() MemTourTests.Click(g.lblPrint))
         Assert.IsType(Of frmLGscore)(f)
+        LastCard = f
         WaitFor(Function() OnUI(Function() f.Visible And f.Top >= 0), 60)
         Assert.True(OnUI(Function() f.Visible And f.Top >= 0))
         Return f
