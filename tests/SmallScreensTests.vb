@@ -100,7 +100,7 @@ Public Class SmallScreensTests
     Public Sub ATipStaysOffOnceTurnedOffUntilTheTipsAreReset()
         Dim flags() As Boolean = CType(Setting.LearnFlag.Clone(), Boolean()), seen() As Boolean = CType(DidYouSee.Clone(), Boolean())
         SQLloading = True
-        Dim db = CType(FromMenu("mnuPlayerDB"), SQLdata)
+        Dim db = CType(SqlDataTests.OpenDb(), SQLdata)
         WaitFor(Function() Not SQLloading)
         Dim down As New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)
         Try
@@ -366,7 +366,7 @@ Public Class SmallScreensTests
     Public Sub APlayerPhotoIsCroppedTo90By120()
         ' The player form's Load ends by clearing SQLloading.
         SQLloading = True
-        Dim db = CType(FromMenu("mnuPlayerDB"), SQLdata)
+        Dim db = CType(SqlDataTests.OpenDb(), SQLdata)
         WaitFor(Function() Not SQLloading)
         ' Without membership the player form refuses the crop.
 

@@ -15,6 +15,9 @@ Public Class SqlDataTests
 
     Friend Shared Function OpenDb() As Form
         If OnUI(Function() SQLbase.Visible) Then Return SQLbase
+        ' Closed, it is shown again once its dialog has ended, as a user's click comes later (Mono ends at once a
+        ' ShowDialog run inside the loop that is ending).
+        WaitFor(Function() OnUI(Function() Not SQLbase.Modal))
         Dim f As Form = Opens(Sub() Program.Window().mnuPlayerDB.PerformClick())
         Assert.Same(SQLbase, f)
         Settle(f)
