@@ -75,12 +75,14 @@ Public Class LGscoreTests
         Return OnUI(Function() Application.OpenForms.OfType(Of frmLGscore)().FirstOrDefault())
     End Function
 
+    ' The card Card opened last. A closed card is disposed just after its dialog ends (DisposeLater); until then the
+    ' window's label would show that same card again, so the next card is opened once it is gone, as a user's click
+    ' comes later.
+    Private Shared LastCard As Form
+
     ' The score card of the round's match of slot s, as the user opens it: a click on the slot calls the match (or
     ' brings its call window up again) and the window's card label opens the card; it is read once it has loaded
     ' (its grid built and the window moved on screen).
-    ' A closed card is disposed just after its dialog ends (DisposeLater); until then the window's label would show that
-    ' same card again, so the next card is opened once the last one is gone, as a user's click comes later.
-    Private Shared LastCard As Form
     Private Shared Function Card(Optional s As Short = 1) As frmLGscore
         If LastCard IsNot Nothing Then WaitFor(Function() OnUI(Function() LastCard.IsDisposed))
         Dim g As frmGang = RaceCalcuttaTests.ClickSlot(s, MouseButtons.Left)

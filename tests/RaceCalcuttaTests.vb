@@ -307,7 +307,7 @@ Public Class RaceCalcuttaTests
                                       Return Program.Window().labRaceHead.Text
                                   End Function)
         Dim f As Form = SelectTable(4)
-        Assert.False(f.Invoke(Function() f.Visible))
+        Assert.False(OnUI(Function() f.Visible))
         Assert.Equal(4S, OnUI(Function() Tour.TPassTable))
         Assert.Equal(OnUI(Function() HandiInfo(0, False)), OnUI(Function() Program.Window().labRaceHead.Text))
         Assert.NotEqual(head, OnUI(Function() Program.Window().labRaceHead.Text))

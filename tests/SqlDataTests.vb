@@ -26,6 +26,8 @@ Public Class SqlDataTests
 
     Friend Shared Sub CloseDb()
         Run(Sub() SQLbase.Close(), "Yes")
+        ' What comes next starts once its dialog has ended (see OpenDb).
+        WaitFor(Function() OnUI(Function() SQLbase.Visible OrElse Not SQLbase.Modal))
     End Sub
 
     ' A blank JPEG of that size in the temporary folder, for a file dialog to pick.
