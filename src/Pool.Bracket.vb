@@ -724,9 +724,12 @@ L0:     ErrorNotice(Err.Number, "UpTime")
     Public Sub DoCallNEW(ByVal a1 As String, ByVal a2 As String, ByVal TheTable As Short, ByVal Horn As Short, ByVal n As Short, ByVal b6 As Boolean, ByVal b7 As Boolean)
         On Error GoTo L0
         Dim i As Short
+        ' A window that already calls the pair comes up, wherever it stands; else the first free window takes the call.
+        For i = 1 To MaxCallWindow
+            If Not FDC(i).IsFree And Trim(FDC(i).CardDat.Alias1) = Trim(a1) And Trim(FDC(i).CardDat.Alias2) = Trim(a2) Then FDC(i).BringToFront() : Exit Sub
+        Next
         For i = 1 To MaxCallWindow
             If FDC(i).IsFree Then Exit For
-            If Trim(FDC(i).CardDat.Alias1) = Trim(a1) And Trim(FDC(i).CardDat.Alias2) = Trim(a2) Then FDC(i).BringToFront() : Exit Sub
         Next
         If i > MaxCallWindow Then Exit Sub
         With FDC(i)

@@ -607,7 +607,7 @@ Partial Public Class Pool
         Me.panStatus.Controls.Add(Me.lblSubmitted)
         Me.panStatus.BackColor = System.Drawing.Color.Gainsboro
         Me.panStatus.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.panStatus.Height = 26
+        Me.panStatus.Height = 28
         Me.panStatus.Name = "panStatus"
         Me.panStatus.TabIndex = 3
         '
@@ -930,8 +930,8 @@ Partial Public Class Pool
         '
         'LblTourTid
         '
-        Me.LblTourTid.Location = New System.Drawing.Point(922, 3)
-        Me.LblTourTid.Size = New System.Drawing.Size(200, 20)
+        Me.LblTourTid.Location = New System.Drawing.Point(922, 0)
+        Me.LblTourTid.Size = New System.Drawing.Size(354, 14)
         Me.LblTourTid.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblTourTid.ImageAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.LblTourTid.Name = "LblTourTid"
@@ -939,8 +939,8 @@ Partial Public Class Pool
         '
         'lblLastUploaded
         '
-        Me.lblLastUploaded.Location = New System.Drawing.Point(1126, 3)
-        Me.lblLastUploaded.Size = New System.Drawing.Size(150, 20)
+        Me.lblLastUploaded.Location = New System.Drawing.Point(922, 14)
+        Me.lblLastUploaded.Size = New System.Drawing.Size(354, 14)
         Me.lblLastUploaded.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblLastUploaded.ImageAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.lblLastUploaded.Name = "lblLastUploaded"

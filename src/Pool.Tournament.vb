@@ -74,6 +74,7 @@ Partial Public Class Pool
         If Tour.Tstatus > 0 Then LoadBracket()
         UpdateELOicon()
         Present()
+        SetPubStat() : UpdateLabTourTid(Not TIDisUp(""), False)
         Return True
 L0:
         ErrorNotice(Err.Number, "OpenTour")
@@ -111,6 +112,7 @@ L0:
             RoundInPlay = 0 : GoRoundRobin(0)
         Else
             Bracket(True, False)
+            UpdateTableTime(0, False)
         End If
         UpTime()
         RecordBuyBackPayment(0, True)

@@ -481,7 +481,7 @@ Partial Class frmGang
     'frmGang
     '
     Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-    Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+    Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
     Me.BackColor = System.Drawing.Color.White
     Me.BackgroundImage = CType(resources.GetObject("$this.BackgroundImage"), System.Drawing.Image)
     Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch

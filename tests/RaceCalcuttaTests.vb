@@ -562,4 +562,21 @@ Public Class RaceCalcuttaTests
                  g1.CloseMe() : g2.CloseMe()
              End Sub)
     End Sub
+
+    ' A click on a match that a call window holds brings that window up and opens no other, also when a window before
+    ' it was closed and is free.
+    <Fact>
+    Public Sub ACalledMatchKeepsItsOneWindow()
+        Draw8()
+        Dim w As Pool = Program.Window()
+        Dim ready As List(Of Short) = OnUI(Function() Enumerable.Range(1, 253).Where(Function(x) x Mod 2 = 1 AndAlso w.PlayRoot(x).Visible AndAlso w.PlayRoot(x).BackColor = SchemeCol(2)).Select(Function(x) CShort(x)).ToList())
+        Dim g() As frmGang = ready.Take(3).Select(Function(s) ClickSlot(s, MouseButtons.Left)).ToArray()
+        OnUI(Sub() g(1).CloseMe())
+        Assert.Same(g(2), ClickSlot(ready(2), MouseButtons.Left))
+        OnUI(Sub()
+                 Assert.True(g(1).IsFree)
+                 Assert.Equal(1, FDC.Skip(1).Count(Function(x) Not x.IsFree AndAlso x.CardDat.MenuSelectX = ready(2)))
+                 g(0).CloseMe() : g(2).CloseMe()
+             End Sub)
+    End Sub
 End Class

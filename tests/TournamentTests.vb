@@ -199,10 +199,21 @@ Public Class TournamentTests
         Assert.False(OnUI(Function() w.panFlyer.Visible))
         Assert.Equal("P2", Trim(ReadBack(file).GridIDNick(226)))
         Assert.Equal(1, ReadBack(file).Tstatus)
+        ' Game 225 goes on table 7, and the event is uploaded (what an upload leaves in the file).
+        OnUI(Sub()
+                 Dim ev As New DragEventArgs(New DataObject(DataFormats.Text, "RACK:225"), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)
+                 GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w.TabNum(7), {ev})
+                 Tour.Tid = "2612161000123" : Tour.TLastUpTime = "16-12-26 / 10:00 AM (Ongoing)"
+                 Assert.True(w.SaveTour(False, False, False))
+             End Sub)
         Dim Title As String = OnUI(Function() w.Text)
         Assert.Contains(" done]", Title)
 
-        OnUI(Sub() w.ResetOperatingVariable())
+        ' As after a restart: no table numbers taken yet.
+        OnUI(Sub()
+                 w.ResetOperatingVariable()
+                 Array.Clear(TabOX, 0, TabOX.Length)
+             End Sub)
         Assert.Equal("", OnUI(Function() w.PlayRoot(226).Text))
         Assert.True(OnUI(Function() w.OpenTour(file)))
         Assert.Equal("P2", OnUI(Function() w.PlayRoot(226).Text))
@@ -212,5 +223,10 @@ Public Class TournamentTests
         Assert.True(OnUI(Function() w.mnuPreDraw.Enabled))
         Assert.Contains("In Progress", OnUI(Function() w.lblTourID.Text))
         Assert.Equal(Title, OnUI(Function() w.Text))
+        ' Its table, its link and its last upload show again; an event never uploaded, opened next, shows neither.
+        Assert.Equal({"T7", "letsroll?tid=2612161000123", "LAST UPLOAD: 16-12-26 / 10:00 AM (Ongoing)"}, OnUI(Function() {w.PlayTime(225).Text, Mid(w.LblTourTid.Text, InStr(w.LblTourTid.Text, "/") + 1), w.lblLastUploaded.Text}))
+        MakeSaved("Quiet Cup")
+        Assert.True(OnUI(Function() w.OpenTour(Path.Combine(Folder(), "Quiet Cup.tmn"))))
+        Assert.Equal({"", ""}, OnUI(Function() {w.LblTourTid.Text, w.lblLastUploaded.Text}))
     End Sub
 End Class
