@@ -129,8 +129,9 @@ Public Class EloFargoTests
                      Next
                      FileClose(20)
                  End Sub)
-            ' The closed window is disposed just after its dialog ends (DisposeLater); until then the menu would show it
-            ' again with its label still "Creating ELO report...", so it is opened again once gone, as a user's click comes later.
+            ' The closed window is disposed just after its dialog ends (DisposeLater); until then the menu would show
+            ' it again with its label still "Creating ELO report...", so it is opened again once gone, as a user's
+            ' click comes later.
             WaitFor(Function() OnUI(Function() f.IsDisposed))
             f = Opens(Sub() w.mnuEloStanding.PerformClick())
             f.Invoke(Raise(Ctl(Of Label)(f, "lblRunReport"), "OnClick", EventArgs.Empty))
