@@ -720,6 +720,7 @@ Partial Public Class Pool
         Me.lblHID0.BackColor = System.Drawing.Color.Transparent
         Me.lblHID0.Location = New System.Drawing.Point(240, 2)
         Me.lblHID0.Size = New System.Drawing.Size(520, 26)
+        Me.lblHID0.UseMnemonic = False
         Me.lblHID0.Name = "lblHID0"
         Me.lblHID0.TabIndex = 3
         '
@@ -730,6 +731,7 @@ Partial Public Class Pool
         Me.lblHID1.BackColor = System.Drawing.Color.Transparent
         Me.lblHID1.Location = New System.Drawing.Point(240, 30)
         Me.lblHID1.Size = New System.Drawing.Size(260, 15)
+        Me.lblHID1.UseMnemonic = False
         Me.lblHID1.Name = "lblHID1"
         Me.lblHID1.TabIndex = 4
         '
@@ -740,6 +742,7 @@ Partial Public Class Pool
         Me.lblHID2.BackColor = System.Drawing.Color.Transparent
         Me.lblHID2.Location = New System.Drawing.Point(240, 46)
         Me.lblHID2.Size = New System.Drawing.Size(260, 15)
+        Me.lblHID2.UseMnemonic = False
         Me.lblHID2.Name = "lblHID2"
         Me.lblHID2.TabIndex = 5
         '
@@ -750,6 +753,7 @@ Partial Public Class Pool
         Me.lblHID3.BackColor = System.Drawing.Color.Transparent
         Me.lblHID3.Location = New System.Drawing.Point(504, 30)
         Me.lblHID3.Size = New System.Drawing.Size(260, 15)
+        Me.lblHID3.UseMnemonic = False
         Me.lblHID3.Name = "lblHID3"
         Me.lblHID3.TabIndex = 6
         '
@@ -760,6 +764,7 @@ Partial Public Class Pool
         Me.lblTourID.BackColor = System.Drawing.Color.Transparent
         Me.lblTourID.Location = New System.Drawing.Point(770, 4)
         Me.lblTourID.Size = New System.Drawing.Size(500, 22)
+        Me.lblTourID.UseMnemonic = False
         Me.lblTourID.Name = "lblTourID"
         Me.lblTourID.TabIndex = 7
         '
@@ -1200,6 +1205,7 @@ Partial Public Class Pool
         Me.lblPoolHall.Location = New System.Drawing.Point(10, 8)
         Me.lblPoolHall.Size = New System.Drawing.Size(680, 26)
         Me.lblPoolHall.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblPoolHall.UseMnemonic = False
         Me.lblPoolHall.Name = "lblPoolHall"
         Me.lblPoolHall.TabIndex = 1
         '
@@ -1211,6 +1217,7 @@ Partial Public Class Pool
         Me.lblAddress.Location = New System.Drawing.Point(10, 35)
         Me.lblAddress.Size = New System.Drawing.Size(680, 20)
         Me.lblAddress.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblAddress.UseMnemonic = False
         Me.lblAddress.Name = "lblAddress"
         Me.lblAddress.TabIndex = 2
         '
@@ -1222,6 +1229,7 @@ Partial Public Class Pool
         Me.lblStaCount.Location = New System.Drawing.Point(10, 56)
         Me.lblStaCount.Size = New System.Drawing.Size(680, 20)
         Me.lblStaCount.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblStaCount.UseMnemonic = False
         Me.lblStaCount.Name = "lblStaCount"
         Me.lblStaCount.TabIndex = 3
         '
@@ -1233,6 +1241,7 @@ Partial Public Class Pool
         Me.lblTour.Location = New System.Drawing.Point(10, 77)
         Me.lblTour.Size = New System.Drawing.Size(680, 26)
         Me.lblTour.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblTour.UseMnemonic = False
         Me.lblTour.Name = "lblTour"
         Me.lblTour.TabIndex = 4
         '
@@ -1244,6 +1253,7 @@ Partial Public Class Pool
         Me.lblDate.Location = New System.Drawing.Point(10, 104)
         Me.lblDate.Size = New System.Drawing.Size(680, 20)
         Me.lblDate.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblDate.UseMnemonic = False
         Me.lblDate.Name = "lblDate"
         Me.lblDate.TabIndex = 5
         '
@@ -1255,6 +1265,7 @@ Partial Public Class Pool
         Me.lblFormat.Location = New System.Drawing.Point(10, 125)
         Me.lblFormat.Size = New System.Drawing.Size(680, 20)
         Me.lblFormat.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblFormat.UseMnemonic = False
         Me.lblFormat.Name = "lblFormat"
         Me.lblFormat.TabIndex = 6
         '
@@ -1266,6 +1277,7 @@ Partial Public Class Pool
         Me.lblOpen.Location = New System.Drawing.Point(10, 146)
         Me.lblOpen.Size = New System.Drawing.Size(680, 20)
         Me.lblOpen.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblOpen.UseMnemonic = False
         Me.lblOpen.Name = "lblOpen"
         Me.lblOpen.TabIndex = 7
         '
@@ -1277,6 +1289,7 @@ Partial Public Class Pool
         Me.lblEarly.Location = New System.Drawing.Point(10, 167)
         Me.lblEarly.Size = New System.Drawing.Size(680, 20)
         Me.lblEarly.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblEarly.UseMnemonic = False
         Me.lblEarly.Name = "lblEarly"
         Me.lblEarly.TabIndex = 8
         '
@@ -1288,6 +1301,7 @@ Partial Public Class Pool
         Me.lblFee.Location = New System.Drawing.Point(10, 188)
         Me.lblFee.Size = New System.Drawing.Size(680, 20)
         Me.lblFee.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblFee.UseMnemonic = False
         Me.lblFee.Name = "lblFee"
         Me.lblFee.TabIndex = 9
         '
@@ -1299,6 +1313,7 @@ Partial Public Class Pool
         Me.labUpcharge.Location = New System.Drawing.Point(10, 209)
         Me.labUpcharge.Size = New System.Drawing.Size(680, 20)
         Me.labUpcharge.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.labUpcharge.UseMnemonic = False
         Me.labUpcharge.Name = "labUpcharge"
         Me.labUpcharge.TabIndex = 10
         '
@@ -1310,6 +1325,7 @@ Partial Public Class Pool
         Me.lblPrize.Location = New System.Drawing.Point(10, 230)
         Me.lblPrize.Size = New System.Drawing.Size(680, 20)
         Me.lblPrize.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblPrize.UseMnemonic = False
         Me.lblPrize.Name = "lblPrize"
         Me.lblPrize.TabIndex = 11
         '
@@ -1321,6 +1337,7 @@ Partial Public Class Pool
         Me.lblAssign.Location = New System.Drawing.Point(10, 251)
         Me.lblAssign.Size = New System.Drawing.Size(680, 20)
         Me.lblAssign.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblAssign.UseMnemonic = False
         Me.lblAssign.Name = "lblAssign"
         Me.lblAssign.TabIndex = 12
         '
@@ -1332,6 +1349,7 @@ Partial Public Class Pool
         Me.lblBreak.Location = New System.Drawing.Point(10, 272)
         Me.lblBreak.Size = New System.Drawing.Size(680, 20)
         Me.lblBreak.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblBreak.UseMnemonic = False
         Me.lblBreak.Name = "lblBreak"
         Me.lblBreak.TabIndex = 13
         '
@@ -1343,6 +1361,7 @@ Partial Public Class Pool
         Me.labRuling1.Location = New System.Drawing.Point(10, 293)
         Me.labRuling1.Size = New System.Drawing.Size(680, 20)
         Me.labRuling1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.labRuling1.UseMnemonic = False
         Me.labRuling1.Name = "labRuling1"
         Me.labRuling1.TabIndex = 14
         '
@@ -1354,6 +1373,7 @@ Partial Public Class Pool
         Me.labRuling2.Location = New System.Drawing.Point(10, 314)
         Me.labRuling2.Size = New System.Drawing.Size(680, 20)
         Me.labRuling2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.labRuling2.UseMnemonic = False
         Me.labRuling2.Name = "labRuling2"
         Me.labRuling2.TabIndex = 15
         '
@@ -1365,6 +1385,7 @@ Partial Public Class Pool
         Me.labMore.Location = New System.Drawing.Point(10, 335)
         Me.labMore.Size = New System.Drawing.Size(680, 20)
         Me.labMore.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.labMore.UseMnemonic = False
         Me.labMore.Name = "labMore"
         Me.labMore.TabIndex = 16
         '
@@ -1376,6 +1397,7 @@ Partial Public Class Pool
         Me.lblInquiry.Location = New System.Drawing.Point(10, 356)
         Me.lblInquiry.Size = New System.Drawing.Size(680, 20)
         Me.lblInquiry.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblInquiry.UseMnemonic = False
         Me.lblInquiry.Name = "lblInquiry"
         Me.lblInquiry.TabIndex = 17
         '
@@ -1387,6 +1409,7 @@ Partial Public Class Pool
         Me.lblInquiry2.Location = New System.Drawing.Point(10, 377)
         Me.lblInquiry2.Size = New System.Drawing.Size(680, 20)
         Me.lblInquiry2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblInquiry2.UseMnemonic = False
         Me.lblInquiry2.Name = "lblInquiry2"
         Me.lblInquiry2.TabIndex = 18
         '
@@ -1400,6 +1423,7 @@ Partial Public Class Pool
         Me.lblRegist.Text = "Registration open"
         Me.lblRegist.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.lblRegist.Visible = False
+        Me.lblRegist.UseMnemonic = False
         Me.lblRegist.Name = "lblRegist"
         Me.lblRegist.TabIndex = 19
         '

@@ -71,6 +71,8 @@ Public Class OnlineTests
     <Fact>
     Public Sub LoginIsRefused()
         Dim f As frmWelcome = Shows(Of frmWelcome)(Sub() Window().mnuMyMembership.PerformClick())
+        ' Mono shows it before its Load has run, which blanks the login fields.
+        Settle(f)
         f.Invoke(Sub()
                      f.txtUser.Text = "someone" : f.txtPassword.Text = "secret"
                  End Sub)

@@ -169,7 +169,8 @@ Public Class RobinTests
              End Sub)
         Assert.True(OnUI(Function() w.lblGuyLate.Visible And w.imaPay.Visible))
         Assert.Contains(StageLate(w, "R5", "Robin Five", "Yes", "Yes"), Function(x) x.Contains("Click on the cue ball"))
-        WaitFor(Function() Not OnUI(Function() SQLbase.Visible))
+        ' The click on R5 comes once the database's dialog has ended (see SqlDataTests.OpenDb).
+        WaitFor(Function() OnUI(Function() Not SQLbase.Visible AndAlso Not SQLbase.Modal))
         Assert.Contains(MemTourTests.Run(Sub() MemTourTests.Click(w.lblGuyLate), "Yes"), Function(x) x.Contains("Enter R5"))
         Assert.Equal("R5", Trim(Tour.TPlayName(5)))
         Assert.Equal(5, OnUI(Function() w.cmbRound.Items.Count))

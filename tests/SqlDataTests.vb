@@ -316,7 +316,7 @@ Public Class SqlDataTests
             Assert.True(OnUI(Function() SQLbase.cmdLate.Visible))
             Load(IdOf("GusW"))
             Assert.Contains(Run(Sub() SQLbase.cmdLate.PerformClick()), Function(x) x.Contains("GusW is verified"))
-            Assert.True(Until(Function() Not OnUI(Function() SQLbase.Visible)))
+            Assert.True(Until(Function() Not OnUI(Function() SQLbase.Visible OrElse SQLbase.Modal)))
             Assert.Equal("GusW", OnUI(Function() window.lblGuyLate.Text))
             Assert.Equal(IdOf("GusW"), CInt(OnUI(Function() window.lblGuyLate.Tag)))
             Assert.Equal(0, CInt(Tour.Tsex(3)))
