@@ -125,6 +125,7 @@ Public Class SmallScreensTests
             Assert.False(TipOn)
         Finally
             Shut(db)
+            WaitFor(Function() OnUI(Function() db.Visible OrElse Not db.Modal))
             OnUI(Sub()
                      Setting.LearnFlag = flags
                      Array.Copy(seen, DidYouSee, seen.Length)
@@ -390,7 +391,8 @@ Public Class SmallScreensTests
         Until(Function() MessageBoxShown() IsNot Nothing OrElse Not OnUI(Function() db.Visible))
         Dim ask As Form = MessageBoxShown()
         If ask IsNot Nothing Then ask.Invoke(Sub() ask.Controls.OfType(Of Button)().First(Function(b) b.Text.Contains("Yes")).PerformClick())
-        Assert.True(Until(Function() Not OnUI(Function() db.Visible)), "the player form stays")
+        ' The next test's window opens once the player form's dialog has ended, not inside its ending loop.
+        Assert.True(Until(Function() Not OnUI(Function() db.Visible OrElse db.Modal)), "the player form stays")
     End Sub
     <Fact>
     Public Sub TheTDEventSummaryIsKeptWithTheEvent()
