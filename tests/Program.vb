@@ -74,7 +74,7 @@ Public Module Program
     Public Sub CloseIt(f As Form)
         Dim post = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethods(Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).First(Function(m) m.Name = "PostMessage" AndAlso m.GetParameters().Length = 4)
         For i As Integer = 1 To 5
-            If f.IsDisposed OrElse Not f.Visible Then Exit Sub
+            If f.IsDisposed OrElse Not f.Visible Then Exit For
             Dim h As IntPtr
             Try
                 h = CType(f.Invoke(Function()
@@ -82,11 +82,14 @@ Public Module Program
                                        Return f.Handle
                                    End Function), IntPtr)
             Catch ex As Exception When TypeOf ex Is ObjectDisposedException OrElse TypeOf ex Is InvalidOperationException
-                Exit Sub
+                Exit For
             End Try
             post.Invoke(Nothing, {h, [Enum].ToObject(post.GetParameters()(1).ParameterType, &H10), IntPtr.Zero, IntPtr.Zero})
             WaitFor(Function() f.IsDisposed OrElse Not f.Visible, 3)
         Next
+        ' A hidden dialog has closed once its loop has ended: what comes next would otherwise run inside the ending
+        ' loop (a closing that pumps messages), and Mono then shows the closed dialog again.
+        If Not f.Visible Then WaitFor(Function() f.IsDisposed OrElse Not f.Modal, 10)
     End Sub
 
     ' Waits up to seconds for done to hold.

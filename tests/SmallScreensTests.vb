@@ -125,7 +125,6 @@ Public Class SmallScreensTests
             Assert.False(TipOn)
         Finally
             Shut(db)
-            WaitFor(Function() OnUI(Function() db.Visible OrElse Not db.Modal))
             OnUI(Sub()
                      Setting.LearnFlag = flags
                      Array.Copy(seen, DidYouSee, seen.Length)
