@@ -14,7 +14,9 @@ Public Class ColorCheckBox
 
 
         If Checked Then
-            e.Graphics.FillRectangle(New SolidBrush(CheckRegionColor), r)
+            Using b As New SolidBrush(CheckRegionColor)
+                e.Graphics.FillRectangle(b, r)
+            End Using
         End If
     End Sub
 End Class
