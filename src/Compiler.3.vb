@@ -29,6 +29,7 @@ Partial Class compiler
             FileGet(9, Tourd)
             HowMany = PlayList()
         Catch ex As Exception
+            Tourd.Tclose = False
             ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod().Name)
         End Try
     End Sub
@@ -442,12 +443,12 @@ ErrHandle:
             txtPZ5.Text = Format(MyHall.HDP(6), "000000")
             txtPZ6.Text = Format(MyHall.HDP(7), "000000")
             txtPZ7.Text = Format(MyHall.HDP(8), "000000")
-            txtPZ8.Text = Format(MyHall.HDP(8), "000000")
-            txtPZ9.Text = Format(MyHall.HDP(9), "000000")
-            txtPZ10.Text = Format(MyHall.HDP(10), "000000")
-            txtPZ11.Text = Format(MyHall.HDP(11), "000000")
-            txtPZ12.Text = Format(MyHall.HDP(12), "000000")
-            txtPZ13.Text = Format(MyHall.HDP(13), "000000")
+            txtPZ8.Text = Format(MyHall.HDP(9), "000000")
+            txtPZ9.Text = Format(MyHall.HDP(10), "000000")
+            txtPZ10.Text = Format(MyHall.HDP(11), "000000")
+            txtPZ11.Text = Format(MyHall.HDP(12), "000000")
+            txtPZ12.Text = Format(MyHall.HDP(13), "000000")
+            txtPZ13.Text = Format(MyHall.HDP(14), "000000")
         End If
     End Sub
 
