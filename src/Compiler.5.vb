@@ -265,13 +265,18 @@ txtPZ0.Leave, txtPZ1.Leave, txtPZ2.Leave, _
 
         Dim MyBox As TextBox = CType(Sender, TextBox)
 
+        If Val(MyBox.Text) > Short.MaxValue Then
+            RC = MsgBox("Points cannot exceed " & Short.MaxValue & ".", MsgBoxStyle.OkOnly, GameName)
+            MyBox.Text = "0"
+        End If
+
         ' Pads to six digits, as in the Points column, e.g. "42" becomes "000042".
         MyBox.Text = Format(Val(MyBox.Text), "000000")
 
 
         ' The whole singles or doubles table is rewritten from all boxes on every leave. Boxes 0-7
         ' are singles places 1-8, and boxes 0-13 are doubles places 1-14. A value above 32767
-        ' makes CShort throw.
+        ' is refused above before it reaches CShort.
         If RBsingle.Checked = True Then
             MyHall.HSP(1) = CShort(Val(txtPZ0.Text))
             MyHall.HSP(2) = CShort(Val(txtPZ1.Text))
@@ -349,7 +354,7 @@ txtPZ0.Leave, txtPZ1.Leave, txtPZ2.Leave, _
             ' the selected Grid2 row and the alias kept by Grid2_Click.
             ColParse(J, 1) = -1
             ' Needs a selected Grid2 row.
-            ColStatic(1) = Trim(Mid(Grid2.SelectedItem.ToString, 1, 25)) & " / Alias: " & History.PadRight(12, " "c)
+            ColStatic(1) = Trim(Mid(Grid2.SelectedItem.ToString, CInt(IIf(Mid(lblHead1.Text, 1, 5) = "Point", 1, 16)), 25)) & " / Alias: " & History.PadRight(12, " "c)
 
             ' History layout starts: Tourney 1, Date 42, Rating 52, Position 59, Prize 75, Points
             ' 88. Position and Prize are followed by gaps of 2 and 4 rather than 1.
@@ -444,7 +449,7 @@ txtPZ0.Leave, txtPZ1.Leave, txtPZ2.Leave, _
 
         Else
             'fill MainHead
-            MainHead = Mid(lblHead1.Text, 1, InStr(lblHead1.Text, "Click") - 1)
+            MainHead = Mid(lblHead1.Text, 1, Math.Max(InStr(lblHead1.Text, "Click") - 1, 0))
             J = 0
             SW = 1
             ' These offsets follow the row built in Grid2Load.
