@@ -3,6 +3,8 @@ Imports System.Runtime.InteropServices
 
 Module CustomFont
     Private _pfc As PrivateFontCollection = Nothing
+    ' Font data used by _pfc; it must stay allocated for as long as the collection is in use.
+    Private _fontMem As IntPtr = IntPtr.Zero
 
         Public ReadOnly Property GetInstance(ByVal Size As Single, ByVal style As FontStyle) As Font
             Get
@@ -19,7 +21,7 @@ Module CustomFont
                 Dim fontMemPointer As IntPtr = Marshal.AllocCoTaskMem(My.Resources.palab.Length)
                 Marshal.Copy(My.Resources.palab, 0, fontMemPointer, My.Resources.palab.Length)
                 _pfc.AddMemoryFont(fontMemPointer, My.Resources.palab.Length)
-                Marshal.FreeCoTaskMem(fontMemPointer)
+                _fontMem = fontMemPointer
 
             Catch ex As Exception
                 RC = MsgBox("An error occurred while loading custom font. " & ex.Message & ". Please contact support.")
