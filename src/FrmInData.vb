@@ -123,7 +123,7 @@ Drive1_Error:
         ' Error 68 is Visual Basic's "device unavailable", raised for an empty or missing drive.
         If Err.Number = 68 Then
             RC = MsgBox("Drive is not available.", MsgBoxStyle.OkCancel Or MsgBoxStyle.YesNo Or MsgBoxStyle.Critical, "FennerenLab")
-            If RC = 501 Then Resume
+            If RC = MsgBoxResult.Retry Then Resume
             Drive1.Drive = Drive1.Items(1)
 
             Resume Next
