@@ -130,9 +130,9 @@ Partial Module Module1
 
     Public Sub OPenCard()
         Dim B As BinaryFormatter = New BinaryFormatter()
-        Dim AChar As FileStream = File.OpenRead(Trim(Tour.TourFullPath) & ".rrc")
-        RCard = CType(B.Deserialize(AChar), RobinCard)
-        AChar.Close()
+        Using AChar As FileStream = File.OpenRead(Trim(Tour.TourFullPath) & ".rrc")
+            RCard = CType(B.Deserialize(AChar), RobinCard)
+        End Using
     End Sub
     Public Sub SaveCard()
         Dim AChar As FileStream = File.Create(Trim(Tour.TourFullPath) & ".rrc")
@@ -364,6 +364,10 @@ ErrorHand:
             Dim newsize As New Bitmap(CInt(TempImage.Width * DotA), CInt(TempImage.Height * DotA))
             Dim ImageSurface As Graphics = Graphics.FromImage(newsize)
             ImageSurface.DrawImage(TempImage, 0, 0, newsize.Width + sile, newsize.Height + sile)
+            ImageSurface.Dispose()
+            TempImage.Dispose()
+            ChartPic.Image = Nothing
+            ChartPic.Dispose()
             picSee.Image = newsize
         Catch ex As Exception
         End Try
