@@ -18,6 +18,7 @@ Partial Module Module1
             gPine = New Bitmap(CInt(oldBM.Width * sizt), CInt(oldBM.Height * sizt)) 'resize
             Dim g As Graphics = Graphics.FromImage(gPine)
             g.DrawImage(oldBM, New Rectangle(0, 0, gPine.Width + SuperLight, gPine.Height + SuperLight))
+            g.Dispose() : oldBM.Dispose()
             picSee.Image = gPine
         Catch ex As Exception
         End Try
@@ -146,8 +147,8 @@ ErrorRoutine:    If Err.Number <> 0 Then Call ErrorNotice(Err.Number, System.Ref
                 TstrX = PlayerNameX : NumDup += 1S
                 If Len(TstrX) = 5 Then TstrX = Mid$(TstrX, 1, 4) & Trim(Str(NumDup)) Else TstrX = TstrX & Trim(Str(NumDup))
             Else
-                ' Reaching slot 128 returns the base alias with no counter.
-                LoopIndex += 1S : If LoopIndex = 128S Then Return PlayerNameX
+                ' Passing slot 128 returns the current candidate.
+                LoopIndex += 1S : If LoopIndex > 128S Then Return TstrX
             End If
         End While
         PlayerNameX = TstrX
@@ -170,7 +171,7 @@ ErrorRoutine:    If Err.Number <> 0 Then Call ErrorNotice(Err.Number, System.Ref
         FileClose(5)
         FileOpen(5, FennerenRootPath & GameName & ".rnd", OpenMode.Binary, , OpenShare.Default, Len(MainSet))
         ' A new or empty file leaves MainSet unchanged.
-        If EOF(5) = True Then Exit Sub
+        If EOF(5) = True Then FileClose(5) : Exit Sub
         Seek(5, 1L)
         FileGet(5, MainSet) : FileClose(5)
 ErrorRoutine:    If Err.Number <> 0 Then If Err.Number = 5 Then Resume Next Else Call ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod().Name) : Resume Next
@@ -179,7 +180,7 @@ ErrorRoutine:    If Err.Number <> 0 Then If Err.Number = 5 Then Resume Next Else
         On Error GoTo ErrorRoutine
         FileClose(5)
         FileOpen(5, GamePath & DataPath & "settingpro.rnd", OpenMode.Binary, , OpenShare.Default, Len(Setting))
-        If EOF(5) = True Then Exit Sub
+        If EOF(5) = True Then FileClose(5) : Exit Sub
         Seek(5, 1L)
         FileGet(5, Setting) : FileClose(5)
 ErrorRoutine:    If Err.Number <> 0 Then If Err.Number = 5 Then Resume Next Else Call ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod().Name) : Resume Next
