@@ -41,7 +41,8 @@ Partial Module Module1
             RangeError = InStr(1, str_Renamed, "@.")
             DotError = InStr(1, str_Renamed, "..")
             Dim tld As String
-            tld = Mid(str_Renamed, InStr(1, str_Renamed, ".") + 1)
+            Dim tldDot As Short = InStr(atPOS + 1, str_Renamed, ".")
+            If tldDot > 0 Then tld = Mid(str_Renamed, tldDot + 1) Else tld = ""
             Dim AtPOS3 As Short
             AtPOS3 = InStr(1, str_Renamed, ".@")
             If (spacepos) Or (atPOS <= 1) Or (dotpos <= 1) Or (xVal > 1) Or (RangeError) Or (DotError) Or (Len(tld) < 2) Or (AtPOS3 > 0) Then
