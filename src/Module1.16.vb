@@ -68,7 +68,7 @@ A:
                         Next
                     End If
                     ' A single-key reload stops at the first matching line.
-                    If ReadOnlyThis <> "" Then Exit Sub
+                    If ReadOnlyThis <> "" Then b.Close() : Exit Sub
 
                 End If
             End If
@@ -84,6 +84,7 @@ A:
         Exit Sub
 B:
 
+        If b Is Nothing Then Exit Sub
         ' With BadRating 0, the failing line is skipped and reading continues.
         Select Case BadRating
             Case 0 : Resume A
@@ -120,7 +121,7 @@ B:
             If Tour.TDefinition(2) = 1 Then
                 If TheSco = -1 Then
                     Return "-1"
-                ElseIf TheSco = 100 Then
+                ElseIf TheSco = 10000 Then
                     Return "100."
                 Else
                     Return Format(Math.Round(TheSco / 100, 1), "#0.0")
@@ -152,13 +153,16 @@ B:
     ''' </summary>
     Public Sub LoadFSpic(ThePic As PictureBox, ThePath As String)
         On Error GoTo A
-        Dim fs As New FileStream(ThePath, FileMode.Open)
-        Dim bBMP As New Bitmap(fs)
+        Dim fs As New FileStream(ThePath, FileMode.Open, FileAccess.Read)
+        Dim srcBMP As New Bitmap(fs)
+        Dim bBMP As New Bitmap(srcBMP)
+        srcBMP.Dispose()
         fs.Close()
         ThePic.Image = bBMP
         GoodLoad = True
         Exit Sub
 A:      GoodLoad = False
+        If fs IsNot Nothing Then fs.Close()
         ThePic.Image = Pool.invalid.Image
     End Sub
 
