@@ -55,7 +55,7 @@ ErrorHandler: ErrorNotice(Err.Number, System.Reflection.MethodInfo.GetCurrentMet
 		FileClose(2) : FileOpen(2, GamePath & DataPath & "LocHall.hal", OpenMode.Binary, , , Len(MyHall))
 		' Binary mode creates a missing file, so on first run the file is empty and MyHall keeps
 		' whatever it already held.
-		If EOF(2) = True Then Exit Sub
+		If EOF(2) = True Then FileClose(2) : Exit Sub
 		Seek(2, 1)
 		FileGet(2, MyHall)
 		FileClose(2)
