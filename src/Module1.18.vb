@@ -276,7 +276,8 @@ L0:     FitMyPic(Pool.picHold, Pool.picWEB) : Pool.imaLogo.BackgroundImage = Poo
         MyLogo = False : Pool.imaLogo.Left = 0 : Pool.imaLogo.Top = 0
         Pool.imaLogo.Width = 234 : Pool.imaLogo.Height = 60
         GoTo L2
-L1:     CantLoadLogo = True : Pool.imaLogo.BackgroundImage = Pool.picLogo.Image
+L1:     If FS IsNot Nothing Then FS.Close()
+        CantLoadLogo = True : Pool.imaLogo.BackgroundImage = Pool.picLogo.Image
         ' Clearing HHallLogo and saving makes the next call take the empty-path branch instead of
         ' retrying the failing file.
         Pool.picWEB.Image = Nothing : MyHall.HHallLogo = "" : MyLogo = True
@@ -464,9 +465,9 @@ L2:     Pool.picNew.Visible = True : Pool.picNew.Refresh()
         ' The prefix test ignores case, so an address already starting with "MAILTO:" is not
         ' prefixed again.
         If LCase(Left(t, 7)) <> "mailto:" Then t = "mailto:" & t
-        If Subject <> "" Then t = t & "?subject=" & Subject
+        If Subject <> "" Then t = t & "?subject=" & Uri.EscapeDataString(Subject)
         ' Body is joined with "?" when there is no subject and with "&" after one.
-        If Body <> "" Then t = t & IIf(Subject = "", "?", "&") : t = t & "body=" & Body
+        If Body <> "" Then t = t & IIf(Subject = "", "?", "&") : t = t & "body=" & Uri.EscapeDataString(Body)
         Try
             ' Returns False only when the mailto link cannot be started, for instance when no mail
             ' handler is registered.
@@ -514,7 +515,7 @@ L1:     Resume L0
         For Each P In AllProc
             If P.Id <> CurProc.Id Then
                 If Reflection.Assembly.GetExecutingAssembly.Location =
-                                   CurProc.MainModule.FileName Then
+                                   P.MainModule.FileName Then
                     'Process already running
                     Return P
                 End If
