@@ -345,8 +345,8 @@ L0:
             Case "SUP"
                 ' DoTell is appended as given, after the optional manager name and email.
                 ReturnString = PubWebsite & "contactus?client=(" & MAINPOSTFIX & MAINVERSION & Trim(Str(SOFTIDV3)) & " " & strIPVersion & PostStripVersion & " " & GetOSVersion(False) & ") " & _
-                    HallFix & " / " & Trim(MyHall.HCity) & " " & Trim(MyHall.HState) & IIf(Trim(MyHall.Inquiry) <> "", "&tourmgr=" & Trim(MyHall.Inquiry), "") & IIf(Trim(MyHall.Hemail) <> "" And Trim(MyHall.Hemail) <> "tourmanager@yoursite.com", "&email=" & Trim(MyHall.Hemail), "") & _
-                     IIf(DoTell <> "", "&message=" & DoTell, "")
+                    Uri.EscapeDataString(HallFix) & " / " & Uri.EscapeDataString(Trim(MyHall.HCity)) & " " & Uri.EscapeDataString(Trim(MyHall.HState)) & IIf(Trim(MyHall.Inquiry) <> "", "&tourmgr=" & Uri.EscapeDataString(Trim(MyHall.Inquiry)), "") & IIf(Trim(MyHall.Hemail) <> "" And Trim(MyHall.Hemail) <> "tourmanager@yoursite.com", "&email=" & Uri.EscapeDataString(Trim(MyHall.Hemail)), "") & _
+                     IIf(DoTell <> "", "&message=" & Uri.EscapeDataString(DoTell), "")
 
             Case "NEW"
                 ReturnString = PubWebsite & "news?email="
@@ -434,6 +434,7 @@ L0:
 
         'Seek to Sponsor Set Record, or fall through to last set saved
         If EOF(15) Then
+            FileClose(15)
             Exit Sub
 
         Else
