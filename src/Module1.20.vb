@@ -479,6 +479,7 @@ SkipThisPositionInArray:
                 ' walking back toward index 1. Example with 16 players, six losers-side labels
                 ' (507 down to 481) and winners-side 225, 241, 249, 253, 255: the order is 225,
                 ' 241, 481, 489, 249, 497, 501, 253, 505, 507, then 255 from the tail loop.
+                If lt0 > 1 Then
                 Do
                     sx = sx + 1
                     lt = lt + 1
@@ -494,6 +495,7 @@ SkipThisPositionInArray:
                     lt = lt + 1
                     RakCol(lt, 1) = LastPosiT(lt0)
                 Loop Until lt0 = 1
+                End If
                 ' Whatever follows the last winners-side entry used above is appended in list
                 ' order. In the shown brackets the losers-side entries run out first, so WINNER is
                 ' placed last.
