@@ -26,7 +26,7 @@ Partial Module Module1
                             ' "ABC12345678.zip", ".zip" is at 12, so the length is 3 and the
                             ' result is "ABC". With fewer than eight characters before ".zip" the
                             ' length is negative, which throws and makes the result "ERROR".
-                            If Trim$(UCase$(Mid$(item.Name, 1, InStr(item.Name, ".zip") - 9))) = UCase$(SessionUser) Then
+                            If Trim$(UCase$(Mid$(item.Name, 1, InStr(UCase$(item.Name), ".ZIP") - 9))) = UCase$(SessionUser) Then
                                 FTPSdbUserStatus = item.Name
                                 FTPSLastModified = item.Modified
                                 Exit For
@@ -66,8 +66,8 @@ Partial Module Module1
                     If CompareName = "BU_" Then
                         ' Skips "BU_" and drops the eight characters before ".zip". For
                         ' "BU_ABC12345678.zip", ".zip" is at 15, so 15 - 12 = 3 and the result is
-                        ' "ABC". A negative length throws, and the result stays "XXX".
-                        If Trim$(UCase$(Mid$(item.Name, 4, InStr(item.Name, ".zip") - 12))) = UCase$(_UserName) Then
+                        ' "ABC". A name too short for that is skipped.
+                        If InStr(UCase$(item.Name), ".ZIP") >= 12 AndAlso Trim$(UCase$(Mid$(item.Name, 4, InStr(UCase$(item.Name), ".ZIP") - 12))) = UCase$(_UserName) Then
                             dtTemp = item.Modified
                             ' dtDeadline starts at Date.MinValue, so the first matching file
                             ' always wins the first test. Among equal times the earlier listed
@@ -331,7 +331,8 @@ L1:     Pool.picQRcode.Tag = 2
     Public Function ZipIPP(ByVal FileToZip As String, ByVal ZipToFile As String) As Boolean
         On Error GoTo L0
         Dim crc As New ICSharpCode.SharpZipLib.Checksum.Crc32()
-        Dim ZipStream As New ICSharpCode.SharpZipLib.Zip.ZipOutputStream(System.IO.File.Create(ZipToFile))
+        Dim ZipFileStream As System.IO.FileStream = System.IO.File.Create(ZipToFile)
+        Dim ZipStream As New ICSharpCode.SharpZipLib.Zip.ZipOutputStream(ZipFileStream)
         ' Level 9 is the maximum compression.
         ZipStream.SetLevel(9)
 
@@ -358,11 +359,22 @@ L1:     Pool.picQRcode.Tag = 2
         ZipStream.Close()
         Return True
 
-L0:     Return False
+L0:     CloseQuietly(str)
+        CloseQuietly(ZipStream)
+        CloseQuietly(ZipFileStream)
+        Return False
     End Function
 
+    Private Sub CloseQuietly(ByVal st As System.IO.Stream)
+        If st Is Nothing Then Exit Sub
+        Try
+            st.Close()
+        Catch
+        End Try
+    End Sub
+
     Public Sub unzip(ByVal filename As String, ByVal targetdir As String, Optional ByVal overwrite As Boolean = True)
-        Dim s As New ICSharpCode.SharpZipLib.Zip.ZipInputStream(System.IO.File.OpenRead(filename))
+        Using s As New ICSharpCode.SharpZipLib.Zip.ZipInputStream(System.IO.File.OpenRead(filename))
         Dim theEntry As ICSharpCode.SharpZipLib.Zip.ZipEntry = s.GetNextEntry
         Do Until theEntry Is Nothing
             Dim stream As System.IO.FileStream
@@ -385,6 +397,7 @@ L0:     Return False
             stream.Close()
             theEntry = s.GetNextEntry
         Loop
+        End Using
     End Sub
     Public Sub GetHallLogo()
         Dim TokenToUse As String
