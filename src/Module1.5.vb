@@ -363,16 +363,15 @@ ErTrap:
             Dim byteArray As Byte() = Encoding.UTF8.GetBytes(post)
             rek.ContentType = "application/x-www-form-urlencoded"
             rek.ContentLength = byteArray.Length
-            Dim dataStream As Stream = rek.GetRequestStream()
-            dataStream.Write(byteArray, 0, byteArray.Length)
-            dataStream.Close()
-            Dim response As WebResponse = rek.GetResponse()
-            dataStream = response.GetResponseStream()
-            Dim reader As New StreamReader(dataStream)
-            Dim responseFromServer As String = reader.ReadToEnd()
-            reader.Close()
-            dataStream.Close()
-            response.Close()
+            Using dataStream As Stream = rek.GetRequestStream()
+                dataStream.Write(byteArray, 0, byteArray.Length)
+            End Using
+            Dim responseFromServer As String
+            Using response As WebResponse = rek.GetResponse()
+                Using reader As New StreamReader(response.GetResponseStream())
+                    responseFromServer = reader.ReadToEnd()
+                End Using
+            End Using
             Dim SMSaddress As String = ""
             Dim MyCarrier As String = ""
             ' Defaults to "N", so a reply without the wless field counts as not wireless.
