@@ -83,6 +83,8 @@ Error2:
         Dim bm_tiny As New Bitmap(wid, hgt)
         Dim gr_tiny As Graphics = Graphics.FromImage(bm_tiny)
         gr_tiny.DrawImage(bm_source, 0, 0, wid + 1, hgt + 1)
+        gr_tiny.Dispose()
+        bm_source.Dispose()
 
         ' Display the result.
         MyImage = bm_tiny
@@ -112,7 +114,10 @@ Error2:
             Path0 = GamePath & MediaPath
             ' RESIZE AUTOMATIC (TOUR)
             Dim bm_source As New Bitmap(objImage)
+            objImage.Dispose()
+            Dim bm_copy As Bitmap = bm_source
             ZoomDown(bm_source, 1)
+            bm_copy.Dispose()
             objImage = CType(bm_source, Image)
         Else
             FileName = MAINPOSTFIX & MAINVERSION & SOFTIDV3 & "IPSS.jpg"
