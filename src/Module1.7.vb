@@ -102,15 +102,21 @@ others:
         ' The date is the first field minus its last four characters, e.g. "452101430" gives
         ' 45210.
         MatchD = Val(Mid(t(0), 1, Len(t(0)) - 4))
-        ' A single record with a date part below 5000 stops the whole run before anything is
-        ' written.
+        ' A first record with a date part below 5000 stops the whole run before anything is
+        ' written; a later one is removed as corrupted.
         If MatchD < 5000 Then
+            If OldestRecord <> 0 Then
+                MyList.RemoveAt(i)
+                totallines -= 1
+                NumbadLines += 1
+                GoTo NextLine
+            End If
             If ForBackup Then Exit Sub
             RC = MsgBox("Your ELO log file has no record yet.  Aborting.", MsgBoxStyle.OkOnly, GameName)
             Exit Sub
         Else
             ' Only the first valid record sets OldestRecord.
-            If OldestRecord = 0 Then OldestRecord = MatchD
+            If OldestRecord = 0 And (ForBackup Or PoolUploadMenu) Then OldestRecord = MatchD
         End If
 
 
@@ -343,9 +349,8 @@ problem:
         tmpline = strReader.ReadLine()
         tmpline = strReader.ReadLine()  ' throw away first line of log, header line
 
-        ' Comparing a string with Nothing treats an empty string as equal, so a blank line also
-        ' ends the search.
-        While tmpline <> Nothing
+        ' The search ends only at the end of the log; a blank line is skipped.
+        While tmpline IsNot Nothing
             t = Split(tmpline, ",")
             Try
                 If t(22) = TheTid Then
