@@ -186,7 +186,7 @@ Partial Module Module1
                 'Round robin, cost is PER MATCH
                 HTMLmore = HTMLmore & PRD(3) & IIf(Tour.TentryFee = 0, "No Entry Fee", "Entry Fee per MATCH: " & Format(Tour.TentryFee, "###0.00")) & IIf(Tour.TgreenFee > 0, " - Green Fee per MATCH: : " & Format(Tour.TgreenFee, "###0.00"), "") & PRF(3)
                 If (Tour.Tpro And Tour.TProFee > 0) Or (Tour.TlastUpload = 1) Then 'Show ProPrice only in Pro games
-                    HTMLmore = HTMLmore & PRD(3) & IIf(Tour.Tpro And Tour.TProFee > 0, "Skill " & Trim(WRating(Tour.TProCutOut)) & " and up add " & Format(Tour.TProFee, "###0.00"), "") & " per MATCH" & IIf(Tour.TlastUpload = 1, " - Male player add " & Format(Tour.TProFee, "###0.00"), "") & " per MATCH" & PRF(3)
+                    HTMLmore = HTMLmore & PRD(3) & IIf(Tour.Tpro And Tour.TProFee > 0, "Skill " & Trim(WRating(Tour.TProCutOut)) & " and up add " & Format(Tour.TProFee, "###0.00") & " per MATCH", "") & IIf(Tour.TlastUpload = 1, " - Male player add " & Format(Tour.TProFee, "###0.00") & " per MATCH", "") & PRF(3)
                 End If
             End If
             HTMLmore = HTMLmore & PRD(3) & PRF(3) 'End of tournament
