@@ -44,9 +44,11 @@ Partial Module Module1
         Dim rc2 As Short
         Dim failures As Short = 0
         Dim regTitleFilters As New Regex("\(.*\)")
+        Dim inImport As Boolean = False
 
         ' Closing first frees file numbers 3 and 1 in case an earlier run left them open.
         FileClose(3)
+        System.IO.File.Delete(GamePath & CSVimportPath & "CSVplayer.ipp")
         FileOpen(3, GamePath & CSVimportPath & "CSVplayer.ipp", OpenMode.Random, OpenAccess.Default, OpenShare.Shared, Len(PlayMan))
         FileClose(1)
         FileOpen(1, GamePath & CSVimportPath & "CSVplayerToclean.ipp", OpenMode.Random, OpenAccess.Default, OpenShare.Shared, Len(PlayMan))
@@ -78,6 +80,7 @@ Partial Module Module1
             currentRow = rF.ReadFields()
         End If
 
+        inImport = True
         Do While Not rF.EndOfData
             currentRow = rF.ReadFields()
             If genderFirst = -1 Then
@@ -150,7 +153,7 @@ Partial Module Module1
                 PlayM.NumRec = LongNameFirstRelease
             Else
                 PlayM.WagerIDinfo = StrDup(20, " ")
-                PlayM.FullName = readFirstName
+                PlayM.FullName = readFullName
                 PlayM.NumRec = 0
             End If
             If nickFirst <> -1 AndAlso Trim(currentRow(nickFirst)) <> "" Then
@@ -326,11 +329,12 @@ duplicateAlias:
             recnum += 1
 skipout:
         Loop
+        inImport = False
         FileClose(3)
         ' The file is reopened to check the finished file. This check compares aliases exactly,
         ' including case and padding, unlike the import check.
         FileOpen(3, GamePath & CSVimportPath & "CSVplayer.ipp", OpenMode.Random, OpenAccess.Default, OpenShare.Shared, Len(PlayMan))
-        Dim fullNames(5000) As String
+        Dim fullNames(CInt(LOF(3) \ Len(PlayMan)) + 1) As String
         Dim dupes As Boolean = False
         recnumMoving = 0
         Seek(3, 1)
@@ -368,6 +372,12 @@ errorhandler:
         ' continues with the next one.
         ResultLogString = ResultLogString & "Reading line " & recnum - 1 & " Error:" & Err.Number & " " & Err.Description & " in " & MethodBase.GetCurrentMethod().Name
         failures += 1
+        If Not inImport Then
+            If rF IsNot Nothing Then rF.Close()
+            FileClose(1)
+            FileClose(3)
+            Exit Sub
+        End If
         Resume skipout 'end error handler
 
     End Sub
