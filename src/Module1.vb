@@ -175,7 +175,7 @@ Partial Module Module1
     ''' Windows can refuse this call when the calling process is not in the foreground; it then
     ''' flashes the taskbar button instead of switching.
     ''' </summary>
-    Public Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Long
+    Public Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Integer) As Integer
     ''' <summary>
     ''' The return says whether the window was visible before the call, not whether the call worked.
     ''' </summary>
@@ -184,12 +184,12 @@ Partial Module Module1
     ''' True while the window is minimized; OpenIcon below restores such a window and activates it.
     ''' </summary>
     Public Declare Function IsIconic Lib "user32" (ByVal hwnd As Integer) As Boolean
-    Public Declare Function OpenIcon Lib "user32" (ByVal hwnd As Long) As Long
+    Public Declare Function OpenIcon Lib "user32" (ByVal hwnd As Integer) As Integer
     ''' <summary>
     ''' Also ANSI-marshalled, matching HtmlHelpA. Passing HH_DISPLAY_TOC as wCommand opens the help
     ''' file on its contents tab.
     ''' </summary>
-    Public Declare Function HTMLHelp_BaseCall Lib "hhctrl.ocx" Alias "HtmlHelpA" (ByVal hWnd As Integer, ByVal lpHelpFile As String, ByVal wCommand As Long, ByVal dwData As Long) As Long
+    Public Declare Function HTMLHelp_BaseCall Lib "hhctrl.ocx" Alias "HtmlHelpA" (ByVal hWnd As Integer, ByVal lpHelpFile As String, ByVal wCommand As Integer, ByVal dwData As Integer) As Integer
     ''' <summary>
     ''' The S suffix makes the literal a Short, matching the declared type.
     ''' </summary>
