@@ -999,11 +999,11 @@ Partial Module Module2
                 PAlign = PAlign - BRwidth + Bcramp
                 playY = PosXY(259, 2)
                 For y = 417 To 448 Step 1
-                    PosXY(y, 1) = PAlign
-                    PosXY(y, 2) = playY
                     If y = 448 Then
                         If Tour.TDefinition(7) = 1 Then playY = PosXY(504, 2)
                     End If
+                    PosXY(y, 1) = PAlign
+                    PosXY(y, 2) = playY
 
                     e.Graphics.DrawRectangle(Pens.DarkOrange, PAlign, playY, BRwidth, BRHeight)
                     rectRoot = New RectangleF(PAlign + 1, playY + 1, BRwidth - 2, BRHeight - 2)
