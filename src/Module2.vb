@@ -295,7 +295,7 @@ ErrorHandler:
             If Tour.TRaceArr(3, 1) = 0 Then
                 TWork = ""
                 Return TWork
-            ElseIf Tour.TRaceArr(3, 1) = 0 AndAlso Tour.TRaceArr(3, 2) = 0 Then
+            ElseIf Tour.TRaceArr(3, 1) = 1 AndAlso Tour.TRaceArr(3, 2) = 0 Then
                 TWork = ""
                 Return TWork
             End If
