@@ -242,7 +242,7 @@ CatchIt:
         Bmp = New System.Drawing.Bitmap(System.Drawing.Image.FromStream(FS)) : FS.Close()
         ' Whatever format was loaded is re-encoded as JPEG before the Base64 conversion.
         Bmp.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
-        ImageData = ms.Length + 1
+        ImageData = ms.Length
         ReDim byteImage(CInt(ImageData - 1))
         ms.Position = 0
         ms.Read(byteImage, 0, CInt(ms.Length))
@@ -252,6 +252,7 @@ CatchIt:
         Bmp.Dispose() : Exit Sub
 ' On failure the banner is deselected and its prep index zeroed, so the caller will not upload it.
 CatchIt:
+        If FS IsNot Nothing Then FS.Close()
         RC = MsgBox("Unable to load banner " & lblBanLoc(BannerIndex).Text & ".  Please try to reload the banner and try again.", 0 + 0, GameName)
         AbortTrying = True
         If Ban12 = 1 Then ImBanner1 = "" : BannerPrep1 = 0 Else ImBanner2 = "" : BannerPrep2 = 0
@@ -393,6 +394,7 @@ CatchIt: ErrorNotice(Err.Number, System.Reflection.MethodInfo.GetCurrentMethod.N
         Call SetArrowUp()
         Exit Sub
 CatchIt:
+        If FS IsNot Nothing Then FS.Close()
         If Err.Number <> 32755 And Err.Number <> 0 Then
             RC = MsgBox("Error loading your image.  Please ensure that format is of .BMP .GIF or .JPG, and that the image is available.", 0 + 0, GameName)
             ' The path is kept with ERROR in front, so rotation and upload skip it while its name
@@ -436,14 +438,20 @@ ProblemHere:
         If InStr(Setting.RemPass, "(" & Trim(Str(GoPic)) & ")") Then Setting.RemPass = Setting.RemPass.Replace("(", "") : Setting.RemPass = Setting.RemPass.Replace(")", "")
         Newset.StringVar(GoPic + 20) = ""
         txtURL1.Text = "" : txtURL1.Visible = False
-        ' Error trapping starts only here. If the file cannot be deleted, the jump skips the rest,
-        ' so the slot keeps its path and the icons are not refreshed.
+        ' Error trapping starts only here. If the file cannot be deleted, a message names it and
+        ' the slot is still cleared and the icons refreshed.
         On Error GoTo CatchIt
         If IO.File.Exists(Setting.Banner(GoPic)) Then Kill(Setting.Banner(GoPic))
         Setting.Banner(GoPic) = ""
         Call ClearPic(GoPic)
         Call SetArrowUp()
 CatchIt:
+        If Err.Number <> 0 Then
+            RC = MsgBox("Unable to delete the file " & Setting.Banner(GoPic) & ".", 0 + 0, GameName)
+            Setting.Banner(GoPic) = ""
+            Call ClearPic(GoPic)
+            Call SetArrowUp()
+        End If
     End Sub
     Private Sub ClearPic(ByVal x As Integer)
         imaBan.Left = 0 : imaBan.Top = 0 : imaBan.Width = 234 : imaBan.Height = 60 : imaBan.BackgroundImage = Nothing
@@ -601,6 +609,7 @@ CatchIt:
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        Dim Wrapped As Boolean = False
         Counter = (Counter + 1)
 Jump3:
         If Counter > 20 Then Counter = 1
@@ -608,10 +617,13 @@ Jump3:
             Counter = (Counter + 1)
             GoTo Jump3
         End If
-        ' An empty slot sends the rotation back to slot 1, so only the banners before the first
-        ' gap rotate. Slots after a gap are never shown here. Slots marked ERROR are stepped over
-        ' instead.
-        If Trim(Setting.Banner(Counter)) = "" Then Counter = 1 : GoTo Jump3
+        ' An empty slot sends the rotation back to slot 1, and from there past any empty slots to
+        ' the first usable one, so only the banners before the next gap rotate. Slots after a gap
+        ' are never shown here. Slots marked ERROR are stepped over instead.
+        If Trim(Setting.Banner(Counter)) = "" Then
+            If Wrapped Then Counter = Counter + 1 Else Counter = 1 : Wrapped = True
+            GoTo Jump3
+        End If
         ' With the blank option on, each banner takes two ticks: a 500 ms black gap, then the
         ' image for the full delay. Counter is stepped back during the gap so the next tick lands
         ' on the same slot. With a 5 second delay each banner shows for 5 s and is followed by 0.5
