@@ -136,7 +136,7 @@ Partial Public Class RRsheet
                     ' positions when the numbers are short.
                     Daytime = "Daytime: " & TheWNumber.PadRight(26, CChar(" ")) & " Cell: " & TheHContact.PadRight(15, CChar(" ")) & " " & Trim(PlayM.Email)
                 Else
-                    Daytime = ("Daytime: " & TheWNumber & " Ext:" & TheWExtension).PadRight(26, CChar(" ")) & " Cell: " & _
+                    Daytime = "Daytime: " & (TheWNumber & " Ext:" & TheWExtension).PadRight(26, CChar(" ")) & " Cell: " & _
                                                     TheHContact.PadRight(15, CChar(" ")) & " " & Trim(PlayM.Email)
                 End If
             Else
