@@ -452,6 +452,9 @@ oops:
                                 RC = CShort(MsgBox("The " & GameApparatus & " LOCK is only enable when the ""Split Sessions"" is active for the round.", MsgBoxStyle.OkOnly, GameName))
                                 GoTo ExitSub
                             End If
+                            If Trim(CStr(DG1.Rows(DG1.CurrentCell.RowIndex).Cells(ColSLock).Value)) = "" Then
+                                GoTo ExitSub
+                            End If
                             ' Confirmation is asked only before unlocking. Locking happens at
                             ' once.
                             If TourRR.TableLock(RoundInPlay) Then
@@ -549,6 +552,7 @@ oops:
 
     Private Sub LabRound_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles labRound.Click
         labHeaderInfo.Visible = True
+        If LastSheetOpen = "ROUND" Then Call RegisterAction()
         DGLoadSettings()
 
     End Sub
