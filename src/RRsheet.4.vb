@@ -450,8 +450,8 @@ ExitSub:
             RC = MsgBox("The lowest setting allowed for " & Chr(34) & "Minimum AVG" & Chr(34) _
                         & " is 2.  Setting to 2...",
                         MsgBoxStyle.OkOnly, GameName)
-            ' Setting the box to "2" raises txtMinCAVG_TextChanged, but 2 is not below 2, so no
-            ' second message appears.
+            ' Setting the box to "2" does not raise txtMinCAVG_Leave, which runs only when
+            ' the box loses focus, so no second message appears.
             txtMinCAVG.Text = "2"
         End If
 
@@ -495,12 +495,12 @@ ExitSub:
         End If
     End Sub
 
-    Private Sub txtNewAVG_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _
-                    Handles txtNewAVG.TextChanged
+    Private Sub txtNewAVG_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+                    Handles txtNewAVG.Leave
 
         ' Unlike LogSettings, this lets an empty box through so the user can clear it and retype.
-        ' The empty case is caught when LogSettings runs. Assigning "2" raises this handler again,
-        ' and it stops because 2 is not below 2.
+        ' The empty case is caught when LogSettings runs. This runs when the box loses focus, so
+        ' a partly typed value is not checked.
         If LoadingRRsheet = False AndAlso (Trim(txtNewAVG.Text) <> "" _
                                        And Val(txtNewAVG.Text) < 2) Then
             RC = MsgBox("The lowest setting allowed for " & Chr(34) & "FF & New AVG" & Chr(34) _
@@ -510,8 +510,8 @@ ExitSub:
         End If
     End Sub
 
-    Private Sub txtMinCAVG_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _
-                    Handles txtMinCAVG.TextChanged
+    Private Sub txtMinCAVG_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+                    Handles txtMinCAVG.Leave
 
         If LoadingRRsheet = False AndAlso (Trim(txtMinCAVG.Text) <> "" _
                                        And Val(txtMinCAVG.Text) < 2) Then
