@@ -38,6 +38,7 @@ Partial Public Class RRsheet
             strTextY = strTextY & "</TR>"
         Next
 
+        strTextY = strTextY & "</TABLE>"
         DG1STATtoHTML = strTextY
 
         Exit Function
@@ -82,7 +83,7 @@ ErrorHandler:
             strTextY = strTextY & "<TR>"
             For cx = 0 To DG1.ColumnCount - 1
                 If cx <> 1 Then
-                    strTextY = strTextY + "<TD align='center'><font size='1'>" & Trim(DG1.Rows(rx).Cells(cx).Value.ToString) & "</FONT></TD>"
+                    strTextY = strTextY + "<TD align='center'><font size='1'>" & Trim(Convert.ToString(DG1.Rows(rx).Cells(cx).Value)) & "</FONT></TD>"
                 End If
             Next
             strTextY = strTextY & "</TR>"
@@ -122,7 +123,7 @@ ErrorHandler:
         For rx = 0 To DG1.RowCount - 1
             strTextY = strTextY & "<TR>"
             For cx = 1 To DG1.ColumnCount - 1
-                strTextY = strTextY + "<TD align='center'><font size='1'>" & Trim(DG1.Rows(rx).Cells(cx).Value.ToString) & "</FONT></TD>"
+                strTextY = strTextY + "<TD align='center'><font size='1'>" & Trim(Convert.ToString(DG1.Rows(rx).Cells(cx).Value)) & "</FONT></TD>"
             Next
             strTextY = strTextY & "</TR>"
         Next
@@ -220,6 +221,7 @@ ProcError1:
         Dim WorkWith As Bitmap = Nothing
 
         fsIMG = New System.IO.FileStream(FilePath, IO.FileMode.Open, IO.FileAccess.Read)
+        Try
 
         Using bmpTemp As New Bitmap(fsIMG)
 
@@ -235,9 +237,11 @@ ProcError1:
             End Using
         End Using
 
-        ' Closing only after the copy is done is what frees the file. The returned bitmap no
-        ' longer reads from the stream.
-        fsIMG.Close()
+        Finally
+            ' Closing only after the copy is done is what frees the file. The returned bitmap no
+            ' longer reads from the stream.
+            fsIMG.Close()
+        End Try
         Return WorkWith
     End Function
 
