@@ -101,7 +101,7 @@ Partial Public Class RRsheet
         chkSportsmanship.Checked = TourRR.TPointsSysRateSPHP
         chkFirstRoundAVG.Checked = TourRR.TPointsSysNoAVGonFirst
         chkPaymentReceipt.Checked = TourRR.TPointsSysCtrlPayment
-        ckZOOM.Checked = Trim(TourRR.TRobinName(2) = "ZOOM")
+        ckZOOM.Checked = (Trim(TourRR.TRobinName(2)) = "ZOOM")
         ' NumericUpDown.Value throws when the stored value is outside the control's Minimum and
         ' Maximum; the error handler then reports it and the control keeps its previous value.
         NUDfirst.Value = TourRR.TPointsSysFIRSTpoints
