@@ -15,6 +15,7 @@ Public Class ReachUs
         On Error GoTo L1
 
         Dim ERS, CODEY As String
+        Dim Retried As Boolean
 
         ERS = ""
         ' Only the first apostrophe is removed, so "O'Neil's Hall" becomes "ONeil's Hall".
@@ -26,15 +27,17 @@ Public Class ReachUs
         ERS = Trim(ERS)
 
 L0:
-        CODEY = "www.helpdesk.example/support.php?client=(" & MAINVERSION & Trim(Str(SOFTIDV3)) & " " & GetOsVersion() & ") " & ERS & " / "
+        CODEY = "www.helpdesk.example/support.php?client=" & Uri.EscapeDataString("(" & MAINVERSION & Trim(Str(SOFTIDV3)) & " " & GetOsVersion() & ") " & ERS & " / ")
         ' The e-mail is added only when it is set and differs from the default placeholder
         ' address.
-        CODEY = CODEY & Trim(MyHall.HCity) & " " & Trim(MyHall.HState) & IIf(Trim(MyHall.Inquiry) <> "", "&tourmgr=" & Trim(MyHall.Inquiry), "") & IIf(Trim(MyHall.Hemail) <> "" And Trim(MyHall.Hemail) <> "tourmanager@yoursite.com", "&email=" & Trim(MyHall.Hemail), "")
+        CODEY = CODEY & Uri.EscapeDataString(Trim(MyHall.HCity) & " " & Trim(MyHall.HState)) & IIf(Trim(MyHall.Inquiry) <> "", "&tourmgr=" & Uri.EscapeDataString(Trim(MyHall.Inquiry)), "") & IIf(Trim(MyHall.Hemail) <> "" And Trim(MyHall.Hemail) <> "tourmanager@yoursite.com", "&email=" & Uri.EscapeDataString(Trim(MyHall.Hemail)), "")
 
         RunShellExecute("open", CODEY, 0, 0, vbNormalFocus)
         Exit Sub
-' Any error above falls back to the trimmed raw hall name, and the link is still built.
+' The first error above falls back to the trimmed raw hall name, and the link is built once more.
 L1:
+        If Retried Then Exit Sub
+        Retried = True
         ERS = Trim(MyHall.Hall)
         Resume L0
     End Sub
