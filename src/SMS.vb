@@ -392,6 +392,8 @@ ErrorHandler:
 		' The published organization must belong to the signed-in user.
 		If Trim(MyHall.UserLink) <> SessionUser Then
 			RC = MsgBox("You must ""Publish"" your ""Organization Info"" in order to send text-message.  To do so go to menu ""Setup""-""Organization Info..."", fill all required field and hit ""Publish Info"".",  , GameName)
+			labSend.Cursor = System.Windows.Forms.Cursors.Hand
+			labSend.ForeColor = ButOnColor
 			GoTo SendEndTag
         End If
         ' This is cleaned before the message is built, so any "&" goes out as "and".
