@@ -350,9 +350,12 @@ ErrorHandler:
             If fname Is Nothing Then Exit Sub
 
             Try
-                Dim fStream As New System.IO.FileStream(fname, IO.FileMode.Open, IO.FileAccess.Read) 'Load file to file stream
-                Dim bm As Bitmap = New Bitmap(fStream)   'Read file stream to bitmap for actual size
-                fStream.Close()
+                Dim bm As Bitmap
+                Using fStream As New System.IO.FileStream(fname, IO.FileMode.Open, IO.FileAccess.Read) 'Load file to file stream
+                    Using srcBm As New Bitmap(fStream)   'Read file stream to bitmap for actual size
+                        bm = New Bitmap(srcBm)
+                    End Using
+                End Using
                 CropBitmap.Image = bm
 
                 lblPicSize.Text = "2000"
@@ -398,6 +401,7 @@ ErrorHandler:
             bm_dest = New Bitmap(CInt(bm_source.Width * dble), CInt(bm_source.Height * dble))
             Dim gr_dest As Graphics = Graphics.FromImage(bm_dest)
             gr_dest.DrawImage(bm_source, 0, 0, bm_dest.Width + i, bm_dest.Height + i)
+            gr_dest.Dispose()
             Me.picPLay.Image = bm_dest
             ' Set only on the shrink path. ZoomMe leaves it unchanged.
             tempCnt = True
@@ -431,6 +435,7 @@ ErrorHandler:
             bm_dest = New Bitmap(CInt(bm_source.Width * dble), CInt(bm_source.Height * dble))
             Dim gr_dest As Graphics = Graphics.FromImage(bm_dest)
             gr_dest.DrawImage(bm_source, 0, 0, bm_dest.Width + i, bm_dest.Height + i)
+            gr_dest.Dispose()
             Me.picPLay.Image = bm_dest
             ' After this the crop box shows the scaled bitmap, not the file as loaded.
             Me.CropBitmap.Image = Me.picPLay.Image
