@@ -234,10 +234,9 @@ Partial Public Class SQLdata
 
                                     If Trim(Tour.TPlayName(X)) = Trim(Me.txtNickName.Text) Then Tour.IsSQLplayer(X) = ProMe
                                 Else
-                                    ' This loop treats occupied slots as packed from slot 1 and
-                                    ' stops at the first slot whose Tsex is 0. The name and skill
-                                    ' loop above checks all 64 slots.
-                                    Exit For
+                                    ' Slots whose Tsex is 0 are skipped, so this loop checks all
+                                    ' 64 slots like the name and skill loop above.
+                                    Continue For
                                 End If
                             Next
 
@@ -415,8 +414,8 @@ L3:
                     'second drop 4th name
                     CapMe = Mid(CapMe, 1, 7) & " " & Mid(CapMe, InStr(8, CapMe, " ") + 1, 4)
                 Else
-                    'drop last initial
-                    CapMe = ""
+                    'keep the first 12 characters
+                    CapMe = Mid(CapMe, 1, 12)
                 End If
             End If
         End If
