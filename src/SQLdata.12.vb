@@ -16,7 +16,7 @@ Partial Public Class SQLdata
             ' Leaves before the reserved and banned checks, which run again on the next Leave.
             Exit Sub
         End If
-        Select Case UCase(txtNickName.Text)
+        Select Case Trim(UCase(txtNickName.Text))
             Case "CANCELLED", "KNOCKOUT", "KNOCK OUT", "MY TEAMS", "ALIAS", "GUEST", "POOL SHARK", "POOLSHARK", "BUDTOUR", "WALK-OVER", "BYE", "OPEN SPOT"
                 RC = MsgBox("Alias """ & Trim(txtNickName.Text) & """ is reserved.", vbOKOnly, GameName)
                 ToAliasField = True
@@ -466,6 +466,7 @@ ErrorGoTo:
                                 chkTemp.Checked = False
                                 SkipCode = False
                                 Me.Cursor = Cursors.Default
+                                FileClose(4)
                                 Exit Sub
                             End If
                         Next I
