@@ -303,11 +303,11 @@ PROC_ERR:
                 Me.txtED.Text = MaxBPOOLticket
             End If
             ' Sums paid tickets plus the participation count held in characters 26 to 30 of
-            ' TWagerCity, over every occupied slot including this player.
+            ' TWagerCity, over every occupied slot. This player's old paid count is left out.
             Dim TTick As Short = 0
             For i As Short = 1 To 128
                 If Tour.Tsex(i) > 0 Then
-                    TTick += (Tour.TBreakBought(i) + Val(Mid(Tour.TWagerCity(i), 26, 5)))
+                    TTick += (IIf(i = PanCardLine, 0, Tour.TBreakBought(i)) + Val(Mid(Tour.TWagerCity(i), 26, 5)))
                 End If
             Next i
             If Val(Me.txtED.Text) + TTick > 2500 Then
