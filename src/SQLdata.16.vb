@@ -206,6 +206,7 @@ NEXTTEAM:
                 FileGet(4, PlayM, SR)
             End If
 
+            GenderSTR = ""
             If PlayM.Male = True Then
                 GenderSTR = "Male"
             ElseIf PlayM.Female = True Then
@@ -220,7 +221,7 @@ NEXTTEAM:
             If LoadedParametersOK = False Then
                 g = "?"
             Else
-                If InStr(SMSserving, Trim(PlayM.Country)) Then
+                If Trim(PlayM.Country) <> "" AndAlso InStr(SMSserving, Trim(PlayM.Country)) > 0 Then
                     g = "Yes"
                 Else
                     g = "No"
