@@ -358,10 +358,12 @@ Partial Public Class SQLdata
         ' The record number must be within the file and the stored alias must match the
         ' tournament's alias, or no members are read.
         If Tour.TPlayNameMainID(Mseq) > HowManyRecordInDatabase Then
+            If Not LeaveOpen Then FileClose(4)
             Return StrDup(40, " ") & "* Not able to retrieve team member from database in " & GamePath & DataPath & "player.ipp" & vbCrLf
         End If
         FileGet(4, PlayM, Tour.TPlayNameMainID(Mseq))
         If Trim(PlayM.NickName) <> Tour.TPlayName(Mseq) Then
+            If Not LeaveOpen Then FileClose(4)
             Return StrDup(40, " ") & "* Not able to retrieve team member from database in " & GamePath & DataPath & "player.ipp" & vbCrLf
         End If
 
@@ -415,6 +417,7 @@ Partial Public Class SQLdata
         If Not LeaveOpen Then FileClose(4)
         Return Actual & vbCrLf
 Ohnooo:
+        If Not LeaveOpen Then FileClose(4)
         Return "        * Error retrieving team member" & vbCrLf
 
     End Function
