@@ -51,6 +51,7 @@ Partial Public Class SQLdata
         ' The team record is written back to the record number it was read from, so adding or
         ' removing a member is saved to disk at once.
         FilePut(4, PlayM, TeamEdit) 'PlayM
+        FileClose(4)
         ' A count of 0 or 1 both read "member".
         lblMemberCount.Text = CStr(n) & IIf(n > 1, " members", " member")
         RTMFT(PlayM.Street)
