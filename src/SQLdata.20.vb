@@ -19,7 +19,7 @@ Partial Public Class SQLdata
             SDGV.FirstDisplayedScrollingRowIndex += 1
         End If
         If e.Delta > 0 Then
-            If Not SDGV.FirstDisplayedScrollingRowIndex = 0 Then SDGV.FirstDisplayedScrollingRowIndex -= 1
+            If SDGV.FirstDisplayedScrollingRowIndex > 0 Then SDGV.FirstDisplayedScrollingRowIndex -= 1
         End If
     End Sub
 
