@@ -39,7 +39,7 @@ Partial Public Class SQLdata
         CopyRec.CHKTM = chkTeam.Checked
         ' Street is captured only for non-team records. For a team record, CopyRec.Street keeps
         ' whatever an earlier copy left in it.
-        If CopyRec.CHKTM = False Then CopyRec.Street = Trim(txtStreet.Text)
+        If CopyRec.CHKTM = False Then CopyRec.Street = Trim(txtStreet.Text) Else CopyRec.Street = ""
         CopyRec.City = Trim(txtCity.Text)
         CopyRec.SKA = cmbSkill.SelectedIndex
         CopyRec.SKB = cmbSkillB.SelectedIndex
@@ -165,6 +165,7 @@ Partial Public Class SQLdata
             FileCopy(fname, toname)
         End If
 
+MirrorDone:
         Stp = 5
 
 
@@ -217,11 +218,18 @@ ErrorHandler:
                 RC = MsgBox("An error occurred, reverting to local database. (Error:" & Stp.ToString & ")", , GameName)
 
             Case 5
+                ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod().Name)
+                FileClose(3) : FileClose(4)
+                If File.Exists(GamePath & DataPath & "player.ipp") = False AndAlso File.Exists(GamePath & DataPath & myNow & "_player.ipp") Then
+                    Rename(GamePath & DataPath & myNow & "_player.ipp", GamePath & DataPath & "player.ipp")
+                End If
 
 
             ' At this point the local database is already replaced, so only the core-path mirror
             ' is incomplete.
             Case 3
+                RC = MsgBox("The database was retrieved, but it could not be copied to " & CoreGamePath & DataPath & " (Error:" & Stp.ToString & ")", , GameName)
+                Resume MirrorDone
 
             Case Else
                 ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod().Name)
