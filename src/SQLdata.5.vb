@@ -221,6 +221,10 @@ ErrorHandler:
             Restart3()
         Else
             ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod.Name)
+            labGetDatabase.Enabled = True
+            BusyShuffling = False
+            frmWait.Dispose()
+            Cursor = Cursors.Default
         End If
     End Sub
 
@@ -326,11 +330,14 @@ ErrorHandler:
             Rq.KeepAlive = False
             ' Timeout is in milliseconds, so the listing waits at most 10 seconds.
             Rq.Timeout = 10000
-            Dim LS As IO.Stream = CType(Rq.GetResponse(), Net.FtpWebResponse).GetResponseStream
+            Dim Resp As Net.FtpWebResponse = CType(Rq.GetResponse(), Net.FtpWebResponse)
+            Dim LS As IO.Stream = Resp.GetResponseStream
             Dim ReadList As New IO.StreamReader(LS)
             ' The listing is split on CR only, so any LF left at the start of an entry is stripped
             ' below before the name is parsed.
             Dim DirectoryList() As String = ReadList.ReadToEnd().Split(Chr(13))
+            ReadList.Close()
+            Resp.Close()
             For l As Integer = 0 To DirectoryList.Length - 1
                 If InStr(UCase(DirectoryList(l)), ".ZIP") Then
                     DirectoryList(l) = Replace(DirectoryList(l), Chr(10), "")
