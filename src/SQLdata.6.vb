@@ -304,6 +304,8 @@ ErrorHandler:  ' Error-handling routine.
             RefreshGrid("", False, False)
             RC = MsgBox(IIf(NotUsed > 0, NotUsed & " NULL record(s) were removed and ", "") & Used & " unused record" & IIf(Used > 1, "s were", " was") & " removed from your database." & vbCrLf & vbCrLf & "(Your original database file has been saved as " & QT & "playerBU.ipp" & QT & ".)", vbOKOnly, gamename)
         Catch
+            FileClose(Fil3)
+            If IO.File.Exists(GamePath & DataPath & "player.ipp") AndAlso IO.File.Exists(GamePath & DataPath & "abcdef.ipp") Then Kill(GamePath & DataPath & "abcdef.ipp")
             RC = MsgBox("Error compacting file", vbOKOnly, gamename)
         End Try
     End Sub
