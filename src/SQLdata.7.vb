@@ -8,6 +8,7 @@ Partial Public Class SQLdata
 
     Private Sub SQLdata_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo error1
+        Dim PastLock1 As Boolean = False
         PasteInfoToolStripMenuItem.Text = "Paste Contact Info"
         If LongName Then
             labSingle.Top = 347
@@ -85,6 +86,7 @@ Partial Public Class SQLdata
             Top = frmtour.Top
         Else
 Lock1:
+            PastLock1 = True
             ' SQLX = 0 means no position has been kept yet. The form is centred across and set one
             ' third down. For example, PrimeWidth 1920 and Width 1000 give SQLX 460; PrimeHeight
             ' 1080 and Height 600 give SQLY 160.
@@ -248,13 +250,21 @@ Lock1:
 
         Exit Sub
 error1:
-        If Err.Number = 91 Then
-            ' Error 91 (object variable not set) raised anywhere above, including from frmtour in
+        If Err.Number = 91 And Not PastLock1 Then
+            ' Error 91 (object variable not set) raised before Lock1, including from frmtour in
             ' the IsTourUp branch, resumes here at Lock1. The form is then placed at the saved or
-            ' centred position and loading carries on. Any other error ends Load at the failing
-            ' step, so the steps after it do not run.
+            ' centred position and loading carries on. Any other error is reported and ends Load
+            ' at the failing step, with the wait state cleared and the form shown.
             Resume Lock1
         End If
+        ErrorNotice(Err.Number, "SQL Load")
+        SQLloading = False
+        Pool.lblWAIT.Visible = False
+        Pool.lblWAIT.ForeColor = Color.FromArgb(255, 128, 0)
+        Pool.lblWAIT.Text = "Please Wait..."
+        Pool.Cursor = Cursors.Default
+        Me.Cursor = Cursors.Default
+        Visible = True
     End Sub
     Public Sub UpdateCMBskill()
         ' Index 0 is a caption row, so index n maps to WRating(n) for n from 1 to 10, and index 0
@@ -465,7 +475,7 @@ error1:
             lblCount.Text = "0 Record(s)"
             ' No message is shown when the search comes from the menu.
             If SearchFromMenu = 0 Then
-                If dex = "My Teams" Then
+                If UCase(dex) = "MY TEAMS" Then
                     RC = MsgBox("No Teams were found, verify your search criteria and try again.", vbOKOnly, GameName)
                 Else
                     RC = MsgBox(IIf(radAlias.Checked, "Alias ", "Player ") & dex & " was not found, verify your search criteria and try again.", vbOKOnly, GameName)
