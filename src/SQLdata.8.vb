@@ -221,7 +221,6 @@ SKIPLEFT:
         If LongName Then
             If chkTeam.Checked Then
                 If txtGivenName.Text <> "" Then
-                    txtNickName.Text = ""
                     RC = MsgBox("Do not use ""First Name"" field for TEAM record.  Correcting...", 0, GameName)
                     If Trim(txtName.Text) <> "" Then
                         Citrix = txtGivenName.Text & " " & Trim(txtName.Text)
