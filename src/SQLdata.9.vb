@@ -210,6 +210,7 @@ BadCap: ErrorNotice(Err.Number, "CapIt")
         ' falling to entry 0 is handled as whatever that entry is.
         If cmbCountry.Text = "United States" Then
             cmbState.Visible = True
+            cmbState.TabStop = True
             cmbProvince.Visible = False
             cmbProvince.TabStop = False
             txtStateProv.Text = ""
