@@ -314,7 +314,7 @@ Public Class SearchClass
 
             SQlcommand.CommandText = Selectquery
 
-            Dim reader As MySqlDataReader = _
+            Using reader As MySqlDataReader = _
             SQlcommand.ExecuteReader()
 
             ' Thrown here only to reach the Catch below, which shows the message.
@@ -330,23 +330,27 @@ Public Class SearchClass
             Dim rawData() As Byte
 
 
-            fileSize = 3893
+            fileSize = CType(reader.GetBytes(reader.GetOrdinal("Picture"), 0, Nothing, 0, 0), UInt32)
 
-            ' VB array bounds are inclusive, so this allocates fileSize + 1 bytes (3894). GetBytes
-            ' fills at most fileSize of them.
-            ReDim rawData(fileSize)
+            ' VB array bounds are inclusive, so the upper bound is fileSize - 1 to allocate exactly
+            ' fileSize bytes.
+            ReDim rawData(CInt(fileSize) - 1)
 
             reader.GetBytes(reader.GetOrdinal("Picture"), 0, rawData, 0, CType(fileSize, Integer))
 
             Dim mstream As New System.IO.MemoryStream(rawData)
             ' Copying into a new Bitmap gives an image that does not need mstream, which
             ' Image.FromStream otherwise needs for the image's lifetime.
-            Dim bm As New Bitmap(System.Drawing.Image.FromStream(mstream))
+            Dim bm As Bitmap
+            Using img As System.Drawing.Image = System.Drawing.Image.FromStream(mstream)
+                bm = New Bitmap(img)
+            End Using
             SQLdata.picPLay.Image = bm
             MessageBox.Show("Picture successfully loaded!", "Success!", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
 
             reader.Close()
+            End Using
 
         Catch ex As Exception
             MessageBox.Show("There was an error: " + ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
