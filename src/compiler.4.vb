@@ -52,10 +52,10 @@ ErrHandler2:
         ' Error 68 is the VB "device unavailable" error; every other error is reported and
         ' skipped.
         If Err.Number = 68 Then
-            RC = MsgBox("Drive is not available.", vbOKCancel Or vbCritical Or vbYesNo, "FennerenLab")
-            ' Resume re-runs the failed assignment, so Cancel tries the same drive again; any
+            RC = MsgBox("Drive is not available.", vbRetryCancel Or vbCritical, "FennerenLab")
+            ' Resume re-runs the failed assignment, so Retry tries the same drive again; any
             ' other answer falls back to the second drive in the list.
-            If RC = vbCancel Then Resume
+            If RC = vbRetry Then Resume
             Drive1.Drive = CStr(Drive1.Items.Item(1))
             Resume Next
         Else
@@ -422,9 +422,9 @@ ErrHandler1:
         TheTemp = Trim(TheTemp)
         If RRight(TheTemp, 1) <> "\" Then TheTemp = TheTemp & "\"
 
-        ' The first 40 characters hold the padded name from MakeList; trimmed and given ".tmn",
-        ' they rebuild the file name.
-        TempOpen = TheTemp & Trim(Mid(grid1.Items(grid1.SelectedIndex), 1, 40)) & ".tmn"
+        ' The row starts with the padded name from MakeList; RowFileName takes it back out and
+        ' ".tmn" is added to rebuild the file name.
+        TempOpen = TheTemp & RowFileName(grid1.Items(grid1.SelectedIndex)) & ".tmn"
         ' The row holds the name in capitals; the listed file of that name is opened whatever its
         ' case, as Windows does (a case-sensitive file system would otherwise create a new file).
         For Each F As String In File1.Items
@@ -443,6 +443,21 @@ ErrHandler1:
         Cursor = Cursors.Default
 
     End Sub
+
+
+    ' Takes the first 40 characters of a row; a listed file whose name is longer and begins the
+    ' row, followed by a space, is used instead.
+    Private Function RowFileName(ByVal TheRow As String) As String
+        Dim k As Integer
+        Dim TheBase As String
+        RowFileName = Trim(Mid(TheRow, 1, 40))
+        For k = 0 To File1.Items.Count - 1
+            TheBase = Trim(File1.Items(k))
+            If UCase(RRight(TheBase, 4)) <> ".TMN" Then Continue For
+            TheBase = Mid(TheBase, 1, Len(TheBase) - 4)
+            If Len(TheBase) > 40 And Len(TheBase) > Len(RowFileName) And UCase(TheRow).StartsWith(UCase(TheBase) & " ") Then RowFileName = TheBase
+        Next
+    End Function
 
 
     ''' <summary>
