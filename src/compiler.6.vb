@@ -359,9 +359,12 @@ CloseOut:
 
 EHdr:
         Call ErrorNotice(Err.Number, "ExportData")
-        ' Any error is reported and then execution continues with the next statement, so one
-        ' failing step does not end the export.
-        Resume Next
+        ' Any error is reported and the export ends, closing whatever output was opened.
+        If F1 IsNot Nothing Then F1.Close()
+        PB1.Visible = False
+        labStop.Visible = False
+        Cursor = System.Windows.Forms.Cursors.Default
+        Exit Sub
     End Sub
 
 End Class
