@@ -247,10 +247,9 @@ Public Class frmWeb
 
         ' The clipboard is replaced with the whole export, which is the text the Paint handler
         ' passes on to MakeTour.
+        filename.Close()
         Clipboard.Clear()
         Clipboard.SetText(RW)
-
-        filename.Close()
 
 
         GR.Dispose()
@@ -378,21 +377,37 @@ Public Class frmWeb
                             Dim bytesimage As Byte() = System.Convert.FromBase64String(Mid(ImData64, CInt(tSplit(0)), CInt(tSplit(1))))
                             Dim oMemStream As New System.IO.MemoryStream(bytesimage, 0, bytesimage.Length)
                             rectRoot = New RectangleF(CSng(tSplit(2)), CSng(tSplit(3)), CSng(tSplit(4)), CSng(tSplit(5)))
-                            e.Graphics.DrawImage(System.Drawing.Image.FromStream(oMemStream, True), rectRoot)
+                            Dim picImg As System.Drawing.Image = System.Drawing.Image.FromStream(oMemStream, True)
+                            e.Graphics.DrawImage(picImg, rectRoot)
+                            picImg.Dispose()
+                            oMemStream.Dispose()
 
                     End Select
                 End If
             End If
             data = inString.ReadLine
         Loop
+        DisposeAll(ColorB, LineP, TableB, TextB, SegP, MatchLP, FG45, inString)
         Exit Sub
 ErrHandler:
+        DisposeAll(ColorB, LineP, TableB, TextB, SegP, MatchLP, FG45, inString)
         ' Error 9 (a row with too few fields or a bad index) and error 13 (a non-numeric field)
         ' stop drawing silently, so the rows after it are not drawn. Any other error is reported,
-        ' and Resume then re-runs the statement that failed.
+        ' and drawing then stops.
         If Err.Number = 9 Or Err.Number = 13 Then Exit Sub
         ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod().Name)
-        Resume
+        Exit Sub
+    End Sub
+
+    Private Sub DisposeAll(ByVal brushes() As Brush, ByVal ParamArray items() As IDisposable)
+        If brushes IsNot Nothing Then
+            For Each b As Brush In brushes
+                If b IsNot Nothing Then b.Dispose()
+            Next
+        End If
+        For Each d As IDisposable In items
+            If d IsNot Nothing Then d.Dispose()
+        Next
     End Sub
     ''' <summary>
     ''' Used when Tour.Tsingle is 5. It writes the same sections and order as CreateCSV, because the
@@ -589,10 +604,9 @@ ErrHandler:
             RW = RW & CSV & vbNewLine
         Next
 
+        filename.Close()
         Clipboard.Clear()
         Clipboard.SetText(RW)
-
-        filename.Close()
 
 
         GR.Dispose()
