@@ -106,7 +106,7 @@ GetOut:
         RC = MsgBox("Cannot open the attendance Check-In window.", , GameName)
         FileClose(4)
         Dispose()
-        Resume Next
+        Exit Sub
     End Sub
     Private Sub EditRecDat(ByVal TheLine As Short)
         On Error GoTo ErrorRoutine
@@ -143,7 +143,7 @@ GetOut:
         Cursor = Cursors.Default
         SQLbase.ShowDialog()
 
-        MyChar = " "
+        If Mid(Tour.TWagerNote(TheLine), 35, 1) = "1" Then MyChar = "." Else MyChar = " "
         ' Rebuilds the row in the LoadList layout so contact and owed reflect edits made in the
         ' dialog.
         lstAttend.Items(lstAttend.SelectedIndex) = Make25Max(Tour.TPlayFullName(TheLine), 25, False) & MyChar & (" " & Trim(Tour.TPlayName(TheLine)) & " ").PadRight(14) & " | " & GetContact(Trim(Tour.TPlayName(TheLine)), False, False, False, False, True, False, False) & " | " & (DolSign & Format(Mydue(TheLine, False), "0.00")).PadLeft(8)
@@ -160,6 +160,7 @@ GetOut:
 
         Exit Sub
 ErrorRoutine:
+        Cursor = Cursors.Default
         ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod.Name)
     End Sub
 
