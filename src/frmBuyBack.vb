@@ -146,7 +146,8 @@ ErrHandler:
         ' Payment is recorded for both cash and CHIP buy-backs, before any chips are added.
         Pool.RecordBuyBackPayment(PlayerDeciding, False)
 
-        If CHIPBBack = True And ProcessingCHIPBB > -1 Then
+        Dim ChipBuyBack As Boolean = CHIPBBack = True And ProcessingCHIPBB > -1
+        If ChipBuyBack Then
             Select Case Tour.TRaceArr(3, 16)
                 Case 0 '50% case above
                 Case 1 '1 do-or-die case 
@@ -157,9 +158,9 @@ ErrHandler:
             Pool.AddRemChip(PlayerDeciding, True, False, False, True)
         End If
 
-        ' Blue marks buyers only under the same TRaceArr(3, 9) setting that the explanation text
-        ' in Load describes.
-        If Tour.TRaceArr(3, 9) = 1 Then Pool.PlayRoot(PlayerDeciding).ForeColor = Color.Blue
+        ' Blue marks buyers in CHIP mode, as both explanation texts in Load describe, and under
+        ' the TRaceArr(3, 9) setting. AddRemChip clears ProcessingCHIPBB, so the mode is read before it.
+        If Tour.TRaceArr(3, 9) = 1 Or ChipBuyBack Then Pool.PlayRoot(PlayerDeciding).ForeColor = Color.Blue
 
         ButDec.Enabled = False : butBB.Enabled = False
         Pool.LbLTemp(Trim(Pool.PlayRoot(PlayerDeciding).Text) + " bought the Buy-Back")
