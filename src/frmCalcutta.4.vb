@@ -132,15 +132,6 @@ PicGridMD:
 		' With TableOnly, only the table is stored. The allotment and beneficiary checks and the
 		' property updates are skipped, but SaveTour still runs.
 		If TableOnly = False Then
-			ShowPrize()
-			lstPLR.Enabled = True
-			Command5.Text = "Edit"
-			Frame1.Text = Trim(Tour.Tname) & " / " & MyAuction & " payout table"
-			Frame1.ForeColor = System.Drawing.ColorTranslator.FromOle(&H800000)
-			Command1.Visible = False
-			Command2.Visible = False
-			Command3.Visible = False
-			Command7.Visible = False
 			If Pool.FixC((txtRetain.Text)) < 1 Or Pool.FixC((txtRetain.Text)) > 100 Then
 				RC = MsgBox("The prize allotment percentage must be between 1 and 100.", 0, GameName)
 				txtRetain.Focus()
@@ -168,6 +159,15 @@ PicGridMD:
 				SendKeys.Send("{home}+{end}")
 				GoTo LocalError
 			End If
+			ShowPrize()
+			lstPLR.Enabled = True
+			Command5.Text = "Edit"
+			Frame1.Text = Trim(Tour.Tname) & " / " & MyAuction & " payout table"
+			Frame1.ForeColor = System.Drawing.ColorTranslator.FromOle(&H800000)
+			Command1.Visible = False
+			Command2.Visible = False
+			Command3.Visible = False
+			Command7.Visible = False
 			' The text is rounded to one decimal before Tallotment reads it back, so 87.46 is
 			' stored as 87.5.
 			txtRetain.Text = Format(System.Math.Round(Pool.FixC((txtRetain.Text)), 1), "##0.0")
@@ -197,7 +197,7 @@ LocalError:
 			' marks it as a table-only edit.
 			If RC = 6 Then
 				If TableOnly = True Then EditKill = True
-				KillAll = True
+				KillAll = True : Command1.Visible = False
 				Close()
 			End If
 		End If
