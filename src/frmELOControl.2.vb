@@ -11,7 +11,7 @@ Partial Public Class frmELOControl
         On Error GoTo err_Renamed
         CloseDB()
         'a casio string should not be shorter than 5 char otherwise it would be an orphan
-        Dim i, c5 As Short
+        Dim i, c5 As Integer
         Dim c1, c2, corrupted As Integer
         Dim MasterLog, TempLog As String
         MasterLog = "C:\Seldato\EloRating\output\FIXRCook_EloLog.csv"
@@ -21,6 +21,7 @@ Partial Public Class frmELOControl
         ' GetFiles searches only the top folder, so the output subfolder written below is not read
         ' back in.
         Dim CSVFile() As String = Directory.GetFiles("C:\Seldato\EloRating", "*.csv")
+        File.Delete("C:\Seldato\EloRating\output\RCook_Combined.csv")
         For Each csvPath In CSVFile
             File.AppendAllText("C:\Seldato\EloRating\output\RCook_Combined.csv", File.ReadAllText(csvPath), Encoding.Default)
         Next
@@ -89,7 +90,7 @@ Partial Public Class frmELOControl
         Loop
         ' Sorting puts identical lines next to each other. The backward pass then drops every copy
         ' but one, and walking down keeps RemoveAt from shifting lines not yet visited.
-        RCook_log.Sort()
+        RCook_log.Sort(1, RCook_log.Count - 1, Nothing)
         c5 = RCook_log.Count - 1
         For i = RCook_log.Count - 1 To 1 Step -1
             If RCook_log.Item(i) = RCook_log.Item(i - 1) Then
@@ -108,10 +109,10 @@ Partial Public Class frmELOControl
         Exit Sub
         'I likely used loadfile globally, if it failed it caused a persistent lock, so I closed the db to release the lock.
 err_Renamed:
-        ' Any error breaks into an attached debugger, then resumes at the next statement, so the
-        ' failing line is skipped instead of ending the run.
-        System.Diagnostics.Debugger.Break()
-        Resume Next
+        ' Any error is reported and the run ends, so no later step works on missing data.
+        ErrorNotice(Err.Number, MethodBase.GetCurrentMethod().Name)
+        frmWait.Dispose()
+        BusyShuffling = False
     End Sub
 
     ''' <summary>
@@ -323,38 +324,45 @@ err_Renamed:
         If Not baseFull.EndsWith(Path.DirectorySeparatorChar.ToString()) Then baseFull &= Path.DirectorySeparatorChar
         Dim destPath As String
 
-        foundfile = zipin.GetNextEntry()
-        Do Until foundfile Is Nothing
-            ' targetdir is joined without a separator, so callers must pass it with a trailing
-            ' backslash.
-            destPath = Path.GetFullPath(targetdir & foundfile.ToString())
-            ' Each entry is resolved to a full path and must stay under the base folder. An entry
-            ' like ..\x.csv resolves above it and stops the whole extraction with an IOException,
-            ' leaving UnzipSuccess False.
-            If Not destPath.StartsWith(baseFull, StringComparison.OrdinalIgnoreCase) Then
-                zipin.Close()
-                Throw New IOException("Zip entry " & foundfile.ToString() & " is outside of " & targetdir)
-            End If
-            If overwrite Then
-                dest = New FileStream(destPath, FileMode.Create)
-            Else
-                dest = New FileStream(destPath, FileMode.CreateNew)
-            End If
-            Do
-                size = zipin.Read(Data, 0, Data.Length)
-                If size > 0 Then
-                    dest.Write(Data, 0, size)
-                Else
-                    Exit Do
-                End If
-            Loop
-            dest.Flush()
-            dest.Close()
-            ' The entry's own timestamp is restored because CreateSubmission sorts the tournaments
-            ' by LastWriteTime. Without it, every file would carry the extraction time.
-            File.SetLastWriteTime(dest.Name, foundfile.DateTime)
+        Try
             foundfile = zipin.GetNextEntry()
-        Loop
+            Do Until foundfile Is Nothing
+                ' targetdir is joined without a separator, so callers must pass it with a trailing
+                ' backslash.
+                destPath = Path.GetFullPath(targetdir & foundfile.ToString())
+                ' Each entry is resolved to a full path and must stay under the base folder. An entry
+                ' like ..\x.csv resolves above it and stops the whole extraction with an IOException,
+                ' leaving UnzipSuccess False.
+                If Not destPath.StartsWith(baseFull, StringComparison.OrdinalIgnoreCase) Then
+                    zipin.Close()
+                    Throw New IOException("Zip entry " & foundfile.ToString() & " is outside of " & targetdir)
+                End If
+                If overwrite Then
+                    dest = New FileStream(destPath, FileMode.Create)
+                Else
+                    dest = New FileStream(destPath, FileMode.CreateNew)
+                End If
+                Try
+                    Do
+                        size = zipin.Read(Data, 0, Data.Length)
+                        If size > 0 Then
+                            dest.Write(Data, 0, size)
+                        Else
+                            Exit Do
+                        End If
+                    Loop
+                    dest.Flush()
+                Finally
+                    dest.Close()
+                End Try
+                ' The entry's own timestamp is restored because CreateSubmission sorts the tournaments
+                ' by LastWriteTime. Without it, every file would carry the extraction time.
+                File.SetLastWriteTime(dest.Name, foundfile.DateTime)
+                foundfile = zipin.GetNextEntry()
+            Loop
+        Finally
+            zipin.Close()
+        End Try
         UnzipSuccess = True
     End Sub
 
@@ -389,6 +397,7 @@ err_Renamed:
             ' and the first 8 characters of the name, and sorted by that.
             If ent.Size <> 0 Then Filelists.Add(Pool.makeNum(Format(ent.DateTime, "ddMMyy"), False) & Format(ent.DateTime, "HHMM") & "-" & Mid(ent.Name, 1, 8)) Else nulfil += 1
         Loop
+        decompressor.Close()
         Filelists.Sort()
         'Create and email body and right side links
         tno = Filelists.Count
@@ -418,10 +427,9 @@ err_Renamed:
 
         Exit Sub
 err_Renamed:
-        ' The error is reported and execution resumes at the next statement, so later steps still
-        ' run.
+        ' The error is reported and the run ends, so later steps do not run.
         ErrorNotice(Err.Number, MethodBase.GetCurrentMethod().Name)
-        Resume Next
+        If decompressor IsNot Nothing Then decompressor.Close()
     End Sub
     Private Sub AddFargoZip()
         Dim wksub(), CSN As String
@@ -440,20 +448,21 @@ err_Renamed:
             ' The comparison is case sensitive, so only a lowercase ".csv" extension is counted.
             If RRight(a.Name, 4) = ".csv" Then
                 x += 1
-                Dim F1 As IO.StreamReader = New IO.StreamReader(zipfolder & "\" & a.Name)
-                tnament = F1.ReadLine() 'get the tournament ID or lease folder name
-                Do
-                    tnament = F1.ReadLine()
-                    ' Reading stops at end of file or at the first blank line, and anything after
-                    ' a blank line is not counted.
-                    If tnament Is Nothing Or Trim(tnament) = "" Then Exit Do
-                    y += 1
-                    wksub = Split(tnament, ",")
-                    ' Columns 2 and 3 are the two players' games won (Won1, Won2), so their sum is
-                    ' the games in the match.
-                    q += Val(wksub(2)) + Val(wksub(3))
-                Loop
-                F1.Close()
+                Using F1 As IO.StreamReader = New IO.StreamReader(zipfolder & "\" & a.Name)
+                    tnament = F1.ReadLine() 'get the tournament ID or lease folder name
+                    Do
+                        tnament = F1.ReadLine()
+                        ' Reading stops at end of file or at the first blank line, and anything after
+                        ' a blank line is not counted.
+                        If tnament Is Nothing Or Trim(tnament) = "" Then Exit Do
+                        y += 1
+                        wksub = Split(tnament, ",")
+                        ' Columns 2 and 3 are the two players' games won (Won1, Won2), so their sum is
+                        ' the games in the match.
+                        q += Val(wksub(2)) + Val(wksub(3))
+                    Loop
+                    F1.Close()
+                End Using
             End If
         Next
         RC = MsgBox("Total Tournaments:" & x & vbCrLf & "Total Matches:" & y & vbCrLf & "Total Games:" & q)
