@@ -73,6 +73,10 @@ Partial Public Class frmELOControl
             End If
         Next
 
+        If strReader Is Nothing Then
+            lstReporting.Items.Add("No Elo log found for " & Trim(txtEloUser.Text) & ".")
+            Exit Sub
+        End If
         strReader.Close()
         If Found = False Then
             lstReporting.Items.Add(EloUser & "'s Chrono is ok.")
@@ -153,6 +157,7 @@ ErrorHandler:
         Dim TextLine, Comparedate, FirstLine As String
         Dim Players() As String
         Dim sFile As String
+        Dim WriteFailed As Boolean
         Dim myDataView As DataView
         On Error GoTo ErrorHandler
         Comparedate = ""
@@ -185,7 +190,7 @@ ErrorHandler:
                 ' Splits the first field so the Time column is all but its last 4 characters and
                 ' Rest starts at those 4. For a field "12345678,..." Time is "1234" and Rest is
                 ' "5678,...", so Time & Rest rebuilds the exact line.
-                EloView.Rows.Add({Mid(Players(0), 1, Len(Players(0)) - 4), Mid(TextLine, Len(Players(0)) - 3)})       'To allow myDataView.sort to works... need to have a time component
+                EloView.Rows.Add({Mid(Players(0), 1, Math.Max(Len(Players(0)) - 4, 0)), Mid(TextLine, Math.Max(Len(Players(0)) - 3, 1))})       'To allow myDataView.sort to works... need to have a time component
             End If
         Loop
 
@@ -196,6 +201,7 @@ ErrorHandler:
 
 
         sFile = InitialSingle & "\" & TheFile
+        WriteFailed = False
         ' The sorted rows go to a .txt file first. The original is deleted and the new file
         ' renamed only after the whole write.
         Using WriteFile = System.IO.File.CreateText(sFile & ".txt")
@@ -211,11 +217,13 @@ ErrorHandler:
         EloView.Dispose()
         ' The reader must be closed before the file can be deleted.
         strReader.Close()
+        If WriteFailed Then Exit Sub
         Kill(InitialSingle & "\" & TheFile)
         My.Computer.FileSystem.RenameFile(InitialSingle & "\" & TheFile & ".txt", TheFile)
         Exit Sub
 
 ErrorHandler:
+        WriteFailed = True
         ErrorNotice(Err.Number, System.Reflection.MethodInfo.GetCurrentMethod.Name)
         Resume Next
     End Sub
@@ -284,6 +292,7 @@ ErrorHandler:
                             Kill(Initial & "\" & ELOFile.Name)
                             Exit Do
                         Else
+                            strReader.Close()
                             Exit Do
                         End If
                     Else
@@ -342,6 +351,7 @@ ErrorHandler:
                             ' each file is taken as one tournament.
                             If CheckIfTIDalreadyExist(InitialSingle & "\" & EloUser & "_EloLog.csv", Players(22)) = True Then
                                 lstReporting.Items.Add("Skip TID " & Players(22) & " /Already exist in " & EloUser)
+                                strReader.Close()
                                 Exit Do
                             Else
                                 TIDalreadyPresent = True
@@ -495,6 +505,7 @@ ErrorHandler:
         If PRAH <> "" Then
             PRAH &= "</BODY></HTML>"
             WriteFile.WriteLine(PRAH)
+            WriteFile.Close()
             RunShellExecute("open", ToDisplay, 0&, 0&, 1)
         Else
             RC = MsgBox("Found " & LookPlayer & " in " & FoundPosition & " Pool hall(s)")
