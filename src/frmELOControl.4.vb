@@ -187,9 +187,10 @@ Partial Public Class frmELOControl
                             ' Column 19 holds the hall name, compared without regard to case. The
                             ' first file with a matching row is ranked alone, and the search stops
                             ' there.
-                            If UCase(Part(19)) = UCase(ThehallName) Then
+                            If UBound(Part) >= 19 AndAlso UCase(Part(19)) = UCase(ThehallName) Then
 
                                 'FOUND HIM, GO TO COMPILING
+                                HallList.Close()
                                 RankingEloCompile(MyFile.Name, ThehallName)
 
                                 Exit Sub
@@ -199,6 +200,7 @@ Partial Public Class frmELOControl
                         End If
 
                     Loop
+                    HallList.Close()
 
                 End If
             Next
@@ -211,7 +213,7 @@ Partial Public Class frmELOControl
 PROC_ERR:
 
         ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod().Name)
-        ' Resume Next continues with the statement after the error. A short row reports an error
+        ' Resume Next continues with the statement after the error. An error is reported
         ' and the scan goes on.
         Resume Next
 
@@ -482,6 +484,7 @@ PROC_ERR:
                     Exit Do
                 Else
                     mysplit = Split(SR_Message, ",")
+                    If UBound(mysplit) < 22 Then Continue Do
                     TotalMatches = TotalMatches + 1
                     ' Games per match are the winner's and loser's scores added, e.g. 7 to 4 gives
                     ' 11.
