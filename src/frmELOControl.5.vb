@@ -323,9 +323,9 @@ EloCurrentError:
         Dim TestFile As String = ""
         Dim di As New DirectoryInfo("C:\Users\valdario\OneDrive\Ingenlab\FargoClient")
         Dim CliHtml As String = "C:\Users\valdario\OneDrive\Ingenlab\FargoClient\ClientOutput.txt"
-        Dim StartHere As Short
+        Dim StartHere As Integer
         Dim OneFile As String = ""
-        Dim HowLong As Short
+        Dim HowLong As Integer
 
         Dim Cli As String = CliHtml
         Dim NewFileCli As System.IO.StreamWriter
@@ -338,8 +338,10 @@ EloCurrentError:
             ' before "Please watch".
             StartHere = InStr(OneFile, "-""Organisation Info"".", CompareMethod.Binary) + 22
             HowLong = InStr(OneFile, "Please watch", CompareMethod.Binary) - StartHere
+            If HowLong < 0 Then Continue For
             TestFile = TestFile & Mid(OneFile, StartHere, HowLong) & vbCrLf
         Next
+        NewFileCli.Close()
     End Sub
 
     Private Sub FargoPlayers(Optional ByVal AsCSV As Boolean = False)
