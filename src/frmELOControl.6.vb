@@ -14,7 +14,7 @@ Partial Public Class frmELOControl
                     ' Redraws until this number's two-digit text is absent from the row, so each
                     ' row holds every value from 1 to TopNum once.
                     OutVal = GetRandomNumber(1, TopNum)
-                Loop While InStr(TempRes, Format(OutVal, "00")) <> 0
+                Loop While InStr("-" & TempRes & "-", "-" & Format(OutVal, "00") & "-") <> 0
                 TempRes &= Format(OutVal, "00") & IIf(j < TopNum, "-", "")
                 ' Only the first two places of each row are tallied.
                 If j < 3 Then
