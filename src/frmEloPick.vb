@@ -30,6 +30,7 @@ Public Class frmEloPick
         Pool.GetMainId(Pool.PlayRoot(SelectedFromMenu).Text, False, False, False, False)
 
         Dim Count As Short
+        Dim Found As Boolean
 
         For Count = 80 To 820 Step 10
 
@@ -49,15 +50,17 @@ Public Class frmEloPick
 
             If InjectAlt Then
 
-                ' CurrentEloIndex = 0 means no match yet, so the first entry at or above the
+                ' Found is False until a match, so the first entry at or above the
                 ' stored rating is chosen. A rating above 820 never matches and leaves entry 0
                 ' (80) selected.
-                If CurrentEloIndex = 0 And Count >= Val(Trim(Mid(Tour.GameComment(GetLineID), 131, 5))) Then
+                If Not Found And Count >= Val(Trim(Mid(Tour.GameComment(GetLineID), 131, 5))) Then
                     CurrentEloIndex = EloX
+                    Found = True
                 End If
 
-            ElseIf CurrentEloIndex = 0 And Count >= Tour.Tskill(GetLineID) Then
+            ElseIf Not Found And Count >= Tour.Tskill(GetLineID) Then
                 CurrentEloIndex = EloX
+                Found = True
             End If
 
             EloX += CShort(1)
