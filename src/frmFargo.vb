@@ -146,10 +146,14 @@ Check1:
         End If
 Check2:
         I = 2
+        CheckToGo = False
+        CheckStopper = False
+        CheckWarning = False
+        CheckIdling = False
+        CheckAlreadySubmitted = False
         ' An event whose TDefinition(3) is below 4006 is marked failed without any further checks.
         If Tour.TDefinition(3) < 4006 Then
             CheckStopper = True
-            SetPoolLight()
             GoTo PostCheck
         End If
 
@@ -1315,6 +1319,7 @@ L2:
         ' mid-submission.
         Resume PostA
 PostA:
+        On Error Resume Next
         ' PostA deletes the local submitted HTML and clears the stamp. It then uploads again with
         ' FargoOnlineFRreset raised, so the online copy loses its submitted state.
         If System.IO.File.Exists(GamePath & HTMLPath & Pool.RTtheTID("") & "_Submitted.html") Then
