@@ -93,7 +93,7 @@ L0:
         MyHall.Hextension = txtInfo(7).Text
         MyHall.Hfax = txtInfo(9).Text
         MyHall.Inquiry = txtInfo(10).Text
-        If UCase(Mid(txtInfo(11).Text, 1, 8)) <> "HTTPS://" And UCase(Mid(txtInfo(11).Text, 1, 7)) <> "HTTP://" Then
+        If Trim(txtInfo(11).Text) <> "" And UCase(Mid(txtInfo(11).Text, 1, 8)) <> "HTTPS://" And UCase(Mid(txtInfo(11).Text, 1, 7)) <> "HTTP://" Then
             txtInfo(11).Text = "https://" & txtInfo(11).Text
         End If
         MyHall.HWeb = Trim(txtInfo(11).Text)
@@ -244,6 +244,7 @@ L1:
 
         Exit Sub
 L0:
+        If Fs1 IsNot Nothing Then Fs1.Close()
         'there was an error loading the logo.
         RC = MsgBox("Error loading your Logo " & Trim(MyHall.HHallLogo) & ".  Please ensure that the format is of .BMP .GIF or .JPG, and that the image is still available.", vbOKOnly, GameName)
         imaHallLogo.Image = Pool.picLogo.Image
@@ -338,6 +339,7 @@ L0:
 
         Exit Sub
 L0:
+        If Fs1 IsNot Nothing Then Fs1.Close()
         ' Error numbers 32755 and 0 end the handler with no message and no reset to the default
         ' logo.
         If Err.Number = 32755 Or Err.Number = 0 Then Exit Sub
