@@ -172,7 +172,7 @@ ErrHand:
         ' answer switches to the second entry in the drive list.
         If Err.Number = 68 Then
             RC = MsgBox("Drive is not available.", MsgBoxStyle.RetryCancel Or MsgBoxStyle.Critical, "FennerenLab")
-            If RC = 501 Then Resume
+            If RC = MsgBoxResult.Retry Then Resume
             Drive1.Drive = Drive1.Items(1)
             Resume Next
         Else
@@ -449,8 +449,8 @@ label01:
                                 Else
                                     ' For a PL2 win the scores trade columns so the winner's score
                                     ' stays in the first column, beside Winneris.
-                                    If Pair(i1).PL1S > -1 Then Pl2 = Sco(Pair(i1).PL1S) Else Pl1 = "(N/A)"
-                                    If Pair(i1).PL2S > -1 Then Pl1 = Sco(Pair(i1).PL2S) Else Pl2 = "(N/A)"
+                                    If Pair(i1).PL1S > -1 Then Pl2 = Sco(Pair(i1).PL1S) Else Pl2 = "(N/A)"
+                                    If Pair(i1).PL2S > -1 Then Pl1 = Sco(Pair(i1).PL2S) Else Pl1 = "(N/A)"
                                 End If
                             Else
                                 Pl1 = "(---)"
@@ -1106,7 +1106,8 @@ On Error GoTo ErrHand
         Next i
         FinalRank = BestRank
 
-        ' If no entry from 1 to 21 equals FinalRank, SGLrank and SGLPoint are left unchanged.
+        ' If no entry from 1 to 21 equals FinalRank, SGLrank shows N/A and SGLPoint is 0.
+        SGLrank = "N/A" : SGLPoint = 0
         For sxx = 1 To 21
             If HistRankPosX(sxx) = FinalRank Then
                 SGLrank = HistPosiMOD(sxx)
@@ -1147,7 +1148,7 @@ On Error GoTo ErrHand:
         End If
         If Tourd.PayManData(wow - 1) > 0 Then
             If DBLrank > 0 Then
-                GetHistMoney = Fix(((Tourd.PayData(wow - 1) + Tourd.PayData(wow + 1 - 1)) * (DBLrank / 2)) / DBLrank)
+                GetHistMoney = Fix(((Tourd.PayManData(wow - 1) + Tourd.PayManData(wow + 1 - 1)) * (DBLrank / 2)) / DBLrank)
                 Exit Function
             End If
             GetHistMoney = Tourd.PayManData(wow - 1)
@@ -1378,6 +1379,7 @@ On Error GoTo ErrHand
         rcw = vbCrLf & "SCORE    SKILL  PLAYER       WIN/LOSS    SCORE    SKILL  PLAYER       RACE RESULT   DURATION     PLAYED ON"
         e.Graphics.DrawString(rcw, aFont, Brushes.Black, drawRect, ffont)
 
+        aFont.Dispose()
         aFont = newFont
         ffont.Alignment = StringAlignment.Near
         drawR = e.MarginBounds
