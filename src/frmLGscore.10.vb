@@ -126,6 +126,16 @@ DoItAgain:
                                     GoTo CloseLoops
                                 End If
                             Next
+                            ' No playable row is left above on this side, so the cursor wraps to
+                            ' the last playable row of the other side.
+                            IsHoriz = Not IsHoriz
+                            For k = HVenter To 1 Step -1
+                                If DGH(ColHVTeam, IIf(IsHoriz, RowH(k), RowV(k))).Value.ToString <> "" And _
+                                    DGH(ColHVTeam, IIf(IsHoriz, RowH(k), RowV(k))).Value <> "FORFEIT" Then
+                                    NewRow = IIf(IsHoriz, RowH(k), RowV(k))
+                                    GoTo CloseLoops
+                                End If
+                            Next
                         Else
                             ' At the top row, Up switches sides and searches upward from the last
                             ' row of the other side, skipping blank and FORFEIT rows.
