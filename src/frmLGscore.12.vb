@@ -249,7 +249,7 @@ HErr:
         If KeyAscii = 13 Or KeyAscii = 27 Then
             e.KeyChar = Chr(0)
             panFocus.Focus()
-        ElseIf ((KeyAscii > 47) And (KeyAscii < 58)) Or KeyAscii = 8 Or KeyAscii = 46 Or KeyAscii = 13 Then
+        ElseIf ((KeyAscii > 47) And (KeyAscii < 58)) Or KeyAscii = 8 Or KeyAscii = 13 Then
         Else
             RC = MsgBox("Only Digits are accepted in this field.  (Maximum value: 999)", , GameName)
             ' Setting KeyChar to Chr(0) discards the key, so the rejected character never reaches
