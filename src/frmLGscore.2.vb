@@ -130,7 +130,7 @@ GotErr:
                 If MyPreviousMatchHome = -1 And MyPreviousMatchVisi = -1 Then
                     MyOKtoCompileHome = True
                     MyOKtoCompileVisi = True
-                    Return IsAVGcompiled
+                    Return True
                 ElseIf MyPreviousMatchHome = -1 Then
                     If RCard.ResultToBracket(MyPreviousRoundVisi, MyPreviousMatchVisi) = False Then
                         MyOKtoCompileVisi = False
