@@ -181,7 +181,7 @@ Partial Public Class frmLGscore
                 End If
             Else
                 'user has no AVG so use regular method
-                NewAVG = Math.Round(NumHolder / GamesPlayed, 1)
+                If GamesPlayed > 0 Then NewAVG = Math.Round(NumHolder / GamesPlayed, 1) Else NewAVG = 0
             End If
 
             HtmlDetail = HtmlDetail & "<TR><TD colspan=" & (ColsPerMatch + TourRR.TRRMatchPerRnd(1)) & "'><HR COLOR='red' WIDTH='100%'></TD></TR>"
@@ -322,9 +322,9 @@ ErrorHandler:
                                     If GotFirstAVG = False Then
                                         GotFirstAVG = True
                                         ' An F in the AVG cell leaves the player without a
-                                        ' starting AVG. Any other value, blank included, is taken
-                                        ' through Val as the starting AVG.
-                                        If InStr(RCard.HomeAVG(i, j, k), "F") = 0 Then
+                                        ' starting AVG, as does a blank or zero value. Any other
+                                        ' value is taken through Val as the starting AVG.
+                                        If InStr(RCard.HomeAVG(i, j, k), "F") = 0 And Val(RCard.HomeAVG(i, j, k)) <> 0 Then
                                             PrevAVG2 = Val(RCard.HomeAVG(i, j, k))
                                             HasFirstAVG = True
                                         Else
@@ -352,7 +352,7 @@ ErrorHandler:
 
                                         If GotFirstAVG = False Then
                                             GotFirstAVG = True
-                                            If InStr(RCard.VisiAVG(i, j, k), "F") = 0 Then
+                                            If InStr(RCard.VisiAVG(i, j, k), "F") = 0 And Val(RCard.VisiAVG(i, j, k)) <> 0 Then
                                                 PrevAVG2 = Val(RCard.VisiAVG(i, j, k))
                                                 HasFirstAVG = True
                                             Else
