@@ -149,8 +149,6 @@ Partial Public Class frmLGscore
                     Cap5 = Pool.CapIt(Trim(Mid(DGH.Item(ColHVTeam, RowV(I)).Value.ToString, 1, 12)))
                     Cap52 = Pool.CapIt(Trim(Mid(DGH.Item(ColHVTeam, OppRow).Value.ToString, 1, 12)))
                     'checks score---------------------------------------------------------------------------------------------------------------------------------------------------*-*
-                    If InStr(DGH.Item(ColPoints(A), RowV(I)).Value.ToString, "F") Or InStr(DGH.Item(ColPoints(A), OppRow).Value.ToString, "F") Then
-                    Else
                         ' In the visitor section pP2 is this player's own score and pP1 is the
                         ' opponent's, the reverse of the home section.
                         pP2 = Val(DGH.Item(ColPoints(A), RowV(I)).Value.ToString)
@@ -182,6 +180,8 @@ Partial Public Class frmLGscore
                         If H > 1 Then
                             ErrTxt = ErrTxt & vbNewLine & "-Only 1 feat can be selected per game for " & Cap5 & " in round " & CStr(A) & ErrMsg & "."
                         End If
+                    If InStr(DGH.Item(ColPoints(A), RowV(I)).Value.ToString, "F") Or InStr(DGH.Item(ColPoints(A), OppRow).Value.ToString, "F") Then
+                    Else
                         If DGH.Item(ColPoints(A), RowV(I)).Value.ToString <> "" And DGH.Item(ColPoints(A), OppRow).Value.ToString <> "" Then
 
                             If H = 0 And pP1 = 0 Then
