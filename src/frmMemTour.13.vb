@@ -161,8 +161,12 @@ Partial Public Class frmMemTour
                 mystream.WriteLine(MyData)
                 MyData = "<TD align='center'><font size='1'>" & MyOutput & "</FONT></TD>"
                 mystream.WriteLine(MyData)
-                MyData = "<TD align='center'><font size='1'>" & Mid(StringToPrint, 68, 8) & "</FONT></TD>" 'Skill
-                mystream.WriteLine(MyData)
+                If Tour.Tsingle = 5 And TourRR.TScoringSystem = rrMatchResult.Win Then
+                    Lines = 10
+                Else
+                    MyData = "<TD align='center'><font size='1'>" & Mid(StringToPrint, 68, 8) & "</FONT></TD>" 'Skill
+                    mystream.WriteLine(MyData)
+                End If
                 MyData = "<TD align='center'><font size='1'>" & Mid(StringToPrint, 77, 2) & "</FONT></TD>" 'BP
                 mystream.WriteLine(MyData)
                 MyData = "<TD align='center'><font size='1'>" & Mid(StringToPrint, 80, 8) & "</FONT></TD>" 'FeeDue
@@ -216,8 +220,12 @@ Partial Public Class frmMemTour
                 mystream.WriteLine(MyData)
                 MyData = "<TD align='center'><font size='1'>" & MyOutput & "</FONT></TD>"
                 mystream.WriteLine(MyData)
-                MyData = "<TD align='center'><font size='1'>" & Mid(StringToPrint, 68, 8) & "</FONT></TD>" 'Skill
-                mystream.WriteLine(MyData)
+                If Tour.Tsingle = 5 And TourRR.TScoringSystem = rrMatchResult.Win Then
+                    Lines = 8
+                Else
+                    MyData = "<TD align='center'><font size='1'>" & Mid(StringToPrint, 68, 8) & "</FONT></TD>" 'Skill
+                    mystream.WriteLine(MyData)
+                End If
                 MyData = "<TD align='center'><font size='1'>" & Mid(StringToPrint, 77, 2) & "</FONT></TD>" 'BP
                 mystream.WriteLine(MyData)
                 MyData = "<TD align='center'><font size='1'>" & Mid(StringToPrint, 80, 8) & "</FONT></TD>" 'FeeDue
@@ -261,8 +269,12 @@ Partial Public Class frmMemTour
                 mystream.WriteLine(MyData)
                 MyData = "<TD align='center'><font size='1'>" & MyOutput & "</FONT></TD>"
                 mystream.WriteLine(MyData)
-                MyData = "<TD align='center'><font size='1'>" & Mid(StringToPrint, 68, 8) & "</FONT></TD>" 'Skill
-                mystream.WriteLine(MyData)
+                If Tour.Tsingle = 5 And TourRR.TScoringSystem = rrMatchResult.Win Then
+                    Lines = 9
+                Else
+                    MyData = "<TD align='center'><font size='1'>" & Mid(StringToPrint, 68, 8) & "</FONT></TD>" 'Skill
+                    mystream.WriteLine(MyData)
+                End If
                 ' Fee due starts at 77 here because the two-character BP field and its space are
                 ' absent from this line.
                 MyData = "<TD align='center'><font size='1'>" & Mid(StringToPrint, 77, 8) & "</FONT></TD>" 'FeeDue
