@@ -297,7 +297,7 @@ chkWhoC_Click_Err:
         Else
             ' Any recorded auction owner blocks turning the auction off.
             For P As Short = 1 To List2.Items.Count
-                If Trim(Tour.TCalcOwner(P)) <> "" Or Tour.TCalcAmount(SelectedRecord) > 0 Then
+                If Trim(Tour.TCalcOwner(P)) <> "" Or Tour.TCalcAmount(P) > 0 Then
                     RC = MsgBox("Some player have already been auctioned, please remove all auctions from individual Roster cards using the " + MyAuction + " manager before removing the " + MyAuction + " option.", 0 + 0, GameName)
                     ' SkipCode stays True here. The OptCalc0 event raised by the next line clears
                     ' it.
