@@ -121,7 +121,7 @@ SkipChange:
                 If Trim(Mid(List2.Items.Item(ctr - 1).ToString, 5, 12)) = HoldPlay Then
                     List2.SelectedIndex = ctr - 1
                     List2Select()
-                    Exit Sub
+                    Exit For
 
                 End If
             Next
