@@ -296,7 +296,7 @@ MyFirstErr:
 				' This is the ceiling of StartList / RacePerMod, giving a 1-based group number.
 				' Example: 17 / 16 gives group 2, and 16 / 16 gives group 1.
 				MODnon = -Int(-StartList(i) / RacePerMod)
-				RaceArr1(MODnon) = RaceArr1(MODnon) + 1
+				If Not Tour.Tseeded(i) Then RaceArr1(MODnon) = RaceArr1(MODnon) + 1
 			Next i
 			
 			Pstart = 1
