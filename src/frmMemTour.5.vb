@@ -282,9 +282,12 @@ ErrorHandler:
                 End If
             Else
                 picGuard.Focus()
-                ' Named tournaments are saved without asking; the save result is not checked on
-                ' this path.
-                Pool.SaveTour(False, False, False)
+                ' Named tournaments are saved without asking; if the save fails the close is
+                ' cancelled, so unsaved changes stay open.
+                If Not Pool.SaveTour(False, False, False) Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
 
                 If panSpareOption.Visible Then CheckPin()
 
