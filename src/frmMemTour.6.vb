@@ -126,7 +126,7 @@ List2C:
                     ' The first unrated player is remembered so the list can jump to them before
                     ' the warning.
                     If p = 0 Then rrr = i
-                    p = p + 1 : Pead = Pead & "-" & Trim(PlayM.NickName) & vbNewLine
+                    p = p + 1 : Pead = Pead & "-" & Trim(Tour.TPlayName(i)) & vbNewLine
                 End If
             Else
                 Exit For
