@@ -146,7 +146,7 @@ Partial Public Class frmPoints
         If Participation Then
             If Pool.TourON() And Tour.BreakPool = 1 Then
                 labBR.Text = "Issue participation " & Tour.Tweb & " tickets for tourney " & UCase(Trim(Tour.Tname))
-                labBR.Visible = True
+                labBR.Visible = ParticipationTicket
             Else
                 labBR.Visible = False
             End If
@@ -404,8 +404,8 @@ DriveError:
         ' Error 68 means the device is unavailable. The fallback is the second entry of the drive
         ' list.
         If Err.Number = 68 Then
-            RC = MsgBox("Drive is not available.", MsgBoxStyle.Critical Or MsgBoxStyle.YesNo Or MsgBoxStyle.OkCancel, "EvleDor")
-            If RC = 501 Then Resume
+            RC = MsgBox("Drive is not available.", MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "EvleDor")
+            If RC = MsgBoxResult.Retry Then Resume
             Drive1.Drive = Drive1.Items(1)
             Resume Next
         Else
