@@ -149,7 +149,10 @@ ErrorHandler:
 			If CrashStop Then
 				RC = MsgBox("Abort compilation?", MsgBoxStyle.YesNo, GameName)
 				' 6 is the Yes answer of MsgBox. Any other answer carries on with the next file.
-				If RC = 6 Then GoTo SkipOut
+				If RC = 6 Then
+					willWrite_V.Close()
+					GoTo SkipOut
+				End If
 			End If
 
 			OpenTourFile(lstTMN.Items(item))
