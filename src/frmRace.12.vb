@@ -57,7 +57,7 @@ Partial Public Class frmRace
         PlaySound("Nb1.wav", False)
         ' Shifts the link 1 pixel down and right as a press effect. Timer1 shifts it back once and
         ' then turns itself off.
-        LabLink.Left = LabLink.Left + 1 : LabLink.Top = LabLink.Top + 1
+        If Not Timer1.Enabled Then LabLink.Left = LabLink.Left + 1 : LabLink.Top = LabLink.Top + 1
         Timer1.Enabled = True
         BringFargo()
 
