@@ -153,7 +153,7 @@ Partial Public Class frmRace
                         If InStr(NAPAerror, "Minimum Race of 1") = 0 Then
                             NAPAerror &= "Minimum Race of 1" & vbCrLf
                         End If
-                        NumColsEvents = 99
+                        NumColsEvents = 1
                     End If
 
                     If RaceSpot > 99 Then
