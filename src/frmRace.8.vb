@@ -63,8 +63,8 @@ Partial Public Class frmRace
         End If
 
 
-        ' The Elo section after this Select runs only when EqualMatchPrep is set. Every other path
-        ' ends with GoTo section1 and skips it.
+        ' The Elo section after this Select runs when EqualMatchPrep is set or for type 16. Every
+        ' other path ends with GoTo section1 and skips it.
         If EqualMatchPrep Then 'this code block goes with the blnMasterALL routine in frmGameSetting, when rcSelectSkill
         Else
             Select Case MyType
@@ -408,7 +408,7 @@ skipC:
                     End If
 
             End Select
-            GoTo section1
+            If MyType <> 16 Then GoTo section1
         End If
 
         Notice$ = "When using this handicap, new Elo ratings are compiled after each match, setting subsequent Match-Races accordingly."
