@@ -221,30 +221,29 @@ L0:     ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod().
         Else : lblFirst1.Enabled = False : lblFirst2.Enabled = False
         End If
 
-        ' Each missing field overwrites CloseMe, so the last flagged field among the four checks
-        ' decides whether the form stays open. It stays open only when that player's first-match
-        ' marker is enabled.
+        ' A flagged field keeps the form open only when that player's first-match marker is
+        ' enabled. No check sets CloseMe back to True once it is False.
         If FargoCSV.Player1State = "?" Then
             lblState1.BackColor = FargoBackBad
-            CloseMe = Not lblFirst1.Enabled
+            If lblFirst1.Enabled Then CloseMe = False
         Else
             lblState1.BackColor = FargoBackOk
         End If
         If FargoCSV.Player2State = "?" Then
             lblState2.BackColor = FargoBackBad
-            CloseMe = Not lblFirst2.Enabled
+            If lblFirst2.Enabled Then CloseMe = False
         Else
             lblState2.BackColor = FargoBackOk
         End If
         If FargoCSV.Player1City = "?" Then
             lblCity1.BackColor = FargoBackBad
-            CloseMe = Not lblFirst1.Enabled
+            If lblFirst1.Enabled Then CloseMe = False
         Else
             lblCity1.BackColor = FargoBackOk
         End If
         If FargoCSV.Player2City = "?" Then
             lblCity2.BackColor = FargoBackBad
-            CloseMe = Not lblFirst2.Enabled
+            If lblFirst2.Enabled Then CloseMe = False
         Else
             lblCity2.BackColor = FargoBackOk
         End If
@@ -577,8 +576,8 @@ L0:     ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod().
         End If
         Dim HSh As Short
         Dim HoldSkill As Boolean = False
-        ' Here a change is only saved and redisplayed when TcalcRando is 5.
-        If Tour.TcalcRando = 5 Then If Val(FargoCSV.Player2Skill) <> Val(txtSkill2.Text) Then HoldSkill = True
+        ' A change is saved and redisplayed only when the value actually changed.
+        If Val(FargoCSV.Player2Skill) <> Val(txtSkill2.Text) Then HoldSkill = True
 
         If Trim(Tour.GameComment(CardData.Line2)) = "" Then Tour.GameComment(CardData.Line2) = StrDup(135, " ")
         ' This propagation tests only TRaceArr(3, 1), unlike player 1's, which also requires
@@ -781,9 +780,9 @@ L0:     ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod().
     Private Sub lblFetch1_Click(sender As Object, e As EventArgs) Handles lblFetch1.Click
         Dim Var As Short
         Call WarnRace()
-        ' "Seldato Alias: " is 17 characters long, so Mid from 18 recovers the bare alias that
+        ' "Seldato Alias: " is 15 characters long, so Mid from 16 recovers the bare alias that
         ' LoadPlayerCard wrote into the label.
-        Var = FargoCall(Trim(Mid(lblAlias1.Text, 18)), 0, False, False)
+        Var = FargoCall(Trim(Mid(lblAlias1.Text, 16)), 0, False, False)
         ' Only a positive result is applied. It is committed through the same Leave path as a
         ' typed value.
         If Var > 0 Then
@@ -796,7 +795,7 @@ L0:     ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod().
     Private Sub lblFetch2_Click(sender As Object, e As EventArgs) Handles lblFetch2.Click
         Dim Var As Short
         Call WarnRace()
-        Var = FargoCall(Trim(Mid(lblAlias2.Text, 18)), 0, False, False)
+        Var = FargoCall(Trim(Mid(lblAlias2.Text, 16)), 0, False, False)
         If Var > 0 Then
             txtSkill2.Text = Var
             Application.DoEvents()
