@@ -109,6 +109,7 @@ Public Class frmReview
 
     Private Sub DoSubmit()
         Dim MailSubject As String = ""
+        FailedReason = ""
 
         ' The file name quoted in the subject must match the name DoSubmit saves and uploads
         ' below.
@@ -137,11 +138,10 @@ Public Class frmReview
         ' the failure reason.
         CRMsg = FireEmail(MailSubject, "Seldato Review")
 
-        If CRMsg = "SUCCESS" Then
+        If CRMsg = "SUCCESS" And FailedReason = "" Then
             GoodSubmit = True
-            FailedReason = ""
         Else
-            FailedReason = CRMsg
+            If CRMsg <> "SUCCESS" Then FailedReason = CRMsg
             GoodSubmit = False
 
         End If
@@ -192,7 +192,7 @@ GoAhead:
 
             End If
             ' A hall name that is empty after Trim stops submission before anything is sent.
-            If Trim(txtHall.Text) = "Your Bar/Hall/Club Name " Or Trim(txtHall.Text) = "" Then
+            If Trim(txtHall.Text) = "Your Bar/Hall/Club Name" Or Trim(txtHall.Text) = "" Then
                 txtHall.BackColor = Color.LimeGreen
                 RC = MsgBox("Please identify the author of the review.", MsgBoxStyle.OkOnly, GameName)
                 txtHall.BackColor = Color.Gainsboro
@@ -274,9 +274,10 @@ SubmitDone:
 
             bm = New Bitmap(CropBitmap.Image)
             ResizedImage = New Bitmap(CInt(bm.Width * rr), CInt(bm.Height * rr))
-            With Graphics.FromImage(ResizedImage)
-                .DrawImage(bm, 0, 0, ResizedImage.Width + Moused, ResizedImage.Height + Moused)
-            End With
+            Using gr As Graphics = Graphics.FromImage(ResizedImage)
+                gr.DrawImage(bm, 0, 0, ResizedImage.Width + Moused, ResizedImage.Height + Moused)
+            End Using
+            bm.Dispose()
 
 
             Dim cropRect As New Rectangle(0, 0, picPreview.Width, picPreview.Height)
@@ -330,7 +331,9 @@ SubmitDone:
 
         fs = New FileStream(OpenFileDialog1.FileName, FileMode.Open, FileAccess.Read)
         Try
-            bm = New Bitmap(fs)
+            Using tmp As New Bitmap(fs)
+                bm = New Bitmap(tmp)
+            End Using
             fs.Close()
         Catch ex As Exception
             fs.Close()
@@ -360,7 +363,9 @@ SubmitDone:
         Dim FS As FileStream = Nothing
         Try
             FS = New FileStream(Trim(MyHall.HHallLogo), FileMode.Open, FileAccess.Read)
-            CropBitmap.Image = Bitmap.FromStream(FS)
+            Using tmp As Image = Bitmap.FromStream(FS)
+                CropBitmap.Image = New Bitmap(tmp)
+            End Using
             FS.Close()
             ResizeMe()
         Catch ex As Exception
