@@ -143,6 +143,7 @@ L0:     ErrorNotice(Err.Number, "LoadBull")
         ' Hides every slot first so labels from a larger previous wheel do not stay on screen.
         For Pi = 1 To 128
             lblBul(Pi).Visible = False
+            If Pi <= 64 Then lblLine(Pi).Visible = False
         Next Pi
         picWindow.Refresh()
         picWindow.Visible = True
@@ -152,13 +153,13 @@ L0:     ErrorNotice(Err.Number, "LoadBull")
         'UPGRADE_WARNING: Lower bound of array Wheel was changed from 1 to 0.
         If CS Mod 2 = 1 Then
             ' With an odd count, all CS players go on the wheel and the centre label is the bye.
-            ' With an even count, CS-1 go on the wheel and the centre shows TPlayName(CS). Either
+            ' With an even count, CS-1 go on the wheel and the centre shows TPlayName(Spin(CS)). Either
             ' way UBound(Wheel) ends up odd.
             ReDim Wheel(CS)
             labCenter.Text = "Bye"
         Else
             ReDim Wheel(CS - 1)
-            labCenter.Text = Tour.TPlayName(CS)
+            labCenter.Text = Tour.TPlayName(Spin(CS))
         End If
         ' Example: 9 slots give 40 degrees per slot and CenterOff 20. Slot 1 starts at 70 degrees
         ' and each later slot sits 40 further on.
@@ -430,7 +431,7 @@ L0:     ErrorNotice(Err.Number, "WheelLoad")
             lblLine(II).Left = lblBul(II).Left + lblBul(II).Width
             ' Spans from the right edge of the left slot to the left edge of its partner, plus one
             ' pixel.
-            lblLine(II).Width = (lblBul(VMax + 2 - II).Left) - (lblLine(II).Left + lblLine(II).Width) + 1
+            lblLine(II).Width = (lblBul(VMax + 2 - II).Left) - lblLine(II).Left + 1
             lblLine(II).Visible = True
         Next II
         Exit Sub
@@ -439,7 +440,7 @@ L0:     ErrorNotice(Err.Number, "Render")
 
     End Sub
     ''' <summary>
-    ''' Fills every slot from player numbers 1 to UBound(Wheel), wrapping back to 1. The wrap
+    ''' Fills every slot from the undrawn players Spin(1) to Spin(UBound(Wheel)), wrapping back to Spin(1). The wrap
     ''' returns GoRound to where it started, and the extra step at the end moves it on by one, so
     ''' each call rotates the names by one slot. Example with 5 slots: 1,2,3,4,5, then 2,3,4,5,1.
     ''' </summary>
@@ -449,7 +450,7 @@ L0:     ErrorNotice(Err.Number, "Render")
         GoCount = 1
         For I12 = GoCount To UBound(Wheel)
 
-            lblBul(I12).Text = Tour.TPlayName(GoRound)
+            lblBul(I12).Text = Tour.TPlayName(Spin(GoRound))
 
             GoRound = GoRound + 1
 
@@ -481,6 +482,7 @@ L0:     ErrorNotice(Err.Number, "Render")
         Dim cc3, cc4 As Point
         ' Only draws for backgrounds 8 to 11, the ones that set PaintIt in Enjoy.
         If PaintIt = False Then Exit Sub
+        If baseBackground IsNot Nothing Then baseBackground.Dispose()
         If Setting.BackCol = 8 Then
             cc3 = New Point(0, 0)
             cc4 = New Point(picWindow.Width, picWindow.Height)
