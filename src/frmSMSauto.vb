@@ -36,12 +36,16 @@ Public Class frmSMSauto
     End Sub
 
     Private Sub butLog_Click(ByVal sender As Object, ByVal e As EventArgs) Handles butLog.Click
-        If Trim(txtPayment.Text) = "" Then
+        If Trim(UserDirOnly) = "" Then
+            RC = MsgBox("Load a user first.", MsgBoxStyle.OkOnly, GameName)
+            Exit Sub
+        End If
+        If Trim(txtPayment.Text) = "" Or Val(Replace(txtPayment.Text, ",", ".")) < 5 Then
             RC = MsgBox("Please enter an amout of $5 or more", MsgBoxStyle.OkOnly, GameName)
             Exit Sub
         End If
 
-        SMSpayment(False, Val(txtPayment.Text))
+        SMSpayment(False, Val(Replace(txtPayment.Text, ",", ".")))
 
         ' Reloads the report so the totals include the payment just logged.
         AutoReport(UserFolder)
@@ -122,25 +126,31 @@ Public Class frmSMSauto
                 result.AddRange(Directory.GetFiles(dir, "*.*"))
 
                 For Each folder In Directory.GetDirectories(dir)
-                    UserDirOnly = folder + "\"
-                    UserName = Mid(folder, InStr(folder, "SMS\") + 4)
-                    UserFolder = UserDirOnly + UserName + "_SMS.txt"
-                    ClearInter()
-                    ' Order matters: AddNewFiles appends new lines before AutoReport fills
-                    ' labBalanceOwe, which is read just below for the owed list.
-                    AddNewFiles()
-                    AutoReport(UserFolder)
-                    If Len(UserName) > 12 Then
-                        ' Names over 12 characters are cut to 12 plus "..." so every entry pads to
-                        ' a 15-wide column; a balance of 7.5 shows as "$07.50".
-                        lstOwed.Items.Add((Mid(UserName, 1, 12) + "...").PadRight(15, " ") + Format(Val(labBalanceOwe.Text), "$00.00"))
-                    Else
-                        lstOwed.Items.Add(UserName.PadRight(15, " ") + Format(Val(labBalanceOwe.Text), "$00.00"))
-                    End If
-                    ' Only ever made visible here, so one customer at 20 or more keeps the flag
-                    ' shown for the whole scan.
-                    If Val(labBalanceOwe.Text) >= 20 Then labInvoiceNeeded.Visible = True
                     stack.Push(folder)
+                    ' Only the direct subfolders of the SMS folder, apart from dump, are customers.
+                    If dir <> initial OrElse String.Equals(Path.GetFileName(folder), "dump", StringComparison.OrdinalIgnoreCase) Then Continue For
+                    Try
+                        UserDirOnly = folder + "\"
+                        UserName = Mid(folder, InStr(folder, "SMS\") + 4)
+                        UserFolder = UserDirOnly + UserName + "_SMS.txt"
+                        ClearInter()
+                        ' Order matters: AddNewFiles appends new lines before AutoReport fills
+                        ' labBalanceOwe, which is read just below for the owed list.
+                        AddNewFiles()
+                        AutoReport(UserFolder)
+                        If Len(UserName) > 12 Then
+                            ' Names over 12 characters are cut to 12 plus "..." so every entry pads to
+                            ' a 15-wide column; a balance of 7.5 shows as "$07.50".
+                            lstOwed.Items.Add((Mid(UserName, 1, 12) + "...").PadRight(15, " ") + Format(Val(labBalanceOwe.Text), "$00.00"))
+                        Else
+                            lstOwed.Items.Add(UserName.PadRight(15, " ") + Format(Val(labBalanceOwe.Text), "$00.00"))
+                        End If
+                        ' Only ever made visible here, so one customer at 20 or more keeps the flag
+                        ' shown for the whole scan.
+                        If Val(labBalanceOwe.Text) >= 20 Then labInvoiceNeeded.Visible = True
+                    Catch exUser As Exception
+                        ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod().Name)
+                    End Try
                 Next
             Catch ex As Exception
                 'Ignore for now
@@ -159,6 +169,7 @@ Public Class frmSMSauto
         Dim oldFile As String
         Dim newFile As String
         Dim FolderName As String
+        Dim CopyFailed As Boolean
 
         Dim dir As New DirectoryInfo(MainSMS + "dump\")
 
@@ -170,14 +181,16 @@ Public Class frmSMSauto
                 FolderName = Mid(FileName.Name, 5, Len(FileName.Name) - 19)
                 oldFile = MainSMS + "dump\" + FileName.Name
                 newFile = MainSMS + FolderName + "\" + FileName.Name
+                CopyFailed = False
                 FileCopy(oldFile, newFile)
-                Kill(MainSMS + "dump\" + FileName.Name)
+                If Not CopyFailed Then Kill(MainSMS + "dump\" + FileName.Name)
             End If
         Next
 
         Exit Sub
 ErrHan:
         ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod().Name)
+        CopyFailed = True
         Resume Next
     End Sub
 
@@ -329,6 +342,11 @@ ErrHan:
         Dim MyStarting As Short = 0
         Dim owe, Mylines, FinalFile As String
 
+        If Trim(UserDirOnly) = "" Then
+            RC = MsgBox("Load a user first.", MsgBoxStyle.OkOnly, GameName)
+            Exit Sub
+        End If
+
         If FullStatement = False Then
             ' Find Last new request.   LAST one...look for lowest number or first found.
 
@@ -362,6 +380,10 @@ ErrHan:
         ' The invoice number is TodayNum followed by the 24-hour time, so at 14:05 "1405" is
         ' appended.
         Mylines = "" & TodayNum & ",PAYMENT REQUEST " & Trim(Str(TodayNum)) & Format(Now, "HHmm") & ":," & owe & ","
+        If File.Exists(UserDirOnly + UserName + "_" + Trim(Str(TodayNum)) + Format(Now, "HHmm") + "_Request_SMS.txt") Then
+            RC = MsgBox("This request already exist.", MsgBoxStyle.OkOnly, GameName)
+            Exit Sub
+        End If
 
         Dim LogFile As String = UserName + "_SMS.txt"
 
