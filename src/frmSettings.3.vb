@@ -83,6 +83,8 @@ Partial Friend Class frmSettings
 
         Dim ItemsArr() As String
         ItemsArr = sr.ReadToEnd().Split(vbCr)
+        sr.Close()
+        response.Close()
         For i As Integer = 0 To ItemsArr.Length - 1 'get the full list of files from website
 
             If InStr(UCase(ItemsArr(i)), ".ZIP") = 0 Then GoTo nextI
@@ -112,6 +114,8 @@ nextI:
         Exit Function
 
 NA:     'its not right to just fail this as the site may just be busy so let the inactivity timer deal with it
+        If sr IsNot Nothing Then sr.Close()
+        If response IsNot Nothing Then response.Close()
         Return ("999")
 
     End Function
@@ -122,7 +126,9 @@ NA:     'its not right to just fail this as the site may just be busy so let the
         '* Second, get the sub registry key containing the values of interest.
         '* Third, set the "value" of the "keyName" to the value in the registry.      
 
-        Registry.CurrentUser.OpenSubKey("Control Panel\Desktop", True).SetValue(keyName, Value)
+        Using key As RegistryKey = Registry.CurrentUser.OpenSubKey("Control Panel\Desktop", True)
+            key.SetValue(keyName, Value)
+        End Using
 
     End Sub
 
