@@ -139,6 +139,8 @@ ErrHandler:
     Private Sub OpenImage()
         On Error GoTo ErrHandler
         Dim RErr As Short = 1
+        Dim NewImage As Bitmap = Nothing
+        Dim BackImage As Bitmap = Nothing
         With OpenFileDialog1
             .InitialDirectory = GamePath & BackgdPath
             .CheckFileExists = True
@@ -154,10 +156,10 @@ ErrHandler:
                     Exit Sub
                 End If
 
-                Dim NewImage As Bitmap = Bitmap.FromFile(.FileName)
+                NewImage = Bitmap.FromFile(.FileName)
                 ' The target size is the area beside the table. For example, with Lwidth 1280 and
                 ' a table 900 wide, the image is 380 wide by the screen height.
-                Dim BackImage As New Bitmap(Lwidth - Pool.panTable.Width, Pool.PanScreen.Height)
+                BackImage = New Bitmap(Lwidth - Pool.panTable.Width, Pool.PanScreen.Height)
                 Using g As Graphics = Graphics.FromImage(BackImage)
                     ' Draws one pixel past the right and bottom edges so the scaled image reaches
                     ' both borders. The overflow is clipped by the bitmap.
@@ -220,6 +222,8 @@ ResetBackground:
 ExitOpen:
         Exit Sub
 ErrHandler:
+        If BackImage IsNot Nothing Then BackImage.Dispose()
+        If NewImage IsNot Nothing Then NewImage.Dispose()
         ' Only a failed delete of the cache (RErr 8) and a failed copy (RErr 12) get their own
         ' messages. Every other error falls back to the black background.
         If RErr = 8 Then
