@@ -403,6 +403,8 @@ Partial Friend Class frmSettings
             dumbb = System.Drawing.Graphics.FromImage(SBIT2)
             ' Each source image is stretched into the 86 by 13 bitmap whatever its own size.
             dumbb.DrawImage(SBIT1, 0, 0, SBIT2.Width + Pad, SBIT2.Height + Pad)
+            dumbb.Dispose()
+            SBIT1.Dispose()
 
             ' The image order differs from the label order: P 0-6 fill lblColor 0, 1, 5, 6, 2, 3,
             ' 4.
