@@ -230,6 +230,7 @@ Partial Class frmSettings
                     SkipCode = True
                     chkWEBdat.Checked = False
                     SkipCode = False
+                    Me.Cursor = Cursors.Default
                     GoTo BeenDone
                 End If
             End If
