@@ -170,6 +170,7 @@ Partial Friend Class frmSettings
 
     Private Sub picBack_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picBack.Paint
         If PaintIt Then
+            If baseBackground IsNot Nothing Then baseBackground.Dispose()
             ' Indexes 8 to 11 pick a gradient colour; every other index falls back to DarkRed. The
             ' gradient runs from the top-left to the bottom-right corner.
             If cmbback.SelectedIndex = 8 Then
@@ -277,7 +278,8 @@ Partial Friend Class frmSettings
         UnzipSuccess = False
         Dim zipped As New ZipInputStream(File.OpenRead(filename))
         Dim z As ZipEntry
-        Dim outStream As FileStream
+        Dim outStream As FileStream = Nothing
+        Try
         z = zipped.GetNextEntry()
         While Not z Is Nothing
             ' Entries whose resolved path falls outside targetdir are skipped, not written, so a
@@ -306,7 +308,10 @@ Partial Friend Class frmSettings
             outStream.Close()
             z = zipped.GetNextEntry()
         End While
-        zipped.Close()
+        Finally
+            If outStream IsNot Nothing Then outStream.Close()
+            zipped.Close()
+        End Try
         UnzipSuccess = True
     End Sub
 
@@ -359,6 +364,9 @@ Partial Friend Class frmSettings
                         Kill(GamePath & BackgdPath & "rrimage.zip")
                         ' Past this point errors go to ErrorNotice instead of being skipped.
                         WillDownload = 11
+                        BusyShuffling = False
+                        frmWait.Dispose()
+                        Me.Cursor = Cursors.Default
                         Exit Sub
                     End If
                     WillDownload = 10
