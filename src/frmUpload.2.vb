@@ -136,9 +136,9 @@ HallGOOD:
             End If : If Tour.Tstatus = 0 Then tStatDT = " (Setup)" _
             Else If Tour.Tstatus = 1 Then tStatDT = " (Ongoing)" _
             Else If Tour.Tstatus = 2 Then tStatDT = " (Ended)"
-            ' HH is a 24-hour clock followed by the AM/PM designator, so the time can read "14:07
-            ' PM" and the full text ends like "/ 14:07 PM (Ongoing)".
-            Tour.TLastUpTime = String.Concat(Format(Now, "dd-MM-yy"), " / ", Format(Now, "HH:mm tt"), tStatDT)
+            ' hh is a 12-hour clock followed by the AM/PM designator, so the time can read "02:07
+            ' PM" and the full text ends like "/ 02:07 PM (Ongoing)".
+            Tour.TLastUpTime = String.Concat(Format(Now, "dd-MM-yy"), " / ", Format(Now, "hh:mm tt"), tStatDT)
             Pool.lblLastUploaded.Text = String.Concat("LAST UPLOAD: ", Tour.TLastUpTime)
             ' The upload timer is reset only when ShortVar(25) is 1 and Timer5 is already running.
             If Newset.ShortVar(25) = 1 And Pool.Timer5.Enabled Then Pool.UpdateUploadTimer(True)
@@ -186,7 +186,7 @@ HiErr:
             ' PictureBox image itself.
             myBitmap = CType(New System.Drawing.Bitmap(Pool.picWEB.Image), System.Drawing.Bitmap)
             myBitmap.Save(myMemoryStream, System.Drawing.Imaging.ImageFormat.Jpeg)
-            Dim m_byteArrayData(CType(myMemoryStream.Length, Integer)) As Byte
+            Dim m_byteArrayData(CType(myMemoryStream.Length, Integer) - 1) As Byte
             myMemoryStream.Position = 0
             myMemoryStream.Read(m_byteArrayData, 0, CType(myMemoryStream.Length, Integer))
             myMemoryStream.Close() : SPath = Convert.ToBase64String(m_byteArrayData) : myBitmap.Dispose()
