@@ -587,7 +587,6 @@ Partial Public Class frmUpload
         myNameValueCollection.Add("Rule3", RulesInfo(3))
         myNameValueCollection.Add("Rule4", RulesInfo(4))
         myNameValueCollection.Add("Rule5", RulesInfo(5))
-        myNameValueCollection.Add("Rule5", RulesInfo(5))
         myNameValueCollection.Add("Bracket", BracketString)
         myNameValueCollection.Add("Username", SessionUser) 'What about 2 managers? Could have a manager list sep by F
         myNameValueCollection.Add("Udate", UpdateDate)
