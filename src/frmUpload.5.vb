@@ -35,7 +35,7 @@ Partial Public Class frmUpload
                     Dim Fs As New FileStream(GamePath & PicPath & Trim(Pool.first8(I)) & ".jpg", FileMode.Open, FileAccess.Read)
                     Bit = New System.Drawing.Bitmap(Image.FromStream(Fs)) : Fs.Close()
                     Bit.Save(Strimstring, System.Drawing.Imaging.ImageFormat.Jpeg)
-                    Dim strmBytes2(CInt(Strimstring.Length)) As Byte
+                    Dim strmBytes2(CInt(Strimstring.Length) - 1) As Byte
                     Strimstring.Position = 0
                     Strimstring.Read(strmBytes2, 0, Strimstring.Length)
                     Strimstring.Close()
@@ -211,7 +211,7 @@ Skip14:
                         Loop
                     End If
                     Bit.Save(Strimstring, System.Drawing.Imaging.ImageFormat.Jpeg)
-                    Dim strmBytes(CInt(Strimstring.Length)) As Byte
+                    Dim strmBytes(CInt(Strimstring.Length) - 1) As Byte
                     Strimstring.Position = 0
                     Strimstring.Read(strmBytes, 0, Strimstring.Length)
                     Strimstring.Close()
@@ -256,7 +256,7 @@ NextPic:
                     LenTic = LenTic + 1
                     Bit = New System.Drawing.Bitmap(Pool.JoePic(I).Image)
                     Bit.Save(Strimstring, System.Drawing.Imaging.ImageFormat.Jpeg)
-                    Dim strmBytes(CInt(Strimstring.Length)) As Byte
+                    Dim strmBytes(CInt(Strimstring.Length) - 1) As Byte
                     Strimstring.Position = 0
                     Strimstring.Read(strmBytes, 0, Strimstring.Length)
                     Strimstring.Close()
@@ -288,7 +288,7 @@ NextPic2:
                     LenTic = LenTic + 1
                     Bit = New System.Drawing.Bitmap(Pool.picDouble.Image)
                     Bit.Save(Strimstring, System.Drawing.Imaging.ImageFormat.Jpeg)
-                    Dim strmBytes(CInt(Strimstring.Length)) As Byte
+                    Dim strmBytes(CInt(Strimstring.Length) - 1) As Byte
                     Strimstring.Position = 0
                     Strimstring.Read(strmBytes, 0, Strimstring.Length)
                     Strimstring.Close()
@@ -341,7 +341,7 @@ SkipPic4:
 
                     End If
                     Bit.Save(Strimstring, System.Drawing.Imaging.ImageFormat.Jpeg)
-                    Dim strmBytes(CInt(Strimstring.Length)) As Byte
+                    Dim strmBytes(CInt(Strimstring.Length) - 1) As Byte
                     Strimstring.Position = 0
                     Strimstring.Read(strmBytes, 0, Strimstring.Length)
                     Strimstring.Close()
