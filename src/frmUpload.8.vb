@@ -62,6 +62,8 @@ Partial Public Class frmUpload
                     WhoIsM = "Male  "
                 ElseIf PlayM.Female = True Then
                     WhoIsM = "Female"
+                Else
+                    WhoIsM = "      "
                 End If
 
                 ' The column offsets used below depend on this exact field order and padding.
