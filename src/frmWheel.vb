@@ -402,6 +402,7 @@ L1:
         For l As Short = 1 To 128
             lblName(l).Left = leftL
             lblName(l).Top = TopL
+            lblName(l).Height = NameH
             If Tour.TRanMan = 4 And PrizeToScotchTeam Then
                 If l <= Player Then lblName(l).Text = l & "- " & Trim(Tour.TCalcOwner(l))
             Else
@@ -566,6 +567,7 @@ L0:
     Private Sub mnuName_Click(sender As Object, e As EventArgs) Handles mnuName.Click
         ' This toggles the entry's won flag and colour, then rebuilds the wheel so the change
         ' applies at once.
+        If tmrTimer.Enabled Then Exit Sub
         If Tour.Tspin(Lindex) Then
             lblName(Lindex).BackColor = Color.Gray
             Tour.Tspin(Lindex) = 0
@@ -685,6 +687,7 @@ L0:
 
     Private Sub picWindow_Paint(sender As Object, e As PaintEventArgs) Handles picWindow.Paint
         If PaintIt Then
+            If baseBackground IsNot Nothing Then baseBackground.Dispose()
             If Setting.BackCol = 8 Then
                 baseBackground = New System.Drawing.Drawing2D.LinearGradientBrush(New Point(0, 0), New Point(picWindow.Width, picWindow.Height), Color.DarkOliveGreen, Color.Black)
             ElseIf Setting.BackCol = 9 Then
