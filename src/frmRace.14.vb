@@ -3,9 +3,9 @@ Partial Public Class frmRace
 
     Private Sub lblFetch1_Click(sender As Object, e As EventArgs) Handles lblFetch1.Click
         Dim r As Int16
-        ' Skips the first 17 characters of the label; the alias is read from character 18 on,
+        ' Skips the 15 characters of "Seldato Alias: "; the alias is read from character 16 on,
         ' trimmed.
-        r = FargoCall(Trim(Mid$(Me.lblAlias1.Text, 18)), 0, False, False)
+        r = FargoCall(Trim(Mid$(Me.lblAlias1.Text, 16)), 0, False, False)
         ' A result of zero or less leaves the skill box unchanged.
         If r > 0 Then
             Me.txtSkill1.Text = r
@@ -19,7 +19,7 @@ Partial Public Class frmRace
 
     Private Sub lblFetch2_Click(sender As Object, e As EventArgs) Handles lblFetch2.Click
         Dim r As Int16
-        r = FargoCall(Trim(Mid$(Me.lblAlias2.Text, 18)), 0, False, False)
+        r = FargoCall(Trim(Mid$(Me.lblAlias2.Text, 16)), 0, False, False)
         If r > 0 Then
             Me.txtSkill2.Text = r
             System.Windows.Forms.Application.DoEvents()
