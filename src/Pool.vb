@@ -179,6 +179,7 @@ L0:     ErrorNotice(Err.Number, "Enjoy")
         If PaintIt = False Or TempBlack Then Exit Sub
         Dim cc3 As New Point(0, 0)
         Dim cc4 As New Point(PanScreen.Width, PanScreen.Height)
+        If baseBackground IsNot Nothing Then baseBackground.Dispose()
         Select Case Setting.BackCol
             Case 8 : baseBackground = New Drawing2D.LinearGradientBrush(cc3, cc4, Color.DarkOliveGreen, Color.Black)
             Case 10 : baseBackground = New Drawing2D.LinearGradientBrush(cc3, cc4, Color.DarkMagenta, Color.Black)
