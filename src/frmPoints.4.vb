@@ -520,6 +520,7 @@ L0:
 
         For A = 0 To lstTMN.Items.Count - 1
             OpenTourFile(CStr(lstTMN.Items(A)))
+            If BadTMNFile Then Continue For
 
             ' Every closed tournament counts as searched, including those skipped just below.
             If Tourd.Tclose = True Then
