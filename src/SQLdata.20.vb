@@ -578,7 +578,7 @@ oops:
                 Exit Sub
             End If
             ' InStr returns the match position, so any nonzero value counts as served.
-            If LoadedParametersOK And (InStr(SMSserving, cmbCountry.Text)) Then
+            If LoadedParametersOK And Trim(cmbCountry.Text) <> "" And (InStr(SMSserving, cmbCountry.Text)) Then
                 RC = MsgBox(Trim(cmbCountry.Text) & " is deserved by a first-rate SMS-Gateway route.  All text messages to a valid # are received within seconds.  Click the Text icon to send a text.", vbOKOnly, GameName)
                 Exit Sub
             End If
