@@ -270,7 +270,7 @@ Partial Module Module1
             GoTo L2
         End If
         Dim FS As New System.IO.FileStream(Trim(MyHall.HHallLogo), IO.FileMode.Open, IO.FileAccess.Read)
-        Pool.picHold.Image = Image.FromStream(FS)
+        Pool.picHold.Image = New Bitmap(Image.FromStream(FS))
         FS.Close()
 L0:     FitMyPic(Pool.picHold, Pool.picWEB) : Pool.imaLogo.BackgroundImage = Pool.picWEB.Image
         MyLogo = False : Pool.imaLogo.Left = 0 : Pool.imaLogo.Top = 0

@@ -378,7 +378,7 @@ CatchIt: ErrorNotice(Err.Number, System.Reflection.MethodInfo.GetCurrentMethod.N
             TargetFile = GamePath & MediaPath & "ING_" & System.IO.Path.GetFileNameWithoutExtension(OpenFileDialog1.FileName) & ".jpg"
         End If
         FS = New System.IO.FileStream(OpenFileDialog1.FileName, IO.FileMode.Open, IO.FileAccess.Read)
-        picHold.Image = System.Drawing.Image.FromStream(FS) : FS.Close()
+        picHold.Image = New System.Drawing.Bitmap(System.Drawing.Image.FromStream(FS)) : FS.Close()
         Call FitMyPic(picHold, imaBan)
         FS = New System.IO.FileStream(TargetFile, IO.FileMode.Create)
         imaBan.Image.Save(FS, System.Drawing.Imaging.ImageFormat.Jpeg) : FS.Close()

@@ -236,7 +236,7 @@ L1:
         ' A missing or unreadable file jumps to L0. There the default logo is restored and the
         ' path cleared in MyHall only. The next SaveHall writes that change.
         Dim Fs1 As New FileStream(Trim(MyHall.HHallLogo), FileMode.Open, FileAccess.Read)
-        picHold.Image = Image.FromStream(Fs1)
+        picHold.Image = New Bitmap(Image.FromStream(Fs1))
         Fs1.Close()
         FitMyPic(picHold, imaHallLogo)
 
@@ -317,7 +317,7 @@ L0:
         ' Cancel leaves the current logo and stored path untouched.
         If OpenFileDialog1.ShowDialog = DialogResult.Cancel Then Exit Sub
         Dim Fs1 As New FileStream(OpenFileDialog1.FileName, FileMode.Open, FileAccess.Read)
-        picHold.Image = Image.FromStream(Fs1)
+        picHold.Image = New Bitmap(Image.FromStream(Fs1))
         Fs1.Close()
         FitMyPic(picHold, imaHallLogo)
 
