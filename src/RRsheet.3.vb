@@ -546,6 +546,7 @@ oops:
     Private Sub labRoster_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles labRoster.Click
         ' Header info is shown only with the settings sheet.
         labHeaderInfo.Visible = False
+        If LastSheetOpen = "ROUND" Then Call RegisterAction()
         DGLoadPlayer()
 
     End Sub

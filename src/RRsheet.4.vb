@@ -608,6 +608,7 @@ ErrorHandler:
         End If
         ' The header info is hidden before the status grid loads in its place.
         labHeaderInfo.Visible = False
+        If LastSheetOpen = "ROUND" Then Call RegisterAction()
         DGLoadStatus()
     End Sub
 
