@@ -93,13 +93,12 @@ Partial Public Class frmMemTour
 		' count tickets sold to other players
 		Dim TicketsSold As Short
 
-		' Despite the heading, this total covers every record up to List2's count, the
-		' selected one included. Each adds its bought tickets and the number held in
-		' characters 26 to 30 of TWagerCity.
+		' Each record up to List2's count but the selected one adds its bought tickets, and every
+		' record adds the number held in characters 26 to 30 of TWagerCity.
 		TicketsSold = 0
 		With frmtour.List2
 			For L = 1 To .Items.Count
-				TicketsSold = TicketsSold + (Tour.TBreakBought(L) + VB.Val(Mid(Tour.TWagerCity(L), 26, 5)))
+				TicketsSold = TicketsSold + (IIf(L = SelectedRecord, 0, Tour.TBreakBought(L)) + VB.Val(Mid(Tour.TWagerCity(L), 26, 5)))
 			Next
 		End With
 
