@@ -514,7 +514,7 @@ txtPZ0.Leave, txtPZ1.Leave, txtPZ2.Leave, _
 
     End Sub
 
-    Private Sub butStop_Click(sender As Object, e As EventArgs) Handles labStop.Click
+    Private Sub labStop_Click(sender As Object, e As EventArgs) Handles labStop.Click
         CutItOut = True
     End Sub
 

@@ -57,7 +57,7 @@ Partial Public Class SQLdata
         RTMFT(PlayM.Street)
     End Sub
 
-    Private Sub cmdMembership_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblMembership.Click
+    Private Sub lblMembership_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblMembership.Click
         Dim Result, Result1 As String
         ' An ID below 1 means no saved record is loaded.
         If Val(lblID.Text) < 1 Then

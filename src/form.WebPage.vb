@@ -273,7 +273,7 @@ Public Class frmWeb
     ''' Paint fires on every redraw, so DoOnce limits export and the MakeTour hand-off to the first
     ''' paint. Later paints only redraw from frmUpload.UpCVS.
     ''' </summary>
-    Private Sub picDraw_Paint(sender As Object, e As PaintEventArgs) Handles PHPcanvass.Paint
+    Private Sub PHPcanvass_Paint(sender As Object, e As PaintEventArgs) Handles PHPcanvass.Paint
         Dim PHPHT As Short
         On Error GoTo ErrHandler
         Dim CMD As String = ""

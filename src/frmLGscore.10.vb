@@ -292,7 +292,7 @@ ViewError:
         "arrow on the bracket's position indicates the existence of a comment for the match.", MsgBoxStyle.OkOnly, GameName)
     End Sub
 
-    Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles labBotNote.Click
+    Private Sub labBotNote_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles labBotNote.Click
         RC = MsgBox("Create/edit this section in Tournament-SETUP using the ""Scorecard Footnote"" box.  This information appears on all scorecards.", MsgBoxStyle.OkOnly, GameName)
     End Sub
 

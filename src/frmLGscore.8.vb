@@ -478,7 +478,7 @@ FromLoading:
 
 
 
-	Private Sub DG1_CellPainting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles DGH.CellPainting
+	Private Sub DGH_CellPainting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles DGH.CellPainting
 		Dim GridD As Rectangle
 		Dim PntSize As Size
 		' Only header cells (row -1) are custom drawn: column 2 and every column after ColHVAVG.

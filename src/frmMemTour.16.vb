@@ -442,7 +442,7 @@ PROC_ERR:
         SwitchPanel("SCORE")
     End Sub
 
-    Private Sub lblBattleUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblSpareOption.Click
+    Private Sub lblSpareOption_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblSpareOption.Click
         SwitchPanel("OPTION")
     End Sub
 
