@@ -1,5 +1,5 @@
 #!/usr/bin/env bash
-# Servers on this machine that stand for WeldeRa's publishing host (issue 17 [online]):
+# Servers on this machine that stand for WeldeRa's publishing host:
 #   FTPS  vsftpd, explicit TLS on <pub>:21, serving the site's tree (public_html/...) and taking any login;
 #   HTTPS nginx on www.<pub>:443 in front of stubs/WebHost (VB, HttpListener on 127.0.0.1:$WEB_PORT);
 #   HTTP  nginx on www.google.com:80 answering the program's connectivity probe;

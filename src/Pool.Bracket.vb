@@ -1,6 +1,6 @@
 Partial Public Class Pool
 
-#Region "B — [pool-bracket]"
+#Region "Bracket"
 
     ' First slot of each losers round in the 128 layout (BrackTop rows 12 to 1), then 509, the losers' champion.
     Private LoseStart() As Short = {0, 257, 321, 385, 417, 449, 465, 481, 489, 497, 501, 505, 507, 509}

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Drawing.Printing
 Partial Public Class Pool
 
-#Region "P — [pool-print]"
+#Region "Printing"
 
     Private PrintPreviewDialog1 As New PrintPreviewDialog
     Private PrintDialog1 As New PrintDialog

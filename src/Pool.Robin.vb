@@ -1,6 +1,6 @@
 Partial Public Class Pool
 
-#Region "R — [pool-robin]"
+#Region "Round robin"
 
     ' Fargo functions follow the logged account: after a login or logoff the access must be confirmed online again.
     Public Sub SetFargoAccess(ByVal FromWelcome As Boolean)

@@ -1,7 +1,7 @@
 Imports System.IO
 Partial Public Class Pool
 
-#Region "T — [pool-tournament]"
+#Region "Tournament"
 
     Public Function TourON() As Boolean
         Return Trim(Tour.TourFullPath) <> "" And Not IsTourSim

@@ -18,7 +18,7 @@ Partial Public Class Pool
 
     Private WithEvents TimerTemp As New System.Windows.Forms.Timer
 
-#Region "L — [pool-screen] main screen"
+#Region "Main screen"
 
     Private Sub Pool_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo L0
@@ -501,7 +501,7 @@ L0:     ErrorNotice(Err.Number, "MakeNumExp")
 
 #End Region
 
-#Region "L — [pool-screen] menus"
+#Region "Menus"
 
     Public Sub mnuPrefer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuPrefer.Click
         frmSettings.ShowDialog()
@@ -736,7 +736,7 @@ L0:     ErrorNotice(Err.Number, "MakeNumExp")
 
 #End Region
 
-#Region "H — [pool-screen] helpers"
+#Region "Helpers"
 
     Public Function CapIt(ByVal CapMe As String) As String
         Return SQLbase.CapIt(CapMe)
