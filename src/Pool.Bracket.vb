@@ -213,9 +213,9 @@ Partial Public Class Pool
         Return Losenext(Slot, False, False, False, False)
     End Function
 
-    ' Sets the globals of the Modified format (Def6 = cut-off level 1 Main Tables .. 4 Pro Finals).
-    Public Sub SetModCutoff(ByVal Def6 As Short, ByVal Def7 As Short, ByVal Brack As Short, ByVal HowMany As Short)
-        MODcutAt = IIf(Def6 < 1 Or Def6 > 4, 4, Def6)
+    ' Sets the globals of the Modified format (CutoffLevel: 1 Main Tables .. 4 Pro Finals).
+    Public Sub SetModCutoff(ByVal CutoffLevel As Short, ByVal Def7 As Short, ByVal Brack As Short, ByVal HowMany As Short)
+        MODcutAt = IIf(CutoffLevel < 1 Or CutoffLevel > 4, 4, CutoffLevel)
         Select Case MODcutAt
             Case 1 : MODcutoff = 193
             Case 2 : MODcutoff = 225

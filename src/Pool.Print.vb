@@ -280,7 +280,7 @@ ErrHand:
 
     ' Standings of the CHIP session: players with chips by chips left, then the eliminated, last out first.
     ' (True, "") builds RankList, (False, "") the page of the HTML folder; with an alias its chips for the web list.
-    Public Function CHIPresultsOUT(ByVal b1 As Boolean, ByVal TheAlias As String, ByVal b3 As Boolean) As String
+    Public Function CHIPresultsOUT(ByVal ToRankList As Boolean, ByVal TheAlias As String, ByVal b3 As Boolean) As String
         Dim L As Short, Rows As String = "", Order As New List(Of Short)
         If Trim(TheAlias) <> "" Then
             L = LineOf(TheAlias)
@@ -294,7 +294,7 @@ ErrHand:
             Rows &= HTMLRow(Trim(Tour.TPlayName(L)), Trim(Tour.TPlayFullName(L)), IIf(ChipOutOrder(L) > 0, "ELIMINATED", ChipLeft(L) & "/" & ChipIssued(L)))
         Next
         Rows = HTMLTable(HTMLRow("<B>Player</B>", "<B>Name</B>", "<B>" & ChipName & "s</B>"), Rows)
-        If b1 Then
+        If ToRankList Then
             RankList = Rows
         Else
             WriteHTML("Ranking.html", "Current Ranking", Rows)

@@ -424,12 +424,12 @@ L0:
         End Select
     End Function
 
-    Public Sub RaiseEloFlag(ByVal b As Boolean)
+    Public Sub RaiseEloFlag(ByVal Raised As Boolean)
         ' The Elo monitor (on while Settings' "stop monitor" LearnFlag(38) is off) shows its flag; raised, it calls
         ' for a look at the ratings; lowered, it only tells that the monitor runs.
         labRedFlag.Visible = Not Setting.LearnFlag(38)
-        labRedFlag.BackColor = IIf(b And labRedFlag.Visible, Color.Red, Color.Transparent)
-        ToolTip1.SetToolTip(labRedFlag, IIf(b, "Elo monitor: ratings changed, see the Elo standing.", "Elo monitor is on."))
+        labRedFlag.BackColor = IIf(Raised And labRedFlag.Visible, Color.Red, Color.Transparent)
+        ToolTip1.SetToolTip(labRedFlag, IIf(Raised, "Elo monitor: ratings changed, see the Elo standing.", "Elo monitor is on."))
     End Sub
 
     Public Function ResultsRR(ByVal b1 As Boolean, ByVal CountPrefix As Boolean) As String
@@ -456,7 +456,7 @@ L0:
         Return Html & "</TABLE>"
     End Function
 
-    Public Sub RetrieveEloBU(ByVal b As Boolean)
+    Public Sub RetrieveEloBU(ByVal TellUser As Boolean)
         ' The ELO log backup (ELO_<user><ID#>.zip that the ELO backup puts under /budataelo/) replaces the local log.
         On Error GoTo L0
         Dim FN As String = "ELO_" & Trim(SessionUser).PadRight(12, " "c) & Trim(Str(SOFTIDV3)) & ".zip"
@@ -473,7 +473,7 @@ L0:
         unzip(GamePath & EloLogPath & FN, LogFile, True)
         Kill(GamePath & EloLogPath & FN)
         ELO_OPEN_AND_ELOLOGALL()
-        If b Then RC = MsgBox("Your ELO log was retrieved from the backup.", MsgBoxStyle.OkOnly, GameName)
+        If TellUser Then RC = MsgBox("Your ELO log was retrieved from the backup.", MsgBoxStyle.OkOnly, GameName)
         Exit Sub
 L0:
         ErrorNotice(Err.Number, "RetrieveEloBU")
@@ -563,30 +563,30 @@ L0:
         Return IIf(Done = RoundMatches(TheRound), 2, 1)
     End Function
 
-    Public Function RTSessionInfo(ByVal a As Short, ByVal TheRound As Short) As String
-        ' Session of the match at slot a and where/when it plays (RRsheet's session rows).
-        Dim n As Short = SessionOf(TheRound, a)
+    Public Function RTSessionInfo(ByVal Slot As Short, ByVal TheRound As Short) As String
+        ' Session of the match at Slot and where/when it plays (RRsheet's session rows).
+        Dim n As Short = SessionOf(TheRound, Slot)
         If n < 1 Then n = 1
         If Not TourRR.NeedSessions(TheRound) Then Return Trim(TourRR.SessionLocation(TheRound, 1))
         Return "Session #" & n & IIf(Trim(TourRR.SessionLocation(TheRound, n)) = "", "", ": " & Trim(TourRR.SessionLocation(TheRound, n)))
     End Function
 
-    Public Function RTskillRankToShow(ByVal TheLine As Short, ByVal s As String, ByVal b3 As Boolean, ByVal b4 As Boolean, ByVal b5 As Boolean, ByVal b6 As Boolean) As String
-        ' b5: the Fargo rating held at 126 of the line's GameComment; b3: the value alone, b4 with the short skill name.
-        Dim Val1 As Integer
-        If b5 Then
-            Val1 = Val(Mid(Tour.GameComment(TheLine), 126, 3))
-            Return IIf(Val1 = 0, "N/A", CStr(Val1))
+    Public Function RTskillRankToShow(ByVal TheLine As Short, ByVal s As String, ByVal ValueOnly As Boolean, ByVal WithShortName As Boolean, ByVal FargoOfComment As Boolean, ByVal b6 As Boolean) As String
+        ' The Fargo rating is held at 126 of the line's GameComment.
+        Dim TheSkill As Integer
+        If FargoOfComment Then
+            TheSkill = Val(Mid(Tour.GameComment(TheLine), 126, 3))
+            Return IIf(TheSkill = 0, "N/A", CStr(TheSkill))
         End If
-        Val1 = Tour.Tskill(TheLine)
-        If Val1 = 0 Then
+        TheSkill = Tour.Tskill(TheLine)
+        If TheSkill = 0 Then
             s = "N/A"
-        ElseIf Tour.TcalcRando <= 2 And Val1 <= 10 Then
-            s = Trim(WRating(Val1))
+        ElseIf Tour.TcalcRando <= 2 And TheSkill <= 10 Then
+            s = Trim(WRating(TheSkill))
         Else
-            s = CStr(Val1)
+            s = CStr(TheSkill)
         End If
-        If b3 Then Return IIf(b4, RTskillVar(True) & ":", "") & s
+        If ValueOnly Then Return IIf(WithShortName, RTskillVar(True) & ":", "") & s
         Return RTskillVar(False) & ": " & s
     End Function
 
@@ -601,7 +601,7 @@ L0:
         End Select
     End Function
 
-    Public Function RTticketCost(ByVal n As Short, ByVal b2 As Boolean, ByVal b3 As Boolean, ByVal b4 As Boolean, ByVal b5 As Boolean) As Double
+    Public Function RTticketCost(ByVal Tickets As Short, ByVal b2 As Boolean, ByVal b3 As Boolean, ByVal b4 As Boolean, ByVal b5 As Boolean) As Double
         ' Tickets sell at TBreakFee each; at a fixed 1 a ticket (TRaceArr(3, 11) = 0) 6 tickets go for 5.
         Dim Rebate As Boolean = (Tour.TRaceArr(3, 11) = 0 And Tour.TBreakFee = 1)
         If b2 Or b5 Then
@@ -614,9 +614,9 @@ L0:
                 RC = MsgBox("No rebate: " & Tour.Tweb & " tickets sell at" & " " & DolSign & Format(Tour.TBreakFee, "0.00") & " each.  (The rebate applies to " & DolSign & "1 tickets)", MsgBoxStyle.OkOnly, GameName)
             End If
         End If
-        If n <= 0 Or Tour.TBreakFee <= 0 Then Return 0
-        If Rebate Then Return (n \ 6) * 5 + (n Mod 6)
-        Return n * Tour.TBreakFee
+        If Tickets <= 0 Or Tour.TBreakFee <= 0 Then Return 0
+        If Rebate Then Return (Tickets \ 6) * 5 + (Tickets Mod 6)
+        Return Tickets * Tour.TBreakFee
     End Function
 
     Public Function RTtimeOptionEntry(ByVal i As Short) As String
