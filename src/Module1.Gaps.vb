@@ -182,8 +182,7 @@ ErrorHandler:
             Bar.BeginInvoke(New Action(Of FluentFTP.FtpProgress)(AddressOf DownUploadProgress), p)
             Exit Sub
         End If
-        Dim V As Integer = Bar.Minimum + CInt((Bar.Maximum - Bar.Minimum) * Math.Max(0, Math.Min(100, p.Progress)) / 100)
-        Bar.Value = V
+        Bar.Value = Bar.Minimum + CInt((Bar.Maximum - Bar.Minimum) * Math.Max(0, Math.Min(100, p.Progress)) / 100)
         Bar.Refresh()
     End Sub
 

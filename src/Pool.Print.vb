@@ -213,7 +213,7 @@ ErrHand:
             Outfile.WriteLine(Table)
             Outfile.WriteLine("</BODY></HTML>")
             Outfile.Close()
-            RunShellExecute("open", GamePath & HTMLPath & FileOnly, 0L, 0L, 1)
+            RunShellExecute("open", GamePath & HTMLPath & FileOnly, 0, 0, SW_SHOWNORMAL)
             Application.DoEvents()
         Catch ex As Exception
             ErrorNotice(Err.Number, "WriteHTML")
@@ -343,7 +343,7 @@ ErrHand:
             Exit Sub
         End If
         If IsConnectionAvailable() Then
-            RunShellExecute("open", BuildLinks("HAL", Trim(SessionUser)), 0&, 0&, 1)
+            RunShellExecute("open", BuildLinks("HAL", Trim(SessionUser)), 0, 0, SW_SHOWNORMAL)
         Else
             RC = MsgBox("No Internet connection detected.  Unable to reach """ + PubWebName + """.  Check your connection and retry.", MsgBoxStyle.OkOnly, GameName)
         End If

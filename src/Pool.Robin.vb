@@ -66,7 +66,7 @@ Partial Public Class Pool
         If ToFile Then System.IO.File.WriteAllText(GamePath & HTMLPath & RTtheTID("") & "_Submitted" & IngX, Out.ToString())
         If ShowIt Then
             System.IO.File.WriteAllText(GamePath & HTMLPath & RTtheTID("") & "_Submitted.html", "<HTML><BODY><H3>" & Trim(Tour.Tname) & " - " & MakeDate(Tour.EventDate, True, False, False) & "</H3>" & Html & "</BODY></HTML>")
-            RunShellExecute("open", GamePath & HTMLPath & RTtheTID("") & "_Submitted.html", 0, 0, 1)
+            RunShellExecute("open", GamePath & HTMLPath & RTtheTID("") & "_Submitted.html", 0, 0, SW_SHOWNORMAL)
         End If
         Exit Sub
 L0:
@@ -688,7 +688,7 @@ L0:
                 Exit Sub
         End Select
         System.IO.File.WriteAllText(GamePath & HTMLPath & "EloReport.html", "<HTML><BODY>" & Html & "</BODY></HTML>")
-        RunShellExecute("open", GamePath & HTMLPath & "EloReport.html", 0, 0, 1)
+        RunShellExecute("open", GamePath & HTMLPath & "EloReport.html", 0, 0, SW_SHOWNORMAL)
         Exit Sub
 L0:
         ErrorNotice(Err.Number, "RunThroughLog")

@@ -1359,7 +1359,7 @@ PostA:
         Try
             Process.Start("notepad.exe", outputfile)
         Catch ex As Exception
-            RunShellExecute("open", outputfile, 0, 0, 1)
+            RunShellExecute("open", outputfile, 0, 0, SW_SHOWNORMAL)
         End Try
 
     End Sub

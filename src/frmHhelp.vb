@@ -40,7 +40,7 @@ Public Class frmHhelp
         Catch ex As Exception When TypeOf ex Is DllNotFoundException Or TypeOf ex Is EntryPointNotFoundException
             ' The CHM viewer is a Windows DLL: elsewhere the topic's page opens if the program ships it.
             If System.IO.File.Exists(GamePath & Topics) Then
-                RunShellExecute("open", GamePath & Topics, 0, 0, 1)
+                RunShellExecute("open", GamePath & Topics, 0, 0, SW_SHOWNORMAL)
             Else
                 RC = MsgBox("The help viewer is not available on this system, so topic """ & Topics & """ of " & HelpName & " cannot be shown.", vbOKOnly, GameName)
             End If

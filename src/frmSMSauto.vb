@@ -448,7 +448,7 @@ ErrHan:
                 Try
                     Process.Start("notepad.exe", FinalFile)
                 Catch ex As Exception
-                    RunShellExecute("open", FinalFile, 0, 0, 1)
+                    RunShellExecute("open", FinalFile, 0, 0, SW_SHOWNORMAL)
                 End Try
             End Using
         Else
