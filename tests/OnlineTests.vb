@@ -173,6 +173,7 @@ Public Class OnlineTests
                                          For Each spot As String In spots
                                              Assert.Matches(spot, page)
                                          Next
+                                         Assert.Contains("<th>Rule5</th><td>X</td>", page)
                                          MemTourTests.Run(Sub() MemTourTests.Click(up.labclose))
                                      End Sub))
         Finally
