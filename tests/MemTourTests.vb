@@ -224,6 +224,29 @@ Public Class MemTourTests
         Assert.Equal("Roster Open  / Settings", OnUI(Function() s.Label32.Text))
     End Sub
 
+    ' A split bracket randomized in 2 sections, twice, with the first entry seeded keeps all 32 entries.
+    <Fact>
+    Public Sub SplitRandomizeKeepsASeededRoster()
+        Dim s As frmMemTour = Setup("Split Cup", 32)
+        Define(s)
+        Run(Sub() s.OptRandom2.Checked = True)
+        ' A new event is listed by registration at the first click on the order, by skill level at the second.
+        Run(Sub() Click(s.lblList))
+        Run(Sub() Click(s.lblList), "OK")
+        Assert.True(OnUI(Function() s.panSplit.Visible))
+        Run(Sub()
+                s.List2.SelectedIndex = 0
+                s.List2Select()
+                s.chkSeed.Checked = True
+            End Sub)
+        Assert.True(Tour.Tseeded(1))
+        Run(Sub() Click(s.RBS2), "OK")
+        Run(Sub() Click(s.RBS2), "Yes")
+        Assert.Equal(2, Tour.Trandomized)
+        Assert.Equal(32, OnUI(Function() s.List2.Items.Count))
+        Assert.Equal(Enumerable.Range(1, 32).Select(Function(i) "P" & i).OrderBy(Function(x) x), Enumerable.Range(1, 32).Select(Function(i) Trim(Tour.TPlayName(i))).OrderBy(Function(x) x))
+    End Sub
+
     <Fact>
     Public Sub BreakAndRunTickets()
         Dim w As Pool = Window()
