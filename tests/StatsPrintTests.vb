@@ -247,6 +247,7 @@ Public Class StatsPrintTests
         Dim window As Pool = Program.Window()
         Data()
         Dim SavedHSP() As Short = CType(MyHall.HSP.Clone(), Short())
+        Dim SavedHDP() As Short = CType(MyHall.HDP.Clone(), Short())
         Dim c As compiler = Opens(Sub() window.mnuCompiler.PerformClick(), 30)
         Assert.NotNull(c)
         Try
@@ -259,6 +260,12 @@ Public Class StatsPrintTests
                                Raise(Box, "OnLeave", EventArgs.Empty)
                            End Sub)
             Next
+            ' Points past what the table holds are refused and the box cleared.
+            Assert.Equal({"Points cannot exceed 32767."}, MemTourTests.Run(Sub()
+                                                                               c.txtPZ5.Text = "40000"
+                                                                               Raise(c.txtPZ5, "OnLeave", EventArgs.Empty)
+                                                                           End Sub, "OK"))
+            Assert.Equal("000000", OnUI(Function() c.txtPZ5.Text))
             ' Choosing the folder lists its tournaments and compiles the closed ones.
             Dim ix As Integer = Rows(c.Dir1).FindIndex(Function(r) r.Contains("StatsTest"))
             c.Invoke(Sub() c.Dir1.SelectedIndex = ix)
@@ -284,10 +291,18 @@ Public Class StatsPrintTests
             Assert.Equal(2, History.Count)
             Assert.Contains(History, Function(r) r.StartsWith("ALPHA") AndAlso r.Contains("1st place"))
             Assert.Contains(History, Function(r) r.StartsWith("BETA") AndAlso r.Contains("3rd - 4th") AndAlso r.Contains("Pt: 5"))
+
+            ' In doubles too, box k shows the hall's points for place k + 1.
+            c.Invoke(Sub()
+                         MyHall.HDP(8) = 8 : MyHall.HDP(9) = 9
+                         c.RBdouble.Checked = True
+                     End Sub)
+            Assert.Equal(Format(MyHall.HDP(9), "000000"), OnUI(Function() c.txtPZ8.Text))
         Finally
             CloseIt(c)
             OnUI(Sub()
                      MyHall.HSP = SavedHSP
+                     MyHall.HDP = SavedHDP
                      SaveHall()
                  End Sub)
         End Try
