@@ -593,6 +593,8 @@ Public Class EloFargoTests
             Dim f As Form = Opens(Sub() w.mnuEloControl.PerformClick())
             Dim r As Form = Opens(Sub() f.Invoke(Raise(Ctl(Of Label)(f, "labSMS"), "OnClick", EventArgs.Empty)))
             Assert.Equal("frmSMSauto", r.Name)
+            ' Only the customer's folder is listed as owing, not the dump folder beside it.
+            Assert.Equal(1, r.Invoke(Function() Ctl(Of ListBox)(r, "lstOwed").Items.Count))
             Dim list As ListBox = r.Invoke(Function() Ctl(Of ListBox)(r, "lstFolder"))
             r.Invoke(Sub() list.SelectedIndex = Enumerable.Range(0, list.Items.Count).First(Function(i) CType(list.Items(i), DirectoryInfo).Name = "bob"))
             Press(r, "butLoadUser")
