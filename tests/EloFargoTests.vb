@@ -1,4 +1,4 @@
-' Issue [elo-fargo]: the Elo and Fargo screens, the CHIP tables and the auto-text report, run from the main
+' The Elo and Fargo screens, the CHIP tables and the auto-text report, run from the main
 ' window's menus (or from the screen the program opens them from).
 <Collection("program")>
 Public Class EloFargoTests
@@ -487,7 +487,7 @@ Public Class EloFargoTests
             Dim info As String = OnUI(Function() Fargo.txtInfo.Text)
             Assert.Contains("less than " & MinPlayerForSubmission & " participants", info)
             Assert.False(OnUI(Function() Fargo.lblSubmit.Enabled))
-            ' Submitted (the online side, issue [online]): the export is offered.
+            ' Submitted (the online side): the export is offered.
             OnUI(Sub()
                      Tour.TDefinition(1) = TodayNum : VersionForSubmit = "2222"
                      w.labFBullet.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w.labFBullet, {EventArgs.Empty})

@@ -1,4 +1,4 @@
-' Issue [lgscore]: the round-robin score card (frmLGscore), opened from a called match's window (frmGang).
+' The round-robin score card (frmLGscore), opened from a called match's window (frmGang).
 <Collection("program")>
 Public Class LGscoreTests
     Implements IDisposable
@@ -120,7 +120,7 @@ Public Class LGscoreTests
         Return OnUI(Function() CStr(f.DGH(CType(Field(f, "ColPoints"), Short())(1), CType(Field(f, "RowH"), Short())(1)).Value))
     End Function
 
-    ' Issue [robin-call]: a click on a ready match calls it: its call window shows both players, the round's race and
+    ' A click on a ready match calls it: its call window shows both players, the round's race and
     ' the match number; its card opens on that pair and the points entered post the result, which the round's line
     ' counts. Opened again from its file with no cards in memory (as after a restart), the next match's card opens
     ' for editing the same way.

@@ -1,4 +1,4 @@
-' Issue [memtour]: the tournament setup screen (frmMemTour, global frmtour), opened from Setup > Tourney Setup.
+' The tournament setup screen (frmMemTour, global frmtour), opened from Setup > Tourney Setup.
 <Collection("program")>
 Public Class MemTourTests
     Implements IDisposable
@@ -127,7 +127,7 @@ Public Class MemTourTests
         Assert.Contains("do not dispose of any Tournament Demo-Credit", said.Last())
         Assert.Equal(0, Tour.Tstatus)
     End Sub
-    ' Issue [credits]: behind the licence check, as a valid 5-credit code leaves it (Pool.MakeNumExp), the
+    ' Behind the licence check, as a valid 5-credit code leaves it (Pool.MakeNumExp), the
     ' credits read 5 and one draw uses one. The registry and the licence state are put back after.
     <Fact>
     Public Sub ADrawUsesOneOfFiveDemoCredits()
@@ -312,7 +312,7 @@ Public Class MemTourTests
         Assert.Contains("<th>Bracket</th><td>" & String.Concat(Enumerable.Range(1, 8).Select(Function(k) ("P" & k).PadRight(12) & "F")) & "<", page)
     End Sub
 
-    ' Issue [pro-level]: an Amateur-only event asks of a player at or over its Pro level, the hall's (8) for a new
+    ' An Amateur-only event asks of a player at or over its Pro level, the hall's (8) for a new
     ' event, else the one picked in Pro level; one under it is charged no Pro fee.
     <Fact>
     Public Sub OnlyPlayersAtTheProLevelAreAskedAsPro()
@@ -336,7 +336,7 @@ Public Class MemTourTests
         SqlDataTests.CloseDb()
     End Sub
 
-    ' Issue [due-total]: players registered from the Player Database are owed in the totals row at once, so the
+    ' Players registered from the Player Database are owed in the totals row at once, so the
     ' draw asks about the unpaid entries.
     <Fact>
     Public Sub PlayersRegisteredFromTheDatabaseAreDue()

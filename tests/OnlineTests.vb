@@ -1,4 +1,4 @@
-' Issue [online]: the program's online jobs against the servers that .ci/online.sh starts on this machine for its
+' The program's online jobs against the servers that .ci/online.sh starts on this machine for its
 ' publishing host (the name the program keeps in media\publishingurl.txt): FTPS and MariaDB that take any login,
 ' and the web service behind nginx's TLS. The sign-in service refuses everyone: the jobs that ask for a member
 ' begin from the state a member's start leaves (AsMember), those that don't ask for one run up to the refusal.

@@ -1,6 +1,6 @@
 Imports System.Drawing.Printing
 
-' Issue [pool-print]: the reports of the Hard Copy Reports window (Tool menu) previewed on the printer the
+' The reports of the Hard Copy Reports window (Tool menu) previewed on the printer the
 ' machine has, the score card of a call window, the HTML pages of the HTML folder and the upload lists.
 <Collection("program")>
 Public Class PrintTests

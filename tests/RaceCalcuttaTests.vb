@@ -1,4 +1,4 @@
-' Race and handicap, Calcutta, call windows, buy-back, attendance and rating screens (issue [race-calcutta]).
+' Race and handicap, Calcutta, call windows, buy-back, attendance and rating screens.
 <Collection("program")>
 Public Class RaceCalcuttaTests
     Implements IDisposable

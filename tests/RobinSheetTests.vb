@@ -1,4 +1,4 @@
-' Issue [robin-sheet]: the round-robin settings sheet (Setup > Round-Robin Settings) with its scoring choice, round
+' The round-robin settings sheet (Setup > Round-Robin Settings) with its scoring choice, round
 ' settings and multi-column sort, and the two spinning wheels of the Tool menu.
 <Collection("program")>
 Public Class RobinSheetTests

@@ -1,4 +1,4 @@
-' Issue [pool-robin]: Pool's group R members the tournament setup and the roster rest on.
+' Pool's round-robin members (Pool.Robin.vb) that the tournament setup and the roster rest on.
 <Collection("program")>
 Public Class RobinTests
 

@@ -132,7 +132,7 @@ Public Class SettingsTests
         Assert.Empty(Drain(Sub() f.Close()))
     End Sub
 
-    ' Issue [colours-restart]: a start on saved settings paints the bracket in the saved scheme, and a saved event
+    ' A start on saved settings paints the bracket in the saved scheme, and a saved event
     ' opens with its slot states, counted in the title.
     <Fact>
     Public Sub TheSavedSchemeColoursTheBracketAfterARestart()

@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports Microsoft.Win32
 Imports WeldeRa
 
-' Start-up, membership, organization, banners and the small screens (issue 16), each opened the way the
+' Start-up, membership, organization, banners and the small screens, each opened the way the
 ' program opens it.
 <Collection("program")>
 Public Class SmallScreensTests

@@ -12,7 +12,7 @@ Public Class StartupTests
         Assert.True(File.Exists(Path.Combine(data, "player.ipp")))
         Assert.True(File.Exists(Path.Combine(data, "IPoolINIT.txt")))
     End Sub
-    ' Issue [pool-screen]: every item of the main window's menus opens its screen; an item that needs an open
+    ' Every item of the main window's menus opens its screen; an item that needs an open
     ' tournament, a round robin or the network answers with a message box (the online ELO backup items with
     ' whatever the server's state calls for). Texting shows only for SMS members.
     <Fact>

@@ -1,7 +1,7 @@
 Imports WeldeRa
 Imports WeldeRa.Module1
 
-' Statistics compiler, points, history and find-player screens (issue 13 [stats-print]), on tournaments
+' Statistics compiler, points, history and find-player screens, on tournaments
 ' written the way the program stores them (FilePut of a TourDetail), in a folder of their own.
 <Collection("program")>
 Public Class StatsPrintTests
@@ -325,7 +325,7 @@ Public Class StatsPrintTests
         End Try
     End Sub
 
-    ' Issue [final-places]: a single elimination of 6 played to its champion through the bracket's Record Result and
+    ' A single elimination of 6 played to its champion through the bracket's Record Result and
     ' closed from his menu. The points detail and the history rank him the winner with the points compiled; the
     ' history gives his recorded scores and his one bye (those of the rounds before the first one shown are no games).
     <Fact>

@@ -1,4 +1,4 @@
-' Issue [pool-tournament]: a tournament's life from the main window (Setup > Tourney Setup, Return Tourney to
+' A tournament's life from the main window (Setup > Tourney Setup, Return Tourney to
 ' Pre-draw Status) and its file, <name>.tmn under Data\TourneyYYYY.
 <Collection("program")>
 Public Class TournamentTests
