@@ -316,6 +316,26 @@ Public Class SmallScreensTests
         Assert.Equal("Acme Cues", Trim(SponsorSet.TableName(Val(Newset.SponsorName(1)), 1)))
     End Sub
     <Fact>
+    Public Sub TheBannerTestRunsOnWithTheFirstSlotEmpty()
+        Dim was() As String = OnUI(Function() CType(Setting.Banner.Clone(), String()))
+        OnUI(Sub()
+                 Array.Clear(Setting.Banner, 0, Setting.Banner.Length)
+                 Setting.Banner(2) = Picture("smalltest_banner2.bmp", Color.Red, 234, 60)
+                 Setting.Banner(3) = Picture("smalltest_banner3.bmp", Color.Green, 234, 60)
+             End Sub)
+        Dim nb = CType(FromMenu("mnuAdvert"), NewBanner)
+        nb.Invoke(Sub() nb.cmdRun.PerformClick())
+        ' The second tick comes after the last banner.
+        Thread.Sleep(CInt(nb.Invoke(Function() nb.Timer1.Interval)) * 5 \ 2)
+        Dim answered As Boolean = False
+        nb.BeginInvoke(Sub() answered = True)
+        WaitFor(Function() answered, 10)
+        Assert.True(answered, "the banner test holds the window")
+        nb.Invoke(Sub() nb.cmdRun.PerformClick())
+        Shut(nb)
+        Setting.Banner = was
+    End Sub
+    <Fact>
     Public Sub TheIFrameScreenMakesTheListLinkAndRefusesTheScriptWithoutMembership()
         Dim f As Form = FromMenu("mnuWebPub")
         Assert.IsType(Of frmIFrame)(f)
