@@ -320,24 +320,15 @@ FailsafeOpen:
                 FetchResults(False)
             ElseIf DownloadDone = 0 Then
                 RC = CShort(MsgBox("Cannot locate any online database backup for this account.  Check your Internet connection or contact support@" & PubWebsite & ".", MsgBoxStyle.OkOnly, GameName))
-                RefreshArrow = False
-                labGetDatabase.Enabled = True
-                Me.Cursor = Cursors.Default
                 Restart3()
             ElseIf DownloadDone > 1 Then
                 RC = CShort(MsgBox(FTPSdownloadErrmessage, MsgBoxStyle.OkOnly, GameName))
-                RefreshArrow = False
-                labGetDatabase.Enabled = True
-                Me.Cursor = Cursors.Default
                 Restart3()
             End If
 
             frmWait.PGB.Value = 0
             frmWait.PGB.Visible = False
         Else
-            RefreshArrow = False
-            labGetDatabase.Enabled = True
-            Me.Cursor = Cursors.Default
             Restart3()
         End If
     End Sub
@@ -407,9 +398,6 @@ FailsafeOpen:
             Restart3()
         Else
             ErrorNotice(Err.Number, System.Reflection.MethodBase.GetCurrentMethod().Name)
-            RefreshArrow = False
-            labGetDatabase.Enabled = True
-            Me.Cursor = Cursors.Default
             Restart3()
         End If
     End Sub
