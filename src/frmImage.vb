@@ -61,6 +61,7 @@ Public Class frmImage
     Private Sub ImaPic_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles imaPic.MouseDown
         Try
             imaPic.Refresh()
+            cropWidth = 0  ' a click gets no crop size until the mouse is dragged
 
             If e.Button = Windows.Forms.MouseButtons.Left Then
 
@@ -113,11 +114,11 @@ Public Class frmImage
                 End If
 
                 ' more safety controls to ensure the rectangle is not 
-                ' started or ended outside the Image Area
-                If CropXT < 0 Then CropXT = 0
-                If CropYT < 0 Then CropYT = 0
-                If cropWidth > imaPic.Width Then cropWidth = imaPic.Width - CropXT
-                If cropHeight > imaPic.Height Then cropHeight = imaPic.Height - CropYT
+                ' started or ended outside the Image Area: the part outside is cut off
+                If CropXT < 0 Then cropWidth += CropXT : CropXT = 0
+                If CropYT < 0 Then cropHeight += CropYT : CropYT = 0
+                If CropXT + cropWidth > imaPic.Width Then cropWidth = imaPic.Width - CropXT
+                If CropYT + cropHeight > imaPic.Height Then cropHeight = imaPic.Height - CropYT
 
                 imaPic.CreateGraphics.DrawRectangle(cropPen, CropXT, CropYT, cropWidth, cropHeight)
 
@@ -354,11 +355,11 @@ Public Class frmImage
         labContrast.Text = myContrast * 100 & "%"
     End Sub
     Private Sub SetZoomButton()
-        ' With no scrollbars the whole image already fits the viewport, so both zoom buttons are
-        ' disabled.
+        ' With no scrollbars the whole image already fits the viewport, so zoom out is disabled;
+        ' zoom in stays enabled below 100%.
         If Not HScroll1.Enabled And Not VScroll1.Enabled Then
             lblZoomOut.Enabled = False
-            lblZoomIn.Enabled = False
+            lblZoomIn.Enabled = ZoomPerc < 1
         ElseIf ZoomPerc <= 0.2 Then
             lblZoomOut.Enabled = False
             lblZoomIn.Enabled = True

@@ -391,10 +391,26 @@ Public Class SmallScreensTests
         ' Without membership the player form refuses the crop.
 
         Dim back As Integer = 0
-        Dim crop = OpenCrop(db, Picture("smalltest_photo.bmp", Color.Green, 640, 480), Sub() back += 1)
+        Dim crop = OpenCrop(db, Picture("smalltest_photo.bmp", Color.Green, 1000, 600), Sub() back += 1)
         CropDo(crop, "ImaPic_MouseDown", New MouseEventArgs(MouseButtons.Left, 1, 100, 100, 0))
         CropDo(crop, "ImaPic_MouseMove", New MouseEventArgs(MouseButtons.Left, 1, 280, 280, 0))
         CropDo(crop, "ImaPic_MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 280, 280, 0))
+        ' Zoomed out to 80 % the whole photo fits the 800 x 480 view, and it can be zoomed back in.
+        Dim shown = crop.Invoke(Function() crop.PicPreview.Image)
+        CropDo(crop, "lblZoomOut_Click", EventArgs.Empty)
+        Assert.True(CBool(crop.Invoke(Function() crop.lblZoomIn.Enabled)), "no zoom back in")
+        ' A click without a drag leaves the preview as it was.
+        CropDo(crop, "ImaPic_MouseDown", New MouseEventArgs(MouseButtons.Left, 1, 300, 300, 0))
+        CropDo(crop, "ImaPic_MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 300, 300, 0))
+        Assert.Same(shown, crop.Invoke(Function() crop.PicPreview.Image))
+        ' A drag past the top-left or the bottom-right edge crops the photo's part alone (a square: its preview
+        ' is 90 wide, with no empty strip).
+        For Each drag As Integer() In {({100, 100, -50, -200}), ({750, 430, 900, 560})}
+            CropDo(crop, "ImaPic_MouseDown", New MouseEventArgs(MouseButtons.Left, 1, drag(0), drag(1), 0))
+            CropDo(crop, "ImaPic_MouseMove", New MouseEventArgs(MouseButtons.Left, 1, drag(2), drag(3), 0))
+            CropDo(crop, "ImaPic_MouseUp", New MouseEventArgs(MouseButtons.Left, 1, drag(2), drag(3), 0))
+            Assert.Equal(Color.Green.ToArgb(), CInt(crop.Invoke(Function() CType(crop.PicPreview.Image, Bitmap).GetPixel(85, 45).ToArgb())))
+        Next
         CropDo(crop, "lblDone_Click", EventArgs.Empty)
         Assert.True(Until(Function() back = 1), "the crop screen stays open")
         Assert.True(db.PicUp, "no new photo")
