@@ -470,9 +470,9 @@ LocalErr:   ErrorNotice(Err.Number, "BreakCostWrap")
                 ' House cut is taken from ticket sales only, never from the starting pot, and
                 ' Math.Round rounds halves to even. Example: tickets total 125.00 and HouseCutPer
                 ' gives 10, so 12.5 rounds to 12, and with a 50.00 starting pot the box shows
-                ' 163.00.
+                ' 163.00. A starting pot left unset (negative) adds nothing.
                 RBP = CShort(Math.Round(CTK * (HouseCutPer(Tour.TRaceArr(3, 15)) / 100), 0))
-                txtBPot.Text = Format(CTK + Tour.TBreakPOT - RBP, "####0.00")
+                txtBPot.Text = Format(CTK + IIf(Tour.TBreakPOT < 0, 0, Tour.TBreakPOT) - RBP, "####0.00")
                 lblBPool.Text = DolSign & Format(Val(txtBPot.Text), "0.00")
                 If NewBP Then If Not LoadingTour Then Call UpdatePBreak(False)
             End If

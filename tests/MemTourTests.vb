@@ -258,6 +258,15 @@ Public Class MemTourTests
         Assert.Equal(1S, Tour.BreakPool)
         Type(s.txtBreakCost, "5")
         Assert.Equal(5.0, Tour.TBreakFee)
+        ' A ticket sold while the starting pot is left blank: the pot is the sale alone. It is taken back.
+        Run(Sub()
+                s.List2.SelectedIndex = 0
+                s.List2Select()
+            End Sub)
+        Type(s.txtED, "1")
+        Assert.Equal("5.00", OnUI(Function() s.txtBPot.Text))
+        Assert.Equal(DolSign & "5.00", OnUI(Function() s.lblBPool.Text))
+        Type(s.txtED, "0")
         Assert.Empty(Type(s.txtCurPot, "100"))
         Assert.Equal(100.0, Tour.TBreakPOT)
         Run(Sub() Click(s.labHouseCut))
