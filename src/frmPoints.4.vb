@@ -296,17 +296,17 @@ L1:
         sfTemp.Alignment = StringAlignment.Near
 
         ' The column header and body sit at fixed heights of 270 and 300, not offsets from the top
-        ' margin.
+        ' margin. The body ends at the bottom margin.
         rctTemp = New RectangleF(e.MarginBounds.Left, 270, e.MarginBounds.Width, 50)
         strPrint = vbCrLf & "TOURNAMENT".PadRight(25, " ") & " DATE".PadRight(10, " ") & "GAME".PadRight(10, " ") & " FORMAT".PadRight(9, " ") & " FINAL RANK".PadRight(12, " ") & "  POINTS   ROSTER"
 
         e.Graphics.DrawString(strPrint, foC, Brushes.Black, rctTemp, sfTemp)
         sfTemp.Alignment = StringAlignment.Near
-        Dim rectTempt As New RectangleF(e.MarginBounds.Left, 300, e.MarginBounds.Width, e.MarginBounds.Height - 130)
+        Dim rectTempt As New RectangleF(e.MarginBounds.Left, 300, e.MarginBounds.Width, e.MarginBounds.Bottom - 300)
 
         ' The measured area is one Courier line shorter than the drawn rectangle, so text measured
         ' as fitting lies inside it.
-        Dim sizeT As New SizeF(e.MarginBounds.Width, (e.MarginBounds.Height - 130 - foC.GetHeight(e.Graphics)))
+        Dim sizeT As New SizeF(e.MarginBounds.Width, (e.MarginBounds.Bottom - 300 - foC.GetHeight(e.Graphics)))
         Dim tempht, temparray As Integer
 
         sfTemp.Trimming = StringTrimming.Word

@@ -193,6 +193,56 @@ Public Class StatsPrintTests
         End Try
     End Sub
 
+    ' A player's detail longer than a Letter page: its preview keeps every line above the bottom margin.
+    <Fact>
+    Public Sub ALongPlayerReportPrintsAboveTheBottomMargin()
+        Dim window As Pool = Program.Window()
+        Data()
+        Dim Folder As String = GamePath & DataPath & "LongReport\"
+        Directory.CreateDirectory(Folder)
+        For i As Integer = 1 To 80
+            File.Copy(StatsFolder & "Alpha.tmn", Folder & "Alpha" & i & ".tmn", True)
+        Next
+        Dim SavedFolder As String = MyHall.HVersion
+        MyHall.HVersion = Folder
+        Dim p As frmPoints = Nothing, Preview As Form = Nothing
+        Try
+            p = Opens(Sub() window.mnuPoints.PerformClick(), 60)
+            WaitUntil(Function() Rows(p.GridTour).Count = 80 AndAlso OnUI(Function() p.GridPlay.Visible), 120)
+            p.Invoke(Sub() p.GridPlay.SelectedIndex = Rows(p.GridPlay).FindIndex(Function(r) r.StartsWith("PL01 ")))
+            Click(p.GridPlay)
+            Assert.Equal(80, Rows(p.GridPlaySGL).Count)
+            ClickOpens(p.picPrint2)
+            Preview = WaitFor(Function(x) TypeOf x Is PrintPreviewDialog)
+            Assert.NotNull(Preview)
+            ' The pages as the preview drew them (Mono's preview control keeps them in a private field).
+            Dim Pages() As Drawing.Printing.PreviewPageInfo = {}
+            WaitUntil(Function()
+                          Pages = OnUI(Function() If(CType(GetType(PrintPreviewControl).GetField("page_infos", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(CType(Preview, PrintPreviewDialog).PrintPreviewControl), Drawing.Printing.PreviewPageInfo()), {}))
+                          Return Pages.Length > 0
+                      End Function)
+            Dim Margin As Integer = OnUI(Function() p.PrintDocument1.DefaultPageSettings.Margins.Bottom)
+            Dim Ink As Integer = OnUI(Function()
+                                          Dim n As Integer = 0
+                                          For Each Page In Pages
+                                              Dim Img As Drawing.Bitmap = Page.Image
+                                              For y As Integer = Img.Height * (Page.PhysicalSize.Height - Margin + 3) \ Page.PhysicalSize.Height To Img.Height - 1
+                                                  For x As Integer = 0 To Img.Width - 1
+                                                      If Img.GetPixel(x, y).GetBrightness() < 0.5 Then n += 1
+                                                  Next
+                                              Next
+                                          Next
+                                          Return n
+                                      End Function)
+            Assert.Equal(0, Ink)
+            Assert.True(Pages.Length > 1)
+        Finally
+            If Preview IsNot Nothing Then CloseIt(Preview)
+            If p IsNot Nothing Then CloseIt(p)
+            MyHall.HVersion = SavedFolder
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ParticipationTicketsAreIssuedForTheTournamentInSetupAndCleared()
         Dim window As Pool = Program.Window()
