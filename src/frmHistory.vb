@@ -106,9 +106,9 @@ On Error GoTo ErrHand
             FileGet(4, PlayM)
             ' Records marked Used are skipped.
             If PlayM.Used Then GoTo ExtIt
-                ' This is a substring match on the uppercased name, so the alias BOB also matches
-                ' BOBBY. If nothing matches, PlayM holds the last record read.
-                If InStr(Trim(UCase(PlayM.NickName)), TheAlias) <> 0 Then
+                ' The whole uppercased nickname must match, so the alias BOB does not match BOBBY.
+                ' If nothing matches, PlayM holds the last record read.
+                If Trim(UCase(PlayM.NickName)) = TheAlias Then
                     FoundPLayerRecord = True
                     GoTo outid
                 End If

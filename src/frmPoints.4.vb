@@ -447,8 +447,7 @@ L0:
         On Error GoTo L0
 
         FoundPLayerRecord = False
-        ' Matching is by case-insensitive substring, so the first record whose nickname contains
-        ' the alias wins. "JO" would also match "JOHN".
+        ' Matching is by whole nickname, case-insensitive and trimmed: "JO" does not match "JOHN".
         TheAlias = UCase(Trim(TheAlias))
         ' Channel 4 is closed first in case an earlier error left it open.
         FileClose(4)
@@ -460,7 +459,7 @@ L0:
 
             ' Only records whose Used flag is False are considered.
             If Not PlayM.Used Then
-                If InStr(Trim(UCase(PlayM.NickName)), TheAlias) Then
+                If Trim(UCase(PlayM.NickName)) = TheAlias Then
                     FoundPLayerRecord = True
                     Exit Do
                 End If
@@ -536,7 +535,7 @@ L0:
 
                 For B = 1 To HowMany
                     ' This comparison is exact and case-sensitive on trimmed names, unlike the
-                    ' substring match used to find the player record.
+                    ' case-insensitive match used to find the player record.
                     If Trim(Tourd.TPlayName(B)) = AliasOn Then
 
                         SGLTTLParticipate += 1

@@ -44,7 +44,8 @@ Public Class StatsPrintTests
     End Sub
 
     ' Alpha: PL01 wins, PL09 2nd. Beta: PL13 wins, PL05 2nd, PL01 and PL09 3-4. Gamma is in progress.
-    ' The players go into the player database as random-access PlInfo records.
+    ' The players go into the player database as random-access PlInfo records, after one whose longer alias
+    ' (PL01B) holds PL01's.
     Private Shared Sub Data()
         If File.Exists(StatsFolder & "Gamma.tmn") Then Return
         OnUI(Sub()
@@ -55,7 +56,7 @@ Public Class StatsPrintTests
                  Dim N As Integer = FreeFile()
                  FileOpen(N, GamePath & DataPath & "player.ipp", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, Len(P))
                  Dim Rec As Integer = LOF(N) \ Len(P) + 1
-                 For Each Nick As String In Names16
+                 For Each Nick As String In {"PL01B"}.Concat(Names16)
                      P = New PlInfo
                      P.NickName = Nick : P.FullName = "Full " & Nick : P.City = "Town" : P.Male = True
                      P.Last25match = StrDup(1250, " ")
@@ -124,7 +125,7 @@ Public Class StatsPrintTests
     End Function
 
     ' Tool > Player's History for an alias (the program asks for it): the lines it lists once compiled.
-    Private Shared Function History(ByVal window As Pool, ByVal TheAlias As String, ByVal Tournaments As Integer) As List(Of String)
+    Private Shared Function History(ByVal window As Pool, ByVal TheAlias As String, ByVal Tournaments As Integer, Optional ByVal Full As String = Nothing) As List(Of String)
         Dim Ask As Form = Opens(Sub() window.mnuHistory.PerformClick(), 30)
         Assert.NotNull(Ask)
         Ask.Invoke(Sub()
@@ -134,8 +135,10 @@ Public Class StatsPrintTests
         Dim h As frmHistory = WaitFor(Function(x) TypeOf x Is frmHistory, 30)
         Assert.NotNull(h)
         WaitUntil(Function() OnUI(Function() h.labPart.Text.EndsWith(CStr(Tournaments))))
+        Dim Head As String = OnUI(Function() h.labFull.Text)
         Dim Lines = Rows(h.Grid4)
         CloseIt(h)
+        If Full IsNot Nothing Then Assert.Equal(Full, Head)
         Return Lines
     End Function
 
@@ -176,6 +179,7 @@ Public Class StatsPrintTests
             Assert.Contains(Detail, Function(r) r.StartsWith("ALPHA") AndAlso r.Contains("WINNER") AndAlso Val(Mid(r, 67, 5)) = 10)
             Assert.Contains(Detail, Function(r) r.StartsWith("BETA") AndAlso r.Contains("3-4") AndAlso Val(Mid(r, 67, 5)) = 5)
             Assert.Equal("Total Points: 15", OnUI(Function() p.labPoint.Text))
+            Assert.Equal("Full PL01", OnUI(Function() p.labFull.Text))
 
             ' Its print preview (with no printer installed the program says so and prints nothing).
             Dim HasPrinter As Boolean = Drawing.Printing.PrinterSettings.InstalledPrinters.Count > 0
@@ -364,7 +368,7 @@ Public Class StatsPrintTests
         Data()
         Dim SavedFolder As String = UseStatsFolder()
         Try
-            Dim Lines = History(window, "PL01", 2)
+            Dim Lines = History(window, "PL01", 2, "Full PL01")
             Assert.Contains(Lines, Function(r) r.Contains("Tournament: ALPHA") AndAlso r.Contains("Rank: WINNER"))
             Assert.Contains(Lines, Function(r) r.Contains("Tournament: BETA") AndAlso r.Contains("Rank: 3-4"))
             ' Alpha: four wins; Beta: two wins, then the loss to PL05.
