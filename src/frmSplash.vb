@@ -190,6 +190,8 @@ BrainFart:
             PGB.Value = 0
             panDownload.Visible = False
         End If
+        ' A download that did not end the program (failed, or no secure transfer) lets the start go on.
+        GoforIt = False
     End Function
 
     Public Sub OnDownloadComplete()

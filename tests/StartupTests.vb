@@ -60,6 +60,32 @@ Public Class StartupTests
         Assert.False(OnUI(Function() w.mnuPreDraw.Enabled))
     End Sub
 
+    ' An update offered at the start (what the start's check leaves when the server has no file for the running
+    ' version) and accepted on the splash screen, whose download fails: the start goes on past the splash.
+    <Fact>
+    Public Sub AFailedUpdateDownloadLetsTheStartGoOn()
+        Program.Window()
+        Dim f As frmSplash = OnUI(Function() WeldeRa.My.MyProject.Forms.frmSplash), Ended As Boolean = False
+        NewUpdate = True
+        Try
+            Window().BeginInvoke(Sub()
+                                     f.Show()
+                                     Ended = True
+                                 End Sub)
+            WaitFor(Function() OnUI(Function() f.labInstallNow.Visible))
+            f.BeginInvoke(Sub() MemTourTests.Click(f.labInstallNow))
+            Assert.Contains("Unable to download", StatsPrintTests.Answer("OK"))
+            WaitFor(Function() Ended, 20)
+            Assert.True(Ended)
+        Finally
+            ' A start still held on the splash is let go the way its user can: "Later".
+            If Not Ended Then f.BeginInvoke(Sub() MemTourTests.Click(f.labLater))
+            WaitFor(Function() Ended, 20)
+            NewUpdate = False
+            OnUI(Sub() f.Close())
+        End Try
+    End Sub
+
     Private Shared Function Visible() As List(Of Form)
         Return OnUI(Function() Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToList())
     End Function

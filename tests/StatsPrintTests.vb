@@ -105,7 +105,7 @@ Public Class StatsPrintTests
 
     ' Answers the message box that is up with the button of that caption; returns its text (Mono's
     ' message box keeps it in a private field).
-    Private Shared Function Answer(ByVal Caption As String) As String
+    Friend Shared Function Answer(ByVal Caption As String) As String
         Assert.NotNull(WaitFor(Function(x) x.GetType().Name.Contains("MessageBox")))
         ' The newest one, should an earlier box still be up.
         Dim f As Form = OnUI(Function() Application.OpenForms.Cast(Of Form)().Last(Function(x) x.Visible AndAlso x.GetType().Name.Contains("MessageBox")))
