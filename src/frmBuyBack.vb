@@ -188,9 +188,10 @@ ErrHandler:
             Exit Sub
         End If
 
-        ' Dispose does not leave the sub, so a CHIP decline still runs the bracket updates below.
+        ' A CHIP decline only closes: the next Commit eliminates the player (Pool.ChipDefaultNo), as confirmed above.
         If CHIPBBack = True And ProcessingCHIPBB > -1 Then
             Close()
+            Exit Sub
         End If
 
         ' Held True only across the root and score changes and reset before UpdateStatus.

@@ -446,6 +446,20 @@ Public Class BracketTests
              End Sub)
         Assert.Equal("ELIMINATED", Chips("C4"))
         Assert.Equal(SchemeCol(6), OnUI(Function() w.PlayRoot(s4).BackColor))
+        ' C3, out of chips, declines: he keeps his seat, no result is written, and the next Commit eliminates him.
+        Dim s3 As Short = OnUI(Function() CShort(Enumerable.Range(1, 4).First(Function(s) w.PlayRoot(s).Text = "C3")))
+        OnUI(Sub()
+                 For k As Integer = 1 To 6
+                     w.AddRemChip(s3, False, False, False, False)
+                 Next
+             End Sub)
+        bb = Opens(Sub() w.AddRemChip(s3, False, False, False, False))
+        MemTourTests.Run(Sub() CType(bb.Controls.Find("ButDec", True)(0), Button).PerformClick(), "OK")
+        Assert.Equal("0 of 7 Chip(s) left", Chips("C3"))
+        Assert.Equal(SchemeCol(2), OnUI(Function() w.PlayRoot(s3).BackColor))
+        Assert.DoesNotContain(-2S, Tour.TWinScore)
+        OnUI(Sub() w.mnuWinGo(False, Ready().First(Function(s) Txt(s + 1) <> "C3"), False))
+        Assert.Equal("ELIMINATED", Chips("C3"))
         OnUI(Sub() w.ResetOperatingVariable())
     End Sub
 
