@@ -722,11 +722,11 @@ ErrHandler:
             MyY = Val(gridXY.Substring(2, 2))
 
             If txtGridPay.Visible And MyX = 1 Then
-                CellWrite()
+                PlayWrite()
                 txtGridPay.Visible = False
             End If
             If txtGridPay.Visible And MyX > 1 Then
-                PlayWrite()
+                CellWrite()
                 txtGridPay.Visible = False
             End If
         End If

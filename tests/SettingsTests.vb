@@ -180,6 +180,14 @@ Public Class SettingsTests
         Assert.Equal("100.0%", Cell(f, 10, 3).Text)
         Assert.Equal(Drawing.Color.Black, f.Invoke(Function() f.RB2.ForeColor))
         Assert.Empty(Apply(f))
+        ' A cell still open when the tournament type changes keeps its percentage as typed.
+        f.Invoke(Sub()
+                     Raise(Cell(f, 4, 3), "OnClick", New MouseEventArgs(MouseButtons.Left, 1, 3, 3, 0))
+                     f.txtGridPay.Text = "0.5"
+                     f.RB1.Checked = True
+                     f.RB2.Checked = True
+                 End Sub)
+        Assert.Equal("0.5%", Cell(f, 4, 3).Text)
         Assert.Empty(Drain(Sub() f.Close()))
 
         MyHall.PayOut(2, 3) = 0 : MyHall.PayOut(3, 3) = 0
