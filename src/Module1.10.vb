@@ -130,10 +130,22 @@ Partial Module Module1
 
     Public Sub OPenCard()
         Dim B As BinaryFormatter = New BinaryFormatter()
+        B.Binder = New CardBinder()
         Using AChar As FileStream = File.OpenRead(Trim(Tour.TourFullPath) & ".rrc")
             RCard = CType(B.Deserialize(AChar), RobinCard)
         End Using
     End Sub
+    ' A card file holds a RobinCard and the arrays of its fields; any other type it names is refused.
+    Private Class CardBinder
+        Inherits System.Runtime.Serialization.SerializationBinder
+        Public Overrides Function BindToType(assemblyName As String, typeName As String) As Type
+            If typeName = GetType(RobinCard).FullName Then Return GetType(RobinCard)
+            For Each F As System.Reflection.FieldInfo In GetType(RobinCard).GetFields()
+                If typeName = F.FieldType.FullName Then Return F.FieldType
+            Next
+            Throw New System.Runtime.Serialization.SerializationException("Not a tournament card: " & typeName)
+        End Function
+    End Class
     Public Sub SaveCard()
         Dim AChar As FileStream = File.Create(Trim(Tour.TourFullPath) & ".rrc")
         Dim B As BinaryFormatter = New BinaryFormatter()
