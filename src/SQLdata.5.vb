@@ -327,6 +327,7 @@ ErrorHandler:
             Dim Rq As Net.FtpWebRequest = CType(Net.WebRequest.Create("ftp://ftp." & PubWebName), Net.FtpWebRequest)
             Rq.Method = Net.WebRequestMethods.Ftp.ListDirectory
             Rq.Credentials = New Net.NetworkCredential(Decser(), Decass())
+            Rq.EnableSsl = True
             Rq.KeepAlive = False
             ' Timeout is in milliseconds, so the listing waits at most 10 seconds.
             Rq.Timeout = 10000

@@ -66,6 +66,7 @@ Partial Friend Class frmSettings
         Dim request As Net.FtpWebRequest = Net.FtpWebRequest.Create("ftp://" & "ftp." & PubWebName)
         request.Method = Net.WebRequestMethods.Ftp.ListDirectory
         request.Credentials = New System.Net.NetworkCredential(Decser, Decass)
+        request.EnableSsl = True
 
         request.KeepAlive = False
 

@@ -511,6 +511,24 @@ Public Class SqlDataTests
                          Assert.Equal("RELEASE", OnUI(Function() CStr(SQLbase.labGetDatabase.Tag)))
                          Run(Sub() Click(SQLbase.labGetDatabase))
                          Assert.True(File.Exists(copy("00000000")) And Not File.Exists(copy(CStr(MemberID))))
+                         ' With secure transfer off, the status refresh lists the host over TLS too: its certificate is
+                         ' checked, and the refresh shows no failure.
+                         Dim fluent As Boolean = FluentUp, tls As Boolean = False
+                         OnUI(Sub()
+                                  FluentUp = False
+                                  Net.ServicePointManager.ServerCertificateValidationCallback = Function(s, c, ch, e)
+                                                                                                    tls = True
+                                                                                                    Return e = Net.Security.SslPolicyErrors.None
+                                                                                                End Function
+                              End Sub)
+                         Try
+                             Assert.Empty(Run(Sub() Click(SQLbase.lblOffSQLdate)))
+                         Finally
+                             OnUI(Sub()
+                                      FluentUp = fluent : Net.ServicePointManager.ServerCertificateValidationCallback = Nothing
+                                  End Sub)
+                         End Try
+                         Assert.True(tls)
                          CloseDb()
                      End Sub)
         Finally
