@@ -1632,14 +1632,18 @@ L1:
             okarray(I) = False
         Next
         Dim LastComplete As Short = Pool.RTlastCompletedRound
+        Dim InPlay As Short = RoundInPlay
         CheckingRobinRoundReady = True
         For I = 1 To LastComplete
             If TourRR.TPointsSysSPAREpointsValue(I, 2) = 0 Then
+                ' The check reads the round on the bracket: round I is put there first.
+                Pool.GoRoundRobin(I)
                 QuickCheckStatus(False, False, False, False)
                 If IsRobinRoundReady Then okarray(I) = True
             End If
         Next
         CheckingRobinRoundReady = False
+        If RoundInPlay <> InPlay Then Pool.GoRoundRobin(InPlay) : QuickCheckStatus(False, False, False, False)
         Dim Txt As String = ""
         For I = 1 To 64
             If okarray(I) Then Txt &= ", " & I

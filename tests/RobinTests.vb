@@ -90,6 +90,7 @@ Public Class RobinTests
         For r As Short = 1 To 5
             Dim rr As Short = r
             If r > 1 Then OnUI(Sub() w.cmbRound.SelectedIndex = rr - 1)
+            If r = 3 Then ReviewReady()
             Assert.Equal(r, RoundInPlay)
             Dim L As List(Of Short) = Pairs()
             Assert.Equal(3, L.Count)
@@ -120,6 +121,23 @@ Public Class RobinTests
         Assert.StartsWith("player1, Player2, Won1, Won2", lines(0))
         Assert.Equal(15, lines.Skip(1).Select(Function(x) String.Join("-", x.Split(","c).Take(2).OrderBy(Function(y) y))).Distinct().Count())
         OnUI(Sub() w.ResetOperatingVariable())
+    End Sub
+
+    ' FargoRate's review of the completed rounds (frmFargo.ReviewReady) while round 3, not yet played, is on screen:
+    ' rounds 1 and 2, won without their games recorded, are not ready for submission, and round 3 stays on screen.
+    Private Shared Sub ReviewReady()
+        Dim was As Object() = OnUI(Function() New Object() {FarGOenabled, RobinFargoReady, Tour.TDefinition(3), Tour.TRecordGame, MinPlayerForSubmission})
+        Try
+            OnUI(Sub()
+                     FarGOenabled = True : RobinFargoReady = True : Tour.TDefinition(3) = CShort(FargoRoundRobinReadyVersion) : Tour.TRecordGame = True : MinPlayerForSubmission = 6
+                 End Sub)
+            Dim said As List(Of String) = MemTourTests.Run(Sub() Fargo.GetType().GetMethod("ReviewReady", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Fargo, Nothing))
+            Assert.Equal({"The following rounds are ready for submission: None"}, said)
+        Finally
+            OnUI(Sub()
+                     FarGOenabled = CBool(was(0)) : RobinFargoReady = CBool(was(1)) : Tour.TDefinition(3) = CShort(was(2)) : Tour.TRecordGame = CBool(was(3)) : MinPlayerForSubmission = CInt(was(4))
+                 End Sub)
+        End Try
     End Sub
 
     ' Five players: the wheel's last slot is the bye, so one player sits out each round and is no match; split
