@@ -21,6 +21,8 @@ Public Class SqlDataTests
         Dim f As Form = Opens(Sub() Program.Window().mnuPlayerDB.PerformClick())
         Assert.Same(SQLbase, f)
         Settle(f)
+        ' Its Load shows it before it ends (ColorGrid): what comes next waits for the load to end.
+        WaitFor(Function() OnUI(Function() Not SQLloading))
         Return f
     End Function
 
