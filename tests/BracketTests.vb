@@ -422,13 +422,17 @@ Public Class BracketTests
                  w.ChipUpdate("", 0)
              End Sub)
         Assert.Equal("5 of 5 Chip(s) left", Chips("C5"))
+        ' Takes that many chips from a player; returns his seat.
+        Dim Lose As Func(Of String, Integer, Short) =
+            Function(Player, Times) OnUI(Function()
+                                             Dim Seat As Short = CShort(Enumerable.Range(1, 4).First(Function(s) w.PlayRoot(s).Text = Player))
+                                             For k As Integer = 1 To Times
+                                                 w.AddRemChip(Seat, False, False, False, False)
+                                             Next
+                                             Return Seat
+                                         End Function)
         ' C4 loses 5 chips and is out of chips on the 6th: the buy-back window offers 3 (50% of 6).
-        Dim s4 As Short = OnUI(Function() CShort(Enumerable.Range(1, 4).First(Function(s) w.PlayRoot(s).Text = "C4")))
-        OnUI(Sub()
-                 For k As Integer = 1 To 5
-                     w.AddRemChip(s4, False, False, False, False)
-                 Next
-             End Sub)
+        Dim s4 As Short = Lose("C4", 5)
         Assert.Equal("1 of 6 Chip(s) left", Chips("C4"))
         Dim bb As Form = Opens(Sub() w.AddRemChip(s4, False, False, False, False))
         Assert.Equal("frmBuyBack", bb.GetType().Name)
@@ -439,20 +443,11 @@ Public Class BracketTests
         Assert.Equal("3 of 9 Chip(s) left", Chips("C4"))
         Assert.Equal(20, TTLbuyB)
         ' Bought once: out of chips again, he is eliminated.
-        OnUI(Sub()
-                 For k As Integer = 1 To 3
-                     w.AddRemChip(s4, False, False, False, False)
-                 Next
-             End Sub)
+        Lose("C4", 3)
         Assert.Equal("ELIMINATED", Chips("C4"))
         Assert.Equal(SchemeCol(6), OnUI(Function() w.PlayRoot(s4).BackColor))
         ' C3, out of chips, declines: he keeps his seat, no result is written, and the next Commit eliminates him.
-        Dim s3 As Short = OnUI(Function() CShort(Enumerable.Range(1, 4).First(Function(s) w.PlayRoot(s).Text = "C3")))
-        OnUI(Sub()
-                 For k As Integer = 1 To 6
-                     w.AddRemChip(s3, False, False, False, False)
-                 Next
-             End Sub)
+        Dim s3 As Short = Lose("C3", 6)
         bb = Opens(Sub() w.AddRemChip(s3, False, False, False, False))
         MemTourTests.Run(Sub() CType(bb.Controls.Find("ButDec", True)(0), Button).PerformClick(), "OK")
         Assert.Equal("0 of 7 Chip(s) left", Chips("C3"))
